@@ -1,0 +1,56 @@
+Partial Class CartaPorteControl
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents cbxSerie As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents cbxEmpresa As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents LabelX7 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX3 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX8 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents cbxImpresora As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents dtpFecha As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents txtObservacion As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX9 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX2 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtFolio As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents dtpHora As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents lblHora As DevComponents.DotNetBar.LabelX
+    Friend WithEvents chbAutoEmail As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents LabelX4 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtTelefonoRemitente As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtRFCRemitente As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX11 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtNombreRemitente As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents btnRemitente As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents LabelX6 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents LabelX5 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtTelefonoDestinatario As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX12 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtRFCDestinatario As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX13 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtNombreDestinatario As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtOperador As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX19 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtValorDesc As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX18 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtCuotaTonelada As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX17 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtClase As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX16 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtFracc As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX15 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtServicio As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX14 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents dgvConceptos As DevComponents.DotNetBar.Controls.DataGridViewX
+    Friend WithEvents dgvInformacion As DevComponents.DotNetBar.Controls.DataGridViewX
+    Private WithEvents lblIVA As DevComponents.DotNetBar.LabelX
+    Private WithEvents txtTotalIVA As DevComponents.DotNetBar.LabelX
+    Private WithEvents LabelX30 As DevComponents.DotNetBar.LabelX
+    Private WithEvents LabelX20 As DevComponents.DotNetBar.LabelX
+    Private WithEvents txtTotal As DevComponents.DotNetBar.LabelX
+    Private WithEvents txtSubtotal As DevComponents.DotNetBar.LabelX
+    Friend WithEvents btnPago As DevComponents.DotNetBar.ButtonX
+End Class

@@ -1,0 +1,231 @@
+Namespace MetroBill
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class DepartamentosControl
+    Inherits System.Windows.Forms.UserControl
+
+    'UserControl reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(DepartamentosControl))
+        Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.panelEx1 = New DevComponents.DotNetBar.PanelEx()
+        Me.dgvDepartamentos = New DevComponents.DotNetBar.Controls.DataGridViewX()
+        Me.dep_ID = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Eliminar = New DevComponents.DotNetBar.Controls.DataGridViewButtonXColumn()
+        Me.dep_descripcion = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dep_estatus = New DevComponents.DotNetBar.Controls.DataGridViewCheckBoxXColumn()
+        Me.cancelButton = New DevComponents.DotNetBar.ButtonX()
+        Me.saveButton = New DevComponents.DotNetBar.ButtonX()
+        Me.labelX5 = New DevComponents.DotNetBar.LabelX()
+        Me.GalleryContainer2 = New DevComponents.DotNetBar.GalleryContainer()
+        Me.LabelItem1 = New DevComponents.DotNetBar.LabelItem()
+        Me.panelEx1.SuspendLayout()
+        CType(Me.dgvDepartamentos, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'panelEx1
+        '
+        Me.panelEx1.CanvasColor = System.Drawing.SystemColors.Control
+        Me.panelEx1.ColorSchemeStyle = DevComponents.DotNetBar.eDotNetBarStyle.Metro
+        Me.panelEx1.Controls.Add(Me.dgvDepartamentos)
+        Me.panelEx1.Controls.Add(Me.cancelButton)
+        Me.panelEx1.Controls.Add(Me.saveButton)
+        Me.panelEx1.Controls.Add(Me.labelX5)
+        Me.panelEx1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.panelEx1.Location = New System.Drawing.Point(0, 0)
+        Me.panelEx1.Name = "panelEx1"
+        Me.panelEx1.Size = New System.Drawing.Size(500, 450)
+        '
+        '
+        '
+        Me.panelEx1.Style.Alignment = System.Drawing.StringAlignment.Center
+        Me.panelEx1.Style.BackColor1.ColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.None
+        Me.panelEx1.Style.Border = DevComponents.DotNetBar.eBorderType.SingleLine
+        Me.panelEx1.Style.BorderColor.ColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBorder
+        Me.panelEx1.Style.ForeColor.ColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelText
+        Me.panelEx1.Style.GradientAngle = 90
+        Me.panelEx1.TabIndex = 0
+        '
+        'dgvDepartamentos
+        '
+        Me.dgvDepartamentos.AllowUserToDeleteRows = False
+        Me.dgvDepartamentos.AllowUserToResizeRows = False
+        Me.dgvDepartamentos.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.dgvDepartamentos.BackgroundColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+        DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle1.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle1.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle1.ForeColor = System.Drawing.Color.Black
+        DataGridViewCellStyle1.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle1.SelectionForeColor = System.Drawing.Color.Black
+        DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgvDepartamentos.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
+        Me.dgvDepartamentos.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dgvDepartamentos.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.dep_ID, Me.Eliminar, Me.dep_descripcion, Me.dep_estatus})
+        DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle2.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+        DataGridViewCellStyle2.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle2.ForeColor = System.Drawing.Color.Black
+        DataGridViewCellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle2.SelectionForeColor = System.Drawing.Color.Black
+        DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dgvDepartamentos.DefaultCellStyle = DataGridViewCellStyle2
+        Me.dgvDepartamentos.EnableHeadersVisualStyles = False
+        Me.dgvDepartamentos.GridColor = System.Drawing.Color.FromArgb(CType(CType(170, Byte), Integer), CType(CType(170, Byte), Integer), CType(CType(170, Byte), Integer))
+        Me.dgvDepartamentos.Location = New System.Drawing.Point(16, 48)
+        Me.dgvDepartamentos.Name = "dgvDepartamentos"
+        DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle3.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle3.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle3.ForeColor = System.Drawing.Color.Black
+        DataGridViewCellStyle3.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle3.SelectionForeColor = System.Drawing.Color.Black
+        DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgvDepartamentos.RowHeadersDefaultCellStyle = DataGridViewCellStyle3
+        Me.dgvDepartamentos.RowHeadersVisible = False
+        Me.dgvDepartamentos.RowHeadersWidth = 21
+        Me.dgvDepartamentos.RowTemplate.Height = 24
+        Me.dgvDepartamentos.Size = New System.Drawing.Size(463, 335)
+        Me.dgvDepartamentos.TabIndex = 1
+        '
+        'dep_ID
+        '
+        Me.dep_ID.DataPropertyName = "dep_ID"
+        DataGridViewCellStyle4.NullValue = "0"
+        Me.dep_ID.DefaultCellStyle = DataGridViewCellStyle4
+        Me.dep_ID.HeaderText = "Id"
+        Me.dep_ID.Name = "dep_ID"
+        Me.dep_ID.Visible = False
+        '
+        'Eliminar
+        '
+        Me.Eliminar.HeaderText = ""
+        Me.Eliminar.Image = CType(resources.GetObject("Eliminar.Image"), System.Drawing.Image)
+        Me.Eliminar.Name = "Eliminar"
+        Me.Eliminar.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.Eliminar.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
+        Me.Eliminar.Text = Nothing
+        Me.Eliminar.Width = 20
+        '
+        'dep_descripcion
+        '
+        Me.dep_descripcion.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
+        Me.dep_descripcion.DataPropertyName = "dep_descripcion"
+        Me.dep_descripcion.HeaderText = "Descripción"
+        Me.dep_descripcion.MaxInputLength = 255
+        Me.dep_descripcion.Name = "dep_descripcion"
+        '
+        'dep_estatus
+        '
+        Me.dep_estatus.Checked = True
+        Me.dep_estatus.CheckState = System.Windows.Forms.CheckState.Indeterminate
+        Me.dep_estatus.CheckValue = Nothing
+        Me.dep_estatus.DataPropertyName = "dep_estatus"
+        DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle5.NullValue = "0"
+        Me.dep_estatus.DefaultCellStyle = DataGridViewCellStyle5
+        Me.dep_estatus.HeaderText = "Estatus"
+        Me.dep_estatus.Name = "dep_estatus"
+        Me.dep_estatus.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dep_estatus.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
+        Me.dep_estatus.Width = 50
+        '
+        'cancelButton
+        '
+        Me.cancelButton.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.cancelButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cancelButton.ColorTable = DevComponents.DotNetBar.eButtonColor.BlueWithBackground
+        Me.cancelButton.Location = New System.Drawing.Point(391, 400)
+        Me.cancelButton.Name = "cancelButton"
+        Me.cancelButton.Size = New System.Drawing.Size(88, 29)
+        Me.cancelButton.Style = DevComponents.DotNetBar.eDotNetBarStyle.Metro
+        Me.cancelButton.TabIndex = 4
+        Me.cancelButton.Text = "Cancelar"
+        '
+        'saveButton
+        '
+        Me.saveButton.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.saveButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.saveButton.ColorTable = DevComponents.DotNetBar.eButtonColor.BlueWithBackground
+        Me.saveButton.Location = New System.Drawing.Point(297, 400)
+        Me.saveButton.Name = "saveButton"
+        Me.saveButton.Size = New System.Drawing.Size(88, 29)
+        Me.saveButton.Style = DevComponents.DotNetBar.eDotNetBarStyle.Metro
+        Me.saveButton.TabIndex = 3
+        Me.saveButton.Text = "Guardar"
+        '
+        'labelX5
+        '
+        Me.labelX5.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.labelX5.Font = New System.Drawing.Font("Segoe UI", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.labelX5.Location = New System.Drawing.Point(16, 10)
+        Me.labelX5.Name = "labelX5"
+        Me.labelX5.Size = New System.Drawing.Size(213, 32)
+        Me.labelX5.TabIndex = 0
+        Me.labelX5.Text = "Departamentos"
+        '
+        'GalleryContainer2
+        '
+        Me.GalleryContainer2.BackgroundStyle.Class = "RibbonFileMenuColumnTwoContainer"
+        Me.GalleryContainer2.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.GalleryContainer2.EnableGalleryPopup = False
+        Me.GalleryContainer2.LayoutOrientation = DevComponents.DotNetBar.eOrientation.Vertical
+        Me.GalleryContainer2.MinimumSize = New System.Drawing.Size(180, 240)
+        Me.GalleryContainer2.MultiLine = False
+        Me.GalleryContainer2.Name = "GalleryContainer2"
+        Me.GalleryContainer2.PopupUsesStandardScrollbars = False
+        Me.GalleryContainer2.TitleStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        '
+        'LabelItem1
+        '
+        Me.LabelItem1.BorderSide = DevComponents.DotNetBar.eBorderSide.Bottom
+        Me.LabelItem1.BorderType = DevComponents.DotNetBar.eBorderType.Etched
+        Me.LabelItem1.CanCustomize = False
+        Me.LabelItem1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.LabelItem1.Name = "LabelItem1"
+        '
+        'DepartamentosControl
+        '
+        Me.Controls.Add(Me.panelEx1)
+        Me.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.MinimumSize = New System.Drawing.Size(500, 450)
+        Me.Name = "DepartamentosControl"
+        Me.Size = New System.Drawing.Size(500, 450)
+        Me.panelEx1.ResumeLayout(False)
+        CType(Me.dgvDepartamentos, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Private panelEx1 As DevComponents.DotNetBar.PanelEx
+    Private cancelButton As DevComponents.DotNetBar.ButtonX
+    Private saveButton As DevComponents.DotNetBar.ButtonX
+    Private labelX5 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents GalleryContainer2 As DevComponents.DotNetBar.GalleryContainer
+    Friend WithEvents LabelItem1 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents dgvDepartamentos As DevComponents.DotNetBar.Controls.DataGridViewX
+    Friend WithEvents dep_ID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Eliminar As DevComponents.DotNetBar.Controls.DataGridViewButtonXColumn
+    Friend WithEvents dep_descripcion As Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dep_estatus As DevComponents.DotNetBar.Controls.DataGridViewCheckBoxXColumn
+End Class
+End Namespace

@@ -1,0 +1,71 @@
+Namespace MetroBill
+Partial Class EmpleadoNuevoControl
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents ComboItem27 As DevComponents.Editors.ComboItem
+    Friend WithEvents LabelX5 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents cbxTipoContrato As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents ComboItem3 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem4 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem7 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem8 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem9 As DevComponents.Editors.ComboItem
+    Friend WithEvents LabelX41 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents cbxTipoJornada As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents ComboItem10 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem11 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem12 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem13 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem14 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem15 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem16 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem17 As DevComponents.Editors.ComboItem
+    Friend WithEvents txtSalarioDiario As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX24 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtSalarioBase As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX23 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents cbxBanco As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents LabelX22 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtCLABE As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX26 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX27 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX28 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents cbxTipoRegimen As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents LabelX29 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX30 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtNumSeguridadSocial As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents LabelX31 As DevComponents.DotNetBar.LabelX
+    Public WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents cbxDepartamento As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents ComboItem28 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem29 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem30 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem31 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem32 As DevComponents.Editors.ComboItem
+    Friend WithEvents cbxPuesto As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents ComboItem18 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem19 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem20 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem21 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem22 As DevComponents.Editors.ComboItem
+    Public WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents dtpFechaContrato As DevComponents.Editors.DateTimeAdv.DateTimeInput
+    Friend WithEvents cbxPeriodicidadPago As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents ComboItem33 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem34 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem35 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem36 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem37 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem38 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem39 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem40 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem41 As DevComponents.Editors.ComboItem
+    Friend WithEvents LabelX40 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtNumEmpleado As DevComponents.DotNetBar.Controls.TextBoxX
+    Private WithEvents lblTxtCodCliente As DevComponents.DotNetBar.LabelX
+    Public WithEvents txtCodigoCliente As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents SuperTooltip1 As DevComponents.DotNetBar.SuperTooltip
+    Friend WithEvents chbFechaContrato As System.Windows.Forms.CheckBox
+    Friend WithEvents LabelX20 As DevComponents.DotNetBar.LabelX
+End Class
+End Namespace

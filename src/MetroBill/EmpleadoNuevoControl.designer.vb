@@ -1,0 +1,72 @@
+Namespace MetroBill
+Partial Class EmpleadoNuevoControl
+    Inherits System.Windows.Forms.UserControl
+
+    Public WithEvents LabelX18 As DevComponents.DotNetBar.LabelX
+    Public WithEvents lblTitulo As DevComponents.DotNetBar.LabelX
+    Friend WithEvents SuperTabControl1 As DevComponents.DotNetBar.SuperTabControl
+    Friend WithEvents SuperTabControlPanel2 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents SuperTabItem2 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents SuperTabControlPanel1 As DevComponents.DotNetBar.SuperTabControlPanel
+    Public WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Public WithEvents LabelX15 As DevComponents.DotNetBar.LabelX
+    Public WithEvents txtCalle As DevComponents.DotNetBar.Controls.TextBoxX
+    Public WithEvents LabelX8 As DevComponents.DotNetBar.LabelX
+    Public WithEvents LabelX9 As DevComponents.DotNetBar.LabelX
+    Public WithEvents cbxLocalidad As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Public WithEvents txtNoExt As DevComponents.DotNetBar.Controls.TextBoxX
+    Public WithEvents LabelX17 As DevComponents.DotNetBar.LabelX
+    Public WithEvents LabelX10 As DevComponents.DotNetBar.LabelX
+    Public WithEvents cbxColonia As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Public WithEvents txtNoInt As DevComponents.DotNetBar.Controls.TextBoxX
+    Public WithEvents LabelX16 As DevComponents.DotNetBar.LabelX
+    Public WithEvents LabelX11 As DevComponents.DotNetBar.LabelX
+    Public WithEvents txtPais As DevComponents.DotNetBar.Controls.TextBoxX
+    Public WithEvents txtReferencia As DevComponents.DotNetBar.Controls.TextBoxX
+    Public WithEvents LabelX12 As DevComponents.DotNetBar.LabelX
+    Public WithEvents cbxMunicipio As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Public WithEvents txtCP As DevComponents.DotNetBar.Controls.TextBoxX
+    Public WithEvents LabelX14 As DevComponents.DotNetBar.LabelX
+    Public WithEvents LabelX13 As DevComponents.DotNetBar.LabelX
+    Public WithEvents cbxEstado As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Public WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Public WithEvents txtTelefono As DevComponents.DotNetBar.Controls.TextBoxX
+    Public WithEvents lblTelefono As DevComponents.DotNetBar.LabelX
+    Public WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
+    Public WithEvents txtFax As DevComponents.DotNetBar.Controls.TextBoxX
+    Public WithEvents LabelX6 As DevComponents.DotNetBar.LabelX
+    Public WithEvents txtCorreo As DevComponents.DotNetBar.Controls.TextBoxX
+    Public WithEvents LabelX7 As DevComponents.DotNetBar.LabelX
+    Public WithEvents txtContacto As DevComponents.DotNetBar.Controls.TextBoxX
+    Public WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Public WithEvents LabelX21 As DevComponents.DotNetBar.LabelX
+    Public WithEvents LabelX19 As DevComponents.DotNetBar.LabelX
+    Public WithEvents cbxCondicionesPago As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Public WithEvents ComboItem5 As DevComponents.Editors.ComboItem
+    Public WithEvents ComboItem6 As DevComponents.Editors.ComboItem
+    Public WithEvents cbxMetodoPago As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Public WithEvents ComboItem1 As DevComponents.Editors.ComboItem
+    Public WithEvents ComboItem2 As DevComponents.Editors.ComboItem
+    Public WithEvents lblNombre As DevComponents.DotNetBar.LabelX
+    Public WithEvents labelX2 As DevComponents.DotNetBar.LabelX
+    Public WithEvents lblPersona As DevComponents.DotNetBar.LabelX
+    Public WithEvents txtNombre As DevComponents.DotNetBar.Controls.TextBoxX
+    Public WithEvents txtRFC As DevComponents.DotNetBar.Controls.TextBoxX
+    Private WithEvents txtFolioRFC As DevComponents.DotNetBar.Controls.TextBoxX
+    Private WithEvents labelX3 As DevComponents.DotNetBar.LabelX
+    Public WithEvents txtCURP As DevComponents.DotNetBar.Controls.TextBoxX
+    Private WithEvents labelX4 As DevComponents.DotNetBar.LabelX
+    Public WithEvents lblFolioCURP As DevComponents.DotNetBar.LabelX
+    Public WithEvents txtFolioCURP As DevComponents.DotNetBar.Controls.TextBoxX
+    Public WithEvents cbxPersona As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Public WithEvents Fisica As DevComponents.Editors.ComboItem
+    Public WithEvents Moral As DevComponents.Editors.ComboItem
+    Friend WithEvents SuperTabItem1 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents LabelX25 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents cbxRiesgoPuesto As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents ComboItem23 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem24 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem25 As DevComponents.Editors.ComboItem
+    Friend WithEvents ComboItem26 As DevComponents.Editors.ComboItem
+End Class
+End Namespace

@@ -1,0 +1,245 @@
+Namespace MetroBill
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class IncapacidadesControl
+    Inherits System.Windows.Forms.UserControl
+
+    'UserControl overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(IncapacidadesControl))
+        Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Me.panelEx1 = New DevComponents.DotNetBar.PanelEx
+        Me.dgvIncapacidades = New DevComponents.DotNetBar.Controls.DataGridViewX
+        Me.inc_ID = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.Eliminar = New DevComponents.DotNetBar.Controls.DataGridViewButtonXColumn
+        Me.inc_codigo = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.inc_descripcion = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.inc_estatus = New DevComponents.DotNetBar.Controls.DataGridViewCheckBoxXColumn
+        Me.cancelButton = New DevComponents.DotNetBar.ButtonX
+        Me.saveButton = New DevComponents.DotNetBar.ButtonX
+        Me.labelX5 = New DevComponents.DotNetBar.LabelX
+        Me.GalleryContainer2 = New DevComponents.DotNetBar.GalleryContainer
+        Me.LabelItem1 = New DevComponents.DotNetBar.LabelItem
+        Me.panelEx1.SuspendLayout()
+        CType(Me.dgvIncapacidades, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'panelEx1
+        '
+        Me.panelEx1.CanvasColor = System.Drawing.SystemColors.Control
+        Me.panelEx1.ColorSchemeStyle = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.panelEx1.Controls.Add(Me.dgvIncapacidades)
+        Me.panelEx1.Controls.Add(Me.cancelButton)
+        Me.panelEx1.Controls.Add(Me.saveButton)
+        Me.panelEx1.Controls.Add(Me.labelX5)
+        Me.panelEx1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.panelEx1.Location = New System.Drawing.Point(0, 0)
+        Me.panelEx1.Name = "panelEx1"
+        Me.panelEx1.Size = New System.Drawing.Size(500, 450)
+        Me.panelEx1.Style.Alignment = System.Drawing.StringAlignment.Center
+        Me.panelEx1.Style.BackColor1.ColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground
+        Me.panelEx1.Style.Border = DevComponents.DotNetBar.eBorderType.SingleLine
+        Me.panelEx1.Style.BorderColor.ColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBorder
+        Me.panelEx1.Style.ForeColor.ColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelText
+        Me.panelEx1.Style.GradientAngle = 90
+        Me.panelEx1.TabIndex = 0
+        '
+        'dgvIncapacidades
+        '
+        Me.dgvIncapacidades.AllowUserToAddRows = False
+        Me.dgvIncapacidades.AllowUserToDeleteRows = False
+        Me.dgvIncapacidades.AllowUserToResizeRows = False
+        Me.dgvIncapacidades.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+                    Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.dgvIncapacidades.BackgroundColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+        DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle1.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle1.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle1.ForeColor = System.Drawing.Color.Black
+        DataGridViewCellStyle1.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle1.SelectionForeColor = System.Drawing.Color.Black
+        DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgvIncapacidades.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
+        Me.dgvIncapacidades.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dgvIncapacidades.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.inc_ID, Me.Eliminar, Me.inc_codigo, Me.inc_descripcion, Me.inc_estatus})
+        DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle2.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+        DataGridViewCellStyle2.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle2.ForeColor = System.Drawing.Color.Black
+        DataGridViewCellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle2.SelectionForeColor = System.Drawing.Color.Black
+        DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dgvIncapacidades.DefaultCellStyle = DataGridViewCellStyle2
+        Me.dgvIncapacidades.EnableHeadersVisualStyles = False
+        Me.dgvIncapacidades.GridColor = System.Drawing.Color.FromArgb(CType(CType(170, Byte), Integer), CType(CType(170, Byte), Integer), CType(CType(170, Byte), Integer))
+        Me.dgvIncapacidades.Location = New System.Drawing.Point(16, 38)
+        Me.dgvIncapacidades.Name = "dgvIncapacidades"
+        Me.dgvIncapacidades.ReadOnly = True
+        DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle3.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle3.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle3.ForeColor = System.Drawing.Color.Black
+        DataGridViewCellStyle3.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle3.SelectionForeColor = System.Drawing.Color.Black
+        DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgvIncapacidades.RowHeadersDefaultCellStyle = DataGridViewCellStyle3
+        Me.dgvIncapacidades.RowHeadersVisible = False
+        Me.dgvIncapacidades.RowHeadersWidth = 21
+        Me.dgvIncapacidades.RowTemplate.Height = 24
+        Me.dgvIncapacidades.Size = New System.Drawing.Size(463, 335)
+        Me.dgvIncapacidades.TabIndex = 1
+        '
+        'inc_ID
+        '
+        Me.inc_ID.DataPropertyName = "inc_ID"
+        DataGridViewCellStyle4.NullValue = "0"
+        Me.inc_ID.DefaultCellStyle = DataGridViewCellStyle4
+        Me.inc_ID.HeaderText = "Id"
+        Me.inc_ID.Name = "inc_ID"
+        Me.inc_ID.ReadOnly = True
+        Me.inc_ID.Visible = False
+        '
+        'Eliminar
+        '
+        Me.Eliminar.HeaderText = ""
+        Me.Eliminar.Image = CType(resources.GetObject("Eliminar.Image"), System.Drawing.Image)
+        Me.Eliminar.Name = "Eliminar"
+        Me.Eliminar.ReadOnly = True
+        Me.Eliminar.Text = Nothing
+        Me.Eliminar.Width = 20
+        '
+        'inc_codigo
+        '
+        Me.inc_codigo.DataPropertyName = "inc_codigo"
+        DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.inc_codigo.DefaultCellStyle = DataGridViewCellStyle5
+        Me.inc_codigo.HeaderText = "Clave"
+        Me.inc_codigo.Name = "inc_codigo"
+        Me.inc_codigo.ReadOnly = True
+        Me.inc_codigo.Width = 55
+        '
+        'inc_descripcion
+        '
+        Me.inc_descripcion.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
+        Me.inc_descripcion.DataPropertyName = "inc_descripcion"
+        Me.inc_descripcion.HeaderText = "Descripción"
+        Me.inc_descripcion.MaxInputLength = 255
+        Me.inc_descripcion.Name = "inc_descripcion"
+        Me.inc_descripcion.ReadOnly = True
+        '
+        'inc_estatus
+        '
+        Me.inc_estatus.Checked = True
+        Me.inc_estatus.CheckState = System.Windows.Forms.CheckState.Indeterminate
+        Me.inc_estatus.CheckValue = Nothing
+        Me.inc_estatus.DataPropertyName = "inc_estatus"
+        DataGridViewCellStyle6.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        DataGridViewCellStyle6.NullValue = "0"
+        Me.inc_estatus.DefaultCellStyle = DataGridViewCellStyle6
+        Me.inc_estatus.HeaderText = "Estatus"
+        Me.inc_estatus.Name = "inc_estatus"
+        Me.inc_estatus.ReadOnly = True
+        Me.inc_estatus.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.inc_estatus.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
+        Me.inc_estatus.Width = 50
+        '
+        'cancelButton
+        '
+        Me.cancelButton.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.cancelButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cancelButton.ColorTable = DevComponents.DotNetBar.eButtonColor.OrangeWithBackground
+        Me.cancelButton.Location = New System.Drawing.Point(391, 400)
+        Me.cancelButton.Name = "cancelButton"
+        Me.cancelButton.Size = New System.Drawing.Size(88, 29)
+        Me.cancelButton.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.cancelButton.TabIndex = 4
+        Me.cancelButton.Text = "Cancelar"
+        '
+        'saveButton
+        '
+        Me.saveButton.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.saveButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.saveButton.ColorTable = DevComponents.DotNetBar.eButtonColor.OrangeWithBackground
+        Me.saveButton.Location = New System.Drawing.Point(297, 400)
+        Me.saveButton.Name = "saveButton"
+        Me.saveButton.Size = New System.Drawing.Size(88, 29)
+        Me.saveButton.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
+        Me.saveButton.TabIndex = 3
+        Me.saveButton.Text = "Guardar"
+        '
+        'labelX5
+        '
+        Me.labelX5.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.labelX5.Font = New System.Drawing.Font("Segoe UI", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.labelX5.Location = New System.Drawing.Point(16, 5)
+        Me.labelX5.Name = "labelX5"
+        Me.labelX5.Size = New System.Drawing.Size(213, 32)
+        Me.labelX5.TabIndex = 0
+        Me.labelX5.Text = "Incapacidades"
+        '
+        'GalleryContainer2
+        '
+        Me.GalleryContainer2.BackgroundStyle.Class = "RibbonFileMenuColumnTwoContainer"
+        Me.GalleryContainer2.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.GalleryContainer2.EnableGalleryPopup = False
+        Me.GalleryContainer2.LayoutOrientation = DevComponents.DotNetBar.eOrientation.Vertical
+        Me.GalleryContainer2.MinimumSize = New System.Drawing.Size(180, 240)
+        Me.GalleryContainer2.MultiLine = False
+        Me.GalleryContainer2.Name = "GalleryContainer2"
+        Me.GalleryContainer2.PopupUsesStandardScrollbars = False
+        Me.GalleryContainer2.TitleStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        '
+        'LabelItem1
+        '
+        Me.LabelItem1.BorderSide = DevComponents.DotNetBar.eBorderSide.Bottom
+        Me.LabelItem1.BorderType = DevComponents.DotNetBar.eBorderType.Etched
+        Me.LabelItem1.CanCustomize = False
+        Me.LabelItem1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.LabelItem1.Name = "LabelItem1"
+        '
+        'IncapacidadesControl
+        '
+        Me.Controls.Add(Me.panelEx1)
+        Me.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.MinimumSize = New System.Drawing.Size(500, 450)
+        Me.Name = "IncapacidadesControl"
+        Me.Size = New System.Drawing.Size(500, 450)
+        Me.panelEx1.ResumeLayout(False)
+        CType(Me.dgvIncapacidades, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Private panelEx1 As DevComponents.DotNetBar.PanelEx
+    Private cancelButton As DevComponents.DotNetBar.ButtonX
+    Private saveButton As DevComponents.DotNetBar.ButtonX
+    Private labelX5 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents GalleryContainer2 As DevComponents.DotNetBar.GalleryContainer
+    Friend WithEvents LabelItem1 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents dgvIncapacidades As DevComponents.DotNetBar.Controls.DataGridViewX
+    Friend WithEvents inc_ID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Eliminar As DevComponents.DotNetBar.Controls.DataGridViewButtonXColumn
+    Friend WithEvents inc_codigo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents inc_descripcion As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents inc_estatus As DevComponents.DotNetBar.Controls.DataGridViewCheckBoxXColumn
+End Class
+End Namespace

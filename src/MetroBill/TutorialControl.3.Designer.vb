@@ -1,0 +1,70 @@
+Namespace MetroBill
+Partial Class TutorialControl
+  Inherits DevComponents.DotNetBar.Controls.SlidePanel
+
+  Friend WithEvents txtNoInt As DevComponents.DotNetBar.Controls.TextBoxX
+  Friend WithEvents txtNoExt As DevComponents.DotNetBar.Controls.TextBoxX
+  Friend WithEvents txtCalle As DevComponents.DotNetBar.Controls.TextBoxX
+  Friend WithEvents LabelX17 As DevComponents.DotNetBar.LabelX
+  Friend WithEvents LabelX16 As DevComponents.DotNetBar.LabelX
+  Friend WithEvents LabelX15 As DevComponents.DotNetBar.LabelX
+  Friend WithEvents LabelX14 As DevComponents.DotNetBar.LabelX
+  Friend WithEvents LabelX13 As DevComponents.DotNetBar.LabelX
+  Friend WithEvents LabelX12 As DevComponents.DotNetBar.LabelX
+  Friend WithEvents LabelX11 As DevComponents.DotNetBar.LabelX
+  Friend WithEvents LabelX10 As DevComponents.DotNetBar.LabelX
+  Friend WithEvents LabelX9 As DevComponents.DotNetBar.LabelX
+  Friend WithEvents LabelX8 As DevComponents.DotNetBar.LabelX
+  Friend WithEvents pageDatosGenerales As DevComponents.DotNetBar.WizardPage
+  Friend WithEvents PanelEx1 As DevComponents.DotNetBar.PanelEx
+  Friend WithEvents txtLemaPublicitario As DevComponents.DotNetBar.Controls.TextBoxX
+  Friend WithEvents LabelX28 As DevComponents.DotNetBar.LabelX
+  Friend WithEvents txtCorreoElectronico As DevComponents.DotNetBar.Controls.TextBoxX
+  Friend WithEvents LabelX19 As DevComponents.DotNetBar.LabelX
+  Friend WithEvents dgvRegimen As DevComponents.DotNetBar.Controls.DataGridViewX
+  Friend WithEvents btnRegimenAgregar As DevComponents.DotNetBar.ButtonX
+  Friend WithEvents LabelX46 As DevComponents.DotNetBar.LabelX
+  Friend WithEvents txtRegistroPatronal As DevComponents.DotNetBar.Controls.TextBoxX
+  Friend WithEvents txtCURP As DevComponents.DotNetBar.Controls.TextBoxX
+  Friend WithEvents txtSitioWeb As DevComponents.DotNetBar.Controls.TextBoxX
+  Friend WithEvents txtTelefono As DevComponents.DotNetBar.Controls.TextBoxX
+  Friend WithEvents txtNombreComercial As DevComponents.DotNetBar.Controls.TextBoxX
+  Friend WithEvents txtRazonSocial As DevComponents.DotNetBar.Controls.TextBoxX
+  Friend WithEvents LabelX32 As DevComponents.DotNetBar.LabelX
+  Friend WithEvents LabelX23 As DevComponents.DotNetBar.LabelX
+  Friend WithEvents LabelX22 As DevComponents.DotNetBar.LabelX
+  Friend WithEvents LabelX21 As DevComponents.DotNetBar.LabelX
+  Friend WithEvents LabelX20 As DevComponents.DotNetBar.LabelX
+  Friend WithEvents LabelX18 As DevComponents.DotNetBar.LabelX
+  Friend WithEvents txtSucursal As DevComponents.DotNetBar.Controls.TextBoxX
+  Friend WithEvents lblSucursal As DevComponents.DotNetBar.LabelX
+  Friend WithEvents lblNota As DevComponents.DotNetBar.LabelX
+  Friend WithEvents cbxEmpresa As DevComponents.DotNetBar.Controls.ComboBoxEx
+  Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
+  Friend WithEvents pageLicencia As DevComponents.DotNetBar.WizardPage
+  Friend WithEvents Label11 As System.Windows.Forms.Label
+  Friend WithEvents rdbLicDespues As System.Windows.Forms.RadioButton
+  Friend WithEvents txtLicTelefono As DevComponents.DotNetBar.Controls.MaskedTextBoxAdv
+  Friend WithEvents CircularProgress1 As DevComponents.DotNetBar.Controls.CircularProgress
+  Friend WithEvents LabelX29 As DevComponents.DotNetBar.LabelX
+  Friend WithEvents lblCorreoCorrecto As DevComponents.DotNetBar.LabelX
+  Friend WithEvents lblRFCCorrecto As DevComponents.DotNetBar.LabelX
+  Friend WithEvents btnLicArchivo As DevComponents.DotNetBar.ButtonX
+  Friend WithEvents txtLicArchivo As DevComponents.DotNetBar.Controls.TextBoxX
+  Friend WithEvents btnLicCrear As DevComponents.DotNetBar.ButtonX
+  Friend WithEvents Label10 As System.Windows.Forms.Label
+  Friend WithEvents Label9 As System.Windows.Forms.Label
+  Friend WithEvents txtLicNombre As DevComponents.DotNetBar.Controls.TextBoxX
+  Friend WithEvents Label8 As System.Windows.Forms.Label
+  Friend WithEvents txtLicCorreo As DevComponents.DotNetBar.Controls.TextBoxX
+  Friend WithEvents Label7 As System.Windows.Forms.Label
+  Friend WithEvents txtLicRFC As DevComponents.DotNetBar.Controls.TextBoxX
+  Friend WithEvents Label6 As System.Windows.Forms.Label
+  Friend WithEvents lblCargarLicencia As System.Windows.Forms.Label
+  Friend WithEvents Label4 As System.Windows.Forms.Label
+  Friend WithEvents rdbLicCargar As System.Windows.Forms.RadioButton
+  Friend WithEvents txtLicRazonSocial As DevComponents.DotNetBar.Controls.TextBoxX
+  Friend WithEvents rdbLicCrear As System.Windows.Forms.RadioButton
+  Friend WithEvents pageTerminos As DevComponents.DotNetBar.WizardPage
+End Class
+End Namespace

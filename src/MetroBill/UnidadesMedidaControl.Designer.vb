@@ -1,0 +1,229 @@
+Namespace MetroBill
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class UnidadesMedidaControl
+    Inherits System.Windows.Forms.UserControl
+
+    'UserControl1 overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(UnidadesMedidaControl))
+        Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.panelEx1 = New DevComponents.DotNetBar.PanelEx()
+        Me.dgvUnidadesMedida = New DevComponents.DotNetBar.Controls.DataGridViewX()
+        Me.um_ID = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Eliminar = New DevComponents.DotNetBar.Controls.DataGridViewButtonXColumn()
+        Me.um_descripcion = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.um_estatus = New DevComponents.DotNetBar.Controls.DataGridViewCheckBoxXColumn()
+        Me.cancelButton = New DevComponents.DotNetBar.ButtonX()
+        Me.saveButton = New DevComponents.DotNetBar.ButtonX()
+        Me.labelX5 = New DevComponents.DotNetBar.LabelX()
+        Me.GalleryContainer2 = New DevComponents.DotNetBar.GalleryContainer()
+        Me.LabelItem1 = New DevComponents.DotNetBar.LabelItem()
+        Me.panelEx1.SuspendLayout()
+        CType(Me.dgvUnidadesMedida, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'panelEx1
+        '
+        Me.panelEx1.CanvasColor = System.Drawing.SystemColors.Control
+        Me.panelEx1.ColorSchemeStyle = DevComponents.DotNetBar.eDotNetBarStyle.Office2007
+        Me.panelEx1.Controls.Add(Me.dgvUnidadesMedida)
+        Me.panelEx1.Controls.Add(Me.cancelButton)
+        Me.panelEx1.Controls.Add(Me.saveButton)
+        Me.panelEx1.Controls.Add(Me.labelX5)
+        Me.panelEx1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.panelEx1.Location = New System.Drawing.Point(0, 0)
+        Me.panelEx1.Name = "panelEx1"
+        Me.panelEx1.Size = New System.Drawing.Size(400, 450)
+        Me.panelEx1.Style.Alignment = System.Drawing.StringAlignment.Center
+        Me.panelEx1.Style.BackColor1.ColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBackground
+        Me.panelEx1.Style.Border = DevComponents.DotNetBar.eBorderType.SingleLine
+        Me.panelEx1.Style.BorderColor.ColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelBorder
+        Me.panelEx1.Style.ForeColor.ColorSchemePart = DevComponents.DotNetBar.eColorSchemePart.PanelText
+        Me.panelEx1.Style.GradientAngle = 90
+        Me.panelEx1.TabIndex = 0
+        '
+        'dgvUnidadesMedida
+        '
+        Me.dgvUnidadesMedida.AllowUserToDeleteRows = False
+        Me.dgvUnidadesMedida.AllowUserToResizeColumns = False
+        Me.dgvUnidadesMedida.AllowUserToResizeRows = False
+        Me.dgvUnidadesMedida.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.dgvUnidadesMedida.BackgroundColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+        DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle1.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle1.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle1.ForeColor = System.Drawing.Color.Black
+        DataGridViewCellStyle1.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle1.SelectionForeColor = System.Drawing.Color.Black
+        DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgvUnidadesMedida.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
+        Me.dgvUnidadesMedida.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dgvUnidadesMedida.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.um_ID, Me.Eliminar, Me.um_descripcion, Me.um_estatus})
+        DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle2.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+        DataGridViewCellStyle2.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle2.ForeColor = System.Drawing.Color.Black
+        DataGridViewCellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle2.SelectionForeColor = System.Drawing.Color.Black
+        DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dgvUnidadesMedida.DefaultCellStyle = DataGridViewCellStyle2
+        Me.dgvUnidadesMedida.EnableHeadersVisualStyles = False
+        Me.dgvUnidadesMedida.GridColor = System.Drawing.Color.FromArgb(CType(CType(170, Byte), Integer), CType(CType(170, Byte), Integer), CType(CType(170, Byte), Integer))
+        Me.dgvUnidadesMedida.Location = New System.Drawing.Point(16, 48)
+        Me.dgvUnidadesMedida.Name = "dgvUnidadesMedida"
+        DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle3.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle3.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle3.ForeColor = System.Drawing.Color.Black
+        DataGridViewCellStyle3.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle3.SelectionForeColor = System.Drawing.Color.Black
+        DataGridViewCellStyle3.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgvUnidadesMedida.RowHeadersDefaultCellStyle = DataGridViewCellStyle3
+        Me.dgvUnidadesMedida.RowHeadersVisible = False
+        Me.dgvUnidadesMedida.RowHeadersWidth = 21
+        Me.dgvUnidadesMedida.Size = New System.Drawing.Size(363, 335)
+        Me.dgvUnidadesMedida.TabIndex = 1
+        '
+        'um_ID
+        '
+        Me.um_ID.DataPropertyName = "um_ID"
+        DataGridViewCellStyle4.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.um_ID.DefaultCellStyle = DataGridViewCellStyle4
+        Me.um_ID.HeaderText = "um_ID"
+        Me.um_ID.Name = "um_ID"
+        Me.um_ID.Visible = False
+        '
+        'Eliminar
+        '
+        Me.Eliminar.HeaderText = ""
+        Me.Eliminar.Image = CType(resources.GetObject("Eliminar.Image"), System.Drawing.Image)
+        Me.Eliminar.Name = "Eliminar"
+        Me.Eliminar.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.Eliminar.Text = Nothing
+        Me.Eliminar.Width = 20
+        '
+        'um_descripcion
+        '
+        Me.um_descripcion.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
+        Me.um_descripcion.DataPropertyName = "um_descripcion"
+        DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        Me.um_descripcion.DefaultCellStyle = DataGridViewCellStyle5
+        Me.um_descripcion.HeaderText = "Unidad de medida"
+        Me.um_descripcion.MaxInputLength = 50
+        Me.um_descripcion.Name = "um_descripcion"
+        '
+        'um_estatus
+        '
+        Me.um_estatus.Checked = True
+        Me.um_estatus.CheckState = System.Windows.Forms.CheckState.Indeterminate
+        Me.um_estatus.CheckValue = Nothing
+        Me.um_estatus.DataPropertyName = "um_estatus"
+        DataGridViewCellStyle6.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.um_estatus.DefaultCellStyle = DataGridViewCellStyle6
+        Me.um_estatus.HeaderText = "Estatus"
+        Me.um_estatus.Name = "um_estatus"
+        Me.um_estatus.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.um_estatus.Width = 50
+        '
+        'cancelButton
+        '
+        Me.cancelButton.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.cancelButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cancelButton.ColorTable = DevComponents.DotNetBar.eButtonColor.Flat
+        Me.cancelButton.Location = New System.Drawing.Point(291, 400)
+        Me.cancelButton.Name = "cancelButton"
+        Me.cancelButton.Size = New System.Drawing.Size(88, 29)
+        Me.cancelButton.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2007
+        Me.cancelButton.TabIndex = 3
+        Me.cancelButton.Text = "Cancelar"
+        '
+        'saveButton
+        '
+        Me.saveButton.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
+        Me.saveButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.saveButton.ColorTable = DevComponents.DotNetBar.eButtonColor.Flat
+        Me.saveButton.Location = New System.Drawing.Point(197, 400)
+        Me.saveButton.Name = "saveButton"
+        Me.saveButton.Size = New System.Drawing.Size(88, 29)
+        Me.saveButton.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2007
+        Me.saveButton.TabIndex = 2
+        Me.saveButton.Text = "Guardar"
+        '
+        'labelX5
+        '
+        Me.labelX5.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.labelX5.Font = New System.Drawing.Font("Segoe UI", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.labelX5.Location = New System.Drawing.Point(16, 10)
+        Me.labelX5.Name = "labelX5"
+        Me.labelX5.Size = New System.Drawing.Size(269, 32)
+        Me.labelX5.TabIndex = 0
+        Me.labelX5.Text = "Unidades de medida"
+        '
+        'GalleryContainer2
+        '
+        Me.GalleryContainer2.BackgroundStyle.Class = "RibbonFileMenuColumnTwoContainer"
+        Me.GalleryContainer2.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.GalleryContainer2.EnableGalleryPopup = False
+        Me.GalleryContainer2.LayoutOrientation = DevComponents.DotNetBar.eOrientation.Vertical
+        Me.GalleryContainer2.MinimumSize = New System.Drawing.Size(180, 240)
+        Me.GalleryContainer2.MultiLine = False
+        Me.GalleryContainer2.Name = "GalleryContainer2"
+        Me.GalleryContainer2.PopupUsesStandardScrollbars = False
+        Me.GalleryContainer2.TitleStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        '
+        'LabelItem1
+        '
+        Me.LabelItem1.BorderSide = DevComponents.DotNetBar.eBorderSide.Bottom
+        Me.LabelItem1.BorderType = DevComponents.DotNetBar.eBorderType.Etched
+        Me.LabelItem1.CanCustomize = False
+        Me.LabelItem1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.LabelItem1.Name = "LabelItem1"
+        '
+        'UnidadesMedidaControl
+        '
+        Me.Controls.Add(Me.panelEx1)
+        Me.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.MinimumSize = New System.Drawing.Size(400, 450)
+        Me.Name = "UnidadesMedidaControl"
+        Me.Size = New System.Drawing.Size(400, 450)
+        Me.panelEx1.ResumeLayout(False)
+        CType(Me.dgvUnidadesMedida, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Private panelEx1 As DevComponents.DotNetBar.PanelEx
+    Private cancelButton As DevComponents.DotNetBar.ButtonX
+    Private saveButton As DevComponents.DotNetBar.ButtonX
+    Private labelX5 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents GalleryContainer2 As DevComponents.DotNetBar.GalleryContainer
+    Friend WithEvents LabelItem1 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents dgvUnidadesMedida As DevComponents.DotNetBar.Controls.DataGridViewX
+    Friend WithEvents um_ID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Eliminar As DevComponents.DotNetBar.Controls.DataGridViewButtonXColumn
+    Friend WithEvents um_descripcion As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents um_estatus As DevComponents.DotNetBar.Controls.DataGridViewCheckBoxXColumn
+
+End Class
+End Namespace

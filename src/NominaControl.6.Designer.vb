@@ -1,0 +1,57 @@
+Partial Class NominaControl
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents SuperTooltip1 As DevComponents.DotNetBar.SuperTooltip
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Private WithEvents superTabItem1 As DevComponents.DotNetBar.SuperTabItem
+    Private WithEvents superTabItem2 As DevComponents.DotNetBar.SuperTabItem
+    Private WithEvents comboItem17 As DevComponents.Editors.ComboItem
+    Private WithEvents comboItem16 As DevComponents.Editors.ComboItem
+    Private WithEvents comboItem18 As DevComponents.Editors.ComboItem
+    Private WithEvents superTabItem4 As DevComponents.DotNetBar.SuperTabItem
+    Private WithEvents superTabItem5 As DevComponents.DotNetBar.SuperTabItem
+    Private WithEvents superTabItem6 As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents PanelEx3 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents lblPerSueldos As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX32 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents SuperTabControl1 As DevComponents.DotNetBar.SuperTabControl
+    Friend WithEvents SuperTabControlPanel1 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents PanelEx1 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents LabelX1 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents dgvPercepciones As DevComponents.DotNetBar.Controls.DataGridViewX
+    Friend WithEvents stiPercepciones As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents SuperTabControlPanel4 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents PanelEx5 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents dgvDeducciones As DevComponents.DotNetBar.Controls.DataGridViewX
+    Friend WithEvents LabelX2 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents stiDeducciones As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents SuperTabControlPanel3 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents PanelEx4 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents LabelX30 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents dgvHorasExtra As DevComponents.DotNetBar.Controls.DataGridViewX
+    Friend WithEvents stiHorasExtra As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents SuperTabControlPanel2 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents PanelEx2 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents LabelX11 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents dgvIncapacidades As DevComponents.DotNetBar.Controls.DataGridViewX
+    Friend WithEvents stiIncapacidades As DevComponents.DotNetBar.SuperTabItem
+    Friend WithEvents lblTotalDeducciones As DevComponents.DotNetBar.LabelX
+    Friend WithEvents lblTotalPercepciones As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX28 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX33 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents LabelX26 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents lblTotal As DevComponents.DotNetBar.Controls.ReflectionLabel
+    Friend WithEvents btnCancelar As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnAceptar As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ReflectionLabel7 As DevComponents.DotNetBar.Controls.ReflectionLabel
+    Private WithEvents SuperTabControl2 As DevComponents.DotNetBar.SuperTabControl
+    Friend WithEvents SuperTabControlPanel5 As DevComponents.DotNetBar.SuperTabControlPanel
+    Friend WithEvents TabEmpleado As DevComponents.DotNetBar.SuperTabItem
+    Private WithEvents SuperTabControlPanel7 As DevComponents.DotNetBar.SuperTabControlPanel
+    Private WithEvents lbxEmpresa As DevComponents.DotNetBar.LabelX
+    Private WithEvents TabEmpresa As DevComponents.DotNetBar.SuperTabItem
+    Private WithEvents SuperTabItem11 As DevComponents.DotNetBar.SuperTabItem
+    Private WithEvents lbxInfEmpleado As DevComponents.DotNetBar.LabelX
+    Friend WithEvents cbxBanco As DevComponents.DotNetBar.Controls.ComboBoxEx
+End Class
