@@ -437,4 +437,12 @@ Namespace My
             End Get
         End Property
     End Module
+
+    Friend NotInheritable Class MySettings
+        Friend Shared ReadOnly Property [Default]() As Global.Settings
+            Get
+                Return Global.Settings.Default
+            End Get
+        End Property
+    End Class
 End Namespace

@@ -6,6 +6,13 @@ Imports MySql.Data.MySqlClient
 Public Class clsEmpresas
     Implements IDisposable
 
+    ''' <summary>
+    ''' Series kinds (ser_tipo, the clas_ID of cat_clasificacion): 7 is Recibo de nómina.
+    ''' </summary>
+    Public Enum Operaciones As Integer
+        NOMINA_WEB = 7
+    End Enum
+
     Private _strMensajeDeError As String
     Private _intID As Integer
     Private _strNombre, _strCurp As String

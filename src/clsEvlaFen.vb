@@ -58,6 +58,15 @@ Public Class clsEvlaFen : Implements IDisposable
         contrato_contructor = 8
     End Enum
     ''' <summary>
+    ''' Older names of agrega_encabezado's metododepagoID and tipocomprobanteID values (ID 1).
+    ''' </summary>
+    Enum lugar_expedicion
+        matriz = 1
+    End Enum
+    Enum tipo_transaccion
+        venta = 1
+    End Enum
+    ''' <summary>
     ''' Set by obtener_factura from the stored classification.
     ''' </summary>
     Public _clasificacionID As Integer

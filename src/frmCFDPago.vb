@@ -21,24 +21,24 @@ Public Class frmCFDPago
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        Dim objMetodoPago As ClasesSAT.clsMetodoPago
-        Dim objCondicion As ClasesSAT.clsCliente
-        Dim objmoneda As ClasesSAT.clsMoneda
+        Dim objMetodoPago As clsMetodoPago
+        Dim objCondicion As clsCliente
+        Dim objmoneda As clsMoneda
 
         ' The three designer items exist at this point, so index 0 is valid before the catalog
         ' fill.
         If cbxMoneda.SelectedIndex = -1 Then cbxMoneda.SelectedIndex = 0
         If _estaLleno = False Then
-            objMetodoPago = New ClasesSAT.clsMetodoPago
-            objCondicion = New ClasesSAT.clsCliente
-            objmoneda = New ClasesSAT.clsMoneda
+            objMetodoPago = New clsMetodoPago
+            objCondicion = New clsCliente
+            objmoneda = New clsMoneda
             objMetodoPago.colocar_metodo_pago(Me.cbxMetodoDePago)
             ' This seeds the list with the method the fill left selected, so metodoPagoClave has
             ' an entry even if the list is never opened.
             Me.lbxMetodosDePago.Items.Add(Me.cbxMetodoDePago.Text)
             objCondicion.colocar_condicion_pago(Me.cbxCondicionesdePago)
             objmoneda.colocar_monedas(Me.cbxMoneda)
-            Using objbanco As New ClasesSAT.clsBancos
+            Using objbanco As New clsBancos
                 objbanco.colocar_bancos_conector("1", Me.cbxBanco)
             End Using
             _estaLleno = True

@@ -22,7 +22,7 @@ Public Class frmCargarValidaciones
             cbxEmpresa.Enabled = False
         End Using
 
-        Using _bdProveedor As New clsConectorBD(My.Settings.CadenaConexion, My.Settings.TipoConexion)
+        Using _bdProveedor As New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, My.Settings.TipoConexion)
             Dim tabla_proveedores As New DataTable
             Dim banderaEmpresa As String = ""
             If (IsNumeric(cbxEmpresa.SelectedValue)) Then

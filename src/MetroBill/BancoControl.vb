@@ -17,7 +17,7 @@ Public Class BancoControl
         ' Cancel or any failure leaves it False.
         If MessageBoxes.Show("¿Desea guardar la información?", "Confirme acción", _
                          MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = DialogResult.OK Then
-            Dim conector As New MetroBill.clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, My.Settings.TipoConexion)
+            Dim conector As New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, My.Settings.TipoConexion)
             Dim clsCat As New clsBancos
             Try
                 'Primero actualizamos los registros

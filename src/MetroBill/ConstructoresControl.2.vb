@@ -238,7 +238,7 @@ Partial Public Class ConstructoresControl
                     fact_pdf.Dispose()
                     GC.Collect()
                 Else
-                    MetroBill.MessageBoxes.Show(doc_xml.MensajeError, "Aviso de sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Global.MessageBoxes.Show(doc_xml.MensajeError, "Aviso de sistema", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             End If
 

@@ -227,7 +227,7 @@ Partial Public Class FacturaControl
             Return MessageBoxes.Show(detalle, titulo, botones, icono)
         End If
 
-        Return Windows.Forms.DialogResult.No
+        Return System.Windows.Forms.DialogResult.No
 
     End Function
 

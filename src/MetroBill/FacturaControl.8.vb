@@ -283,7 +283,7 @@ Partial Public Class FacturaControl
 
     End Sub
     Private Sub actualizar_folios()
-        Dim conexion_web As New RVCFDI.clsConsultasWeb()
+        Dim conexion_web As New clsConsultasWeb()
         If My.Settings.RFCEmisor = "AAD990814BP7" Or My.Settings.RFCEmisor = "AAA010101AAA" Then
             Dim crono As Stopwatch = New Stopwatch
             crono.Start()
@@ -405,7 +405,7 @@ Partial Public Class FacturaControl
         ' _estaLlenando stops this handler from running while the combo is being filled.
         If cbxEmpresa.SelectedIndex > -1 And Not _estaLlenando Then
             If cbxEmpresa.SelectedValue IsNot Nothing And cbxEmpresa.SelectedIndex >= 0 And Not _estaLlenando Then
-                Using objEmpresas As New RVF.Catalogs.clsEmpresas
+                Using objEmpresas As New clsEmpresas
                     objEmpresas.colocar_series(CInt(cbxEmpresa.SelectedValue.ToString), cbxSerie, CInt(cbxTipoDeComprobante.SelectedValue))
                     ' Here the company is loaded only when ListaRFC has rows; otherwise the Save
                     ' button keeps its current state.
@@ -439,7 +439,7 @@ Partial Public Class FacturaControl
 
                 cargar_clientes()
             End If
-            Using _objSucursales As New RVF.Catalogs.clsSucursales
+            Using _objSucursales As New clsSucursales
                 _objSucursales.colocar_sucursales(Me.cbxSucursales, CInt(cbxEmpresa.SelectedValue))
             End Using
             actualizar_folios_paralelo()

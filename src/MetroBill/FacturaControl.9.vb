@@ -21,7 +21,7 @@ Partial Public Class FacturaControl
 
 	Private Sub AgregarImpuestosLocalesCatalogo()
 		Dim frm As New frmImpuestosLocales(False)
-		If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
+		If frm.ShowDialog = System.Windows.Forms.DialogResult.OK Then
 			For Each row As DataRow In frm._ImpLocRet.Rows
 				dgvImpuestosLocales.Rows.Add()
 				' The grid keeps its blank new-row placeholder last, so the row just added sits at
@@ -218,7 +218,7 @@ Partial Public Class FacturaControl
 	End Sub
 
 	Private Function agregar_cliente_nuevo() As Boolean
-		If MessageBoxes.Show("Este RFC no se encuentra registrado aún. " & Chr(13) & Chr(10) & "¿Desea agregarlo ahora a su catálogo de clientes?", "RFC no registrado", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+		If MessageBoxes.Show("Este RFC no se encuentra registrado aún. " & Chr(13) & Chr(10) & "¿Desea agregarlo ahora a su catálogo de clientes?", "RFC no registrado", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
 			If _frmCliente Is Nothing Then
 				_frmCliente = New frmClienteNuevo
 			End If
@@ -228,7 +228,7 @@ Partial Public Class FacturaControl
 
 			_frmCliente.lblCodigoCliente.Text = "[CODIGO]"
 
-			If _frmCliente.ShowDialog = Windows.Forms.DialogResult.OK Then
+			If _frmCliente.ShowDialog = System.Windows.Forms.DialogResult.OK Then
 				txtRFCCliente.Text = _frmCliente.txtRFC.Text
 				txtNombreCliente.Text = _frmCliente.txtNombre.Text
 				txtCorreoCliente.Text = _frmCliente.txtCorreo.Text
@@ -329,7 +329,7 @@ Partial Public Class FacturaControl
 		Using frm As New frmObservaciones
 			frm.rtb.Rtf = txtObservacion.Rtf
 			' The RTF is copied back only on OK, so Cancel keeps the original notes.
-			If frm.ShowDialog = Windows.Forms.DialogResult.OK Then
+			If frm.ShowDialog = System.Windows.Forms.DialogResult.OK Then
 				txtObservacion.Rtf = frm.rtb.Rtf
 			End If
 		End Using

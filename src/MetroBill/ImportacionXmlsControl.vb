@@ -1207,7 +1207,7 @@ Public Class ImportacionXmlsControl
     Private Sub btBuscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBuscarBD.Click
         Dim BaseDatos As New OpenFileDialog
         BaseDatos.Filter = "Base de datos *.mdb|*.mdb"
-        If BaseDatos.ShowDialog = Windows.Forms.DialogResult.OK Then
+        If BaseDatos.ShowDialog = System.Windows.Forms.DialogResult.OK Then
             txtBD.Text = BaseDatos.FileName
             ' The checkbox is read only when a database is chosen. Changing it afterwards does not
             ' rebuild the connection string.
@@ -1228,7 +1228,7 @@ Public Class ImportacionXmlsControl
     ''' </summary>
     Private Sub buttonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBuscarCarpeta.Click
         Me.folderBrowserDialog1.Description = "Selecione la carpeta de sus XML"
-        If Me.folderBrowserDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+        If Me.folderBrowserDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             Me.RutaDeCarpeta = Me.folderBrowserDialog1.SelectedPath
             Me.txtCarpetaXML.Text = RutaDeCarpeta
         End If

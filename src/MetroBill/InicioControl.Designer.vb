@@ -26,15 +26,15 @@ Partial Class InicioControl
         Me.textSearch = New DevComponents.DotNetBar.Controls.TextBoxX()
         Me.pageSlider1 = New DevComponents.DotNetBar.Controls.PageSlider()
         Me.pageSliderPageFacturas = New DevComponents.DotNetBar.Controls.PageSliderPage()
-        Me.pagFacturacion = New MetroBill.Page1()
+        Me.pagFacturacion = New Global.Page1()
         Me.pageSliderPageConfiguracion = New DevComponents.DotNetBar.Controls.PageSliderPage()
-        Me.pagConfiguracion = New MetroBill.Page2()
+        Me.pagConfiguracion = New Global.Page2()
         Me.pageSliderPageNomina = New DevComponents.DotNetBar.Controls.PageSliderPage()
-        Me.pagNomina = New MetroBill.Page3()
+        Me.pagNomina = New Global.Page3()
         Me.pageSliderPageUtilerias = New DevComponents.DotNetBar.Controls.PageSliderPage()
-        Me.pagUtilerias = New MetroBill.Page4()
+        Me.pagUtilerias = New Global.Page4()
         Me.pageSliderPageInicio = New DevComponents.DotNetBar.Controls.PageSliderPage()
-        Me.pagInicio = New MetroBill.Page5()
+        Me.pagInicio = New Global.Page5()
         Me.pageTitleLabel = New DevComponents.DotNetBar.LabelX()
         Me.searchResults = New DevComponents.DotNetBar.ItemPanel()
         Me.runCommand = New DevComponents.DotNetBar.Command(Me.components)
@@ -440,15 +440,15 @@ Partial Class InicioControl
     Friend WithEvents MetroTileItem1 As DevComponents.DotNetBar.Metro.MetroTileItem
     Private WithEvents pageSlider1 As DevComponents.DotNetBar.Controls.PageSlider
     Private WithEvents pageSliderPageFacturas As DevComponents.DotNetBar.Controls.PageSliderPage
-    Private WithEvents pagFacturacion As MetroBill.Page1
+    Private WithEvents pagFacturacion As Global.Page1
     Private WithEvents pageSliderPageConfiguracion As DevComponents.DotNetBar.Controls.PageSliderPage
-    Private WithEvents pagConfiguracion As MetroBill.Page2
+    Private WithEvents pagConfiguracion As Global.Page2
     Private WithEvents pageSliderPageNomina As DevComponents.DotNetBar.Controls.PageSliderPage
-    Private WithEvents pagNomina As MetroBill.Page3
+    Private WithEvents pagNomina As Global.Page3
     Private WithEvents pageSliderPageUtilerias As DevComponents.DotNetBar.Controls.PageSliderPage
-    Private WithEvents pagUtilerias As MetroBill.Page4
+    Private WithEvents pagUtilerias As Global.Page4
     Private WithEvents pageSliderPageInicio As DevComponents.DotNetBar.Controls.PageSliderPage
-    Private WithEvents pagInicio As MetroBill.Page5
+    Private WithEvents pagInicio As Global.Page5
     Private WithEvents btnInicio As DevComponents.DotNetBar.ButtonX
     Private WithEvents btnUtilerias As DevComponents.DotNetBar.ButtonX
     Private WithEvents btnNomina As DevComponents.DotNetBar.ButtonX

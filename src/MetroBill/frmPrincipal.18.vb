@@ -337,7 +337,7 @@ Partial Public Class frmPrincipal
         Dim dtClientes As DataTable
         Dim IdMin As Integer, IdMax As Integer
 
-        cBd = New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, clsConectorBD.clsConectorBD.tipo_de_conexion.oleDB)
+        cBd = New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, CType(My.Settings.TipoConexion, clsConectorBD.clsConectorBD.tipo_de_conexion))
         dtClientes = cBd.consultar_tabla("SELECT cli_rfc AS Rfc, COUNT(*) AS Total FROM cat_clientes GROUP BY cli_rfc HAVING COUNT(*) > 1")
 
         For i As Integer = 0 To dtClientes.Rows.Count - 1

@@ -28,7 +28,7 @@ Namespace ServiceDORRILIA
             MyBase.New
             ' The URL is assigned before the local check below, which reads Me.Url through the
             ' shadowing property.
-            Me.Url = Global.My.MySettings.Default.QuaviVel_ServiceDORRILIA_Service1
+            Me.Url = Global.My.MySettings.Default.RV_Factura_Electronica_ServiceDORRILIA_Service1
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then
                 Me.UseDefaultCredentials = true
                 ' Resets the flag that the UseDefaultCredentials setter just set, so that a later

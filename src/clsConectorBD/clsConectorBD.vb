@@ -29,6 +29,7 @@ Public Class clsConectorBD
     ''' </summary>
     Public Enum tipo_de_conexion As Integer
         SQL_Server = 1
+        SQLSERVER = 1
         mySQL = 2
         oleDB = 3
         Odbc = 4
@@ -40,7 +41,7 @@ Public Class clsConectorBD
 
 #Region "Declaraciones de propiedades"
     ''' <summary>
-    ''' Last identity read by ejecuta_transaccion_id on OLE DB, as text. Nothing until then, and it
+    ''' Last identity read by ejecuta_transaccion_id on OLE DB or MySQL, as text. Nothing until then, and it
     ''' keeps its value across later calls.
     ''' </summary>
     Public ReadOnly Property id() As String
@@ -316,6 +317,47 @@ Public Class clsConectorBD
                 oleDBtra.Dispose()
                 GC.Collect()
 
+            Case tipo_de_conexion.mySQL
+                Dim mysqlCon As New MySql.Data.MySqlClient.MySqlConnection(strCadenaConexion)
+                Dim mysqlCom As New MySql.Data.MySqlClient.MySqlCommand("", mysqlCon)
+                Dim mysqlTra As MySql.Data.MySqlClient.MySqlTransaction = Nothing
+                ' Same as the OLE DB branch: SELECT @@IDENTITY is read as a scalar (MariaDB
+                ' answers it for the last AUTO_INCREMENT on this connection) and replaces "@ID".
+                Dim _id As Integer = 0
+                mysqlCon.Open()
+                mysqlTra = mysqlCon.BeginTransaction()
+                mysqlCom.Transaction = mysqlTra
+                Try
+                    For i As Integer = 0 To consultas_sql.Count - 1
+                        If Not String.IsNullOrEmpty(consultas_sql(i).ToString) Then
+                            mysqlCom.CommandText = consultas_sql(i).ToString
+                            If consultas_sql(i).ToString.LastIndexOf("SELECT @@IDENTITY") > -1 Then
+                                _id = CInt(mysqlCom.ExecuteScalar())
+                                Me._id = _id.ToString
+                            Else
+                                mysqlCom.CommandText = consultas_sql(i).ToString.Replace("@ID", _id.ToString)
+                                mysqlCom.ExecuteNonQuery()
+                            End If
+
+                        End If
+
+                    Next
+                    mysqlTra.Commit()
+                    mysqlCon.Close()
+
+                Catch ex As Exception
+                    mysqlTra.Rollback()
+                    mysqlCon.Close()
+                    strError = ex.Message
+                    If ex.InnerException IsNot Nothing Then
+                        strError &= ControlChars.Lf & "Error interno: " & ex.InnerException.Message
+                    End If
+                End Try
+
+                mysqlCon.Dispose()
+                mysqlCom.Dispose()
+                mysqlTra.Dispose()
+                GC.Collect()
             Case Else
                 strError = "El tipo de conexión a la base de datos no existe"
 
@@ -808,7 +850,7 @@ Public Class clsConectorBD
 
     ''' <summary>
     ''' Same all-or-none run for a list with one statement per item, each turned into text with
-    ''' ToString. Only SQL Server and OLE DB.
+    ''' ToString. SQL Server, MySQL and OLE DB.
     ''' </summary>
     Public Sub ejecuta_transaccion(ByVal consultas_sql As ArrayList)
 
@@ -884,6 +926,38 @@ Public Class clsConectorBD
                 oleDBtra.Dispose()
                 GC.Collect()
 
+            Case tipo_de_conexion.mySQL
+                Dim mysqlCon As New MySql.Data.MySqlClient.MySqlConnection(strCadenaConexion)
+                Dim mysqlCom As New MySql.Data.MySqlClient.MySqlCommand("", mysqlCon)
+                Dim mysqlTra As MySql.Data.MySqlClient.MySqlTransaction = Nothing
+
+                mysqlCon.Open()
+                mysqlTra = mysqlCon.BeginTransaction()
+                mysqlCom.Transaction = mysqlTra
+                Try
+                    For i As Integer = 0 To consultas_sql.Count - 1
+                        If Not String.IsNullOrEmpty(consultas_sql(i).ToString) Then
+                            mysqlCom.CommandText = consultas_sql(i).ToString
+                            mysqlCom.ExecuteNonQuery()
+                        End If
+
+                    Next
+                    mysqlTra.Commit()
+                    mysqlCon.Close()
+
+                Catch ex As Exception
+                    mysqlTra.Rollback()
+                    mysqlCon.Close()
+                    strError = ex.Message
+                    If ex.InnerException IsNot Nothing Then
+                        strError &= ControlChars.Lf & "Error interno: " & ex.InnerException.Message
+                    End If
+                End Try
+
+                mysqlCon.Dispose()
+                mysqlCom.Dispose()
+                mysqlTra.Dispose()
+                GC.Collect()
             Case Else
                 strError = "El tipo de conexión a la base de datos no existe"
 
@@ -892,7 +966,7 @@ Public Class clsConectorBD
     End Sub
 
     ''' <summary>
-    ''' Runs one statement and stores the rows affected in numero_de_renglones. Only SQL Server and
+    ''' Runs one statement and stores the rows affected in numero_de_renglones. SQL Server, MySQL and
     ''' OLE DB; other types run nothing, leave mensaje_de_error empty and show only -1.
     ''' </summary>
     Public Sub ejecuta_sentencia(ByVal consulta_SQL As String)
@@ -944,6 +1018,28 @@ Public Class clsConectorBD
                 End Try
                 oleDBCon.Dispose()
                 oleDBcom.Dispose()
+                GC.Collect()
+
+            Case tipo_de_conexion.mySQL
+                Dim mysqlCon As New MySql.Data.MySqlClient.MySqlConnection(strCadenaConexion)
+                Dim mysqlCom As New MySql.Data.MySqlClient.MySqlCommand(consulta_SQL, mysqlCon)
+                mysqlCom.CommandTimeout = 0
+
+                Try
+                    mysqlCon.Open()
+                    intNumeroRenglones = mysqlCom.ExecuteNonQuery()
+                    mysqlCon.Close()
+                Catch ex As Exception
+                    mysqlCon.Close()
+                    intNumeroRenglones = -1
+                    strError = ex.Message
+
+                    If ex.InnerException IsNot Nothing Then
+                        strError &= ControlChars.Lf & "Error interno: " & ex.InnerException.Message
+                    End If
+                End Try
+                mysqlCon.Dispose()
+                mysqlCom.Dispose()
                 GC.Collect()
 
             Case Else
@@ -1011,7 +1107,7 @@ Public Class clsConectorBD
     ''' <summary>
     ''' Returns the first column of the first row as text. "" comes back for no row, NULL, failure
     ''' and unsupported types alike; only mensaje_de_error and numero_de_renglones (1 only on
-    ''' success) tell them apart. MySQL falls to Case Else.
+    ''' success) tell them apart.
     ''' </summary>
     Public Function ejecutar_escalar(ByVal strSql As String) As String
         Dim str_result As String = Nothing
@@ -1089,6 +1185,31 @@ Public Class clsConectorBD
 
                 OdbcCon.Dispose()
                 OdbcCom.Dispose()
+                GC.Collect()
+
+            Case tipo_de_conexion.mySQL
+
+                Dim mysqlCon As New MySql.Data.MySqlClient.MySqlConnection(strCadenaConexion)
+                Dim mysqlCom As New MySql.Data.MySqlClient.MySqlCommand(strSql, mysqlCon)
+                mysqlCom.CommandTimeout = 0
+
+                Try
+                    mysqlCon.Open()
+                    str_result = Convert.ToString(mysqlCom.ExecuteScalar())
+                    mysqlCon.Close()
+                    If str_result Is Nothing Then str_result = ""
+                    intNumeroRenglones = 1
+                Catch ex As Exception
+                    mysqlCon.Close()
+                    strError = ex.Message
+                    If ex.InnerException IsNot Nothing Then
+                        strError &= ControlChars.Lf & "Error interno: " & ex.InnerException.Message
+                    End If
+                    str_result = ""
+                End Try
+
+                mysqlCon.Dispose()
+                mysqlCom.Dispose()
                 GC.Collect()
             Case Else
                 str_result = ""
@@ -1210,8 +1331,8 @@ Public Class clsConectorBD
                 GC.Collect()
 
             Case tipo_de_conexion.mySQL
-                Dim sqlCon As New SqlClient.SqlConnection(strCadenaConexion)
-                Dim sqlDa As New SqlClient.SqlDataAdapter(consulta_SQL, sqlCon)
+                Dim sqlCon As New MySql.Data.MySqlClient.MySqlConnection(strCadenaConexion)
+                Dim sqlDa As New MySql.Data.MySqlClient.MySqlDataAdapter(consulta_SQL, sqlCon)
                 sqlDa.SelectCommand.CommandTimeout = 0
                 Try
 
@@ -1407,8 +1528,8 @@ Public Class clsConectorBD
 
     ''' <summary>
     ''' Returns the first row of the query, or a new detached row when there is none. The detached
-    ''' row belongs to no table's Rows, and changing it writes nothing. MySQL and ODBC run nothing
-    ''' and return a row with no columns.
+    ''' row belongs to no table's Rows, and changing it writes nothing. ODBC runs nothing
+    ''' and returns a row with no columns.
     ''' </summary>
     Public Function obtener_renglon(ByVal consulta_SQL As String) As DataRow
         Dim datatable_temporal As New DataTable("TABLA")
@@ -1457,6 +1578,25 @@ Public Class clsConectorBD
                     intNumeroRenglones = 0
                 End Try
 
+            Case tipo_de_conexion.mySQL
+
+                Dim mysql_con As New MySql.Data.MySqlClient.MySqlConnection(strCadenaConexion)
+                Dim mysql_da As New MySql.Data.MySqlClient.MySqlDataAdapter(consulta_SQL, mysql_con)
+                mysql_da.SelectCommand.CommandTimeout = 0
+                Try
+                    mysql_con.Open()
+                    mysql_da.Fill(datatable_temporal)
+                    mysql_con.Close()
+                Catch ex As Exception
+                    mysql_con.Close()
+                    strError = ex.Message
+                    If ex.InnerException IsNot Nothing Then
+                        strError &= ControlChars.Lf & "Error interno: " & ex.InnerException.Message
+                    End If
+                    intNumeroRenglones = 0
+                End Try
+                mysql_con.Dispose()
+                mysql_da.Dispose()
 
         End Select
 
@@ -1472,7 +1612,7 @@ Public Class clsConectorBD
     ''' Writes the inserts, updates and deletes pending in tabla back to nombre_de_tabla in one
     ''' transaction, with commands generated from "SELECT * FROM " plus the name. The table needs a
     ''' primary key for the update and delete commands; without one GetUpdateCommand throws, and
-    ''' because it runs before the Try the exception reaches the caller. Only SQL Server and OLE DB.
+    ''' because it runs before the Try the exception reaches the caller. SQL Server, MySQL and OLE DB.
     ''' </summary>
     Public Sub acutalizar_tabla(ByVal tabla As DataTable, ByVal nombre_de_tabla As String)
         strError = ""
@@ -1561,6 +1701,47 @@ Public Class clsConectorBD
                     oleDB_cmb.Dispose()
                     oleDB_tra.Dispose()
                     oleDB_con.Dispose()
+                    GC.Collect()
+
+                End Using
+
+            Case tipo_de_conexion.mySQL
+
+                Using mysql_con As New MySql.Data.MySqlClient.MySqlConnection(strCadenaConexion)
+                    Dim mysql_da As New MySql.Data.MySqlClient.MySqlDataAdapter("SELECT * FROM " & nombre_de_tabla, mysql_con)
+
+                    mysql_da.MissingSchemaAction = MissingSchemaAction.AddWithKey
+                    Dim mysql_cmb As New MySql.Data.MySqlClient.MySqlCommandBuilder(mysql_da)
+                    Dim mysql_tra As MySql.Data.MySqlClient.MySqlTransaction = Nothing
+
+                    mysql_da.InsertCommand = mysql_cmb.GetInsertCommand
+                    mysql_da.UpdateCommand = mysql_cmb.GetUpdateCommand
+                    mysql_da.DeleteCommand = mysql_cmb.GetDeleteCommand
+
+                    Try
+                        mysql_con.Open()
+                        mysql_tra = mysql_con.BeginTransaction()
+
+                        mysql_da.InsertCommand.Transaction = mysql_tra
+                        mysql_da.UpdateCommand.Transaction = mysql_tra
+                        mysql_da.DeleteCommand.Transaction = mysql_tra
+                        mysql_da.Update(tabla)
+                        mysql_tra.Commit()
+                        mysql_con.Close()
+
+                    Catch ex As Exception
+                        mysql_tra.Rollback()
+                        mysql_con.Close()
+                        strError = ex.Message
+                        If ex.InnerException IsNot Nothing Then
+                            strError &= ControlChars.Lf & "Error interno: " & ex.InnerException.Message
+                        End If
+                    End Try
+
+                    mysql_da.Dispose()
+                    mysql_cmb.Dispose()
+                    mysql_tra.Dispose()
+                    mysql_con.Dispose()
                     GC.Collect()
 
                 End Using
@@ -1660,17 +1841,93 @@ Public Class clsConectorBD
 
                 End Using
 
+            Case tipo_de_conexion.mySQL
+
+                Using mysql_con As New MySql.Data.MySqlClient.MySqlConnection(strCadenaConexion)
+                    Dim mysql_da As New MySql.Data.MySqlClient.MySqlDataAdapter(sentencia_sql, mysql_con)
+
+                    mysql_da.MissingSchemaAction = MissingSchemaAction.AddWithKey
+                    Dim mysql_cmb As New MySql.Data.MySqlClient.MySqlCommandBuilder(mysql_da)
+                    Dim mysql_tra As MySql.Data.MySqlClient.MySqlTransaction = Nothing
+
+                    mysql_da.InsertCommand = mysql_cmb.GetInsertCommand
+                    mysql_da.UpdateCommand = mysql_cmb.GetUpdateCommand
+                    mysql_da.DeleteCommand = mysql_cmb.GetDeleteCommand
+
+                    Try
+                        mysql_con.Open()
+                        mysql_tra = mysql_con.BeginTransaction()
+
+                        mysql_da.InsertCommand.Transaction = mysql_tra
+                        mysql_da.UpdateCommand.Transaction = mysql_tra
+                        mysql_da.DeleteCommand.Transaction = mysql_tra
+                        mysql_da.Update(tabla)
+                        mysql_tra.Commit()
+                        mysql_con.Close()
+
+                    Catch ex As Exception
+                        mysql_tra.Rollback()
+                        mysql_con.Close()
+                        strError = ex.Message
+                        If ex.InnerException IsNot Nothing Then
+                            strError &= ControlChars.Lf & "Error interno: " & ex.InnerException.Message
+                        End If
+                    End Try
+
+                    mysql_da.Dispose()
+                    mysql_cmb.Dispose()
+                    mysql_tra.Dispose()
+                    mysql_con.Dispose()
+                    GC.Collect()
+
+                End Using
+
             Case Else
                 strError = "Este tipo de conexión no está admitida"
         End Select
     End Sub
 
     ''' <summary>
-    ''' Uses OLE DB whatever the instance type. Returns True only if a column whose name equals
+    ''' Uses OLE DB for every instance type but MySQL. Returns True only if a column whose name equals
     ''' campo exists in tabla. On error it returns False with the reason in mensaje_de_error, so
     ''' False alone does not mean the column is missing.
     ''' </summary>
     Public Function existe_campo_oleDB(ByVal campo As String, ByVal tabla As String) As Boolean
+
+        ' MySQL (MariaDB) reads the columns of the connected database from INFORMATION_SCHEMA;
+        ' the OLE DB path below cannot run there.
+        If intTipoDeConexion = tipo_de_conexion.mySQL Then
+            Dim mysqlCon As New MySql.Data.MySqlClient.MySqlConnection(strCadenaConexion)
+            Dim mysqlDa As New MySql.Data.MySqlClient.MySqlDataAdapter("SELECT COLUMN_NAME FROM INFORMATION_SCHEMA.COLUMNS WHERE TABLE_SCHEMA = DATABASE() AND TABLE_NAME = @tabla", mysqlCon)
+            Dim mysqlDt As New DataTable
+            Dim existe As Boolean = False
+            strError = ""
+            intNumeroRenglones = -1
+            mysqlDa.SelectCommand.Parameters.AddWithValue("@tabla", If(tabla, ""))
+            Try
+                mysqlCon.Open()
+                mysqlDa.Fill(mysqlDt)
+                For reg As Integer = 0 To mysqlDt.Rows.Count - 1
+                    If mysqlDt.Rows(reg)("COLUMN_NAME").ToString = campo Then
+                        existe = True
+                        Exit For
+                    End If
+                Next
+                mysqlCon.Close()
+            Catch ex As Exception
+                mysqlCon.Close()
+                strError = ex.Message
+                If ex.InnerException IsNot Nothing Then
+                    strError &= ControlChars.Lf & "Error interno: " & ex.InnerException.Message
+                End If
+            End Try
+
+            mysqlCon.Dispose()
+            mysqlDa.Dispose()
+            mysqlDt.Dispose()
+            GC.Collect()
+            Return existe
+        End If
 
         Dim oleDBC As New OleDb.OleDbConnection(strCadenaConexion)
         Dim resultado As Boolean = False
@@ -1706,8 +1963,8 @@ Public Class clsConectorBD
 
     ''' <summary>
     ''' Builds a connection string. Which arguments matter depends on the type: servidor_BD and
-    ''' base_de_datos for SQL Server and ODBC, rutaBD for OLE DB. mySQL falls to Case Else and gets
-    ''' "" with an error.
+    ''' base_de_datos for SQL Server and ODBC, rutaBD for OLE DB, servidor_BD and base_de_datos for
+    ''' MySQL too.
     ''' </summary>
     Public Function genera_cadena_conexion(ByVal tipo_conexion As tipo_de_conexion, ByVal servidor_BD As String, ByVal base_de_datos As String, ByVal usuario_BD As String, ByVal contrasena_bd As String, ByVal rutaBD As String, ByVal seguridad_integrada As Boolean) As String
         Dim cadena_conexion As String = Nothing
@@ -1769,6 +2026,17 @@ Public Class clsConectorBD
                 OdbcCadena.Add("Pwd", contrasena_bd)
                 cadena_conexion = OdbcCadena.ConnectionString
                 OdbcCadena = Nothing
+                GC.Collect()
+
+            Case tipo_de_conexion.mySQL
+                Dim mysqlCadena As New MySql.Data.MySqlClient.MySqlConnectionStringBuilder
+                mysqlCadena.Server = servidor_BD
+                mysqlCadena.Database = base_de_datos
+                mysqlCadena.UserID = usuario_BD
+                mysqlCadena.Password = contrasena_bd
+                mysqlCadena.PersistSecurityInfo = True
+                cadena_conexion = mysqlCadena.ConnectionString
+                mysqlCadena = Nothing
                 GC.Collect()
 
             Case Else

@@ -1161,6 +1161,26 @@ Namespace My.Resources
         End Property
         
         '''<summary>
+        '''  Looks up a localized resource of type System.Drawing.Icon similar to (Icono).
+        '''</summary>
+        Friend ReadOnly Property faviconEcco() As System.Drawing.Icon
+            Get
+                Dim obj As Object = ResourceManager.GetObject("faviconEcco", resourceCulture)
+                Return CType(obj,System.Drawing.Icon)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Drawing.Icon similar to (Icono).
+        '''</summary>
+        Friend ReadOnly Property faviconOXXO() As System.Drawing.Icon
+            Get
+                Dim obj As Object = ResourceManager.GetObject("faviconOXXO", resourceCulture)
+                Return CType(obj,System.Drawing.Icon)
+            End Get
+        End Property
+        
+        '''<summary>
         '''  Looks up a localized resource of type System.Drawing.Bitmap.
         '''</summary>
         Friend ReadOnly Property file() As System.Drawing.Bitmap
@@ -2486,6 +2506,26 @@ Namespace My.Resources
         Friend ReadOnly Property SplashRFC() As System.Drawing.Bitmap
             Get
                 Dim obj As Object = ResourceManager.GetObject("SplashRFC", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Drawing.Bitmap.
+        '''</summary>
+        Friend ReadOnly Property SplashEcco() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("SplashEcco", resourceCulture)
+                Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized resource of type System.Drawing.Bitmap.
+        '''</summary>
+        Friend ReadOnly Property SplashOXXO() As System.Drawing.Bitmap
+            Get
+                Dim obj As Object = ResourceManager.GetObject("SplashOXXO", resourceCulture)
                 Return CType(obj,System.Drawing.Bitmap)
             End Get
         End Property

@@ -1,0 +1,456 @@
+' Stand-in for the commercial DevComponents DotNetBar library, written from the program's callers.
+' Namespace DevComponents.DotNetBar.Controls: the input controls, grid, panels, slide panel and page slider,
+' each on the Windows Forms control that does its work.
+Imports System.ComponentModel
+Imports DevComponents.DotNetBar
+Imports DevComponents.Editors
+
+Namespace DevComponents.DotNetBar.Controls
+
+    Public Class TextBoxX
+        Inherits TextBox
+        Public ReadOnly Property Border As New ElementStyle
+        Public ReadOnly Property ButtonCustom As New InputButtonSettings
+        Public ReadOnly Property ButtonCustom2 As New InputButtonSettings
+        Public Property WatermarkText As String
+        Public Property WatermarkBehavior As eWatermarkBehavior
+        Public Property WatermarkColor As Color
+        Public Property WatermarkFont As Font
+        Public Property FocusHighlightColor As Color
+        Public Property FocusHighlightEnabled As Boolean
+        Public Property PreventEnterBeep As Boolean
+        ''' <summary>Key presses that may be commands (arrows, Enter, F-keys); the program handles them here.</summary>
+        Public Event CommandKeyDown As KeyEventHandler
+        Public Event ButtonCustomClick As EventHandler
+        Public Event ButtonCustom2Click As EventHandler
+        Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
+            RaiseEvent CommandKeyDown(Me, e)
+            If Not e.Handled Then MyBase.OnKeyDown(e)
+        End Sub
+        Protected Overrides Sub OnDoubleClick(ByVal e As EventArgs)
+            MyBase.OnDoubleClick(e)
+            If ButtonCustom.Visible Then RaiseEvent ButtonCustomClick(Me, EventArgs.Empty)
+        End Sub
+        Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+            If ButtonCustom.Visible AndAlso ButtonCustom.Shortcut <> eShortcut.None AndAlso CInt(keyData) = CInt(ButtonCustom.Shortcut) Then
+                RaiseEvent ButtonCustomClick(Me, EventArgs.Empty)
+                Return True
+            End If
+            Return MyBase.ProcessCmdKey(msg, keyData)
+        End Function
+    End Class
+
+    Public Class CheckBoxX
+        Inherits CheckBox
+        Public ReadOnly Property BackgroundStyle As New ElementStyle
+        Public Property Style As eDotNetBarStyle
+        Public Property CheckSignSize As Size
+        Public Property TextColor As Color
+            Get
+                Return ForeColor
+            End Get
+            Set(ByVal value As Color)
+                ForeColor = value
+            End Set
+        End Property
+        Public Property CheckValue As Object
+        Public Property CheckValueChecked As Object = "Y"
+        Public Property CheckValueUnchecked As Object = "N"
+        Public Property CheckValueIndeterminate As Object
+        Public Property CheckBoxStyle As eCheckBoxStyle
+        Protected Overrides Sub OnClick(ByVal e As EventArgs)
+            ' A radio-style box is checked by a click and unchecks its radio-style siblings.
+            If CheckBoxStyle = eCheckBoxStyle.RadioButton Then
+                Checked = True
+                Dim h As Boolean = AutoCheck
+                AutoCheck = False
+                MyBase.OnClick(e)
+                AutoCheck = h
+            Else
+                MyBase.OnClick(e)
+            End If
+        End Sub
+        Protected Overrides Sub OnCheckedChanged(ByVal e As EventArgs)
+            If CheckBoxStyle = eCheckBoxStyle.RadioButton AndAlso Checked AndAlso Parent IsNot Nothing Then
+                For Each c As Control In Parent.Controls
+                    Dim x As CheckBoxX = TryCast(c, CheckBoxX)
+                    If x IsNot Nothing AndAlso x IsNot Me AndAlso x.CheckBoxStyle = eCheckBoxStyle.RadioButton Then x.Checked = False
+                Next
+            End If
+            MyBase.OnCheckedChanged(e)
+        End Sub
+    End Class
+
+    Public Class ComboBoxEx
+        Inherits ComboBox
+        Public Property Style As eDotNetBarStyle
+        Public Property WatermarkText As String
+        Public Property DisabledBackColor As Color
+        Public Property DisabledForeColor As Color
+        Public Property FocusHighlightEnabled As Boolean
+        Public Property RenderBorder As Boolean
+    End Class
+
+    Public Class DataGridViewX
+        Inherits DataGridView
+        Public Property HighlightSelectedColumnHeaders As Boolean
+        Public Property SelectAllSignVisible As Boolean
+        Public Property PaintEnhancedSelection As Boolean
+    End Class
+
+    ''' <summary>Button column whose buttons show the column's Image (and its Text when the cell has no value).</summary>
+    Public Class DataGridViewButtonXColumn
+        Inherits DataGridViewButtonColumn
+        Public Property Image As Image
+        Public Property HoverImage As Image
+        Public Property ColorTable As eButtonColor
+        Public Property ImagePosition As eImagePosition
+        Public Property Tooltip As String
+        Public Sub New()
+            CellTemplate = New DataGridViewButtonXCell
+        End Sub
+        Public Overrides Function Clone() As Object
+            Dim c As DataGridViewButtonXColumn = DirectCast(MyBase.Clone(), DataGridViewButtonXColumn)
+            c.Image = Image : c.HoverImage = HoverImage
+            Return c
+        End Function
+    End Class
+
+    Public Class DataGridViewButtonXCell
+        Inherits DataGridViewButtonCell
+        Protected Overrides Function GetFormattedValue(ByVal value As Object, ByVal rowIndex As Integer, ByRef cellStyle As DataGridViewCellStyle, ByVal valueTypeConverter As TypeConverter, ByVal formattedValueTypeConverter As TypeConverter, ByVal context As DataGridViewDataErrorContexts) As Object
+            If (value Is Nothing OrElse IsDBNull(value)) AndAlso OwningColumn IsNot Nothing Then value = DirectCast(OwningColumn, DataGridViewButtonColumn).Text
+            Return MyBase.GetFormattedValue(value, rowIndex, cellStyle, valueTypeConverter, formattedValueTypeConverter, context)
+        End Function
+        Protected Overrides Sub Paint(ByVal graphics As Graphics, ByVal clipBounds As Rectangle, ByVal cellBounds As Rectangle, ByVal rowIndex As Integer, ByVal elementState As DataGridViewElementStates, ByVal value As Object, ByVal formattedValue As Object, ByVal errorText As String, ByVal cellStyle As DataGridViewCellStyle, ByVal advancedBorderStyle As DataGridViewAdvancedBorderStyle, ByVal paintParts As DataGridViewPaintParts)
+            MyBase.Paint(graphics, clipBounds, cellBounds, rowIndex, elementState, value, formattedValue, errorText, cellStyle, advancedBorderStyle, paintParts)
+            Dim col As DataGridViewButtonXColumn = TryCast(OwningColumn, DataGridViewButtonXColumn)
+            If col Is Nothing OrElse col.Image Is Nothing Then Return
+            Dim sz As Integer = Math.Min(Math.Min(col.Image.Width, col.Image.Height), Math.Min(cellBounds.Width, cellBounds.Height) - 4)
+            If sz <= 0 Then Return
+            graphics.DrawImage(col.Image, New Rectangle(cellBounds.X + (cellBounds.Width - sz) \ 2, cellBounds.Y + (cellBounds.Height - sz) \ 2, sz, sz))
+        End Sub
+    End Class
+
+    Public Class DataGridViewCheckBoxXColumn
+        Inherits DataGridViewCheckBoxColumn
+        Public Property Checked As Boolean
+        Public Property CheckState As CheckState
+        Public Property CheckValue As Object
+        Public Property CheckBoxStyle As eCheckBoxStyle
+    End Class
+
+    Public Class DataGridViewComboBoxExColumn
+        Inherits DataGridViewComboBoxColumn
+        Public Property DropDownHeight As Integer
+        Public Property ImeMode As ImeMode
+        Public Property IntegralHeight As Boolean
+        Public Property ItemHeight As Integer
+        Public Property RightToLeft As RightToLeft
+        Public Property DropDownStyle As ComboBoxStyle
+    End Class
+
+    Public Class DataGridViewDoubleInputColumn
+        Inherits DataGridViewTextBoxColumn
+        Public ReadOnly Property BackgroundStyle As New ElementStyle
+        Public Property Increment As Double
+        Public Property InputHorizontalAlignment As DevComponents.Editors.eHorizontalAlignment
+        Public Property MinValue As Double
+        Public Property MaxValue As Double
+        Public Property ShowUpDown As Boolean
+        Public Property DisplayFormat As String
+            Get
+                Return DefaultCellStyle.Format
+            End Get
+            Set(ByVal value As String)
+                DefaultCellStyle.Format = value
+            End Set
+        End Property
+    End Class
+
+    Public Class DataGridViewIntegerInputColumn
+        Inherits DataGridViewDoubleInputColumn
+    End Class
+
+    Public Class DataGridViewLabelXColumn
+        Inherits DataGridViewTextBoxColumn
+    End Class
+
+    Public Class GroupPanel
+        Inherits Panel
+        Public ReadOnly Property Style As New ElementStyle
+        Public ReadOnly Property StyleMouseDown As New ElementStyle
+        Public ReadOnly Property StyleMouseOver As New ElementStyle
+        Public Property CanvasColor As Color
+        Public Property ColorSchemeStyle As eDotNetBarStyle
+        Public Property DrawTitleBox As Boolean
+        Public Property IsShadowEnabled As Boolean
+        ''' <summary>The group's caption, drawn across its top edge.</summary>
+        Public Overrides Property Text As String
+            Get
+                Return MyBase.Text
+            End Get
+            Set(ByVal value As String)
+                MyBase.Text = value
+                Padding = New System.Windows.Forms.Padding(0, If(String.IsNullOrEmpty(value), 0, Font.Height + 4), 0, 0)
+                Invalidate()
+            End Set
+        End Property
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            ControlPaint.DrawBorder(e.Graphics, ClientRectangle, SystemColors.ControlDark, ButtonBorderStyle.Solid)
+            If Not String.IsNullOrEmpty(Text) Then
+                TextRenderer.DrawText(e.Graphics, BaseItem.PlainText(Text), Font, New Point(4, 2), ForeColor)
+            End If
+        End Sub
+    End Class
+
+    Public Class Line
+        Inherits Control
+        Public Property DashStyle As Drawing2D.DashStyle
+        Public Property VerticalLine As Boolean
+        Public Property Thickness As Integer = 1
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            Using p As New Pen(ForeColor, Thickness) With {.DashStyle = DashStyle}
+                If VerticalLine Then
+                    e.Graphics.DrawLine(p, Width \ 2, 0, Width \ 2, Height)
+                Else
+                    e.Graphics.DrawLine(p, 0, Height \ 2, Width, Height \ 2)
+                End If
+            End Using
+        End Sub
+    End Class
+
+    Public Class MaskedTextBoxAdv
+        Inherits MaskedTextBox
+        Public ReadOnly Property BackgroundStyle As New ElementStyle
+        Public Property Style As eDotNetBarStyle
+    End Class
+
+    Public Class RichTextBoxEx
+        Inherits RichTextBox
+        Public ReadOnly Property BackgroundStyle As New ElementStyle
+    End Class
+
+    Public Class ReflectionImage
+        Inherits PictureBox
+        Public ReadOnly Property BackgroundStyle As New ElementStyle
+        Public Property ReflectionEnabled As Boolean
+    End Class
+
+    Public Class ReflectionLabel
+        Inherits Label
+        Public ReadOnly Property BackgroundStyle As New ElementStyle
+        Public Property ReflectionEnabled As Boolean
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            ' Captions carry markup (<b><font ...>); painted as plain text.
+            Using br As New SolidBrush(ForeColor)
+                e.Graphics.DrawString(BaseItem.PlainText(Text), Font, br, ClientRectangle)
+            End Using
+        End Sub
+    End Class
+
+    Public Class ProgressBarX
+        Inherits ProgressBar
+        Public ReadOnly Property BackgroundStyle As New ElementStyle
+        Public Property ColorTable As Object
+        Public Property TextVisible As Boolean
+        Public Property ChunkColor As Color
+        Public Property ChunkColor2 As Color
+    End Class
+
+    ''' <summary>Busy/progress indicator; shows its value as text and a bar.</summary>
+    Public Class CircularProgress
+        Inherits Control
+        Private _Value As Integer
+        Private _Maximum As Integer = 100
+        Private _IsRunning As Boolean
+        Private ReadOnly _Timer As New Timer With {.Interval = 100}
+        Private _Tick As Integer
+        Public Sub New()
+            DoubleBuffered = True
+            AddHandler _Timer.Tick, Sub(s, e)
+                                        _Tick = (_Tick + 1) Mod 12
+                                        Invalidate()
+                                    End Sub
+        End Sub
+        Public ReadOnly Property BackgroundStyle As New ElementStyle
+        Public Property ProgressColor As Color = Color.DodgerBlue
+        Public Property ProgressTextFormat As String = "{0}%"
+        Public Property Style As eDotNetBarStyle
+        Public Property ProgressTextColor As Color
+        Public Property ProgressBarType As eCircularProgressType
+        Public Property ProgressText As String
+        Public Property FocusCuesEnabled As Boolean
+        Public Property PieBorderDark As Color
+        Public Property PieBorderLight As Color
+        Public Property SpokeBorderDark As Color
+        Public Property SpokeBorderLight As Color
+        Public Property ProgressTextVisible As Boolean
+        Public Property Minimum As Integer
+        Public Property Maximum As Integer
+            Get
+                Return _Maximum
+            End Get
+            Set(ByVal value As Integer)
+                _Maximum = value
+                Invalidate()
+            End Set
+        End Property
+        Public Property Value As Integer
+            Get
+                Return _Value
+            End Get
+            Set(ByVal value As Integer)
+                _Value = value
+                Invalidate()
+            End Set
+        End Property
+        Public Property IsRunning As Boolean
+            Get
+                Return _IsRunning
+            End Get
+            Set(ByVal value As Boolean)
+                _IsRunning = value
+                _Timer.Enabled = value
+                Invalidate()
+            End Set
+        End Property
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            Dim r As New Rectangle(2, 2, Math.Max(4, Math.Min(Width, Height) - 4), Math.Max(4, Math.Min(Width, Height) - 4))
+            Using p As New Pen(ProgressColor, 4)
+                If _IsRunning AndAlso _Value <= 0 Then
+                    e.Graphics.DrawArc(p, r, _Tick * 30, 90)
+                ElseIf _Maximum > 0 Then
+                    e.Graphics.DrawArc(p, r, -90, CSng(360 * Math.Min(1.0, _Value / _Maximum)))
+                End If
+            End Using
+            If ProgressTextVisible Then
+                Dim t As String = If(String.IsNullOrEmpty(ProgressText), String.Format(If(ProgressTextFormat, "{0}"), _Value), ProgressText)
+                TextRenderer.DrawText(e.Graphics, t, Font, r, If(ProgressTextColor.IsEmpty, ForeColor, ProgressTextColor), TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
+            End If
+        End Sub
+    End Class
+
+    ''' <summary>Navigator bar over a BindingSource; shows its items.</summary>
+    Public Class BindingNavigatorEx
+        Inherits ItemHostControl
+        Public Sub New()
+        End Sub
+        Public Sub New(ByVal container As IContainer)
+            If container IsNot Nothing Then container.Add(Me)
+        End Sub
+        Public Property CountLabel As LabelItem
+        Public Property CountLabelFormat As String
+        Public Property DockSide As eDockSide
+        Public Property BindingSource As BindingSource
+        Public Property Stretch As Boolean
+    End Class
+
+    ''' <summary>Panel that opens at OpenBounds (IsOpen = True) or slides out of sight (IsOpen = False).</summary>
+    Public Class SlidePanel
+        Inherits UserControl
+        Private _IsOpen As Boolean = True
+        Private _OpenBounds As Rectangle
+        Public Property SlideSide As eSlideSide
+        Public Property SlideOutButtonVisible As Boolean
+        Public Property SlideOutActiveButtonSize As Size
+        Public Property SlideOutButtonSize As Size
+        Public Property SlideOutButtonStyle As ElementStyle
+        Public Property AnimationTime As Integer
+        Public Property CenterContent As Boolean
+        Public Property IsOpen As Boolean
+            Get
+                Return _IsOpen
+            End Get
+            Set(ByVal value As Boolean)
+                If value = _IsOpen Then Return
+                _IsOpen = value
+                If value Then
+                    If Not _OpenBounds.IsEmpty Then Bounds = _OpenBounds
+                    Visible = True
+                    BringToFront()
+                Else
+                    _OpenBounds = Bounds
+                    Visible = False
+                End If
+                RaiseEvent IsOpenChanged(Me, EventArgs.Empty)
+            End Set
+        End Property
+        Public Event IsOpenChanged As EventHandler
+        Public Property OpenBounds As Rectangle
+            Get
+                Return If(_IsOpen, Bounds, _OpenBounds)
+            End Get
+            Set(ByVal value As Rectangle)
+                _OpenBounds = value
+                If _IsOpen Then Bounds = value
+            End Set
+        End Property
+    End Class
+
+    Public Class PageSliderPage
+        Inherits Panel
+    End Class
+
+    ''' <summary>Shows one of its pages at a time.</summary>
+    Public Class PageSlider
+        Inherits Control
+        Private _Index As Integer = -1
+        Public Event SelectedPageChanged As EventHandler
+        Public Property AnimationTime As Integer
+        Public Property IndicatorVisible As Boolean
+        Public Property NextPageVisibleMargin As Integer
+        Public Property ScrollBarVisibility As eScrollBarVisibility
+        Public Property PageSpacing As Integer
+        Private Function Pages() As List(Of PageSliderPage)
+            Dim l As New List(Of PageSliderPage)
+            For Each c As Control In Controls
+                If TypeOf c Is PageSliderPage Then l.Add(DirectCast(c, PageSliderPage))
+            Next
+            Return l
+        End Function
+        Public ReadOnly Property PageCount As Integer
+            Get
+                Return Pages().Count
+            End Get
+        End Property
+        Public Property SelectedPageIndex As Integer
+            Get
+                Return _Index
+            End Get
+            Set(ByVal value As Integer)
+                Dim p As List(Of PageSliderPage) = Pages()
+                If value < 0 OrElse value >= p.Count Then Return
+                Dim changed As Boolean = value <> _Index
+                _Index = value
+                ShowPage()
+                If changed Then RaiseEvent SelectedPageChanged(Me, EventArgs.Empty)
+            End Set
+        End Property
+        Public Property SelectedPage As PageSliderPage
+            Get
+                Dim p As List(Of PageSliderPage) = Pages()
+                If _Index < 0 OrElse _Index >= p.Count Then Return Nothing
+                Return p(_Index)
+            End Get
+            Set(ByVal value As PageSliderPage)
+                SelectedPageIndex = Pages().IndexOf(value)
+            End Set
+        End Property
+        Private Sub ShowPage()
+            Dim p As List(Of PageSliderPage) = Pages()
+            For i As Integer = 0 To p.Count - 1
+                p(i).Dock = DockStyle.Fill
+                p(i).Visible = i = _Index
+            Next
+        End Sub
+        Protected Overrides Sub OnControlAdded(ByVal e As ControlEventArgs)
+            MyBase.OnControlAdded(e)
+            If TypeOf e.Control Is PageSliderPage AndAlso _Index < 0 Then _Index = 0
+            ShowPage()
+        End Sub
+    End Class
+End Namespace
