@@ -285,7 +285,7 @@ Partial Public Class NominaControl
     ''' <summary>
     ''' Loads the next folio for the chosen series once the screen has finished filling.
     ''' </summary>
-    Private Sub TraerSeries()
+    Private Sub TraerSeries() Handles cbxSerie.SelectedIndexChanged
         If Not cbxEmpresa.SelectedValue Is Nothing And Not _estaLlenando Then
             'Obtenemos el número de la factura
             Dim objComprobante As New clsEvlaFen(cbxEmpresa.SelectedValue.ToString)

@@ -410,7 +410,7 @@ Public Class clsFunciones
         'lo único que debe cambiar es el usuario y contraseña del
         'servicio web y las rutas en donde se encuentran los
         'archivos necesarios para el timbrado.)
-        ofTimbrador.URLServicioDeTimbrado = "http://203.0.113.10/ws/service.asmx?WSDL"
+        ofTimbrador.URLServicioDeTimbrado = My.Settings.URLServicioDeTimbrado
         ofTimbrador.UsuarioServicioWeb = "Tu_usuario"
         ofTimbrador.ContrasenaServicioWeb = "Tu_contraseña"
         ofTimbrador.RutaCFDOrigen = My.Application.Info.DirectoryPath & "\CFD.xml"

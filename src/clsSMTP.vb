@@ -200,8 +200,8 @@ Public Class clsSMTP
             _strCorreoDesde = "notificaciones@correo.example"
             _strAsunto = "Envío de Factura Electrónica."
             _strCuerpo = "Gracias por ser nuestro cliente, agradecemos su compra."
-            _strHost = "mail.correo.example"
-            _intPuerto = 587
+            _strHost = My.Settings.ServidorSMTPLite
+            _intPuerto = My.Settings.PuertoSMTPLite
             _strCuenta = "contacto@correo.example"
             _strClave = "<SMTP_PASSWORD>"
             _bolSSL = False

@@ -161,15 +161,17 @@ Public Class frmClienteNuevo
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 
-    Private Sub frmClienteNuevo_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmClienteNuevo_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+        ' The panel keeps this form and shows it again and again, so this runs on every showing.
+        If Not Me.Visible Then Return
         ' The person type is selected here, once the list is bound.
         If cbxPersona.Items.Count > 0 Then cbxPersona.SelectedValue = _persona
         ' The focus asked for by the panel is used once.
         Select Case _Foco
-            Case ElementoEnfocado.RFC : txtRFC.Focus()
-            Case ElementoEnfocado.Nombre : txtNombre.Focus()
-            Case ElementoEnfocado.Calle : txtCalle.Focus()
-            Case ElementoEnfocado.Pais : txtPais.Focus()
+            Case ElementoEnfocado.RFC : Me.ActiveControl = txtRFC
+            Case ElementoEnfocado.Nombre : Me.ActiveControl = txtNombre
+            Case ElementoEnfocado.Calle : Me.ActiveControl = txtCalle
+            Case ElementoEnfocado.Pais : Me.ActiveControl = txtPais
         End Select
         _Foco = ElementoEnfocado.Ninguno
     End Sub

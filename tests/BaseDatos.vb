@@ -1,16 +1,41 @@
+Imports System.Configuration
 Imports Xunit
 
+' The tests share the program's settings, its database and its Configuracion.txt: one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ' Points the program's own settings at the test database that ./run test prepares on MariaDB.
+' The program's Settings class is Friend, so it is reached through its public base class.
 Public Module BaseDatos
     Public Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=metrobill;Uid=metrobill;Pwd=metrobill;SslMode=None"
 
+    Public ReadOnly Property Ajustes As ApplicationSettingsBase
+        Get
+            Return CType(GetType(clsCliente).Assembly.GetType("Settings").GetProperty("Default").GetValue(Nothing), ApplicationSettingsBase)
+        End Get
+    End Property
+
     Public Sub Preparar()
-        My.MySettings.Default.TipoConexion = clsConectorBD.clsConectorBD.tipo_de_conexion.mySQL
-        My.MySettings.Default.CadenaConexion = Cadena
+        Ajustes("TipoConexion") = CInt(clsConectorBD.clsConectorBD.tipo_de_conexion.mySQL)
+        Ajustes("CadenaConexion") = Cadena
     End Sub
 
     Public Function Conector() As clsConectorBD.clsConectorBD
         Preparar()
         Return New clsConectorBD.clsConectorBD(Cadena, clsConectorBD.clsConectorBD.tipo_de_conexion.mySQL)
     End Function
+
+    ''' <summary>Runs a statement with parameters (test set-up and clean-up only).</summary>
+    Public Sub Ejecutar(ByVal sql As String, ParamArray valores() As Object)
+        Using con As New MySql.Data.MySqlClient.MySqlConnection(Cadena)
+            con.Open()
+            Using com As New MySql.Data.MySqlClient.MySqlCommand(sql, con)
+                For i As Integer = 0 To valores.Length - 1
+                    com.Parameters.AddWithValue("@p" & i, valores(i))
+                Next
+                com.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
 End Module
+

@@ -135,14 +135,14 @@ Public Class ClienteNuevoControl
         Dim resultado As Boolean
         cliente.EmpresaID = cbxEmpresa.SelectedValue.ToString
         If IDCliente = "" Then
-            Dim strID As String = cliente.insertar_cliente(txtCodigoCliente.Text.Trim, CInt(cbxPersona.SelectedValue), txtNombre.Text.Trim, txtRFC.Text.Trim, _folioRFC, txtCURP.Text.Trim, _folioCURP,
-                                    txtCorreo.Text.Trim, txtTelefono.Text, txtFax.Text, txtContacto.Text, CInt(cbxMetodoPago.SelectedValue), _vendedorID, CInt(cbxCondicionesPago.SelectedValue),
+            Dim strID As String = cliente.insertar_cliente(txtCodigoCliente.Text.Trim, ValorCombo(cbxPersona), txtNombre.Text.Trim, txtRFC.Text.Trim, _folioRFC, txtCURP.Text.Trim, _folioCURP,
+                                    txtCorreo.Text.Trim, txtTelefono.Text, txtFax.Text, txtContacto.Text, ValorCombo(cbxMetodoPago), _vendedorID, ValorCombo(cbxCondicionesPago),
                                     txtCalle.Text, txtNoExt.Text, txtNoInt.Text, cbxColonia.Text, cbxLocalidad.Text, txtReferencia.Text,
                                     cbxMunicipio.Text, cbxEstado.Text, txtPais.Text, txtCP.Text, txtNumCtaPago.Text, False)
             If cliente.mensajeDeError = "" And strID <> "" Then IDCliente = strID
         Else
-            cliente.actualizar_datos(IDCliente, txtCodigoCliente.Text.Trim, CInt(cbxPersona.SelectedValue), txtNombre.Text.Trim, txtRFC.Text.Trim, _folioRFC, txtCURP.Text.Trim, _folioCURP,
-                                    txtCorreo.Text.Trim, txtTelefono.Text, txtFax.Text, txtContacto.Text, CInt(cbxMetodoPago.SelectedValue), _vendedorID, CInt(cbxCondicionesPago.SelectedValue),
+            cliente.actualizar_datos(IDCliente, txtCodigoCliente.Text.Trim, ValorCombo(cbxPersona), txtNombre.Text.Trim, txtRFC.Text.Trim, _folioRFC, txtCURP.Text.Trim, _folioCURP,
+                                    txtCorreo.Text.Trim, txtTelefono.Text, txtFax.Text, txtContacto.Text, ValorCombo(cbxMetodoPago), _vendedorID, ValorCombo(cbxCondicionesPago),
                                     txtCalle.Text, txtNoExt.Text, txtNoInt.Text, cbxColonia.Text, cbxLocalidad.Text, txtReferencia.Text,
                                     cbxMunicipio.Text, cbxEstado.Text, txtPais.Text, txtCP.Text, txtNumCtaPago.Text, False)
             ' A client edited under another company is linked to it too.
@@ -179,8 +179,6 @@ Public Class ClienteNuevoControl
             mensaje = "El RFC del cliente ya se encuentra registrado" : control = txtRFC
         ElseIf txtCURP.Text.Trim <> "" And Not cliente.validar_CURP(txtCURP.Text.Trim) Then
             mensaje = "La CURP no es válida" : control = txtCURP
-        ElseIf cbxPersona.SelectedValue Is Nothing Or cbxCondicionesPago.SelectedValue Is Nothing Or cbxMetodoPago.SelectedValue Is Nothing Then
-            mensaje = "Seleccione el tipo de persona, la condición y el método de pago" : control = cbxPersona
         End If
         cliente.Dispose()
         If mensaje <> "" Then
@@ -189,6 +187,14 @@ Public Class ClienteNuevoControl
             Return False
         End If
         Return True
+    End Function
+
+    ''' <summary>
+    ''' Selected ID of a catalogue combo, or 1 (the first catalogue row) when the catalogue is empty.
+    ''' </summary>
+    Private Function ValorCombo(ByVal combo As ComboBox) As Integer
+        If combo.SelectedValue Is Nothing OrElse Not IsNumeric(combo.SelectedValue) Then Return 1
+        Return CInt(combo.SelectedValue)
     End Function
 
     Private Sub txtCP_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCP.Validated

@@ -223,9 +223,9 @@ Partial Class ConstructoresControl
         Me.gbxCalculo.Controls.Add(Me.lblSaldoAPagar)
         Me.gbxCalculo.Controls.Add(Me.chbIncluirDedSubtotal)
         Me.gbxCalculo.Controls.Add(Me.chbSubtotalPDF)
-        Me.gbxCalculo.Location = New System.Drawing.Point(494, 258)
+        Me.gbxCalculo.Location = New System.Drawing.Point(444, 258)
         Me.gbxCalculo.Name = "gbxCalculo"
-        Me.gbxCalculo.Size = New System.Drawing.Size(348, 232)
+        Me.gbxCalculo.Size = New System.Drawing.Size(398, 232)
         Me.gbxCalculo.TabIndex = 44
         Me.gbxCalculo.TabStop = False
         Me.gbxCalculo.Text = "CÁLCULOS DE LA ESTIMACIÓN"
@@ -236,7 +236,7 @@ Partial Class ConstructoresControl
         Me.stcConstructores.Controls.Add(Me.SuperTabControlPanel2)
         Me.stcConstructores.Location = New System.Drawing.Point(8, 258)
         Me.stcConstructores.Name = "stcConstructores"
-        Me.stcConstructores.Size = New System.Drawing.Size(480, 232)
+        Me.stcConstructores.Size = New System.Drawing.Size(430, 232)
         Me.stcConstructores.SelectedTabIndex = 0
         Me.stcConstructores.TabIndex = 45
         Me.stcConstructores.Tabs.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.stiDeducciones, Me.stiOtrosGastos})
@@ -249,7 +249,7 @@ Partial Class ConstructoresControl
         Me.SuperTabControlPanel1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.SuperTabControlPanel1.Location = New System.Drawing.Point(0, 26)
         Me.SuperTabControlPanel1.Name = "SuperTabControlPanel1"
-        Me.SuperTabControlPanel1.Size = New System.Drawing.Size(480, 206)
+        Me.SuperTabControlPanel1.Size = New System.Drawing.Size(430, 206)
         Me.SuperTabControlPanel1.TabIndex = 0
         Me.SuperTabControlPanel1.TabItem = Me.stiDeducciones
         '
@@ -269,7 +269,7 @@ Partial Class ConstructoresControl
         Me.SuperTabControlPanel2.Dock = System.Windows.Forms.DockStyle.Fill
         Me.SuperTabControlPanel2.Location = New System.Drawing.Point(0, 26)
         Me.SuperTabControlPanel2.Name = "SuperTabControlPanel2"
-        Me.SuperTabControlPanel2.Size = New System.Drawing.Size(480, 206)
+        Me.SuperTabControlPanel2.Size = New System.Drawing.Size(430, 206)
         Me.SuperTabControlPanel2.TabIndex = 1
         Me.SuperTabControlPanel2.TabItem = Me.stiOtrosGastos
         '
@@ -535,7 +535,7 @@ Partial Class ConstructoresControl
         Me.dgvDeducciones.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ColQuitar, Me.ColID, Me.ColImpuesto, Me.ColTasa, Me.ColImporte, Me.ColTipoImpuesto})
         Me.dgvDeducciones.Location = New System.Drawing.Point(3, 3)
         Me.dgvDeducciones.Name = "dgvDeducciones"
-        Me.dgvDeducciones.Size = New System.Drawing.Size(474, 170)
+        Me.dgvDeducciones.Size = New System.Drawing.Size(424, 170)
         Me.dgvDeducciones.RowHeadersVisible = False
         Me.dgvDeducciones.TabIndex = 18
         '
@@ -581,7 +581,7 @@ Partial Class ConstructoresControl
         '
         'LabelX24
         '
-        Me.LabelX24.Location = New System.Drawing.Point(250, 178)
+        Me.LabelX24.Location = New System.Drawing.Point(200, 178)
         Me.LabelX24.Name = "LabelX24"
         Me.LabelX24.Size = New System.Drawing.Size(110, 20)
         Me.LabelX24.Text = "Total deducciones:"
@@ -590,7 +590,7 @@ Partial Class ConstructoresControl
         '
         Me.txtTotalDeducciones.Border.Class = "TextBoxBorder"
         Me.txtTotalDeducciones.ReadOnly = True
-        Me.txtTotalDeducciones.Location = New System.Drawing.Point(362, 178)
+        Me.txtTotalDeducciones.Location = New System.Drawing.Point(312, 178)
         Me.txtTotalDeducciones.Name = "txtTotalDeducciones"
         Me.txtTotalDeducciones.Size = New System.Drawing.Size(112, 20)
         Me.txtTotalDeducciones.TabIndex = 19
@@ -604,7 +604,7 @@ Partial Class ConstructoresControl
         Me.dgvOtrosGastos.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Eliminar, Me.ColGastos, Me.ColImporteGastos})
         Me.dgvOtrosGastos.Location = New System.Drawing.Point(3, 3)
         Me.dgvOtrosGastos.Name = "dgvOtrosGastos"
-        Me.dgvOtrosGastos.Size = New System.Drawing.Size(474, 170)
+        Me.dgvOtrosGastos.Size = New System.Drawing.Size(424, 170)
         Me.dgvOtrosGastos.RowHeadersVisible = False
         Me.dgvOtrosGastos.TabIndex = 20
         '
@@ -631,13 +631,13 @@ Partial Class ConstructoresControl
         '
         Me.chbAfectaTotal.Location = New System.Drawing.Point(3, 178)
         Me.chbAfectaTotal.Name = "chbAfectaTotal"
-        Me.chbAfectaTotal.Size = New System.Drawing.Size(240, 20)
+        Me.chbAfectaTotal.Size = New System.Drawing.Size(190, 20)
         Me.chbAfectaTotal.TabIndex = 21
-        Me.chbAfectaTotal.Text = "Descontar otros gastos de la estimación"
+        Me.chbAfectaTotal.Text = "Descontar de la estimación"
         '
         'LabelX12
         '
-        Me.LabelX12.Location = New System.Drawing.Point(250, 178)
+        Me.LabelX12.Location = New System.Drawing.Point(200, 178)
         Me.LabelX12.Name = "LabelX12"
         Me.LabelX12.Size = New System.Drawing.Size(110, 20)
         Me.LabelX12.Text = "Total otros gastos:"
@@ -646,7 +646,7 @@ Partial Class ConstructoresControl
         '
         Me.txtTotalOtrosGastos.Border.Class = "TextBoxBorder"
         Me.txtTotalOtrosGastos.ReadOnly = True
-        Me.txtTotalOtrosGastos.Location = New System.Drawing.Point(362, 178)
+        Me.txtTotalOtrosGastos.Location = New System.Drawing.Point(312, 178)
         Me.txtTotalOtrosGastos.Name = "txtTotalOtrosGastos"
         Me.txtTotalOtrosGastos.Size = New System.Drawing.Size(112, 20)
         Me.txtTotalOtrosGastos.TabIndex = 22
@@ -663,22 +663,22 @@ Partial Class ConstructoresControl
         '
         Me.lblmporteEstimacion.Location = New System.Drawing.Point(6, 16)
         Me.lblmporteEstimacion.Name = "lblmporteEstimacion"
-        Me.lblmporteEstimacion.Size = New System.Drawing.Size(170, 20)
+        Me.lblmporteEstimacion.Size = New System.Drawing.Size(205, 20)
         Me.lblmporteEstimacion.Text = "Importe de estimación"
         '
         'txtEstimacion
         '
         Me.txtEstimacion.Border.Class = "TextBoxBorder"
-        Me.txtEstimacion.Location = New System.Drawing.Point(180, 16)
+        Me.txtEstimacion.Location = New System.Drawing.Point(214, 16)
         Me.txtEstimacion.Name = "txtEstimacion"
         Me.txtEstimacion.Size = New System.Drawing.Size(110, 20)
         Me.txtEstimacion.TabIndex = 23
         '
         'chbEstimacion
         '
-        Me.chbEstimacion.Location = New System.Drawing.Point(293, 16)
+        Me.chbEstimacion.Location = New System.Drawing.Point(328, 16)
         Me.chbEstimacion.Name = "chbEstimacion"
-        Me.chbEstimacion.Size = New System.Drawing.Size(52, 20)
+        Me.chbEstimacion.Size = New System.Drawing.Size(66, 20)
         Me.chbEstimacion.TabIndex = 24
         Me.chbEstimacion.Text = "Sin IVA"
         '
@@ -686,12 +686,12 @@ Partial Class ConstructoresControl
         '
         Me.lbEstimacionConIVA.Location = New System.Drawing.Point(6, 37)
         Me.lbEstimacionConIVA.Name = "lbEstimacionConIVA"
-        Me.lbEstimacionConIVA.Size = New System.Drawing.Size(170, 20)
+        Me.lbEstimacionConIVA.Size = New System.Drawing.Size(205, 20)
         Me.lbEstimacionConIVA.Text = "Estimación con IVA"
         '
         'lblExtimacionConIVA
         '
-        Me.lblExtimacionConIVA.Location = New System.Drawing.Point(180, 37)
+        Me.lblExtimacionConIVA.Location = New System.Drawing.Point(214, 37)
         Me.lblExtimacionConIVA.Name = "lblExtimacionConIVA"
         Me.lblExtimacionConIVA.Size = New System.Drawing.Size(110, 20)
         Me.lblExtimacionConIVA.Text = "0.00"
@@ -700,14 +700,14 @@ Partial Class ConstructoresControl
         '
         Me.chbAnticipoSinIVA.Location = New System.Drawing.Point(6, 58)
         Me.chbAnticipoSinIVA.Name = "chbAnticipoSinIVA"
-        Me.chbAnticipoSinIVA.Size = New System.Drawing.Size(172, 20)
+        Me.chbAnticipoSinIVA.Size = New System.Drawing.Size(205, 20)
         Me.chbAnticipoSinIVA.TabIndex = 25
         Me.chbAnticipoSinIVA.Text = "Amortización del anticipo (Con IVA)"
         '
         'txtAmortizacion
         '
         Me.txtAmortizacion.Border.Class = "TextBoxBorder"
-        Me.txtAmortizacion.Location = New System.Drawing.Point(180, 58)
+        Me.txtAmortizacion.Location = New System.Drawing.Point(214, 58)
         Me.txtAmortizacion.Name = "txtAmortizacion"
         Me.txtAmortizacion.Size = New System.Drawing.Size(110, 20)
         Me.txtAmortizacion.TabIndex = 26
@@ -716,12 +716,12 @@ Partial Class ConstructoresControl
         '
         Me.lbOtrosGastos.Location = New System.Drawing.Point(6, 79)
         Me.lbOtrosGastos.Name = "lbOtrosGastos"
-        Me.lbOtrosGastos.Size = New System.Drawing.Size(170, 20)
+        Me.lbOtrosGastos.Size = New System.Drawing.Size(205, 20)
         Me.lbOtrosGastos.Text = "Otros gastos"
         '
         'lblOtrosGastos
         '
-        Me.lblOtrosGastos.Location = New System.Drawing.Point(180, 79)
+        Me.lblOtrosGastos.Location = New System.Drawing.Point(214, 79)
         Me.lblOtrosGastos.Name = "lblOtrosGastos"
         Me.lblOtrosGastos.Size = New System.Drawing.Size(110, 20)
         Me.lblOtrosGastos.Text = "0.00"
@@ -730,13 +730,13 @@ Partial Class ConstructoresControl
         '
         Me.lbSubtotal.Location = New System.Drawing.Point(6, 100)
         Me.lbSubtotal.Name = "lbSubtotal"
-        Me.lbSubtotal.Size = New System.Drawing.Size(170, 20)
+        Me.lbSubtotal.Size = New System.Drawing.Size(205, 20)
         Me.lbSubtotal.Text = "Subtotal"
         '
         'txtSubtotal
         '
         Me.txtSubtotal.Border.Class = "TextBoxBorder"
-        Me.txtSubtotal.Location = New System.Drawing.Point(180, 100)
+        Me.txtSubtotal.Location = New System.Drawing.Point(214, 100)
         Me.txtSubtotal.Name = "txtSubtotal"
         Me.txtSubtotal.Size = New System.Drawing.Size(110, 20)
         Me.txtSubtotal.TabIndex = 27
@@ -745,13 +745,13 @@ Partial Class ConstructoresControl
         '
         Me.lbIVA.Location = New System.Drawing.Point(6, 121)
         Me.lbIVA.Name = "lbIVA"
-        Me.lbIVA.Size = New System.Drawing.Size(170, 20)
+        Me.lbIVA.Size = New System.Drawing.Size(205, 20)
         Me.lbIVA.Text = "IVA"
         '
         'txtImporteIVA
         '
         Me.txtImporteIVA.Border.Class = "TextBoxBorder"
-        Me.txtImporteIVA.Location = New System.Drawing.Point(180, 121)
+        Me.txtImporteIVA.Location = New System.Drawing.Point(214, 121)
         Me.txtImporteIVA.Name = "txtImporteIVA"
         Me.txtImporteIVA.Size = New System.Drawing.Size(110, 20)
         Me.txtImporteIVA.TabIndex = 28
@@ -760,14 +760,14 @@ Partial Class ConstructoresControl
         '
         Me.lbTotal.Location = New System.Drawing.Point(6, 142)
         Me.lbTotal.Name = "lbTotal"
-        Me.lbTotal.Size = New System.Drawing.Size(170, 20)
+        Me.lbTotal.Size = New System.Drawing.Size(205, 20)
         Me.lbTotal.Text = "Total"
         '
         'txtTotal
         '
         Me.txtTotal.Border.Class = "TextBoxBorder"
         Me.txtTotal.ReadOnly = True
-        Me.txtTotal.Location = New System.Drawing.Point(180, 142)
+        Me.txtTotal.Location = New System.Drawing.Point(214, 142)
         Me.txtTotal.Name = "txtTotal"
         Me.txtTotal.Size = New System.Drawing.Size(110, 20)
         Me.txtTotal.TabIndex = 29
@@ -776,12 +776,12 @@ Partial Class ConstructoresControl
         '
         Me.lbMenosDeducciones.Location = New System.Drawing.Point(6, 163)
         Me.lbMenosDeducciones.Name = "lbMenosDeducciones"
-        Me.lbMenosDeducciones.Size = New System.Drawing.Size(170, 20)
+        Me.lbMenosDeducciones.Size = New System.Drawing.Size(205, 20)
         Me.lbMenosDeducciones.Text = "Menos deducciones"
         '
         'lblDeducciones
         '
-        Me.lblDeducciones.Location = New System.Drawing.Point(180, 163)
+        Me.lblDeducciones.Location = New System.Drawing.Point(214, 163)
         Me.lblDeducciones.Name = "lblDeducciones"
         Me.lblDeducciones.Size = New System.Drawing.Size(110, 20)
         Me.lblDeducciones.Text = "0.00"
@@ -790,12 +790,12 @@ Partial Class ConstructoresControl
         '
         Me.lbSaldoAPagar.Location = New System.Drawing.Point(6, 184)
         Me.lbSaldoAPagar.Name = "lbSaldoAPagar"
-        Me.lbSaldoAPagar.Size = New System.Drawing.Size(170, 20)
+        Me.lbSaldoAPagar.Size = New System.Drawing.Size(205, 20)
         Me.lbSaldoAPagar.Text = "Saldo a pagar"
         '
         'lblSaldoAPagar
         '
-        Me.lblSaldoAPagar.Location = New System.Drawing.Point(180, 184)
+        Me.lblSaldoAPagar.Location = New System.Drawing.Point(214, 184)
         Me.lblSaldoAPagar.Name = "lblSaldoAPagar"
         Me.lblSaldoAPagar.Size = New System.Drawing.Size(110, 20)
         Me.lblSaldoAPagar.Text = "0.00"
@@ -804,15 +804,15 @@ Partial Class ConstructoresControl
         '
         Me.chbIncluirDedSubtotal.Location = New System.Drawing.Point(6, 205)
         Me.chbIncluirDedSubtotal.Name = "chbIncluirDedSubtotal"
-        Me.chbIncluirDedSubtotal.Size = New System.Drawing.Size(170, 20)
+        Me.chbIncluirDedSubtotal.Size = New System.Drawing.Size(205, 20)
         Me.chbIncluirDedSubtotal.TabIndex = 30
         Me.chbIncluirDedSubtotal.Text = "Deducciones en el subtotal"
         '
         'chbSubtotalPDF
         '
-        Me.chbSubtotalPDF.Location = New System.Drawing.Point(180, 205)
+        Me.chbSubtotalPDF.Location = New System.Drawing.Point(214, 205)
         Me.chbSubtotalPDF.Name = "chbSubtotalPDF"
-        Me.chbSubtotalPDF.Size = New System.Drawing.Size(160, 20)
+        Me.chbSubtotalPDF.Size = New System.Drawing.Size(170, 20)
         Me.chbSubtotalPDF.TabIndex = 31
         Me.chbSubtotalPDF.Text = "Subtotal en PDF"
         '

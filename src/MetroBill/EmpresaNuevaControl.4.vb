@@ -321,7 +321,7 @@ Partial Public Class EmpresaNuevaControl
 
 #Region "Métodos Privados"
 
-    Private Sub AgregarRegimen()
+    Private Sub AgregarRegimen() Handles btnAgregarRegimen.Click
 
         ' Nothing happens while the regime list is empty. Duplicates are detected by the displayed
         ' text.

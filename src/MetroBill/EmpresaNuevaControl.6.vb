@@ -5,7 +5,7 @@ Namespace MetroBill
 Partial Public Class EmpresaNuevaControl
     Inherits UserControl
 
-    Private Sub BuscarCodigoPostal()
+    Private Sub BuscarCodigoPostal() Handles txtCP.Validated
         ' The lookup only runs for exactly 5 characters. Shorter or longer codes leave the address
         ' fields untouched.
         If txtCP.Text <> "" And txtCP.Text.Length = 5 Then
@@ -74,7 +74,7 @@ Partial Public Class EmpresaNuevaControl
     End Sub
     ' *** Sucursales *** '
 
-    Private Sub BuscarCodigoPostalSuc()
+    Private Sub BuscarCodigoPostalSuc() Handles txtCPSuc.Validated
         If txtCPSuc.Text = "" Or txtCPSuc.Text.Length <> 5 Then
             Exit Sub
         End If

@@ -60,7 +60,7 @@ Partial Public Class FacturaControl
     ''' <summary>
     ''' Muestra la pantalla de clientes para completar los datos del cliente y del pago
     ''' </summary>
-    Private Sub MostrarCliente()
+    Private Sub MostrarCliente() Handles btnCliente.Click
         If _frmCliente Is Nothing Then
             _frmCliente = New frmClienteNuevo()
         End If
@@ -108,7 +108,7 @@ Partial Public Class FacturaControl
     ''' <summary>
     ''' Obtiene los campos de la pantalla de pago
     ''' </summary>
-    Private Sub MostrarPago()
+    Private Sub MostrarPago() Handles btnPago.Click
         If _frmPago Is Nothing Then
             _frmPago = New frmCFDPago()
         End If
@@ -211,7 +211,7 @@ Partial Public Class FacturaControl
     ''' <summary>
     ''' Muestra la pantalla para agregar algun descuento a la factura
     ''' </summary>
-    Private Sub MostrarDescuento()
+    Private Sub MostrarDescuento() Handles btnDescuento.Click
         If _frmDescuento Is Nothing Then
             _frmDescuento = New frmDescuento()
         End If
@@ -423,7 +423,7 @@ Partial Public Class FacturaControl
         End If
     End Sub
 
-    Private Sub CalculaImpuestoLocal()
+    Private Sub CalculaImpuestoLocal() Handles dgvImpuestosLocales.RowsRemoved
         Dim TotalImpuestosLocales As Double = 0
         Dim Traslados As Double = 0
         Dim Retenciones As Double = 0

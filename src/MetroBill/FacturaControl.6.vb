@@ -291,7 +291,7 @@ Partial Public Class FacturaControl
         ' Row numbers are reassigned after every recalculation.
         coloca_numeros()
     End Sub
-    Private Sub VistaPreeliminar()
+    Private Sub VistaPreeliminar() Handles btnVistaPreeliminar.Click
         If btnVistaPreeliminar.Enabled = True Then
             pbFactura.Value = 1
             pbFactura.Text = "Validando"

@@ -137,7 +137,7 @@ Partial Public Class FacturaControl
         CalculoTotales()
     End Sub
 
-    Private Sub calcular_impuestos_locales()
+    Private Sub calcular_impuestos_locales() Handles txtSubtotalNeto.TextChanged
         Dim todo_bien As Boolean
 
         For Each row As DataGridViewRow In dgvImpuestosLocales.Rows
@@ -287,7 +287,7 @@ Partial Public Class FacturaControl
         If My.Settings.RFCEmisor = "AAD990814BP7" Or My.Settings.RFCEmisor = "AAA010101AAA" Then
             Dim crono As Stopwatch = New Stopwatch
             crono.Start()
-            conexion_web.consultar_folios_DORRILIA(My.Settings.RFCEmisor, "http://folios.example/ws/folios.asmx")
+            conexion_web.consultar_folios_DORRILIA(My.Settings.RFCEmisor, My.Settings.URLFoliosFolios)
             crono.Stop()
             ' Only these two issuer RFCs are timed, and the warning appears only after the call
             ' has returned. For example, 8500 ms is reported as "8.5 segundos".
@@ -295,7 +295,7 @@ Partial Public Class FacturaControl
                 MessageBoxes.Show("Parece que no hay conexión a internet o ha tardado demasiado en esperar una respuesta." & vbCrLf & "Tiempo de espera del servicio web: " & CStr(crono.ElapsedMilliseconds / 1000) & " segundos.", "Consulta de folios indisponible", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If
         Else
-            conexion_web.consultar_folios_DORRILIA(My.Settings.RFCEmisor, "http://folios.example/ws/folios.asmx")
+            conexion_web.consultar_folios_DORRILIA(My.Settings.RFCEmisor, My.Settings.URLFoliosFolios)
         End If
 
         _intContratados = CInt(conexion_web.FoliosContratados)

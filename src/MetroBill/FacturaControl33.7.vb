@@ -307,14 +307,14 @@ Partial Public Class FacturaControl33
         If My.Settings.RFCEmisor = "AAD990814BP7" Or My.Settings.RFCEmisor = "AAA010101AAA" Then
             Dim temporizador As System.Diagnostics.Stopwatch = New System.Diagnostics.Stopwatch()
             temporizador.Start()
-            web.consultar_folios_DORRILIA(My.Settings.RFCEmisor, "http://folios.example/Ws_ticket_sac_real/service1.asmx")
+            web.consultar_folios_DORRILIA(My.Settings.RFCEmisor, My.Settings.URLFoliosTicketSacReal)
             temporizador.Stop()
             If temporizador.ElapsedMilliseconds > 7000 Then
                 MessageBoxes.Show("Parece que no hay conexión a internet o ha tardado demasiado en esperar una respuesta." & vbNewLine &
                          "Tiempo de espera del servicio web: " & CDbl(temporizador.ElapsedMilliseconds / 1000) & " segundos.", "Consulta de folios indisponible", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End If
         Else
-            web.consultar_folios_DORRILIA(My.Settings.RFCEmisor, "http://folios.example/Ws_ticket_sac_real/service1.asmx")
+            web.consultar_folios_DORRILIA(My.Settings.RFCEmisor, My.Settings.URLFoliosTicketSacReal)
         End If
 
         _intContratados = CInt(web.FoliosContratados)

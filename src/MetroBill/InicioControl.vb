@@ -228,6 +228,10 @@ Partial Public Class InicioControl
             Me.pagConfiguracion.TileImpuestosLocales.Command = newValue.ImpuestosLocalesCommands.New
             Me.pagConfiguracion.TileVendodores.Command = newValue.VendedoresCommands.New
             Me.pagConfiguracion.TileUnidadesMedida.Command = newValue.UnidadesMedidaCommands.New
+            Me.pagConfiguracion.MetroTileItem1.Command = newValue.TypeProductCommands.New
+            Me.pagConfiguracion.MetroTileItem2.Command = newValue.MethodPaymentCommands.New
+            Me.pagConfiguracion.MetroTileItem3.Command = newValue.MethodPaymentCommands.New
+            Me.pagConfiguracion.MetroTileItem4.Command = newValue.PayConditionsCommands.New
 
             Me.pagNomina.TileNewNom.Command = newValue.GenerarNominaCommands.New
             Me.pagNomina.TileDeducciones.Command = newValue.DeduccionesCommands.New
@@ -276,6 +280,10 @@ Partial Public Class InicioControl
             Me.pagConfiguracion.TileImpuestosLocales.Command = Nothing
             Me.pagConfiguracion.TileVendodores.Command = Nothing
             Me.pagConfiguracion.TileUnidadesMedida.Command = Nothing
+            Me.pagConfiguracion.MetroTileItem1.Command = Nothing
+            Me.pagConfiguracion.MetroTileItem2.Command = Nothing
+            Me.pagConfiguracion.MetroTileItem3.Command = Nothing
+            Me.pagConfiguracion.MetroTileItem4.Command = Nothing
 
             Me.pagNomina.TileNewNom.Command = Nothing
             Me.pagNomina.TileDeducciones.Command = Nothing

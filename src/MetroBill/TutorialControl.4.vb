@@ -305,7 +305,7 @@ Partial Public Class TutorialControl
 
     ''' <summary>
     ''' Checks the FIEL (used to sign the manifest): the key must open with its password and match
-    ''' the certificate. The fields turn green or red.
+    ''' the certificate. The fields turn green or red and lbxContrasenaFIEL says the result.
     ''' </summary>
     Private Sub validar_contraseña_llaveFIEL()
         txtCertificadoFIEL.BackColor = If(File.Exists(txtCertificadoFIEL.Text.Trim), colorValido, colorInvalido)
@@ -314,13 +314,23 @@ Partial Public Class TutorialControl
             Using result As New clsEvlaFen
                 If result.validar_llave(txtLlavePrivadaFIEL.Text, txtContrasenaFIEL.Text) Then
                     txtContrasenaFIEL.BackColor = colorValido
+                    lbxContrasenaFIEL.ForeColor = Color.Green
+                    lbxContrasenaFIEL.Text = "Contraseña correcta"
                     If txtCertificadoFIEL.Text <> "" AndAlso Not result.validar_certificado_y_llave(txtCertificadoFIEL.Text, txtLlavePrivadaFIEL.Text, txtContrasenaFIEL.Text) Then
                         txtCertificadoFIEL.BackColor = colorInvalido
+                        lbxContrasenaFIEL.ForeColor = Color.Red
+                        lbxContrasenaFIEL.Text = "Asociación incorrecta de certificados"
+                    ElseIf txtCertificadoFIEL.Text <> "" Then
+                        lbxContrasenaFIEL.Text = "Certificado y llave correctos"
                     End If
                 Else
                     txtContrasenaFIEL.BackColor = colorInvalido
+                    lbxContrasenaFIEL.ForeColor = Color.Red
+                    lbxContrasenaFIEL.Text = "Contraseña incorrecta"
                 End If
             End Using
+        Else
+            lbxContrasenaFIEL.Text = ""
         End If
     End Sub
 

@@ -390,7 +390,7 @@ Partial Public Class frmPrincipal
 
 #Region "Proveedores"
 
-    Private Sub buscarProveedores()
+    Private Sub buscarProveedores() Handles bbProveedorBuscar.Click, tabProveedores.CheckedChanged
         Dim _permitirOperar As Boolean = True
         Dim _busquedaproveedor As New clsProveedor
 
@@ -535,7 +535,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub bloquearproveedor()
+    Private Sub bloquearproveedor() Handles bbProveedorBloquear.Click
         If dgvProveedor.RowCount > 0 Then
             Dim filaaBorrar As DataGridViewRow
 

@@ -243,7 +243,7 @@ Partial Public Class frmPrincipal
         GC.Collect()
     End Sub
 
-    Private Sub cbxEmpresa_SelectedIndexChanged()
+    Private Sub cbxEmpresa_SelectedIndexChanged() Handles cbxEmpresa.SelectedIndexChanged
         TraeSeries(True)
     End Sub
 
@@ -310,7 +310,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub Buscar_click()
+    Private Sub Buscar_click() Handles bbFacturaBusqueda.Click, findButton.Click
         buscarFacturas(False)
     End Sub
 

@@ -151,7 +151,7 @@ Partial Public Class frmPrincipal
     ''' <summary>
     ''' Exports a PDF for each selected stamped row into a folder the user picks.
     ''' </summary>
-    Private Sub Exportar()
+    Private Sub Exportar() Handles bbFacturaExportarPDF.Click, PDFButton.Click
         Dim fbConf As New FolderBrowserDialog
         Dim mensaje_de_error As String
         Dim timbrado As New clsEvlaFen
@@ -202,7 +202,7 @@ Partial Public Class frmPrincipal
     ''' <summary>
     ''' Writes the stored XML of each selected row into the chosen folder.
     ''' </summary>
-    Private Sub GenerarXML()
+    Private Sub GenerarXML() Handles bbFacturaGenerarXML.Click, XMLButton.Click
         Dim errores As Integer = 0
         Dim mensaje_de_error As String
         Dim timbrado As New clsEvlaFen
@@ -254,7 +254,7 @@ Partial Public Class frmPrincipal
     ''' Previews the PDF of the first selected row. _estaLlenando blocks re-entry while a preview is
     ''' being built and is cleared at the end.
     ''' </summary>
-    Private Sub Visualizar()
+    Private Sub Visualizar() Handles bbFacturaVisualizar.Click
         If Not _estaLlenando Then
             Dim parametros As DevComponents.DotNetBar.Metro.ColorTables.MetroColorGeneratorParameters = StyleManager.MetroColorGeneratorParameters
             Dim progreso As frmProgreso = New frmProgreso(parametros.BaseColor, 100)
@@ -339,7 +339,7 @@ Partial Public Class frmPrincipal
     ''' <summary>
     ''' Cancels stamped rows. For unstamped rows, it offers to delete the record instead.
     ''' </summary>
-    Private Sub Cancelar()
+    Private Sub Cancelar() Handles bbFacturaCancelar.Click, deleteButton.Click
         Dim CancelaTodos = MessageBoxes.Show("¿Desea cancelar este(os) comprobante(s)?", "Confirme cancelación", Windows.Forms.MessageBoxButtons.OKCancel, Windows.Forms.MessageBoxIcon.Question) = Windows.Forms.DialogResult.OK
         If CancelaTodos Then
             Dim cancelados As Integer = 0

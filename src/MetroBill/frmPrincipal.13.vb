@@ -11,7 +11,7 @@ Partial Public Class frmPrincipal
     Inherits DevComponents.DotNetBar.Metro.MetroAppForm
 
 #Region "Acuse"
-    Private Sub Obtener_Acuse_CFDI()
+    Private Sub Obtener_Acuse_CFDI() Handles bbFacturaAcuse.Click
         Dim msgObtenerAcuse As String = "¿Desea recuperar el acuse de este comprobante?"
         ' The question switches to plural when more than one row is selected.
         If dgvComprobantes.SelectedRows.Count > 1 Then msgObtenerAcuse = "¿Desea recuperar los acuses de estos comprobantes?"
@@ -164,7 +164,7 @@ Partial Public Class frmPrincipal
 #End Region
 
 #Region "Envio de comprobante "
-    Private Sub Enviar()
+    Private Sub Enviar() Handles bbFacturaEnviarCorreo.Click, mailButton.Click
         Dim enviados As Integer
         If MessageBoxes.Show("¿Desea enviar los comprobantes seleccionados?", "Confirme acción", MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = DialogResult.OK Then
             Dim progressForm = New frmProgreso(DevComponents.DotNetBar.StyleManager.MetroColorGeneratorParameters.BaseColor, 100)
@@ -246,7 +246,7 @@ Partial Public Class frmPrincipal
 #End Region
 
 #Region "IMPRESION DE COMPROBANTE"
-    Private Sub Imprimir()
+    Private Sub Imprimir() Handles bbFacturaImprimir.Click, printInvoiceButton.Click
         If MessageBoxes.Show("¿Desea imprimir los comprobantes seleccionados?", "Confirme acción", MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = DialogResult.OK Then
             '   progresss
             Dim progressForm = New frmProgreso(DevComponents.DotNetBar.StyleManager.MetroColorGeneratorParameters.BaseColor, 100)
@@ -326,7 +326,7 @@ Partial Public Class frmPrincipal
         clsConfiguracion.tipoDeVersion.Empresarial.ToString()
     End Sub
 
-    Private Sub AcuseButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AcuseButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AcuseButton.Click
         If dgvComprobantes.Rows.Count > 0 Then
             '   exportar a excel
             Dim excel As New clsExcel

@@ -327,12 +327,12 @@ Partial Public Class frmPrincipal
         GC.Collect()
     End Sub
 
-    Private Sub cbxEmpresaEnt_SelectedIndexChanged()
+    Private Sub cbxEmpresaEnt_SelectedIndexChanged() Handles cbxEmpresaEnt.SelectedIndexChanged
         TraeSeriesEnt(True)
 
     End Sub
 
-    Private Sub BuscarEntradas_click()
+    Private Sub BuscarEntradas_click() Handles bbEntradasBuscar.Click, tabEntradas.CheckedChanged
         buscarentradasEnt()
     End Sub
 
@@ -440,7 +440,7 @@ Partial Public Class frmPrincipal
         bbEntradasVisualizar.Enabled = CBool(bbEntradasVisualizar.Tag) And esHabilitado
     End Sub
 
-    Private Sub ExportarEnt()
+    Private Sub ExportarEnt() Handles bbEntradasExportarPDF.Click
 
         Dim cont As Integer = 0
         Dim carpeta As New FolderBrowserDialog

@@ -18,7 +18,7 @@ Partial Public Class frmPrincipal
     Inherits DevComponents.DotNetBar.Metro.MetroAppForm
 
 #Region "Administrador de Entradas"
-    Private Sub GenerarXMLEnt()
+    Private Sub GenerarXMLEnt() Handles bbEntradasGenerarXML.Click
         Dim contadorExitos As Integer = 0
         Dim gc_comprobante As New clsEvlaFen
         Dim mensajeFolderBrowserDialog As String = "Seleccione la carpeta donde desee exportar el archivo XML de su comprobante seleccionado."
@@ -77,7 +77,7 @@ Partial Public Class frmPrincipal
         contadorExitos = 0
         GC.Collect()
     End Sub
-    Private Sub VisualizarEnt()
+    Private Sub VisualizarEnt() Handles bbEntradasVisualizar.Click
         If Not _estaLlenando Then
             Dim metroColor As MetroColorGeneratorParameters = DevComponents.DotNetBar.StyleManager.MetroColorGeneratorParameters
             Dim fProgreso As New frmProgreso(metroColor.BaseColor, 100)
@@ -152,7 +152,7 @@ Partial Public Class frmPrincipal
             _estaLlenando = False
         End If
     End Sub
-    Private Sub EnviarEnt()
+    Private Sub EnviarEnt() Handles bbEntradasEnviarCorreo.Click
         If MessageBoxes.Show("¿Desea enviar los comprobantes seleccionados?", "Confirme acción", MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = Windows.Forms.DialogResult.OK Then
             Dim metroColor As MetroColorGeneratorParameters = DevComponents.DotNetBar.StyleManager.MetroColorGeneratorParameters
             Dim fProgreso As New frmProgreso(metroColor.BaseColor, 100)
@@ -191,7 +191,7 @@ Partial Public Class frmPrincipal
             GC.Collect()
         End If
     End Sub
-    Private Sub ImprimirEnt()
+    Private Sub ImprimirEnt() Handles bbEntradasImprimir.Click
         If MessageBoxes.Show("¿Desea imprimir los comprobantes seleccionados?", "Confirme acción", MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = Windows.Forms.DialogResult.OK Then
             Dim metroColor As MetroColorGeneratorParameters = DevComponents.DotNetBar.StyleManager.MetroColorGeneratorParameters
             Dim fProgreso As New frmProgreso(metroColor.BaseColor, 100)

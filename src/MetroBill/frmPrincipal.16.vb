@@ -14,7 +14,7 @@ Partial Public Class frmPrincipal
 
 #Region "Control Productos"
 
-    Private Sub bloquearProducto()
+    Private Sub bloquearProducto() Handles bbProductoBloquear.Click
 
         'Bloquear o desbloquear productos
         Dim mensaje As String

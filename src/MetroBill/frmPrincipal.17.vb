@@ -20,7 +20,7 @@ Partial Public Class frmPrincipal
     ''' Acts on SelectedRows(0), so it needs a selected row whenever the grid has rows. The same
     ''' call blocks or unblocks depending on the row's current state.
     ''' </summary>
-    Private Sub bloquearEmpleado()
+    Private Sub bloquearEmpleado() Handles bbEmpleadoBloquear.Click, bloquearEmpleadoButton.Click
         If dgvEmpleados.RowCount > 0 Then
             Dim fila As DataGridViewRow = dgvEmpleados.SelectedRows(0)
             Dim mensaje As String = ""
@@ -246,14 +246,14 @@ Partial Public Class frmPrincipal
         If My.Settings.RFCEmisor = "AAD990814BP7" Or My.Settings.RFCEmisor = "AAA010101AAA" Then
             Dim crono As New Stopwatch
             crono.Start()
-            consultar_folios.consultar_folios_DORRILIA(My.Settings.RFCEmisor, "http://folios.example/ws/consulta.asmx")
+            consultar_folios.consultar_folios_DORRILIA(My.Settings.RFCEmisor, My.Settings.URLFoliosConsulta)
             crono.Stop()
 
             If crono.ElapsedMilliseconds > 7000 Then
                 MessageBoxes.Show("Parece que no hay conexión a internet o ha tardado demasiado en esperar una respuesta." & vbCrLf & "Tiempo de espera del servicio web: " & crono.ElapsedMilliseconds / 1000 & " segundos.", "Consulta de folios indisponible", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             End If
         Else
-            consultar_folios.consultar_folios_DORRILIA(My.Settings.RFCEmisor, "http://folios.example/ws/consulta.asmx")
+            consultar_folios.consultar_folios_DORRILIA(My.Settings.RFCEmisor, My.Settings.URLFoliosConsulta)
         End If
 
         _intContratados = CInt(consultar_folios.FoliosContratados)

@@ -158,7 +158,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub bloquearCliente()
+    Private Sub bloquearCliente() Handles bbClienteBloquear.Click
         If dgvClientes.RowCount > 0 Then
             Dim rowCliente As DataGridViewRow = dgvClientes.SelectedRows(0)
             Dim mensaje As String = ""

@@ -13,11 +13,11 @@ Imports CrystalDecisions.Shared
 Namespace CrystalDecisions.Shared
 
     Public Enum ExportFormatType
-        PortableDocFormat = 5
+        PortableDocFormat
     End Enum
 
     Public Enum ExportDestinationType
-        DiskFile = 1
+        DiskFile
     End Enum
 
     Public Class DiskFileDestinationOptions
@@ -144,6 +144,21 @@ Namespace CrystalDecisions.CrystalReports.Engine
             File.WriteAllBytes(destino.DiskFileName, PdfSencillo(Resumen()))
         End Sub
 
+        ''' <summary>Prints one page with the lines that stand for the report on the printer given.</summary>
+        Public Sub PrintToPrinter(ByVal printerSettings As System.Drawing.Printing.PrinterSettings, ByVal pageSettings As System.Drawing.Printing.PageSettings, ByVal reformatReportPageSettings As Boolean)
+            Using documento As New System.Drawing.Printing.PrintDocument()
+                documento.PrinterSettings = printerSettings
+                documento.DefaultPageSettings = pageSettings
+                AddHandler documento.PrintPage,
+                    Sub(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs)
+                        Using letra As New System.Drawing.Font("Arial", 10)
+                            e.Graphics.DrawString(String.Join(vbCrLf, Resumen()), letra, System.Drawing.Brushes.Black, e.MarginBounds.Location)
+                        End Using
+                    End Sub
+                documento.Print()
+            End Using
+        End Sub
+
         ''' <summary>Unloads the report.</summary>
         Public Sub Close()
             _FilePath = ""
@@ -152,13 +167,12 @@ Namespace CrystalDecisions.CrystalReports.Engine
 
         ''' <summary>A one-page PDF with one line of Helvetica text for each line given.</summary>
         Private Shared Function PdfSencillo(ByVal lineas As List(Of String)) As Byte()
-            Dim latin As Encoding = Encoding.GetEncoding(1252)
             Dim texto As New StringBuilder("BT /F1 12 Tf 50 750 Td 16 TL")
             For Each linea As String In lineas
                 texto.Append(" (").Append(linea.Replace("\", "\\").Replace("(", "\(").Replace(")", "\)")).Append(") '")
             Next
             texto.Append(" ET")
-            Dim contenido As Byte() = latin.GetBytes(texto.ToString())
+            Dim contenido As Byte() = Latin1(texto.ToString())
             Dim objetos As String() = {
                 "<< /Type /Catalog /Pages 2 0 R >>",
                 "<< /Type /Pages /Kids [3 0 R] /Count 1 >>",
@@ -166,7 +180,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
                 "<< /Type /Font /Subtype /Type1 /BaseFont /Helvetica /Encoding /WinAnsiEncoding >>",
                 "<< /Length " & contenido.Length & " >>"}
             Using ms As New MemoryStream()
-                Dim escribir As Action(Of String) = Sub(s) ms.Write(latin.GetBytes(s), 0, latin.GetByteCount(s))
+                Dim escribir As Action(Of String) = Sub(s) ms.Write(Latin1(s), 0, s.Length)
                 Dim posiciones As New List(Of Long)
                 escribir("%PDF-1.4" & vbLf)
                 For i As Integer = 0 To objetos.Length - 1
@@ -187,6 +201,15 @@ Namespace CrystalDecisions.CrystalReports.Engine
                 escribir("trailer" & vbLf & "<< /Size " & (objetos.Length + 1) & " /Root 1 0 R >>" & vbLf & "startxref" & vbLf & xref & vbLf & "%%EOF" & vbLf)
                 Return ms.ToArray()
             End Using
+        End Function
+
+        ''' <summary>One byte a character: Latin-1, which WinAnsiEncoding shares for Spanish text; others become "?".</summary>
+        Private Shared Function Latin1(ByVal texto As String) As Byte()
+            Dim bytes(texto.Length - 1) As Byte
+            For i As Integer = 0 To texto.Length - 1
+                bytes(i) = CByte(If(AscW(texto(i)) < 256, AscW(texto(i)), AscW("?"c)))
+            Next
+            Return bytes
         End Function
     End Class
 

@@ -92,9 +92,6 @@ Namespace DevComponents.AdvTree
         Public Sub Expand()
             TreeNode.Expand()
         End Sub
-        Public Sub Collapse()
-            TreeNode.Collapse()
-        End Sub
         Public ReadOnly Property Nodes As NodeCollection
             Get
                 Return _Nodes
@@ -124,7 +121,6 @@ Namespace DevComponents.AdvTree
     Public Class NodeConnector
         Inherits Component
         Public Property LineColor As Color
-        Public Property LineWidth As Integer = 1
     End Class
 
     Public Class TreeNodeMouseEventArgs
@@ -135,6 +131,11 @@ Namespace DevComponents.AdvTree
     ''' <summary>Tree control of Node objects on a TreeView (check boxes shown when a node asks for one).</summary>
     Public Class AdvTree
         Inherits TreeView
+        Implements ISupportInitialize
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
         Private ReadOnly _Nodes As NodeCollection
         Private ReadOnly _Styles As New List(Of ElementStyle)
         Public Shadows Event NodeClick As EventHandler(Of TreeNodeMouseEventArgs)
@@ -162,14 +163,6 @@ Namespace DevComponents.AdvTree
         Public Property LicenseKey As String
         Public Property NodesConnector As NodeConnector
         Public Property NodeStyle As ElementStyle
-        Public Shadows Property SelectedNode As Node
-            Get
-                Return If(MyBase.SelectedNode Is Nothing, Nothing, TryCast(MyBase.SelectedNode.Tag, Node))
-            End Get
-            Set(ByVal value As Node)
-                MyBase.SelectedNode = If(value Is Nothing, Nothing, value.TreeNode)
-            End Set
-        End Property
         Protected Overrides Sub OnNodeMouseClick(ByVal e As System.Windows.Forms.TreeNodeMouseClickEventArgs)
             MyBase.OnNodeMouseClick(e)
             Dim n As Node = TryCast(e.Node.Tag, Node)

@@ -15,10 +15,8 @@ Namespace DevComponents.DotNetBar.Controls
         Public Property WatermarkText As String
         Public Property WatermarkBehavior As eWatermarkBehavior
         Public Property WatermarkColor As Color
-        Public Property WatermarkFont As Font
         Public Property FocusHighlightColor As Color
         Public Property FocusHighlightEnabled As Boolean
-        Public Property PreventEnterBeep As Boolean
         ''' <summary>Key presses that may be commands (arrows, Enter, F-keys); the program handles them here.</summary>
         Public Event CommandKeyDown As KeyEventHandler
         Public Event ButtonCustomClick As EventHandler
@@ -54,9 +52,6 @@ Namespace DevComponents.DotNetBar.Controls
             End Set
         End Property
         Public Property CheckValue As Object
-        Public Property CheckValueChecked As Object = "Y"
-        Public Property CheckValueUnchecked As Object = "N"
-        Public Property CheckValueIndeterminate As Object
         Public Property CheckBoxStyle As eCheckBoxStyle
         Protected Overrides Sub OnClick(ByVal e As EventArgs)
             ' A radio-style box is checked by a click and unchecks its radio-style siblings.
@@ -85,17 +80,21 @@ Namespace DevComponents.DotNetBar.Controls
         Inherits ComboBox
         Public Property Style As eDotNetBarStyle
         Public Property WatermarkText As String
-        Public Property DisabledBackColor As Color
-        Public Property DisabledForeColor As Color
         Public Property FocusHighlightEnabled As Boolean
-        Public Property RenderBorder As Boolean
+        ''' <summary>The designer sets DrawMode = OwnerDrawFixed; the items are drawn here as plain text.</summary>
+        Protected Overrides Sub OnDrawItem(ByVal e As DrawItemEventArgs)
+            e.DrawBackground()
+            If e.Index >= 0 AndAlso e.Index < Items.Count Then
+                TextRenderer.DrawText(e.Graphics, GetItemText(Items(e.Index)), e.Font, e.Bounds, e.ForeColor, TextFormatFlags.Left Or TextFormatFlags.VerticalCenter)
+            End If
+            e.DrawFocusRectangle()
+            MyBase.OnDrawItem(e)
+        End Sub
     End Class
 
     Public Class DataGridViewX
         Inherits DataGridView
         Public Property HighlightSelectedColumnHeaders As Boolean
-        Public Property SelectAllSignVisible As Boolean
-        Public Property PaintEnhancedSelection As Boolean
     End Class
 
     ''' <summary>Button column whose buttons show the column's Image (and its Text when the cell has no value).</summary>
@@ -183,8 +182,6 @@ Namespace DevComponents.DotNetBar.Controls
         Public ReadOnly Property StyleMouseOver As New ElementStyle
         Public Property CanvasColor As Color
         Public Property ColorSchemeStyle As eDotNetBarStyle
-        Public Property DrawTitleBox As Boolean
-        Public Property IsShadowEnabled As Boolean
         ''' <summary>The group's caption, drawn across its top edge.</summary>
         Public Overrides Property Text As String
             Get
@@ -207,6 +204,9 @@ Namespace DevComponents.DotNetBar.Controls
 
     Public Class Line
         Inherits Control
+        Public Sub New()
+            SetStyle(ControlStyles.SupportsTransparentBackColor, True)
+        End Sub
         Public Property DashStyle As Drawing2D.DashStyle
         Public Property VerticalLine As Boolean
         Public Property Thickness As Integer = 1
@@ -269,6 +269,7 @@ Namespace DevComponents.DotNetBar.Controls
         Private ReadOnly _Timer As New Timer With {.Interval = 100}
         Private _Tick As Integer
         Public Sub New()
+            SetStyle(ControlStyles.SupportsTransparentBackColor, True)
             DoubleBuffered = True
             AddHandler _Timer.Tick, Sub(s, e)
                                         _Tick = (_Tick + 1) Mod 12
@@ -284,9 +285,7 @@ Namespace DevComponents.DotNetBar.Controls
         Public Property ProgressText As String
         Public Property FocusCuesEnabled As Boolean
         Public Property PieBorderDark As Color
-        Public Property PieBorderLight As Color
         Public Property SpokeBorderDark As Color
-        Public Property SpokeBorderLight As Color
         Public Property ProgressTextVisible As Boolean
         Public Property Minimum As Integer
         Public Property Maximum As Integer
@@ -337,6 +336,11 @@ Namespace DevComponents.DotNetBar.Controls
     ''' <summary>Navigator bar over a BindingSource; shows its items.</summary>
     Public Class BindingNavigatorEx
         Inherits ItemHostControl
+        Implements ISupportInitialize
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
         Public Sub New()
         End Sub
         Public Sub New(ByVal container As IContainer)
@@ -360,7 +364,6 @@ Namespace DevComponents.DotNetBar.Controls
         Public Property SlideOutButtonSize As Size
         Public Property SlideOutButtonStyle As ElementStyle
         Public Property AnimationTime As Integer
-        Public Property CenterContent As Boolean
         Public Property IsOpen As Boolean
             Get
                 Return _IsOpen
@@ -376,10 +379,8 @@ Namespace DevComponents.DotNetBar.Controls
                     _OpenBounds = Bounds
                     Visible = False
                 End If
-                RaiseEvent IsOpenChanged(Me, EventArgs.Empty)
             End Set
         End Property
-        Public Event IsOpenChanged As EventHandler
         Public Property OpenBounds As Rectangle
             Get
                 Return If(_IsOpen, Bounds, _OpenBounds)
@@ -398,13 +399,15 @@ Namespace DevComponents.DotNetBar.Controls
     ''' <summary>Shows one of its pages at a time.</summary>
     Public Class PageSlider
         Inherits Control
+        Public Sub New()
+            SetStyle(ControlStyles.SupportsTransparentBackColor, True)
+        End Sub
         Private _Index As Integer = -1
         Public Event SelectedPageChanged As EventHandler
         Public Property AnimationTime As Integer
         Public Property IndicatorVisible As Boolean
         Public Property NextPageVisibleMargin As Integer
         Public Property ScrollBarVisibility As eScrollBarVisibility
-        Public Property PageSpacing As Integer
         Private Function Pages() As List(Of PageSliderPage)
             Dim l As New List(Of PageSliderPage)
             For Each c As Control In Controls

@@ -54,17 +54,14 @@ Namespace DevComponents.DotNetBar
     Public Class ColorEx
         Public Property Color As Color
         Public Property ColorSchemePart As eColorSchemePart
-        Public Property Alpha As Integer = 255
     End Class
 
     ''' <summary>Look of a PanelEx-like panel (Style, StyleMouseOver, StyleMouseDown).</summary>
     Public Class ItemStyle
         Public Property Alignment As StringAlignment
-        Public Property LineAlignment As StringAlignment
         Public Property GradientAngle As Integer
         Public Property Border As eBorderType
         Public Property BorderSide As eBorderSide
-        Public Property BorderWidth As Integer = 1
         Public Property CornerType As eCornerType
         Public Property CornerDiameter As Integer
         Public Property BackColor1 As New ColorEx
@@ -390,7 +387,7 @@ Namespace DevComponents.DotNetBar
         End Function
 
         ''' <summary>The control that shows this item; made once on first use.</summary>
-        Public Function GetView() As Control
+        Friend Function GetView() As Control
             If _View Is Nothing Then
                 _View = CreateView()
                 If _View IsNot Nothing Then
@@ -416,7 +413,9 @@ Namespace DevComponents.DotNetBar
             _View.Visible = _Visible
             If Not TypeOf _View Is TextBoxBase AndAlso Not TypeOf _View Is Panel Then _View.Text = PlainText(Text)
             If TypeOf _View Is ButtonBase Then DirectCast(_View, ButtonBase).Image = ViewImage()
+            If Not String.IsNullOrEmpty(Tooltip) Then Tip.SetToolTip(_View, PlainText(Tooltip))
         End Sub
+        Friend Shared ReadOnly Tip As New ToolTip
         Protected Overridable Function ViewImage() As Image
             Return _Image
         End Function
@@ -427,10 +426,10 @@ Namespace DevComponents.DotNetBar
             Return b
         End Function
 
-        Public Sub RaiseClick()
+        Friend Sub RaiseClick()
             RaiseClick(eEventSource.Code, MouseButtons.None)
         End Sub
-        Public Sub RaiseClick(ByVal source As eEventSource)
+        Friend Sub RaiseClick(ByVal source As eEventSource)
             RaiseClick(source, MouseButtons.None)
         End Sub
         Public Sub InvokeClick(ByVal source As eEventSource, ByVal button As MouseButtons)
@@ -718,7 +717,6 @@ Namespace DevComponents.DotNetBar
         Public Property MultiLine As Boolean
         Public Property ItemSpacing As Integer
         Public Property MinimumSize As Size
-        Public Property BeginGroup As Boolean
         Public Property Size As Size
             Get
                 If View IsNot Nothing Then Return View.Size
@@ -729,7 +727,7 @@ Namespace DevComponents.DotNetBar
             End Set
         End Property
         Protected Overrides Function CreateView() As Control
-            Dim p As New FlowLayoutPanel With {.AutoSize = True, .AutoSizeMode = AutoSizeMode.GrowAndShrink}
+            Dim p As New FlowLayoutPanel With {.AutoSize = True, .AutoSizeMode = AutoSizeMode.GrowAndShrink, .Margin = New System.Windows.Forms.Padding(0)}
             Fill(p)
             Return p
         End Function
@@ -794,8 +792,9 @@ Namespace DevComponents.DotNetBar
             FitItems()
         End Sub
         Private Sub FitItems()
+            If _Items Is Nothing Then Return
             For Each i As BaseItem In _Items
-                If TypeOf i Is ItemContainer Then DirectCast(i, ItemContainer).FitWidth(ClientSize.Width - 25)
+                If TypeOf i Is ItemContainer Then DirectCast(i, ItemContainer).FitWidth(ClientSize.Width - 8)
             Next
         End Sub
     End Class
@@ -852,12 +851,8 @@ Namespace DevComponents.DotNetBar
         End Function
         Protected Overrides Sub UpdateView()
             MyBase.UpdateView()
-            If View IsNot Nothing Then
-                View.Text = If(Image Is Nothing, PlainText(Tooltip), "")
-                Tip.SetToolTip(View, Tooltip)
-            End If
+            If View IsNot Nothing Then View.Text = If(Image Is Nothing, PlainText(Tooltip), "")
         End Sub
-        Private Shared ReadOnly Tip As New ToolTip
     End Class
 
     Public Class BubbleBarTab
@@ -898,10 +893,16 @@ Namespace DevComponents.DotNetBar
     ''' <summary>Tabs of bubble buttons, laid out in one row: the tab buttons, then the buttons of the selected tab.</summary>
     Public Class BubbleBar
         Inherits Control
+        Implements ISupportInitialize
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
         Private WithEvents _Tabs As New ItemList(Of BubbleBarTab)
         Private _Selected As BubbleBarTab
         Private ReadOnly _Row As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .WrapContents = False, .BackColor = Color.Transparent}
         Public Sub New()
+            SetStyle(ControlStyles.SupportsTransparentBackColor, True)
             Controls.Add(_Row)
         End Sub
         Public ReadOnly Property Tabs As ItemList(Of BubbleBarTab)
@@ -916,7 +917,6 @@ Namespace DevComponents.DotNetBar
         Public Property Alignment As eBubbleButtonAlignment
         Public Property AntiAlias As Boolean
         Public Property ImageSizeNormal As New Size(24, 24)
-        Public Property ImageSizeLarge As Size
         Public Property LicenseKey As String
         Public Property ButtonBackgroundStretch As Boolean
         Public Property SelectedTab As BubbleBarTab
@@ -928,6 +928,10 @@ Namespace DevComponents.DotNetBar
                 RecalcLayout()
             End Set
         End Property
+        Protected Overrides Sub OnSizeChanged(ByVal e As EventArgs)
+            MyBase.OnSizeChanged(e)
+            RecalcLayout()
+        End Sub
         Private Sub _Tabs_Changed(ByVal sender As Object, ByVal e As EventArgs) Handles _Tabs.Changed
             For Each t As BubbleBarTab In _Tabs
                 t.Owner = Me
@@ -936,13 +940,14 @@ Namespace DevComponents.DotNetBar
             RecalcLayout()
         End Sub
         Public Sub RecalcLayout()
+            If _Row Is Nothing Then Return
             _Row.SuspendLayout()
             _Row.Controls.Clear()
-            Dim h As Integer = Math.Max(ImageSizeNormal.Height, 16) + 6
+            Dim h As Integer = Math.Max(20, Math.Min(ImageSizeNormal.Height + 6, ClientSize.Height - 2))
             If _Tabs.Count > 1 Then
                 For Each t As BubbleBarTab In _Tabs
                     Dim tab As BubbleBarTab = t
-                    Dim b As New Button With {.Text = tab.Text, .AutoSize = True, .FlatStyle = FlatStyle.Flat, .Height = h, .Margin = New System.Windows.Forms.Padding(1)}
+                    Dim b As New Button With {.Text = tab.Text, .FlatStyle = FlatStyle.Flat, .Size = New Size(TextRenderer.MeasureText(tab.Text, Font).Width + 16, h), .Margin = New System.Windows.Forms.Padding(1)}
                     If tab Is _Selected Then b.Font = New Font(b.Font, FontStyle.Bold) : b.BackColor = tab.BackColor
                     AddHandler b.Click, Sub(s, e) SelectedTab = tab
                     _Row.Controls.Add(b)
@@ -973,7 +978,6 @@ Namespace DevComponents.DotNetBar
         Public Property Style As eDotNetBarStyle
         Public Property Checked As Boolean
         Public Property SubItemsExpandWidth As Integer
-        Public Property Shape As Object
         Public Property ImagePosition As eImagePosition
         Public Property AutoExpandOnClick As Boolean
         Public Property CommandParameter As Object Implements ICommandSource.CommandParameter
@@ -1088,9 +1092,7 @@ Namespace DevComponents.DotNetBar
         Public ReadOnly Property StyleMouseOver As New ItemStyle
         Public Property ColorSchemeStyle As eDotNetBarStyle
         Public Property CanvasColor As Color
-        Public Property DisabledBackColor As Color
         Public Property AntiAlias As Boolean
-        Public Property ThemeAware As Boolean
     End Class
 
     Public Class RibbonPanel
@@ -1114,15 +1116,9 @@ Namespace DevComponents.DotNetBar
         End Sub
         Public Property Enabled As Boolean = True
         Public Property LicenseKey As String
-        Public Property AutoCloseTimeOut As Integer = 5
-        Public Property CaptionImage As Image
-        Public Property DefaultBalloonWidth As Integer
-        Public Property AlertAnimation As Object
+        Private Const AutoCloseTimeOut As Integer = 5
         Public Sub SetBalloonCaption(ByVal ctrl As Control, ByVal caption As String)
             _Captions(ctrl) = caption
-        End Sub
-        Public Sub SetBalloonText(ByVal ctrl As Control, ByVal text As String)
-            _Captions(ctrl) = text
         End Sub
         Public Sub ShowBalloon(ByVal ctrl As Control)
             Dim text As String = Nothing
@@ -1169,9 +1165,6 @@ Namespace DevComponents.DotNetBar
             If container IsNot Nothing Then container.Add(Me)
         End Sub
         Public Property LicenseKey As String
-        Public Property DefaultFont As Font
-        Public Property MinimumTooltipSize As Size
-        Public Property DefaultTooltipSettings As SuperTooltipInfo
         Public Property Enabled As Boolean
             Get
                 Return _Enabled
@@ -1202,13 +1195,6 @@ Namespace DevComponents.DotNetBar
     ''' <summary>A short message shown over a form for a while.</summary>
     Public Class ToastNotification
         Public Shared Property ToastMargin As New Padding(0)
-        Public Shared Property DefaultToastPosition As eToastPosition = eToastPosition.BottomCenter
-        Public Shared Sub Show(ByVal parent As Control, ByVal message As String)
-            Show(parent, message, Nothing, 2000, eToastGlowColor.None, DefaultToastPosition)
-        End Sub
-        Public Shared Sub Show(ByVal parent As Control, ByVal message As String, ByVal timeoutInterval As Integer)
-            Show(parent, message, Nothing, timeoutInterval, eToastGlowColor.None, DefaultToastPosition)
-        End Sub
         Public Shared Sub Show(ByVal parent As Control, ByVal message As String, ByVal image As Image, ByVal timeoutInterval As Integer, ByVal glowColor As eToastGlowColor, ByVal position As eToastPosition)
             If parent Is Nothing Then Return
             Dim host As Control = If(parent.FindForm(), parent)
@@ -1232,13 +1218,10 @@ Namespace DevComponents.DotNetBar
                                End Sub
             t.Start()
         End Sub
-        Public Shared Sub Close(ByVal parent As Control)
-        End Sub
     End Class
 
     ''' <summary>Message box; answers with the button pressed.</summary>
     Public Class MessageBoxEx
-        Public Shared Property UseSystemLocalizedString As Boolean
         Public Shared Property EnableGlass As Boolean
         Public Shared Function Show(ByVal text As String) As DialogResult
             Return MessageBox.Show(text)
@@ -1255,26 +1238,17 @@ Namespace DevComponents.DotNetBar
         Public Shared Function Show(ByVal text As String, ByVal caption As String, ByVal buttons As MessageBoxButtons, ByVal icon As MessageBoxIcon, ByVal defaultButton As MessageBoxDefaultButton) As DialogResult
             Return MessageBox.Show(text, caption, buttons, icon, defaultButton)
         End Function
-        Public Shared Function Show(ByVal owner As IWin32Window, ByVal text As String, ByVal caption As String, ByVal buttons As MessageBoxButtons, ByVal icon As MessageBoxIcon) As DialogResult
-            Return MessageBox.Show(owner, text, caption, buttons, icon)
-        End Function
     End Class
 
     Public Class TaskDialogInfo
         Public Property Title As String
         Public Property Header As String
         Public Property Text As String
-        Public Property FooterText As String
         Public Property TopMost As Boolean
         Public Property TaskDialogIcon As eTaskDialogIcon
         Public Property DialogButtons As eTaskDialogButton = eTaskDialogButton.Ok
-        Public Property DefaultButton As eTaskDialogButton
         Public Property CheckBoxCommand As Command
-        Public Property DialogColor As Object
         Public Sub New()
-        End Sub
-        Public Sub New(ByVal title As String, ByVal icon As eTaskDialogIcon, ByVal header As String, ByVal text As String, ByVal buttons As eTaskDialogButton)
-            Me.Title = title : TaskDialogIcon = icon : Me.Header = header : Me.Text = text : DialogButtons = buttons
         End Sub
     End Class
 
@@ -1287,8 +1261,8 @@ Namespace DevComponents.DotNetBar
             Dim result As eTaskDialogResult = eTaskDialogResult.None
             Using f As New Form With {.Text = info.Title, .TopMost = info.TopMost, .FormBorderStyle = FormBorderStyle.FixedDialog,
                                       .MinimizeBox = False, .MaximizeBox = False, .StartPosition = FormStartPosition.CenterScreen,
-                                      .AutoSize = True, .AutoSizeMode = AutoSizeMode.GrowAndShrink, .ShowInTaskbar = False}
-                Dim body As New FlowLayoutPanel With {.FlowDirection = FlowDirection.TopDown, .AutoSize = True, .Dock = DockStyle.Fill, .Padding = New System.Windows.Forms.Padding(12)}
+                                      .ShowInTaskbar = False}
+                Dim body As New FlowLayoutPanel With {.FlowDirection = FlowDirection.TopDown, .WrapContents = False, .AutoSize = True, .AutoSizeMode = AutoSizeMode.GrowAndShrink, .Padding = New System.Windows.Forms.Padding(12)}
                 If Not String.IsNullOrEmpty(info.Header) Then body.Controls.Add(New Label With {.Text = BaseItem.PlainText(info.Header), .AutoSize = True, .MaximumSize = New Size(460, 0), .Font = New Font(f.Font.FontFamily, 11.0!, FontStyle.Bold)})
                 If Not String.IsNullOrEmpty(info.Text) Then body.Controls.Add(New Label With {.Text = BaseItem.PlainText(info.Text), .AutoSize = True, .MaximumSize = New Size(460, 0)})
                 Dim chk As CheckBox = Nothing
@@ -1296,7 +1270,7 @@ Namespace DevComponents.DotNetBar
                     chk = New CheckBox With {.Text = BaseItem.PlainText(info.CheckBoxCommand.Text), .Checked = info.CheckBoxCommand.Checked, .AutoSize = True}
                     body.Controls.Add(chk)
                 End If
-                Dim row As New FlowLayoutPanel With {.AutoSize = True, .FlowDirection = FlowDirection.LeftToRight}
+                Dim row As New FlowLayoutPanel With {.AutoSize = True, .WrapContents = False, .FlowDirection = FlowDirection.LeftToRight}
                 Dim pairs As New List(Of KeyValuePair(Of eTaskDialogButton, eTaskDialogResult)) From {
                     New KeyValuePair(Of eTaskDialogButton, eTaskDialogResult)(eTaskDialogButton.Ok, eTaskDialogResult.Ok),
                     New KeyValuePair(Of eTaskDialogButton, eTaskDialogResult)(eTaskDialogButton.Yes, eTaskDialogResult.Yes),
@@ -1317,6 +1291,7 @@ Namespace DevComponents.DotNetBar
                 Next
                 body.Controls.Add(row)
                 f.Controls.Add(body)
+                f.ClientSize = body.PreferredSize
                 If owner Is Nothing Then f.ShowDialog() Else f.ShowDialog(owner)
                 If chk IsNot Nothing Then info.CheckBoxCommand.Checked = chk.Checked
             End Using
@@ -1329,12 +1304,20 @@ Namespace DevComponents.DotNetBar
     Public Class SuperTabItem
         Inherits BaseItem
         Friend Owner As SuperTabControl
+        Private _Attached As Control
         Public Event MouseDown As MouseEventHandler
         Public Property AttachedControl As Control
+            Get
+                Return _Attached
+            End Get
+            Set(ByVal value As Control)
+                _Attached = value
+                If Owner IsNot Nothing Then Owner.RecalcLayout()
+            End Set
+        End Property
         Public Property KeyTips As String
         Public Property ImageAlignment As ImageAlignment
         Public Property PredefinedColor As eTabItemColor
-        Public Property CloseButtonVisible As Boolean
         Public Property IsSelected As Boolean
         Friend Sub OnMouseDown(ByVal e As MouseEventArgs)
             RaiseEvent MouseDown(Me, e)
@@ -1373,12 +1356,17 @@ Namespace DevComponents.DotNetBar
     ''' <summary>Tab strip over panels: shows the panel of the selected tab.</summary>
     Public Class SuperTabControl
         Inherits Control
+        Implements ISupportInitialize
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
         Private WithEvents _Tabs As New SubItemsCollection
         Private _Selected As SuperTabItem
         Private ReadOnly _Strip As New FlowLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True, .WrapContents = True}
         Public Event SelectedTabChanged As EventHandler(Of SuperTabStripSelectedTabChangedEventArgs)
-        Public Event TabItemClose As EventHandler
         Public Sub New()
+            SetStyle(ControlStyles.SupportsTransparentBackColor, True)
             Controls.Add(_Strip)
         End Sub
         Public ReadOnly Property Tabs As SubItemsCollection
@@ -1396,7 +1384,6 @@ Namespace DevComponents.DotNetBar
         Public Property TabVerticalSpacing As Integer
         Public Property TextAlignment As eItemAlignment
         Public Property FixedTabSize As Size
-        Public Property CloseButtonOnTabsVisible As Boolean
         Public Property TabAlignment As eTabStripAlignment
             Get
                 Return _Align
@@ -1425,14 +1412,15 @@ Namespace DevComponents.DotNetBar
                 Return If(_Selected Is Nothing, -1, _Tabs.IndexOf(_Selected))
             End Get
             Set(ByVal value As Integer)
-                If value >= 0 AndAlso value < _Tabs.Count Then SelectedTab = TryCast(_Tabs(value), SuperTabItem)
+                If value >= 0 AndAlso value < _Tabs.Count Then SelectedTab = TryCast(_Tabs(value), SuperTabItem) Else _PendingIndex = value
             End Set
         End Property
+        Private _PendingIndex As Integer
         Private Sub _Tabs_Changed(ByVal sender As Object, ByVal e As EventArgs) Handles _Tabs.Changed
             For Each t As BaseItem In _Tabs
                 If TypeOf t Is SuperTabItem Then DirectCast(t, SuperTabItem).Owner = Me
             Next
-            If _Selected Is Nothing AndAlso _Tabs.Count > 0 Then _Selected = TryCast(_Tabs(0), SuperTabItem)
+            If _Selected Is Nothing AndAlso _Tabs.Count > 0 Then _Selected = TryCast(_Tabs(If(_PendingIndex > 0 AndAlso _PendingIndex < _Tabs.Count, _PendingIndex, 0)), SuperTabItem)
             ShowSelected()
         End Sub
         Protected Overrides Sub OnControlAdded(ByVal e As ControlEventArgs)
@@ -1459,22 +1447,44 @@ Namespace DevComponents.DotNetBar
                 End If
             Next
         End Sub
-        Public Sub SelectNextTab()
-            If _Tabs.Count > 0 Then SelectedTabIndex = (SelectedTabIndex + 1) Mod _Tabs.Count
-        End Sub
         Public Sub RecalcLayout()
             ShowSelected()
         End Sub
+        ''' <summary>A tab's shortcut keys (F1, F2...) select it.</summary>
+        Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+            For Each it As BaseItem In _Tabs
+                Dim t As SuperTabItem = TryCast(it, SuperTabItem)
+                If t IsNot Nothing AndAlso t.Visible AndAlso t.Enabled AndAlso t.Shortcuts.Contains(CType(keyData, eShortcut)) Then
+                    SelectedTab = t
+                    Return True
+                End If
+            Next
+            Return MyBase.ProcessCmdKey(msg, keyData)
+        End Function
     End Class
 
     Public Class TabItem
         Inherits BaseItem
+        Friend Owner As TabControl
+        Private _Attached As Control
         Public Sub New()
         End Sub
         Public Sub New(ByVal container As IContainer)
             If container IsNot Nothing Then container.Add(Me)
         End Sub
         Public Property AttachedControl As Control
+            Get
+                Return _Attached
+            End Get
+            Set(ByVal value As Control)
+                _Attached = value
+                If Owner IsNot Nothing Then Owner.RecalcLayout()
+            End Set
+        End Property
+        Protected Overrides Sub UpdateView()
+            MyBase.UpdateView()
+            If Owner IsNot Nothing Then Owner.RecalcLayout()
+        End Sub
         Public Property PredefinedColor As eTabItemColor
     End Class
 
@@ -1489,11 +1499,17 @@ Namespace DevComponents.DotNetBar
     ''' <summary>DotNetBar tab control: buttons for the tabs over the panel of the selected tab.</summary>
     Public Class TabControl
         Inherits Control
+        Implements ISupportInitialize
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
         Private WithEvents _Tabs As New ItemList(Of TabItem)
         Private _Selected As TabItem
         Private ReadOnly _Strip As New FlowLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True}
         Public Event SelectedTabChanged As EventHandler
         Public Sub New()
+            SetStyle(ControlStyles.SupportsTransparentBackColor, True)
             Controls.Add(_Strip)
         End Sub
         Public ReadOnly Property Tabs As ItemList(Of TabItem)
@@ -1524,12 +1540,18 @@ Namespace DevComponents.DotNetBar
             End Set
         End Property
         Private Sub _Tabs_Changed(ByVal sender As Object, ByVal e As EventArgs) Handles _Tabs.Changed
+            For Each t As TabItem In _Tabs
+                t.Owner = Me
+            Next
             If _Selected Is Nothing AndAlso _Tabs.Count > 0 Then _Selected = _Tabs(0)
             ShowSelected()
         End Sub
         Protected Overrides Sub OnControlAdded(ByVal e As ControlEventArgs)
             MyBase.OnControlAdded(e)
             If TypeOf e.Control Is TabControlPanel Then e.Control.Dock = DockStyle.Fill : ShowSelected()
+        End Sub
+        Public Sub RecalcLayout()
+            ShowSelected()
         End Sub
         Private Sub ShowSelected()
             _Strip.Controls.Clear()
@@ -1553,7 +1575,16 @@ Namespace DevComponents.DotNetBar
     Public Class RibbonTabItem
         Inherits BaseItem
         Friend Owner As RibbonControl
+        Private _Panel As RibbonPanel
         Public Property Panel As RibbonPanel
+            Get
+                Return _Panel
+            End Get
+            Set(ByVal value As RibbonPanel)
+                _Panel = value
+                If Owner IsNot Nothing Then Owner.RecalcLayout()
+            End Set
+        End Property
         Public Sub [Select]()
             If Owner IsNot Nothing Then Owner.SelectedRibbonTabItem = Me
         End Sub
@@ -1569,6 +1600,7 @@ Namespace DevComponents.DotNetBar
         Private _Selected As RibbonTabItem
         Private ReadOnly _Strip As New FlowLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True}
         Public Sub New()
+            SetStyle(ControlStyles.SupportsTransparentBackColor, True)
             Controls.Add(_Strip)
         End Sub
         Public ReadOnly Property Items As SubItemsCollection
@@ -1585,7 +1617,7 @@ Namespace DevComponents.DotNetBar
         Public Property TabGroupHeight As Integer
         Public Property CaptionVisible As Boolean
         Public Property CanCustomize As Boolean
-        Public Property SelectedRibbonTabItem As RibbonTabItem
+        Friend Property SelectedRibbonTabItem As RibbonTabItem
             Get
                 Return _Selected
             End Get
@@ -1648,7 +1680,6 @@ Namespace DevComponents.DotNetBar
         Public Property BackButtonEnabled As eWizardButtonState
         Public Property BackButtonVisible As eWizardButtonState
         Public Property FinishButtonEnabled As eWizardButtonState
-        Public Property CancelButtonEnabled As eWizardButtonState
         Public Property InteriorPage As Boolean = True
     End Class
 
@@ -1673,7 +1704,6 @@ Namespace DevComponents.DotNetBar
         Private ReadOnly _Finish As New Button With {.Text = "Finish", .AutoSize = True}
         Private ReadOnly _Cancel As New Button With {.Text = "Cancel", .AutoSize = True}
         Public Event WizardPageChanging As WizardCancelPageChangeEventHandler
-        Public Event WizardPageChanged As EventHandler
         Public Event CancelButtonClick As CancelEventHandler
         Public Event FinishButtonClick As CancelEventHandler
         Public Event HelpButtonClick As CancelEventHandler
@@ -1753,9 +1783,6 @@ Namespace DevComponents.DotNetBar
         Public Sub NavigateNext()
             Go(1, eWizardPageChangeSource.Code)
         End Sub
-        Public Sub NavigateBack()
-            Go(-1, eWizardPageChangeSource.Code)
-        End Sub
         Private Sub Go(ByVal delta As Integer, ByVal source As eWizardPageChangeSource)
             Dim i As Integer = _Pages.IndexOf(_Selected) + delta
             If i < 0 OrElse i >= _Pages.Count Then Return
@@ -1763,7 +1790,6 @@ Namespace DevComponents.DotNetBar
             RaiseEvent WizardPageChanging(Me, e)
             If e.Cancel OrElse e.NewPage Is Nothing Then Return
             SelectedPage = e.NewPage
-            RaiseEvent WizardPageChanged(Me, EventArgs.Empty)
         End Sub
         Private Sub _Pages_Changed(ByVal sender As Object, ByVal e As EventArgs) Handles _Pages.Changed
             For Each p As WizardPage In _Pages

@@ -1,6 +1,7 @@
 ' Stand-in for the commercial DevComponents DotNetBar library, written from the program's callers.
 ' Namespaces DevComponents.Editors and DevComponents.Editors.DateTimeAdv: combo items, the numeric input and
 ' the date/time input, on NumericUpDown and DateTimePicker.
+Imports System.ComponentModel
 Imports DevComponents.DotNetBar
 
 Namespace DevComponents.Editors
@@ -48,9 +49,7 @@ Namespace DevComponents.Editors
         Public ReadOnly Property BackgroundStyle As New ElementStyle
         Public ReadOnly Property ButtonFreeText As New InputButtonSettings
         Public ReadOnly Property ButtonClear As New InputButtonSettings
-        Public ReadOnly Property ButtonCalculator As New InputButtonSettings
         Public Property ShowUpDown As Boolean
-        Public Property AllowEmptyState As Boolean
         Public Property Style As eDotNetBarStyle
         Public Property IsInputReadOnly As Boolean
             Get
@@ -140,6 +139,11 @@ Namespace DevComponents.Editors.DateTimeAdv
     ''' <summary>Date/time input on DateTimePicker; a value outside MinDate..MaxDate (e.g. Nothing) leaves it empty.</summary>
     Public Class DateTimeInput
         Inherits DateTimePicker
+        Implements ISupportInitialize
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
         Private _Format As eDateTimePickerFormat = eDateTimePickerFormat.Short
         Private _Empty As Boolean
         Public ReadOnly Property MonthCalendar As New MonthCalendarItem
@@ -153,7 +157,6 @@ Namespace DevComponents.Editors.DateTimeAdv
         Public Property DefaultInputValues As Boolean
         Public Property AutoResolveFreeTextEntries As Boolean
         Public Property TimeSelectorTimeFormat As eTimeSelectorFormat
-        Public Property AllowEmptyState As Boolean
         Public Shadows Property Format As eDateTimePickerFormat
             Get
                 Return _Format
@@ -172,11 +175,6 @@ Namespace DevComponents.Editors.DateTimeAdv
                 If value = eDateTimePickerFormat.Time OrElse value = eDateTimePickerFormat.ShortTime OrElse value = eDateTimePickerFormat.LongTime Then ShowUpDown = True
             End Set
         End Property
-        Public ReadOnly Property IsEmpty As Boolean
-            Get
-                Return _Empty
-            End Get
-        End Property
         Public Shadows Property Value As Date
             Get
                 If _Empty Then Return Date.MinValue
@@ -190,15 +188,6 @@ Namespace DevComponents.Editors.DateTimeAdv
                     _Empty = False
                     MyBase.Value = v
                 End If
-            End Set
-        End Property
-        Public Property ValueObject As Object
-            Get
-                If _Empty Then Return Nothing
-                Return MyBase.Value
-            End Get
-            Set(ByVal v As Object)
-                If v Is Nothing OrElse IsDBNull(v) Then Value = Date.MinValue Else Value = CDate(v)
             End Set
         End Property
         Protected Overrides Sub OnCloseUp(ByVal eventargs As EventArgs)

@@ -37,8 +37,6 @@ Namespace DevComponents.DotNetBar.Metro
                 Text = BaseItem.PlainText(value)
             End Set
         End Property
-        Public Property CloseBoxVisible As Boolean = True
-        Public Property BorderThickness As Thickness
         Public Function GetBorderThickness() As Thickness
             Dim bx As Double = (Width - ClientSize.Width) / 2.0
             Return New Thickness(bx, Height - ClientSize.Height - bx, bx, bx)
@@ -94,7 +92,16 @@ Namespace DevComponents.DotNetBar.Metro
     Public Class MetroTabItem
         Inherits BaseItem
         Friend Owner As MetroShell
+        Private _Panel As MetroTabPanel
         Public Property Panel As MetroTabPanel
+            Get
+                Return _Panel
+            End Get
+            Set(ByVal value As MetroTabPanel)
+                _Panel = value
+                If Owner IsNot Nothing Then Owner.ShowPanels()
+            End Set
+        End Property
         Public Property KeyTips As String
         Public Sub [Select]()
             Checked = True
@@ -131,6 +138,7 @@ Namespace DevComponents.DotNetBar.Metro
         Public Event HelpButtonClick As EventHandler
         Public Event SelectedTabChanged As EventHandler
         Public Sub New()
+            SetStyle(ControlStyles.SupportsTransparentBackColor, True)
             MetroTabStrip = New MetroTabStrip With {.Owner = Me}
             Controls.Add(_Strip)
             AddHandler _Settings.Click, Sub(s, e) RaiseEvent SettingsButtonClick(Me, EventArgs.Empty)
@@ -218,7 +226,7 @@ Namespace DevComponents.DotNetBar.Metro
                 ShowPanels()
             End If
         End Sub
-        Private Sub ShowPanels()
+        Friend Sub ShowPanels()
             For Each i As BaseItem In _Items
                 Dim t As MetroTabItem = TryCast(i, MetroTabItem)
                 If t Is Nothing OrElse t.Panel Is Nothing Then Continue For
@@ -261,18 +269,41 @@ Namespace DevComponents.DotNetBar.Metro
     Public Class MetroTileItem
         Inherits BaseItem
         Public ReadOnly Property TileStyle As New ElementStyle
-        Public Property TitleText As String = ""
-        Public Property TitleTextFont As Font
-        Public Property TitleTextColor As Color
         Public Property SymbolColor As Color
-        Public Property TileColor As eMetroTileColor
         Public Property Symbol As String
         Public Property SymbolSize As Single
         Public Property NotificationMarkOffset As Point
-        Public Property NotificationMarkText As String
         Public Property ImageIndent As Point
-        Public Property ImageTextAlignment As ContentAlignment
-        Public Property TileSize As New Size(134, 90)
+        Private _TitleText As String = ""
+        Private _TileColor As eMetroTileColor
+        Private _TileSize As New Size(134, 90)
+        Public Property TitleText As String
+            Get
+                Return _TitleText
+            End Get
+            Set(ByVal value As String)
+                _TitleText = value
+                UpdateView()
+            End Set
+        End Property
+        Public Property TileColor As eMetroTileColor
+            Get
+                Return _TileColor
+            End Get
+            Set(ByVal value As eMetroTileColor)
+                _TileColor = value
+                UpdateView()
+            End Set
+        End Property
+        Public Property TileSize As Size
+            Get
+                Return _TileSize
+            End Get
+            Set(ByVal value As Size)
+                _TileSize = value
+                UpdateView()
+            End Set
+        End Property
         Public Property AutoRotateFramesInterval As Integer
         Public Property Size As Size
             Get
@@ -288,7 +319,6 @@ Namespace DevComponents.DotNetBar.Metro
             c.SymbolColor = SymbolColor : c.TileStyle.BackColor = TileStyle.BackColor
             Return c
         End Function
-        Private Shared ReadOnly Tip As New ToolTip
         Private Shared Function TileBackColor(ByVal c As eMetroTileColor) As Color
             Select Case c
                 Case eMetroTileColor.Purple, eMetroTileColor.Violet : Return Color.FromArgb(124, 65, 153)
@@ -307,7 +337,7 @@ Namespace DevComponents.DotNetBar.Metro
         Protected Overrides Function CreateView() As Control
             Dim b As Button = MakeButton()
             b.AutoSize = False
-            b.Margin = New System.Windows.Forms.Padding(4)
+            b.Margin = New System.Windows.Forms.Padding(3)
             b.FlatAppearance.BorderSize = 0
             b.ForeColor = Color.White
             b.TextAlign = ContentAlignment.BottomLeft
@@ -321,15 +351,13 @@ Namespace DevComponents.DotNetBar.Metro
             View.Size = TileSize
             View.BackColor = If(TileStyle.BackColor.IsEmpty, TileBackColor(TileColor), TileStyle.BackColor)
             Dim t As String = PlainText(Text).Trim()
-            If Not String.IsNullOrEmpty(TitleText) Then t = PlainText(TitleText).Trim() & If(t = "", "", vbCrLf & t)
-            View.Text = t
+            View.Text = If(t = "", PlainText(TitleText).Trim(), t)
             If Tag IsNot Nothing Then Tip.SetToolTip(View, Tag.ToString())
         End Sub
     End Class
 
     Public Class MetroStatusBar
         Inherits ItemHostControl
-        Public Property ResizeHandleVisible As Boolean
     End Class
 
     Public Class MetroToolbar

@@ -37,9 +37,6 @@ Namespace DevComponents.DotNetBar.Validator
                 RemoveHandler ctrl.Leave, AddressOf OnLeave
             End If
         End Sub
-        Public Function GetHighlightOnFocus(ByVal ctrl As Control) As Boolean
-            Return _Controls.Contains(ctrl)
-        End Function
         Private Sub OnEnter(ByVal sender As Object, ByVal e As EventArgs)
             Dim c As Control = DirectCast(sender, Control)
             If Not _Saved.ContainsKey(c) Then _Saved(c) = c.BackColor

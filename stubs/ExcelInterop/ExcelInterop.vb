@@ -9,9 +9,7 @@ Imports ClosedXML.Excel
 Namespace Microsoft.Office.Interop.Excel
 
     Public Enum XlSaveAsAccessMode
-        xlExclusive = 3
-        xlNoChange = 1
-        xlShared = 2
+        xlNoChange
     End Enum
 
     Public Class Application

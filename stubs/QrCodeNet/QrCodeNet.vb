@@ -9,9 +9,7 @@ Imports System.IO
 Namespace Gma.QrCodeNet.Encoding
 
     Public Enum ErrorCorrectionLevel
-        L
         M
-        Q
         H
     End Enum
 
@@ -58,7 +56,8 @@ Namespace Gma.QrCodeNet.Encoding
         End Sub
 
         Public Function Encode(ByVal content As String) As QrCode
-            Dim ecc As QRCoder.QRCodeGenerator.ECCLevel = CType(CInt(_nivel), QRCoder.QRCodeGenerator.ECCLevel)
+            ' The levels have the same names in QRCoder.
+            Dim ecc As QRCoder.QRCodeGenerator.ECCLevel = CType([Enum].Parse(GetType(QRCoder.QRCodeGenerator.ECCLevel), _nivel.ToString()), QRCoder.QRCodeGenerator.ECCLevel)
             Using generador As New QRCoder.QRCodeGenerator()
                 Using datos As QRCoder.QRCodeData = generador.CreateQrCode(content, ecc)
                     ' QRCoder's matrix carries a quiet zone of 4 modules on each side; it is dropped
@@ -81,10 +80,9 @@ End Namespace
 
 Namespace Gma.QrCodeNet.Encoding.Windows.Render
 
+    ''' <summary>Width of the quiet zone around the code, in modules.</summary>
     Public Enum QuietZoneModules
         Zero = 0
-        Two = 2
-        Four = 4
     End Enum
 
     ''' <summary>Module size and whole image width, in pixels.</summary>

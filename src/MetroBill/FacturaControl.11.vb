@@ -1,0 +1,13 @@
+Namespace MetroBill
+Partial Public Class FacturaControl
+
+    ''' <summary>
+    ''' Adding or removing product lines recalculates the invoice totals and renumbers the lines.
+    ''' </summary>
+    Private Sub dgvProductos_RowsAddedRemoved(sender As Object, e As System.EventArgs) Handles dgvProductos.RowsAdded, dgvProductos.RowsRemoved
+        CalculoTotales()
+        coloca_numeros()
+    End Sub
+
+End Class
+End Namespace
