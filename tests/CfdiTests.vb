@@ -113,6 +113,10 @@ End Class
 Public Class CfdiTests
     Private Shared ReadOnly cfdi As XNamespace = "http://www.sat.gob.mx/cfd/3"
 
+    Friend Shared Function Num(ByVal texto As String) As Double
+        Return Double.Parse(texto, Globalization.CultureInfo.InvariantCulture)
+    End Function
+
     <Fact>
     Public Sub Factura_se_construye_sella_y_se_lee_en_el_dataset_del_pdf()
         Dim csd As CsdPrueba = CsdPrueba.Principal
@@ -125,8 +129,8 @@ Public Class CfdiTests
         Assert.Equal(CsdPrueba.Rfc, raiz.Element(cfdi + "Emisor").@rfc)
         Assert.Equal("XAXX010101000", raiz.Element(cfdi + "Receptor").@rfc)
         Assert.Single(raiz.Element(cfdi + "Conceptos").Elements(cfdi + "Concepto"))
-        Assert.Equal(116D, Double.Parse(raiz.@total, Globalization.CultureInfo.InvariantCulture))
-        Assert.Equal(16D, Double.Parse(raiz.Element(cfdi + "Impuestos").@totalImpuestosTrasladados, Globalization.CultureInfo.InvariantCulture))
+        Assert.Equal(116D, Num(raiz.@total))
+        Assert.Equal(16D, Num(raiz.Element(cfdi + "Impuestos").@totalImpuestosTrasladados))
         Assert.True(CsdPrueba.SelloValido(g.Xml))
 
         ' Written as the panels write it, then read back for the printed form.
@@ -171,10 +175,10 @@ Public Class CfdiTests
         Dim raiz As XElement = XDocument.Parse(n.Xml).Root
         Dim nomina As XElement = raiz.Descendants().Single(Function(e) e.Name.LocalName = "Nomina")
         Assert.Equal("1.2", nomina.@Version)
-        Assert.Equal("10000", nomina.@TotalPercepciones)
-        Assert.Equal("2000", nomina.@TotalDeducciones)
+        Assert.Equal(10000D, Num(nomina.@TotalPercepciones))
+        Assert.Equal(2000D, Num(nomina.@TotalDeducciones))
         Assert.Equal(2, nomina.Descendants().Count(Function(e) e.Name.LocalName = "Deduccion"))
-        Assert.Equal(8500D, Double.Parse(raiz.@total, Globalization.CultureInfo.InvariantCulture))
+        Assert.Equal(8500D, Num(raiz.@total))
         Assert.True(CsdPrueba.SelloValido(n.Xml))
     End Sub
 

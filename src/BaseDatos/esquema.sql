@@ -1000,5 +1000,8 @@ INSERT INTO cat_proveedores (prv_rfc, prv_nombre, prv_empresaID, prv_condicionID
 INSERT INTO cat_perfiles (per_ID, per_descripcion, per_permisos, per_estatus) VALUES (1,'ADMINISTRADOR','TODOS',1);
 INSERT INTO cat_usuarios (usr_ID, usr_usuario, usr_clave, usr_perfilID, usr_estatus) VALUES (1,'ADMIN','ADMIN',1,1);
 
+-- The main window opens on the first company; the set-up wizard completes it (RFC of the demo settings).
+INSERT INTO cat_empresas (emp_ID, emp_nombre, emp_rfc) VALUES (1,'MI EMPRESA','AAD990814BP7');
+
 -- Version the upgrade (clsActualizacionBase.ActualizarBaseDeDatos) ends at
 INSERT INTO configuracion (conf_ID, conf_version) VALUES (1,'1.3.1.1');

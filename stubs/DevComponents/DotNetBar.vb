@@ -846,12 +846,16 @@ Namespace DevComponents.DotNetBar
             b.Size = New Size(38, 38)
             b.FlatAppearance.BorderSize = 0
             b.BackColor = Color.Transparent
+            b.Font = New Font(b.Font.FontFamily, 7.5!)
             b.TextImageRelation = TextImageRelation.Overlay
             Return b
         End Function
         Protected Overrides Sub UpdateView()
             MyBase.UpdateView()
-            If View IsNot Nothing Then View.Text = If(Image Is Nothing, PlainText(Tooltip), "")
+            ' Without a usable image the button shows its tooltip text, so that it stays visible.
+            If View Is Nothing Then Return
+            View.Text = If(Image Is Nothing OrElse Image.Width < 8, PlainText(Tooltip), "")
+            If View.Text <> "" Then View.Width = Math.Max(View.Height, TextRenderer.MeasureText(View.Text, View.Font).Width + 8)
         End Sub
     End Class
 
@@ -957,7 +961,7 @@ Namespace DevComponents.DotNetBar
                 For Each i As BaseItem In _Selected.Buttons
                     Dim v As Control = i.GetView()
                     If v Is Nothing Then Continue For
-                    v.Size = New Size(h, h)
+                    v.Size = New Size(If(v.Text = "", h, Math.Max(h, TextRenderer.MeasureText(v.Text, v.Font).Width + 8)), h)
                     v.Margin = New System.Windows.Forms.Padding(1)
                     _Row.Controls.Add(v)
                 Next

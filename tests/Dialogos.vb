@@ -1,0 +1,64 @@
+Imports System.Reflection
+
+''' <summary>
+''' Answers the modal windows the program opens while a test runs on this thread (message boxes
+''' and the save dialog), the way a user would: a message box gets its OK/Yes button, a save dialog
+''' gets the file name given. What each window said is kept in Vistos.
+''' </summary>
+Public Class Dialogos
+    Implements IDisposable
+
+    Public ReadOnly Vistos As New List(Of String)
+    Private ReadOnly _archivo As String
+    Private ReadOnly _reloj As New Timer With {.Interval = 150}
+    Private ReadOnly _previas As New HashSet(Of Form)
+
+    Public Sub New(Optional ByVal archivoParaGuardar As String = Nothing)
+        _archivo = archivoParaGuardar
+        For Each f As Form In Application.OpenForms
+            _previas.Add(f)
+        Next
+        AddHandler _reloj.Tick, AddressOf Responder
+        _reloj.Start()
+    End Sub
+
+    Public ReadOnly Property Todo As String
+        Get
+            Return String.Join(" / ", Vistos)
+        End Get
+    End Property
+
+    Private Sub Responder(ByVal sender As Object, ByVal e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If _previas.Contains(f) OrElse Not f.Modal OrElse Not f.Visible Then Continue For
+            _previas.Add(f)
+            Dim botones As List(Of Button) = Controles(f).OfType(Of Button)().ToList()
+            Dim guardar As Button = botones.FirstOrDefault(Function(b) b.Text = "Save" OrElse b.Text = "&Save")
+            If guardar IsNot Nothing AndAlso _archivo IsNot Nothing Then
+                Vistos.Add(f.Text)
+                Controles(f).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = _archivo
+                guardar.PerformClick()
+                Continue For
+            End If
+            ' Mono's message box draws its text itself and keeps it in a field.
+            Dim campo As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Vistos.Add(f.Text & ": " & If(campo IsNot Nothing, CStr(campo.GetValue(f)), String.Join(" ", Controles(f).OfType(Of Label)().Select(Function(l) l.Text))))
+            Dim si As Button = botones.FirstOrDefault(Function(b) b.DialogResult = DialogResult.OK OrElse b.DialogResult = DialogResult.Yes)
+            If si IsNot Nothing Then si.PerformClick() Else f.Close()
+        Next
+    End Sub
+
+    Private Shared Iterator Function Controles(ByVal c As Control) As IEnumerable(Of Control)
+        For Each h As Control In c.Controls
+            Yield h
+            For Each n As Control In Controles(h)
+                Yield n
+            Next
+        Next
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        _reloj.Stop()
+        _reloj.Dispose()
+    End Sub
+End Class
