@@ -7,7 +7,8 @@ Imports Xunit
 ' Points the program's own settings at the test database that ./run test prepares on MariaDB.
 ' The program's Settings class is Friend, so it is reached through its public base class.
 Public Module BaseDatos
-    Public Const Cadena As String = "Server=127.0.0.1;Port=3306;Database=metrobill;Uid=metrobill;Pwd=metrobill;SslMode=None"
+    ' The database ./run prepares: $METROBILL_DB, or metrobill.
+    Public ReadOnly Cadena As String = "Server=127.0.0.1;Port=3306;Database=" & If(Environment.GetEnvironmentVariable("METROBILL_DB"), "metrobill") & ";Uid=metrobill;Pwd=metrobill;SslMode=None"
 
     Public ReadOnly Property Ajustes As ApplicationSettingsBase
         Get

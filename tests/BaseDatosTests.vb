@@ -4,9 +4,11 @@ Imports Xunit
 ' clsEmpleados over clsConectorBD's mySQL type). Each test removes the rows it made.
 Public Class BaseDatosTests
 
-    ''' <summary>An RFC no other row has: 3 letters, a date, 3 characters of a new GUID.</summary>
+    Private Shared ReadOnly azar As New Random()
+
+    ''' <summary>A well-formed RFC no other row has: 3 letters, a date, a random homoclave of digits.</summary>
     Friend Shared Function RfcNuevo(ByVal letras As String) As String
-        Return letras & "010101" & Guid.NewGuid().ToString("N").Substring(0, 3).ToUpper()
+        Return letras & "010101" & azar.Next(100, 1000).ToString()
     End Function
 
     Friend Shared Sub BorrarCliente(ByVal rfc As String)

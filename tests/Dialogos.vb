@@ -2,13 +2,15 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Answers the modal windows the program opens while a test runs on this thread (message boxes
-''' and the save dialog), the way a user would: a message box gets its OK/Yes button, a save dialog
+''' and the save dialog), the way a user would: a message box gets its OK (or No) button, a save dialog
 ''' gets the file name given. What each window said is kept in Vistos.
 ''' </summary>
 Public Class Dialogos
     Implements IDisposable
 
     Public ReadOnly Vistos As New List(Of String)
+    ''' <summary>Exceptions that escaped an event handler of the program (Mono would close the app).</summary>
+    Public ReadOnly Errores As New List(Of String)
     Private ReadOnly _archivo As String
     Private ReadOnly _reloj As New Timer With {.Interval = 150}
     Private ReadOnly _previas As New HashSet(Of Form)
@@ -19,12 +21,17 @@ Public Class Dialogos
             _previas.Add(f)
         Next
         AddHandler _reloj.Tick, AddressOf Responder
+        AddHandler Application.ThreadException, AddressOf Excepcion
         _reloj.Start()
+    End Sub
+
+    Private Sub Excepcion(ByVal sender As Object, ByVal e As Threading.ThreadExceptionEventArgs)
+        Errores.Add(e.Exception.GetType().Name & ": " & e.Exception.Message & " " & e.Exception.StackTrace.Split({ControlChars.Lf}, 2)(0).Trim())
     End Sub
 
     Public ReadOnly Property Todo As String
         Get
-            Return String.Join(" / ", Vistos)
+            Return String.Join(" / ", Vistos.Concat(Errores))
         End Get
     End Property
 
@@ -43,8 +50,9 @@ Public Class Dialogos
             ' Mono's message box draws its text itself and keeps it in a field.
             Dim campo As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             Vistos.Add(f.Text & ": " & If(campo IsNot Nothing, CStr(campo.GetValue(f)), String.Join(" ", Controles(f).OfType(Of Label)().Select(Function(l) l.Text))))
-            Dim si As Button = botones.FirstOrDefault(Function(b) b.DialogResult = DialogResult.OK OrElse b.DialogResult = DialogResult.Yes)
-            If si IsNot Nothing Then si.PerformClick() Else f.Close()
+            ' OK confirms the action asked for; a Yes/No question (e.g. "open the licence web page?") gets No.
+            Dim boton As Button = If(botones.FirstOrDefault(Function(b) b.DialogResult = DialogResult.OK), botones.FirstOrDefault(Function(b) b.DialogResult = DialogResult.No))
+            If boton IsNot Nothing Then boton.PerformClick() Else f.Close()
         Next
     End Sub
 
@@ -60,5 +68,6 @@ Public Class Dialogos
     Public Sub Dispose() Implements IDisposable.Dispose
         _reloj.Stop()
         _reloj.Dispose()
+        RemoveHandler Application.ThreadException, AddressOf Excepcion
     End Sub
 End Class

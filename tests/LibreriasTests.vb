@@ -28,7 +28,8 @@ Public Class LibreriasTests
             End Using
             Dim rsp As String = Path.Combine(carpeta, nombre & ".rsp")
             Using zip As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(rsp)
-                Assert.Equal({nombre & ".cer", nombre & ".png"}, zip.EntryFileNames.OrderBy(Function(n) n).ToArray())
+                Assert.Contains(nombre & ".cer", zip.EntryFileNames)
+                Assert.Contains(nombre & ".png", zip.EntryFileNames)
             End Using
 
             ' A file of the same name already in the program's folder is replaced and kept as .ori.

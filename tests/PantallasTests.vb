@@ -147,6 +147,8 @@ Public Class PantallasTests
                         End Using
                         Dim id As String = Conector().ejecutar_escalar("SELECT cli_ID FROM cat_clientes WHERE cli_rfc = '" & rfc & "'")
                         Assert.NotEqual("", id)
+                        ' It is in frmPrincipal's employee list.
+                        Assert.Equal(1, New clsEmpleados With {.EmpresaID = ""}.busqueda_empleado_catalogo("", rfc, "", "").Rows.Count)
 
                         Dim edicion As New MetroBill.EmpleadoNuevoControl With {.IDCliente = id}
                         Using Mostrar(edicion)

@@ -289,8 +289,13 @@ Partial Class frmPrincipal
         Me.dgvComprobantes.BackgroundColor = System.Drawing.Color.White
         Me.dgvComprobantes.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvComprobantes.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ID, Me.VERSION, Me.empresa, Me.SERIE, Me.FOLIO, Me.CODCLI, Me.RFCE, Me.nombree, Me.FECHA, Me.TOTAL, Me.TIPO, Me.MetodoDePago, Me.ESTATUS, Me.XML, Me.clasificacion, Me.UUID, Me.pago, Me.archivoPago})
+        DataGridViewCellStyle7.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle7.BackColor = System.Drawing.Color.White
+        DataGridViewCellStyle7.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle7.ForeColor = System.Drawing.Color.Black
         DataGridViewCellStyle7.SelectionBackColor = System.Drawing.SystemColors.Highlight
         DataGridViewCellStyle7.SelectionForeColor = System.Drawing.Color.Black
+        DataGridViewCellStyle7.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.dgvComprobantes.DefaultCellStyle = DataGridViewCellStyle7
         Me.dgvComprobantes.Location = New System.Drawing.Point(17, 105)
         Me.dgvComprobantes.Name = "dgvComprobantes"
@@ -356,11 +361,12 @@ Partial Class frmPrincipal
         Me.RFCE.HeaderText = "RFC"
         Me.RFCE.Name = "RFCE"
         Me.RFCE.ReadOnly = True
-        Me.RFCE.Width = 100
+        Me.RFCE.Width = 95
         '
         'nombree
         '
         Me.nombree.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
+        Me.nombree.MinimumWidth = 120
         Me.nombree.DataPropertyName = "nombre"
         Me.nombree.HeaderText = "Nombre Cliente"
         Me.nombree.Name = "nombree"
@@ -372,7 +378,7 @@ Partial Class frmPrincipal
         Me.FECHA.HeaderText = "Fecha"
         Me.FECHA.Name = "FECHA"
         Me.FECHA.ReadOnly = True
-        Me.FECHA.Width = 120
+        Me.FECHA.Width = 110
         '
         'TOTAL
         '
@@ -399,7 +405,7 @@ Partial Class frmPrincipal
         Me.MetodoDePago.HeaderText = "Método"
         Me.MetodoDePago.Name = "MetodoDePago"
         Me.MetodoDePago.ReadOnly = True
-        Me.MetodoDePago.Width = 120
+        Me.MetodoDePago.Width = 90
         '
         'ESTATUS
         '
@@ -433,7 +439,7 @@ Partial Class frmPrincipal
         Me.UUID.HeaderText = "UUID"
         Me.UUID.Name = "UUID"
         Me.UUID.ReadOnly = True
-        Me.UUID.Width = 200
+        Me.UUID.Width = 140
         '
         'pago
         '
@@ -605,7 +611,7 @@ Partial Class frmPrincipal
         Me.rbtPapelBond.Checked = True
         Me.rbtPapelBond.Location = New System.Drawing.Point(7, 64)
         Me.rbtPapelBond.Name = "rbtPapelBond"
-        Me.rbtPapelBond.Size = New System.Drawing.Size(80, 20)
+        Me.rbtPapelBond.Size = New System.Drawing.Size(100, 20)
         Me.rbtPapelBond.TabStop = True
         Me.rbtPapelBond.Text = "Papel bond"
         Me.rbtPapelBond.TabIndex = 13
@@ -613,18 +619,18 @@ Partial Class frmPrincipal
         'rbtTicket
         '
         Me.rbtTicket.BackColor = System.Drawing.Color.Transparent
-        Me.rbtTicket.Location = New System.Drawing.Point(88, 64)
+        Me.rbtTicket.Location = New System.Drawing.Point(108, 64)
         Me.rbtTicket.Name = "rbtTicket"
-        Me.rbtTicket.Size = New System.Drawing.Size(58, 20)
+        Me.rbtTicket.Size = New System.Drawing.Size(62, 20)
         Me.rbtTicket.Text = "Ticket"
         Me.rbtTicket.TabIndex = 14
         '
         'cbxImpresora
         '
         Me.cbxImpresora.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cbxImpresora.Location = New System.Drawing.Point(149, 63)
+        Me.cbxImpresora.Location = New System.Drawing.Point(172, 63)
         Me.cbxImpresora.Name = "cbxImpresora"
-        Me.cbxImpresora.Size = New System.Drawing.Size(169, 22)
+        Me.cbxImpresora.Size = New System.Drawing.Size(146, 22)
         Me.cbxImpresora.TabIndex = 15
         '
         'LabelX2

@@ -1,0 +1,137 @@
+Imports System.Reflection
+Imports Xunit
+
+' frmPrincipal's block buttons of the client, product, supplier and employee tabs: the row is
+' found with the tab's own search, selected, and the button pressed twice (confirming each time);
+' the row and the database show it blocked, then unblocked.
+Public Class ManejadoresTests
+    Private Const Empresa As Integer = 9103
+
+    Private Shared Function Miembro(ByVal objeto As Object, ByVal nombre As String) As Object
+        Const todos As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
+        Dim p As PropertyInfo = objeto.GetType().GetProperty(nombre, todos)
+        If p IsNot Nothing Then Return p.GetValue(objeto)
+        Return objeto.GetType().GetField(nombre, todos).GetValue(objeto)
+    End Function
+
+    ''' <summary>A press of a ribbon or bubble-bar button, as a click raises it.</summary>
+    Private Shared Sub Pulsar(ByVal boton As DevComponents.DotNetBar.BaseItem)
+        GetType(DevComponents.DotNetBar.BaseItem).GetMethod("RaiseClick", BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, Type.EmptyTypes, Nothing).Invoke(boton, Nothing)
+    End Sub
+
+    Private Shared Function Valor(ByVal sql As String) As String
+        Return Conector().ejecutar_escalar(sql)
+    End Function
+
+    ''' <summary>
+    ''' Opens the main window on the tab, searches it with one filter (checked box, text) and presses
+    ''' the block button twice; after each press the grid's flag column and bloqueado() must agree.
+    ''' </summary>
+    Private Shared Sub BloquearYDesbloquear(ByVal pestana As String, ByVal casilla As String, ByVal filtro As String, ByVal texto As String, ByVal buscar As String,
+                                            ByVal rejilla As String, ByVal columna As String, ByVal bloquear As String, ByVal bloqueado As Func(Of Boolean),
+                                            Optional ByVal casillaEmpresa As String = Nothing, Optional ByVal comboEmpresa As String = Nothing)
+        Using d As New Dialogos
+            Using ventana As New MetroBill.frmPrincipal
+                ventana.Show()
+                Application.DoEvents()
+                Assert.True(d.Errores.Count = 0, d.Todo)
+                ' Without a licence the start opens the set-up wizard over the tabs; the user leaves it.
+                CType(Miembro(Miembro(Miembro(ventana, "_Commands"), "WizardCommands"), "Cancel"), DevComponents.DotNetBar.Command).Execute()
+                Application.DoEvents()
+                CType(Miembro(ventana, pestana), DevComponents.DotNetBar.Metro.MetroTabItem).Select()
+                Application.DoEvents()
+                ventana.Refresh()
+                If casillaEmpresa IsNot Nothing Then
+                    CType(Miembro(ventana, comboEmpresa), ComboBox).SelectedValue = Empresa
+                    CType(Miembro(ventana, casillaEmpresa), CheckBox).Checked = True
+                End If
+                CType(Miembro(ventana, filtro), Control).Text = texto
+                CType(Miembro(ventana, casilla), CheckBox).Checked = True
+                Pulsar(Miembro(ventana, buscar))
+                Dim grid As DataGridView = CType(Miembro(ventana, rejilla), DataGridView)
+                For Each esperado As Boolean In {True, False}
+                    Assert.True(1 = grid.Rows.Count, d.Todo)
+                    grid.Rows(0).Selected = True
+                    Pulsar(Miembro(ventana, bloquear))
+                    Assert.True(esperado = bloqueado(), d.Todo)
+                    Pulsar(Miembro(ventana, buscar))
+                    Assert.Equal(esperado, CBool(grid.Rows(0).Cells(columna).Value))
+                Next
+                Assert.Contains("¿Desea bloquear", d.Todo)
+                Assert.Contains("¿Desea desbloquear", d.Todo)
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Cliente_se_bloquea_y_desbloquea_desde_su_pestana()
+        Preparar()
+        Dim rfc As String = BaseDatosTests.RfcNuevo("BLQ")
+        Ejecutar("INSERT IGNORE INTO cat_empresas (emp_ID, emp_nombre, emp_rfc) VALUES (@p0, 'EMPRESA DE BLOQUEOS', 'AAA010101AAA')", Empresa)
+        Try
+            Dim id As String = New clsCliente With {.EmpresaID = CStr(Empresa)}.insertar_cliente("", 2, "CLIENTE A BLOQUEAR", rfc, "", "", "", "", "", "", "", 1, 1, 1, "", "", "", "", "", "", "", "", "México", "", "", False)
+            BloquearYDesbloquear("tabClientes", "chbRFCCliente", "txtRFCCliente", rfc, "bbClienteBuscar", "dgvClientes", "BORR", "bbClienteBloquear",
+                                 Function() CBool(Valor("SELECT rce_bloqueado FROM rel_cli_emp WHERE rce_clienteID = " & id & " AND rce_empresaID = " & Empresa)),
+                                 "chbEmpresaCli", "cbxEmpresaCli")
+        Finally
+            BaseDatosTests.BorrarCliente(rfc)
+            Ejecutar("DELETE FROM cat_empresas WHERE emp_ID = @p0", Empresa)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Producto_se_bloquea_y_desbloquea_desde_su_pestana()
+        Preparar()
+        Dim codigo As String = "BLQ" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Ejecutar("INSERT IGNORE INTO cat_tipoproductos (tpp_ID, tpp_descripcion, tpp_tasaiva, tpp_tasaieps, tpp_tasaivaret) VALUES (9001, 'Tipo de prueba', 16, 0, 0)")
+        Ejecutar("INSERT IGNORE INTO cat_unidadmedida (um_ID, um_descripcion) VALUES (9001, 'PIEZA')")
+        Ejecutar("INSERT INTO cat_productos (prod_codigo, prod_descripcion, prod_tipoID, prod_unidadID, prod_precio, prod_bloqueado, prod_modulo) VALUES (@p0, 'PRODUCTO A BLOQUEAR', 9001, 9001, 10, 0, 1)", codigo)
+        Try
+            BloquearYDesbloquear("tabProductos", "chbCodigoProducto", "txtCodigoProducto", codigo, "bbProductoBuscar", "dgvProductos", "BORRA", "bbProductoBloquear",
+                                 Function() CBool(Valor("SELECT prod_bloqueado FROM cat_productos WHERE prod_codigo = '" & codigo & "'")))
+        Finally
+            Ejecutar("DELETE FROM cat_productos WHERE prod_codigo = @p0", codigo)
+            Ejecutar("DELETE FROM cat_tipoproductos WHERE tpp_ID = 9001")
+            Ejecutar("DELETE FROM cat_unidadmedida WHERE um_ID = 9001")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Proveedor_se_bloquea_y_desbloquea_desde_su_pestana()
+        Preparar()
+        Dim rfc As String = BaseDatosTests.RfcNuevo("PBL")
+        Ejecutar("INSERT INTO cat_proveedores (prv_codigo, prv_rfc, prv_nombre, prv_correo, prv_bloqueado) VALUES ('PBL', @p0, 'PROVEEDOR A BLOQUEAR', '', 0)", rfc)
+        Try
+            BloquearYDesbloquear("tabProveedores", "chbRFCProveedor", "txtRFCProveedor", rfc, "bbProveedorBuscar", "dgvProveedor", "BORRPRV", "bbProveedorBloquear",
+                                 Function() CBool(Valor("SELECT prv_bloqueado FROM cat_proveedores WHERE prv_rfc = '" & rfc & "'")))
+        Finally
+            Ejecutar("DELETE FROM cat_proveedores WHERE prv_rfc = @p0", rfc)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Empleado_se_bloquea_y_desbloquea_desde_su_pestana()
+        Preparar()
+        Dim rfc As String = BaseDatosTests.RfcNuevo("EBL")
+        Dim anterior As Object = Ajustes("EmpresaID")
+        Ejecutar("INSERT IGNORE INTO cat_empresas (emp_ID, emp_nombre, emp_rfc) VALUES (@p0, 'EMPRESA DE BLOQUEOS', 'AAA010101AAA')", Empresa)
+        Ejecutar("INSERT IGNORE INTO cat_bancos (ban_ID, ban_nombre, ban_codigo, ban_estatus) VALUES (9001, 'BANCO DE PRUEBA', '999', 1)")
+        Try
+            ' New employees are linked to the company of the settings.
+            Ajustes("EmpresaID") = Empresa
+            Dim e As New clsEmpleados
+            e.insertar_empleado("", "", 1, "EMPLEADO A BLOQUEAR", rfc, "", "XEXX010101HNEXXXA4", "", "", "", "", "", 1, 1, 1, "", "", "", "", "", "", "", "", "México", "", "",
+                                "0099", 2, "", 1, "", 9001, New Date(2020, 1, 15), 1, 1, 1, 1, "500", "1", "520", False, "No", "NLE")
+            Assert.Equal("", "" & e.mensajeDeError)
+            Dim id As String = Valor("SELECT cli_ID FROM cat_clientes WHERE cli_rfc = '" & rfc & "'")
+            BloquearYDesbloquear("tabEmpleados", "chbRFCEmpleado", "txtRFCEmpleado", rfc, "bbEmpleadoBuscar", "dgvEmpleados", "ColBloqEmp", "bbEmpleadoBloquear",
+                                 Function() CBool(Valor("SELECT rce_bloqueado FROM rel_cli_emp WHERE rce_clienteID = " & id & " AND rce_empresaID = " & Empresa)),
+                                 "chbEmpresaEmp", "cbxEmpresaEmp")
+        Finally
+            Ajustes("EmpresaID") = anterior
+            BaseDatosTests.BorrarCliente(rfc)
+            Ejecutar("DELETE FROM cat_bancos WHERE ban_ID = 9001")
+            Ejecutar("DELETE FROM cat_empresas WHERE emp_ID = @p0", Empresa)
+        End Try
+    End Sub
+End Class
