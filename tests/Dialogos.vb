@@ -11,6 +11,8 @@ Public Class Dialogos
     Public ReadOnly Vistos As New List(Of String)
     ''' <summary>Exceptions that escaped an event handler of the program (Mono would close the app).</summary>
     Public ReadOnly Errores As New List(Of String)
+    ''' <summary>Answers a window of the test's own (True when it did); the others get the default answer.</summary>
+    Public Property Respuesta As Func(Of Form, Boolean)
     Private ReadOnly _archivo As String
     Private ReadOnly _reloj As New Timer With {.Interval = 150}
     Private ReadOnly _previas As New HashSet(Of Form)
@@ -39,6 +41,10 @@ Public Class Dialogos
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If _previas.Contains(f) OrElse Not f.Modal OrElse Not f.Visible Then Continue For
             _previas.Add(f)
+            If Respuesta IsNot Nothing AndAlso Respuesta(f) Then
+                Vistos.Add(f.Text)
+                Continue For
+            End If
             Dim botones As List(Of Button) = Controles(f).OfType(Of Button)().ToList()
             Dim guardar As Button = botones.FirstOrDefault(Function(b) b.Text = "Save" OrElse b.Text = "&Save")
             If guardar IsNot Nothing AndAlso _archivo IsNot Nothing Then

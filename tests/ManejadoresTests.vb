@@ -30,6 +30,19 @@ Public Class ManejadoresTests
     Private Shared Sub BloquearYDesbloquear(ByVal pestana As String, ByVal casilla As String, ByVal filtro As String, ByVal texto As String, ByVal buscar As String,
                                             ByVal rejilla As String, ByVal columna As String, ByVal bloquear As String, ByVal bloqueado As Func(Of Boolean),
                                             Optional ByVal casillaEmpresa As String = Nothing, Optional ByVal comboEmpresa As String = Nothing)
+        ' The main window makes documentos\ in the program's folder (under a test, the test host's).
+        Dim documentos As String = IO.Path.Combine(Application.StartupPath, "documentos")
+        Dim habia As Boolean = IO.Directory.Exists(documentos)
+        Try
+            AbrirYAlternar(pestana, casilla, filtro, texto, buscar, rejilla, columna, bloquear, bloqueado, casillaEmpresa, comboEmpresa)
+        Finally
+            If Not habia AndAlso IO.Directory.Exists(documentos) Then IO.Directory.Delete(documentos, True)
+        End Try
+    End Sub
+
+    Private Shared Sub AbrirYAlternar(ByVal pestana As String, ByVal casilla As String, ByVal filtro As String, ByVal texto As String, ByVal buscar As String,
+                                      ByVal rejilla As String, ByVal columna As String, ByVal bloquear As String, ByVal bloqueado As Func(Of Boolean),
+                                      ByVal casillaEmpresa As String, ByVal comboEmpresa As String)
         Using d As New Dialogos
             Using ventana As New MetroBill.frmPrincipal
                 ventana.Show()
@@ -133,5 +146,91 @@ Public Class ManejadoresTests
             Ejecutar("DELETE FROM cat_bancos WHERE ban_ID = 9001")
             Ejecutar("DELETE FROM cat_empresas WHERE emp_ID = @p0", Empresa)
         End Try
+    End Sub
+End Class
+
+' The invoice panel (FacturaControl): its totals follow the lines added (through the product search)
+' and removed, and the discount given in its discount dialog.
+Public Class FacturaTests
+
+    Private Shared Function Importe(ByVal panel As Control, ByVal campo As String) As Double
+        Return Double.Parse(Text.RegularExpressions.Regex.Replace(PantallasTests.Campo(panel, campo).Text, "[^0-9.\-]", ""), Globalization.CultureInfo.InvariantCulture)
+    End Function
+
+    Private Shared Sub Clic(ByVal grid As DataGridView, ByVal columna As String, ByVal fila As Integer)
+        grid.CurrentCell = grid.Rows(fila).Cells(columna)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(grid.Columns(columna).Index, fila)})
+    End Sub
+
+    <Fact>
+    Public Sub Totales_siguen_a_los_renglones_y_al_descuento()
+        Preparar()
+        Dim codigos As String() = {"FAC" & Guid.NewGuid().ToString("N").Substring(0, 6), "FAC" & Guid.NewGuid().ToString("N").Substring(0, 6)}
+        Ejecutar("INSERT IGNORE INTO cat_tipoproductos (tpp_ID, tpp_descripcion, tpp_tasaiva, tpp_tasaieps, tpp_tasaivaret) VALUES (9001, 'Tipo de prueba', 16, 0, 0)")
+        Ejecutar("INSERT IGNORE INTO cat_unidadmedida (um_ID, um_descripcion) VALUES (9001, 'PIEZA')")
+        Ejecutar("INSERT INTO cat_productos (prod_codigo, prod_descripcion, prod_tipoID, prod_unidadID, prod_precio, prod_costo, prod_bloqueado, prod_modulo) VALUES (@p0, 'ARTICULO UNO', 9001, 9001, 100, 0, 0, 1)", codigos(0))
+        Ejecutar("INSERT INTO cat_productos (prod_codigo, prod_descripcion, prod_tipoID, prod_unidadID, prod_precio, prod_costo, prod_bloqueado, prod_modulo) VALUES (@p0, 'ARTICULO DOS', 9001, 9001, 50, 0, 0, 1)", codigos(1))
+        ' The panel takes its currency symbol from the culture's region, as on the users' machines.
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
+        Try
+            Totales(codigos)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+            For Each codigo As String In codigos
+                Ejecutar("DELETE FROM cat_productos WHERE prod_codigo = @p0", codigo)
+            Next
+            Ejecutar("DELETE FROM cat_tipoproductos WHERE tpp_ID = 9001")
+            Ejecutar("DELETE FROM cat_unidadmedida WHERE um_ID = 9001")
+        End Try
+    End Sub
+
+    Private Shared Sub Totales(ByVal codigos As String())
+        Dim siguiente As Integer = 0
+        ' The product search picks the next product; the discount dialog gets 25 off, accepted.
+        Dim respuesta As Func(Of Form, Boolean) =
+            Function(f)
+                If TypeOf f Is frmProductoBusqueda Then
+                    Dim busqueda As frmProductoBusqueda = CType(f, frmProductoBusqueda)
+                    busqueda.BuscarProducto()
+                    Dim lista As DataGridView = CType(PantallasTests.Campo(f, "dgvProducto"), DataGridView)
+                    Dim fila As DataGridViewRow = lista.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("CODIGO").Value) = codigos(siguiente))
+                    lista.CurrentCell = fila.Cells("CODIGO")
+                    siguiente += 1
+                    busqueda.DialogResult = DialogResult.OK
+                    Return True
+                ElseIf TypeOf f Is frmDescuento Then
+                    PantallasTests.Campo(f, "txtImporte").Text = "25"
+                    CType(PantallasTests.Campo(f, "btnAceptar"), Button).PerformClick()
+                    Return True
+                End If
+                Return False
+            End Function
+        Using d As New Dialogos With {.Respuesta = respuesta}
+            Dim panel As New MetroBill.FacturaControl
+            Using PantallasTests.Mostrar(panel)
+                Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvProductos"), DataGridView)
+                Clic(grid, "ColumnBuscar", grid.NewRowIndex)
+                grid.Rows(0).Cells("ColCantidad").Value = 2
+                Clic(grid, "ColumnBuscar", grid.NewRowIndex)
+                Assert.True(2 = siguiente AndAlso 3 = grid.Rows.Count, d.Todo)
+                Assert.Equal(250D, Importe(panel, "txtSubtotal"))
+                Assert.Equal(40D, Importe(panel, "txtIVA"))
+                Assert.Equal(290D, Importe(panel, "txtTotal"))
+
+                ' The second line's delete cell, confirmed.
+                Clic(grid, "ColumnEliminar", 1)
+                Assert.Contains("¿Desea eliminar", d.Todo)
+                Assert.Equal(200D, Importe(panel, "txtSubtotal"))
+                Assert.Equal(232D, Importe(panel, "txtTotal"))
+
+                CType(PantallasTests.Campo(panel, "btnDescuento"), Button).PerformClick()
+                Assert.Equal(25D, Importe(panel, "txtDescuento"))
+                Assert.Equal(175D, Importe(panel, "txtSubtotalNeto"))
+                Assert.Equal(28D, Importe(panel, "txtIVA"))
+                Assert.Equal(203D, Importe(panel, "txtTotal"))
+                Assert.True(d.Errores.Count = 0, d.Todo)
+            End Using
+        End Using
     End Sub
 End Class
