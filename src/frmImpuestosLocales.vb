@@ -69,12 +69,12 @@ Public Class frmImpuestosLocales
         If _soloRetenidos Then
             Me.Text = "Catálogo de Impuestos Locales Retenidos"
             dgvImpuestosLocales.Columns("loc_nombre").HeaderText = "Impuestos Locales Retenidos"
-            dgvImpuestosLocales.Columns("loc_tipoImpuestoID").Visible = False
+            dgvImpuestosLocales.Columns("loc_tipoimpuestoID").Visible = False
             Me.Size = New Size(385, 423)
         Else
             Me.Text = "Catálogo de Impuestos Locales"
             dgvImpuestosLocales.Columns("loc_nombre").HeaderText = "Impuestos Locales"
-            dgvImpuestosLocales.Columns("loc_tipoImpuestoID").Visible = True
+            dgvImpuestosLocales.Columns("loc_tipoimpuestoID").Visible = True
             Me.Size = New Size(450, 423)
         End If
     End Sub

@@ -249,7 +249,7 @@ Partial Public Class FacturaControl
         ' The defaults are reset before the Select, so every type starts as "ingreso" with the
         ' usual header and unit. Only the credit note switches to "egreso".
         _STRTIPOCOMPROBANTE = "ingreso"
-        dgvProductos.Columns("COLUNIDAD").DefaultCellStyle.NullValue = "No aplica"
+        dgvProductos.Columns("ColUnidad").DefaultCellStyle.NullValue = "No aplica"
         Select Case tipo.ToUpper
             Case "FACTURA"
                 chbIVARet.Checked = False
@@ -270,12 +270,12 @@ Partial Public Class FacturaControl
                     chbISRRet.Checked = False
                 End If
                 chbIVARet.Checked = True
-                dgvProductos.Columns("COLUNIDAD").DefaultCellStyle.NullValue = "Servicio"
+                dgvProductos.Columns("ColUnidad").DefaultCellStyle.NullValue = "Servicio"
             Case "RECIBO DE ARRENDAMIENTO"
                 chbIVARet.Checked = True
                 chbISRRet.Checked = True
                 dgvProductos.Columns("ColCodigo").HeaderText = "No.Predial"
-                dgvProductos.Columns("COLUNIDAD").DefaultCellStyle.NullValue = "Servicio"
+                dgvProductos.Columns("ColUnidad").DefaultCellStyle.NullValue = "Servicio"
             ' Unknown types leave both withholding boxes as they were.
             Case Else
         End Select

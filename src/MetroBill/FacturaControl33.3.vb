@@ -217,7 +217,7 @@ Partial Public Class FacturaControl33
         ' The document type, code header and default unit are reset before the Select, so each
         ' case only sets what differs from an invoice. Only a credit note becomes "egreso".
         _STRTIPOCOMPROBANTE = "ingreso"
-        dgvProductos.Columns("COLUNIDAD").DefaultCellStyle.NullValue = "No aplica"
+        dgvProductos.Columns("ColUnidad").DefaultCellStyle.NullValue = "No aplica"
 
         Select Case tipo.ToUpper
 
@@ -244,13 +244,13 @@ Partial Public Class FacturaControl33
                 End If
                 chbIVARet.Checked = True
 
-                dgvProductos.Columns("COLUNIDAD").DefaultCellStyle.NullValue = "Servicio"
+                dgvProductos.Columns("ColUnidad").DefaultCellStyle.NullValue = "Servicio"
 
             Case "RECIBO DE ARRENDAMIENTO"
                 chbIVARet.Checked = True
                 chbISRRet.Checked = True
                 dgvProductos.Columns("ColCodigo").HeaderText = "No.Predial"
-                dgvProductos.Columns("COLUNIDAD").DefaultCellStyle.NullValue = "Servicio"
+                dgvProductos.Columns("ColUnidad").DefaultCellStyle.NullValue = "Servicio"
 
             Case Else
 

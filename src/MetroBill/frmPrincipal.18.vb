@@ -244,11 +244,11 @@ Partial Public Class frmPrincipal
             Me.cbxEmpresaCli.Enabled = TengoPermiso And CBool(Me.cbxEmpresaCli.Tag)
             ' The company column is hidden while filtering by one company, since every row would
             ' show the same company.
-            Me.dgvClientes.Columns("CLIEMPRESA").Visible = False
+            Me.dgvClientes.Columns("CliEmpresa").Visible = False
             Me.bbClienteBloquear.Enabled = True
         Else
             Me.cbxEmpresaCli.Enabled = False
-            Me.dgvClientes.Columns("CLIEMPRESA").Visible = True
+            Me.dgvClientes.Columns("CliEmpresa").Visible = True
             Me.bbClienteBloquear.Enabled = False
         End If
 
