@@ -16,9 +16,24 @@ Public Module BaseDatos
         End Get
     End Property
 
+    Private _iniciado As Boolean
+
+    ''' <summary>
+    ''' What the program's start (Program.Main) leaves behind, done once: the connection of
+    ''' Conexion.txt, the product code RVFE (TipoDesarrollo 0), the servers' addresses, and the
+    ''' licence load, which finds no Licencia.lic, is refused by the licence server's stand-in and
+    ''' leaves the demo settings.
+    ''' </summary>
     Public Sub Preparar()
         Ajustes("TipoConexion") = CInt(clsConectorBD.clsConectorBD.tipo_de_conexion.mySQL)
         Ajustes("CadenaConexion") = Cadena
+        If _iniciado Then Return
+        _iniciado = True
+        Ajustes("TipoDesarrollo") = 0
+        Servidores.Iniciar()
+        Using licencia As New clsLicencia
+            licencia.cargar_licencia_instalada()
+        End Using
     End Sub
 
     Public Function Conector() As clsConectorBD.clsConectorBD

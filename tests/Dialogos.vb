@@ -28,7 +28,9 @@ Public Class Dialogos
     End Sub
 
     Private Sub Excepcion(ByVal sender As Object, ByVal e As Threading.ThreadExceptionEventArgs)
-        Errores.Add(e.Exception.GetType().Name & ": " & e.Exception.Message & " " & e.Exception.StackTrace.Split({ControlChars.Lf}, 2)(0).Trim())
+        ' The first frame of the program's own code says where it came from.
+        Dim marco As String = e.Exception.StackTrace.Split({ControlChars.Lf}).Select(Function(l) l.Trim()).FirstOrDefault(Function(l) Not l.StartsWith("at System.") AndAlso Not l.StartsWith("at Microsoft."))
+        Errores.Add(e.Exception.GetType().Name & ": " & e.Exception.Message & " " & marco)
     End Sub
 
     Public ReadOnly Property Todo As String
@@ -41,10 +43,17 @@ Public Class Dialogos
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If _previas.Contains(f) OrElse Not f.Modal OrElse Not f.Visible Then Continue For
             _previas.Add(f)
-            If Respuesta IsNot Nothing AndAlso Respuesta(f) Then
-                Vistos.Add(f.Text)
+            Try
+                If Respuesta IsNot Nothing AndAlso Respuesta(f) Then
+                    Vistos.Add(f.Text)
+                    Continue For
+                End If
+            Catch ex As Exception
+                ' A window the test could not answer is closed, so the test goes on to fail.
+                Errores.Add(f.Text & ": " & ex.Message)
+                f.Close()
                 Continue For
-            End If
+            End Try
             Dim botones As List(Of Button) = Controles(f).OfType(Of Button)().ToList()
             Dim guardar As Button = botones.FirstOrDefault(Function(b) b.Text = "Save" OrElse b.Text = "&Save")
             If guardar IsNot Nothing AndAlso _archivo IsNot Nothing Then
@@ -57,7 +66,8 @@ Public Class Dialogos
             Dim campo As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             Vistos.Add(f.Text & ": " & If(campo IsNot Nothing, CStr(campo.GetValue(f)), String.Join(" ", Controles(f).OfType(Of Label)().Select(Function(l) l.Text))))
             ' OK confirms the action asked for; a Yes/No question (e.g. "open the licence web page?") gets No.
-            Dim boton As Button = If(botones.FirstOrDefault(Function(b) b.DialogResult = DialogResult.OK), botones.FirstOrDefault(Function(b) b.DialogResult = DialogResult.No))
+            Dim boton As Button = If(botones.FirstOrDefault(Function(b) b.DialogResult = DialogResult.OK OrElse b.Text.Replace("&", "") = "OK"),
+                                     botones.FirstOrDefault(Function(b) b.DialogResult = DialogResult.No OrElse b.Text.Replace("&", "") = "No"))
             If boton IsNot Nothing Then boton.PerformClick() Else f.Close()
         Next
     End Sub

@@ -98,7 +98,7 @@ Public Class ManejadoresTests
         Dim codigo As String = "BLQ" & Guid.NewGuid().ToString("N").Substring(0, 6)
         Ejecutar("INSERT IGNORE INTO cat_tipoproductos (tpp_ID, tpp_descripcion, tpp_tasaiva, tpp_tasaieps, tpp_tasaivaret) VALUES (9001, 'Tipo de prueba', 16, 0, 0)")
         Ejecutar("INSERT IGNORE INTO cat_unidadmedida (um_ID, um_descripcion) VALUES (9001, 'PIEZA')")
-        Ejecutar("INSERT INTO cat_productos (prod_codigo, prod_descripcion, prod_tipoID, prod_unidadID, prod_precio, prod_bloqueado, prod_modulo) VALUES (@p0, 'PRODUCTO A BLOQUEAR', 9001, 9001, 10, 0, 1)", codigo)
+        Ejecutar("INSERT INTO cat_productos (prod_codigo, prod_descripcion, prod_tipoID, prod_unidadID, prod_precio, prod_costo, prod_utilidad, prod_codigobarras, prod_rutaimagen, prod_bloqueado, prod_modulo) VALUES (@p0, 'PRODUCTO A BLOQUEAR', 9001, 9001, 10, 0, 0, '', '', 0, 1)", codigo)
         Try
             BloquearYDesbloquear("tabProductos", "chbCodigoProducto", "txtCodigoProducto", codigo, "bbProductoBuscar", "dgvProductos", "BORRA", "bbProductoBloquear",
                                  Function() CBool(Valor("SELECT prod_bloqueado FROM cat_productos WHERE prod_codigo = '" & codigo & "'")))
@@ -168,8 +168,8 @@ Public Class FacturaTests
         Dim codigos As String() = {"FAC" & Guid.NewGuid().ToString("N").Substring(0, 6), "FAC" & Guid.NewGuid().ToString("N").Substring(0, 6)}
         Ejecutar("INSERT IGNORE INTO cat_tipoproductos (tpp_ID, tpp_descripcion, tpp_tasaiva, tpp_tasaieps, tpp_tasaivaret) VALUES (9001, 'Tipo de prueba', 16, 0, 0)")
         Ejecutar("INSERT IGNORE INTO cat_unidadmedida (um_ID, um_descripcion) VALUES (9001, 'PIEZA')")
-        Ejecutar("INSERT INTO cat_productos (prod_codigo, prod_descripcion, prod_tipoID, prod_unidadID, prod_precio, prod_costo, prod_bloqueado, prod_modulo) VALUES (@p0, 'ARTICULO UNO', 9001, 9001, 100, 0, 0, 1)", codigos(0))
-        Ejecutar("INSERT INTO cat_productos (prod_codigo, prod_descripcion, prod_tipoID, prod_unidadID, prod_precio, prod_costo, prod_bloqueado, prod_modulo) VALUES (@p0, 'ARTICULO DOS', 9001, 9001, 50, 0, 0, 1)", codigos(1))
+        Ejecutar("INSERT INTO cat_productos (prod_codigo, prod_descripcion, prod_tipoID, prod_unidadID, prod_precio, prod_costo, prod_utilidad, prod_codigobarras, prod_rutaimagen, prod_bloqueado, prod_modulo) VALUES (@p0, 'ARTICULO UNO', 9001, 9001, 100, 0, 0, '', '', 0, 1)", codigos(0))
+        Ejecutar("INSERT INTO cat_productos (prod_codigo, prod_descripcion, prod_tipoID, prod_unidadID, prod_precio, prod_costo, prod_utilidad, prod_codigobarras, prod_rutaimagen, prod_bloqueado, prod_modulo) VALUES (@p0, 'ARTICULO DOS', 9001, 9001, 50, 0, 0, '', '', 0, 1)", codigos(1))
         ' The panel takes its currency symbol from the culture's region, as on the users' machines.
         Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")

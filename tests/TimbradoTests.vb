@@ -6,15 +6,15 @@ Imports System.Xml.Linq
 Imports Xunit
 
 ''' <summary>
-''' Starts the stand-in servers of stubs/Servidores (README-start.txt) on free loopback ports with
-''' a data folder of its own, and points the program's service settings at them.
+''' The stand-in servers of stubs/Servidores (README-start.txt), started once for the whole run on
+''' free loopback ports with a data folder of their own, as ./run starts them for the program; the
+''' program's service settings get the addresses of MetroBill.exe.config.plantilla, as ./run writes
+''' them. The process is ended when the test run ends.
 ''' </summary>
-Public Class ServidoresDePrueba
-    Implements IDisposable
-
-    Private ReadOnly _proceso As Process
-    Public ReadOnly Puerto As Integer = PuertoLibre()
-    Public ReadOnly Datos As String = Path.Combine(Path.GetTempPath(), "metrobill-servidores-" & Guid.NewGuid().ToString("N").Substring(0, 8))
+Public Class Servidores
+    Private Shared _proceso As Process
+    Public Shared Puerto As Integer
+    Public Shared Datos As String
 
     Private Shared Function PuertoLibre() As Integer
         Dim l As New TcpListener(IPAddress.Loopback, 0)
@@ -24,12 +24,19 @@ Public Class ServidoresDePrueba
         Return p
     End Function
 
-    Public Sub New()
-        ' tests/bin/Debug/net48 -> stubs/Servidores/bin/Debug/net48
-        Dim exe As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(ServidoresDePrueba).Assembly.Location), "..", "..", "..", "..", "stubs", "Servidores", "bin", "Debug", "net48", "Servidores.exe"))
-        Dim inicio As New ProcessStartInfo("mono", """" & exe & """ --datos """ & Datos & """ --puerto " & Puerto & " --smtp " & PuertoLibre() & " --puerto-descarga 0") With {
+    Public Shared Sub Iniciar()
+        If _proceso IsNot Nothing Then Return
+        ' tests/bin/Debug/net48 -> the repository
+        Dim raiz As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(Servidores).Assembly.Location), "..", "..", "..", ".."))
+        Dim exe As String = Path.Combine(raiz, "stubs", "Servidores", "bin", "Debug", "net48", "Servidores.exe")
+        Puerto = PuertoLibre()
+        Dim smtp As Integer = PuertoLibre()
+        Datos = Path.Combine(Path.GetTempPath(), "metrobill-servidores-" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        Dim inicio As New ProcessStartInfo("mono", """" & exe & """ --datos """ & Datos & """ --puerto " & Puerto & " --smtp " & smtp & " --puerto-descarga 0") With {
             .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
         _proceso = Process.Start(inicio)
+        AddHandler AppDomain.CurrentDomain.DomainUnload, AddressOf Terminar
+        AddHandler AppDomain.CurrentDomain.ProcessExit, AddressOf Terminar
         For i As Integer = 1 To 80
             Try
                 Using c As New TcpClient("127.0.0.1", Puerto)
@@ -39,14 +46,19 @@ Public Class ServidoresDePrueba
                 Threading.Thread.Sleep(250)
             End Try
         Next
-        Dim url As String = "http://127.0.0.1:" & Puerto
-        Ajustes("DORRILIA_Escritorio_Timbrado_Service1") = url & "/timbrado/service1.asmx"
-        Ajustes("RV_Factura_Electronica_ConsultaSAT_ConsultaCFDIService") = url & "/consultasat/ConsultaCFDIService.svc"
+        Dim plantilla As XDocument = XDocument.Load(Path.Combine(raiz, "stubs", "Servidores", "MetroBill.exe.config.plantilla"))
+        For Each ajuste As XElement In plantilla.Descendants("setting")
+            If Ajustes.Properties(ajuste.@name) IsNot Nothing Then
+                Ajustes(ajuste.@name) = Convert.ChangeType(ajuste.Element("value").Value.Replace("@PUERTO@", Puerto.ToString).Replace("@SMTP@", smtp.ToString), Ajustes.Properties(ajuste.@name).PropertyType)
+            End If
+        Next
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Private Shared Sub Terminar(ByVal sender As Object, ByVal e As EventArgs)
+        If _proceso Is Nothing Then Return
         If Not _proceso.HasExited Then _proceso.Kill()
         _proceso.Dispose()
+        _proceso = Nothing
         If Directory.Exists(Datos) Then Directory.Delete(Datos, True)
     End Sub
 End Class
@@ -54,7 +66,6 @@ End Class
 ' Stamping a CFDI built by the program's own code (RVCFDI.GeneraCFDI) through its own proxies
 ' (Timbrado.Service1, VerificaSAT.ConsultaCFDIService via clsEvlaFen) against the stand-in.
 Public Class TimbradoTests
-    Implements IClassFixture(Of ServidoresDePrueba)
 
     Private Shared Function Base64(ByVal texto As String) As String
         Return Convert.ToBase64String(Encoding.UTF8.GetBytes(texto))

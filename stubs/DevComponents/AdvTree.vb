@@ -72,7 +72,16 @@ Namespace DevComponents.AdvTree
             End Set
         End Property
         Public Property Tag As Object
+        Private _CheckBoxVisible As Boolean
         Public Property CheckBoxVisible As Boolean
+            Get
+                Return _CheckBoxVisible
+            End Get
+            Set(ByVal value As Boolean)
+                _CheckBoxVisible = value
+                If value AndAlso TreeNode.TreeView IsNot Nothing Then TreeNode.TreeView.CheckBoxes = True
+            End Set
+        End Property
         Public Property Checked As Boolean
             Get
                 Return TreeNode.Checked
@@ -123,11 +132,6 @@ Namespace DevComponents.AdvTree
         Public Property LineColor As Color
     End Class
 
-    Public Class TreeNodeMouseEventArgs
-        Inherits EventArgs
-        Public Property Node As Node
-    End Class
-
     ''' <summary>Tree control of Node objects on a TreeView (check boxes shown when a node asks for one).</summary>
     Public Class AdvTree
         Inherits TreeView
@@ -138,7 +142,6 @@ Namespace DevComponents.AdvTree
         End Sub
         Private ReadOnly _Nodes As NodeCollection
         Private ReadOnly _Styles As New List(Of ElementStyle)
-        Public Shadows Event NodeClick As EventHandler(Of TreeNodeMouseEventArgs)
         Public Sub New()
             _Nodes = New NodeCollection(MyBase.Nodes, Nothing)
             AddHandler _Nodes.Changed, Sub(s, e) CheckBoxes = CheckBoxes OrElse AnyCheckBox(_Nodes)
@@ -163,12 +166,15 @@ Namespace DevComponents.AdvTree
         Public Property LicenseKey As String
         Public Property NodesConnector As NodeConnector
         Public Property NodeStyle As ElementStyle
+        Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
+            MyBase.OnHandleCreated(e)
+            If Not CheckBoxes AndAlso AnyCheckBox(_Nodes) Then CheckBoxes = True
+        End Sub
         Protected Overrides Sub OnNodeMouseClick(ByVal e As System.Windows.Forms.TreeNodeMouseClickEventArgs)
             MyBase.OnNodeMouseClick(e)
             Dim n As Node = TryCast(e.Node.Tag, Node)
             If n Is Nothing Then Return
             n.OnNodeClick()
-            RaiseEvent NodeClick(Me, New TreeNodeMouseEventArgs With {.Node = n})
         End Sub
     End Class
 End Namespace

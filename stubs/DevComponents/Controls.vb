@@ -20,7 +20,6 @@ Namespace DevComponents.DotNetBar.Controls
         ''' <summary>Key presses that may be commands (arrows, Enter, F-keys); the program handles them here.</summary>
         Public Event CommandKeyDown As KeyEventHandler
         Public Event ButtonCustomClick As EventHandler
-        Public Event ButtonCustom2Click As EventHandler
         Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
             RaiseEvent CommandKeyDown(Me, e)
             If Not e.Handled Then MyBase.OnKeyDown(e)
@@ -165,14 +164,6 @@ Namespace DevComponents.DotNetBar.Controls
                 DefaultCellStyle.Format = value
             End Set
         End Property
-    End Class
-
-    Public Class DataGridViewIntegerInputColumn
-        Inherits DataGridViewDoubleInputColumn
-    End Class
-
-    Public Class DataGridViewLabelXColumn
-        Inherits DataGridViewTextBoxColumn
     End Class
 
     Public Class GroupPanel

@@ -535,7 +535,6 @@ Namespace DevComponents.DotNetBar
         Inherits BaseItem
         Public Event LostFocus As EventHandler
         Public Event KeyUp As KeyEventHandler
-        Public Event KeyDown As KeyEventHandler
         Public Property WatermarkColor As Color
         Public Property WatermarkText As String
         Public Property TextBoxWidth As Integer = 100
@@ -559,7 +558,6 @@ Namespace DevComponents.DotNetBar
             Dim t As New TextBox With {.Width = TextBoxWidth, .MaxLength = MaxLength, .Text = MyBase.Text}
             AddHandler t.LostFocus, Sub(s, e) RaiseEvent LostFocus(Me, e)
             AddHandler t.KeyUp, Sub(s, e) RaiseEvent KeyUp(Me, e)
-            AddHandler t.KeyDown, Sub(s, e) RaiseEvent KeyDown(Me, e)
             AddHandler t.TextChanged, Sub(s, e) MyBase.Text = t.Text
             Return t
         End Function
@@ -821,9 +819,6 @@ Namespace DevComponents.DotNetBar
         Public Property TitleVisible As Boolean
     End Class
 
-    Public Class Bar
-        Inherits ItemHostControl
-    End Class
 #End Region
 
 #Region "Buttons"
@@ -1108,7 +1103,7 @@ Namespace DevComponents.DotNetBar
         Public Property CanvasColor As Color
     End Class
 
-    ''' <summary>Hides a control behind a caption-less panel; BalloonTip shows a message at a control.</summary>
+    ''' <summary>Shows a caption set for a control as a balloon at that control.</summary>
     Public Class BalloonTip
         Inherits Component
         Private ReadOnly _Captions As New Dictionary(Of Control, String)
@@ -1202,6 +1197,15 @@ Namespace DevComponents.DotNetBar
         Public Shared Sub Show(ByVal parent As Control, ByVal message As String, ByVal image As Image, ByVal timeoutInterval As Integer, ByVal glowColor As eToastGlowColor, ByVal position As eToastPosition)
             If parent Is Nothing Then Return
             Dim host As Control = If(parent.FindForm(), parent)
+            ' Shown once the current event is over (it may come from a form that is closing).
+            If host.IsHandleCreated Then
+                host.BeginInvoke(New MethodInvoker(Sub() ShowOn(host, message, image, timeoutInterval, position)))
+            Else
+                ShowOn(host, message, image, timeoutInterval, position)
+            End If
+        End Sub
+        Private Shared Sub ShowOn(ByVal host As Control, ByVal message As String, ByVal image As Image, ByVal timeoutInterval As Integer, ByVal position As eToastPosition)
+            If host.IsDisposed OrElse Not host.Visible Then Return
             Dim l As New Label With {.AutoSize = True, .Text = BaseItem.PlainText(message), .Image = image,
                                      .ImageAlign = ContentAlignment.MiddleLeft, .BackColor = Color.FromArgb(64, 64, 64),
                                      .ForeColor = Color.White, .Font = New Font(host.Font.FontFamily, 10.0!),
@@ -1350,13 +1354,6 @@ Namespace DevComponents.DotNetBar
         Public ReadOnly Property SubItems As New SubItemsCollection
     End Class
 
-    Public Class SuperTabStripSelectedTabChangedEventArgs
-        Inherits EventArgs
-        Public Property OldValue As BaseItem
-        Public Property NewValue As BaseItem
-        Public Property EventSource As eEventSource
-    End Class
-
     ''' <summary>Tab strip over panels: shows the panel of the selected tab.</summary>
     Public Class SuperTabControl
         Inherits Control
@@ -1368,7 +1365,6 @@ Namespace DevComponents.DotNetBar
         Private WithEvents _Tabs As New SubItemsCollection
         Private _Selected As SuperTabItem
         Private ReadOnly _Strip As New FlowLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True, .WrapContents = True}
-        Public Event SelectedTabChanged As EventHandler(Of SuperTabStripSelectedTabChangedEventArgs)
         Public Sub New()
             SetStyle(ControlStyles.SupportsTransparentBackColor, True)
             Controls.Add(_Strip)
@@ -1405,10 +1401,8 @@ Namespace DevComponents.DotNetBar
             End Get
             Set(ByVal value As SuperTabItem)
                 If value Is _Selected Then Return
-                Dim old As SuperTabItem = _Selected
                 _Selected = value
                 ShowSelected()
-                RaiseEvent SelectedTabChanged(Me, New SuperTabStripSelectedTabChangedEventArgs With {.OldValue = old, .NewValue = value})
             End Set
         End Property
         Public Property SelectedTabIndex As Integer
@@ -1511,7 +1505,6 @@ Namespace DevComponents.DotNetBar
         Private WithEvents _Tabs As New ItemList(Of TabItem)
         Private _Selected As TabItem
         Private ReadOnly _Strip As New FlowLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True}
-        Public Event SelectedTabChanged As EventHandler
         Public Sub New()
             SetStyle(ControlStyles.SupportsTransparentBackColor, True)
             Controls.Add(_Strip)
@@ -1532,7 +1525,6 @@ Namespace DevComponents.DotNetBar
             Set(ByVal value As TabItem)
                 _Selected = value
                 ShowSelected()
-                RaiseEvent SelectedTabChanged(Me, EventArgs.Empty)
             End Set
         End Property
         Public Property SelectedTabIndex As Integer
@@ -1710,7 +1702,6 @@ Namespace DevComponents.DotNetBar
         Public Event WizardPageChanging As WizardCancelPageChangeEventHandler
         Public Event CancelButtonClick As CancelEventHandler
         Public Event FinishButtonClick As CancelEventHandler
-        Public Event HelpButtonClick As CancelEventHandler
         Public Sub New()
             _Footer.Controls.AddRange(New Control() {_Cancel, _Finish, _Next, _Back})
             Controls.Add(_Body) : Controls.Add(_Footer) : Controls.Add(_Header)
@@ -1831,9 +1822,6 @@ Namespace DevComponents.DotNetBar
         Inherits OfficeForm
     End Class
 
-    Public Class RibbonForm
-        Inherits OfficeForm
-    End Class
 #End Region
 
 End Namespace

@@ -100,20 +100,6 @@ Namespace DevComponents.Editors
         End Property
     End Class
 
-    Public Class IntegerInput
-        Inherits DoubleInput
-        Public Sub New()
-            DecimalPlaces = 0
-        End Sub
-        Public Shadows Property Value As Integer
-            Get
-                Return CInt(MyBase.Value)
-            End Get
-            Set(ByVal v As Integer)
-                MyBase.Value = v
-            End Set
-        End Property
-    End Class
 End Namespace
 
 Namespace DevComponents.Editors.DateTimeAdv
@@ -146,6 +132,9 @@ Namespace DevComponents.Editors.DateTimeAdv
         End Sub
         Private _Format As eDateTimePickerFormat = eDateTimePickerFormat.Short
         Private _Empty As Boolean
+        Public Sub New()
+            MyBase.Format = DateTimePickerFormat.Short
+        End Sub
         Public ReadOnly Property MonthCalendar As New MonthCalendarItem
         Public ReadOnly Property BackgroundStyle As New ElementStyle
         Public ReadOnly Property ButtonDropDown As New InputButtonSettings

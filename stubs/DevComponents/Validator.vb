@@ -4,15 +4,6 @@ Imports System.ComponentModel
 
 Namespace DevComponents.DotNetBar.Validator
 
-    Public Enum eHighlightColor
-        None
-        Red
-        Blue
-        Green
-        Orange
-        Custom
-    End Enum
-
     ''' <summary>Gives a control a highlight colour while it has the focus.</summary>
     Public Class Highlighter
         Inherits Component
@@ -26,7 +17,6 @@ Namespace DevComponents.DotNetBar.Validator
         Public Property ContainerControl As Control
         Public Property LicenseKey As String
         Public Property CustomHighlightColors As Color()
-        Public Property FocusHighlightColor As eHighlightColor = eHighlightColor.Blue
         Public Sub SetHighlightOnFocus(ByVal ctrl As Control, ByVal value As Boolean)
             If ctrl Is Nothing Then Return
             If value AndAlso _Controls.Add(ctrl) Then
