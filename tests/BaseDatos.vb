@@ -25,10 +25,20 @@ Public Module BaseDatos
     ''' leaves the demo settings.
     ''' </summary>
     Public Sub Preparar()
+        If Not _iniciado Then
+            ' The program saves its user settings (e.g. on closing the main window); a run starts
+            ' from their defaults, as a new installation does.
+            Ajustes.Reset()
+        End If
         Ajustes("TipoConexion") = CInt(clsConectorBD.clsConectorBD.tipo_de_conexion.mySQL)
         Ajustes("CadenaConexion") = Cadena
         If _iniciado Then Return
         _iniciado = True
+        ' The program makes documentos\ in its folder, which under a test is the test host's.
+        Dim documentos As String = IO.Path.Combine(Application.StartupPath, "documentos")
+        If Not IO.Directory.Exists(documentos) Then
+            AddHandler AppDomain.CurrentDomain.DomainUnload, Sub(o, e) If IO.Directory.Exists(documentos) Then IO.Directory.Delete(documentos, True)
+        End If
         Ajustes("TipoDesarrollo") = 0
         Servidores.Iniciar()
         Using licencia As New clsLicencia

@@ -16,6 +16,7 @@ Public Class Dialogos
     Private ReadOnly _archivo As String
     Private ReadOnly _reloj As New Timer With {.Interval = 150}
     Private ReadOnly _previas As New HashSet(Of Form)
+    Private ReadOnly _contestadas As New Dictionary(Of Form, Date)
 
     Public Sub New(Optional ByVal archivoParaGuardar As String = Nothing)
         _archivo = archivoParaGuardar
@@ -42,34 +43,42 @@ Public Class Dialogos
     Private Sub Responder(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If _previas.Contains(f) OrElse Not f.Modal OrElse Not f.Visible Then Continue For
-            _previas.Add(f)
-            Try
-                If Respuesta IsNot Nothing AndAlso Respuesta(f) Then
-                    Vistos.Add(f.Text)
-                    Continue For
-                End If
-            Catch ex As Exception
-                ' A window the test could not answer is closed, so the test goes on to fail.
-                Errores.Add(f.Text & ": " & ex.Message)
-                f.Close()
-                Continue For
-            End Try
-            Dim botones As List(Of Button) = Controles(f).OfType(Of Button)().ToList()
-            Dim guardar As Button = botones.FirstOrDefault(Function(b) b.Text = "Save" OrElse b.Text = "&Save")
-            If guardar IsNot Nothing AndAlso _archivo IsNot Nothing Then
-                Vistos.Add(f.Text)
-                Controles(f).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = _archivo
-                guardar.PerformClick()
-                Continue For
-            End If
-            ' Mono's message box draws its text itself and keeps it in a field.
-            Dim campo As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-            Vistos.Add(f.Text & ": " & If(campo IsNot Nothing, CStr(campo.GetValue(f)), String.Join(" ", Controles(f).OfType(Of Label)().Select(Function(l) l.Text))))
-            ' OK confirms the action asked for; a Yes/No question (e.g. "open the licence web page?") gets No.
-            Dim boton As Button = If(botones.FirstOrDefault(Function(b) b.DialogResult = DialogResult.OK OrElse b.Text.Replace("&", "") = "OK"),
-                                     botones.FirstOrDefault(Function(b) b.DialogResult = DialogResult.No OrElse b.Text.Replace("&", "") = "No"))
-            If boton IsNot Nothing Then boton.PerformClick() Else f.Close()
+            ' A window still open a second after its answer (e.g. one that had another box over it)
+            ' is answered again.
+            If _contestadas.ContainsKey(f) AndAlso Date.Now - _contestadas(f) < TimeSpan.FromSeconds(1) Then Continue For
+            _contestadas(f) = Date.Now
+            ' Answered outside the timer's tick, so a window the answer opens is answered too.
+            f.BeginInvoke(New Action(Sub() Contestar(f)))
         Next
+    End Sub
+
+    Private Sub Contestar(ByVal f As Form)
+        Try
+            If Respuesta IsNot Nothing AndAlso Respuesta(f) Then
+                Vistos.Add(f.Text)
+                Return
+            End If
+        Catch ex As Exception
+            ' A window the test could not answer is closed, so the test goes on to fail.
+            Errores.Add(f.Text & ": " & ex.Message)
+            f.Close()
+            Return
+        End Try
+        Dim botones As List(Of Button) = Controles(f).OfType(Of Button)().ToList()
+        Dim guardar As Button = botones.FirstOrDefault(Function(b) b.Text = "Save" OrElse b.Text = "&Save")
+        If guardar IsNot Nothing AndAlso _archivo IsNot Nothing Then
+            Vistos.Add(f.Text)
+            Controles(f).OfType(Of ComboBox)().First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = _archivo
+            guardar.PerformClick()
+            Return
+        End If
+        ' Mono's message box draws its text itself and keeps it in a field.
+        Dim campo As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Vistos.Add(f.Text & ": " & If(campo IsNot Nothing, CStr(campo.GetValue(f)), String.Join(" ", Controles(f).OfType(Of Label)().Select(Function(l) l.Text))))
+        ' OK confirms the action asked for; a Yes/No question (e.g. "open the licence web page?") gets No.
+        Dim boton As Button = If(botones.FirstOrDefault(Function(b) b.DialogResult = DialogResult.OK OrElse b.Text.Replace("&", "") = "OK"),
+                                 botones.FirstOrDefault(Function(b) b.DialogResult = DialogResult.No OrElse b.Text.Replace("&", "") = "No"))
+        If boton IsNot Nothing Then boton.PerformClick() Else f.Close()
     End Sub
 
     Private Shared Iterator Function Controles(ByVal c As Control) As IEnumerable(Of Control)

@@ -1,12 +1,10 @@
 Imports System.Reflection
 Imports Xunit
 
-' frmPrincipal's block buttons of the client, product, supplier and employee tabs: the row is
-' found with the tab's own search, selected, and the button pressed twice (confirming each time);
-' the row and the database show it blocked, then unblocked.
+' frmPrincipal's block buttons of the client, product, supplier and employee tabs: the row is found
+' with the tab's own search, selected, and the button pressed twice (confirming each time); the row
+' and the database show it blocked, then unblocked.
 Public Class ManejadoresTests
-    Private Const Empresa As Integer = 9103
-
     Private Shared Function Miembro(ByVal objeto As Object, ByVal nombre As String) As Object
         Const todos As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
         Dim p As PropertyInfo = objeto.GetType().GetProperty(nombre, todos)
@@ -19,6 +17,19 @@ Public Class ManejadoresTests
         GetType(DevComponents.DotNetBar.BaseItem).GetMethod("RaiseClick", BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, Type.EmptyTypes, Nothing).Invoke(boton, Nothing)
     End Sub
 
+    ''' <summary>
+    ''' Shows the main window as the start does; without a licence it opens the set-up wizard over
+    ''' the tabs, and the user leaves it.
+    ''' </summary>
+    Private Shared Sub Abrir(ByVal ventana As MetroBill.frmPrincipal, ByVal d As Dialogos)
+        ventana.Show()
+        Application.DoEvents()
+        Assert.True(d.Errores.Count = 0, d.Todo)
+        CType(Miembro(Miembro(Miembro(ventana, "_Commands"), "WizardCommands"), "Cancel"), DevComponents.DotNetBar.Command).Execute()
+        Application.DoEvents()
+        Assert.True(d.Errores.Count = 0, d.Todo)
+    End Sub
+
     Private Shared Function Valor(ByVal sql As String) As String
         Return Conector().ejecutar_escalar(sql)
     End Function
@@ -29,35 +40,13 @@ Public Class ManejadoresTests
     ''' </summary>
     Private Shared Sub BloquearYDesbloquear(ByVal pestana As String, ByVal casilla As String, ByVal filtro As String, ByVal texto As String, ByVal buscar As String,
                                             ByVal rejilla As String, ByVal columna As String, ByVal bloquear As String, ByVal bloqueado As Func(Of Boolean),
-                                            Optional ByVal casillaEmpresa As String = Nothing, Optional ByVal comboEmpresa As String = Nothing)
-        ' The main window makes documentos\ in the program's folder (under a test, the test host's).
-        Dim documentos As String = IO.Path.Combine(Application.StartupPath, "documentos")
-        Dim habia As Boolean = IO.Directory.Exists(documentos)
-        Try
-            AbrirYAlternar(pestana, casilla, filtro, texto, buscar, rejilla, columna, bloquear, bloqueado, casillaEmpresa, comboEmpresa)
-        Finally
-            If Not habia AndAlso IO.Directory.Exists(documentos) Then IO.Directory.Delete(documentos, True)
-        End Try
-    End Sub
-
-    Private Shared Sub AbrirYAlternar(ByVal pestana As String, ByVal casilla As String, ByVal filtro As String, ByVal texto As String, ByVal buscar As String,
-                                      ByVal rejilla As String, ByVal columna As String, ByVal bloquear As String, ByVal bloqueado As Func(Of Boolean),
-                                      ByVal casillaEmpresa As String, ByVal comboEmpresa As String)
+                                            Optional ByVal alAbrir As Action(Of MetroBill.frmPrincipal) = Nothing)
         Using d As New Dialogos
             Using ventana As New MetroBill.frmPrincipal
-                ventana.Show()
-                Application.DoEvents()
-                Assert.True(d.Errores.Count = 0, d.Todo)
-                ' Without a licence the start opens the set-up wizard over the tabs; the user leaves it.
-                CType(Miembro(Miembro(Miembro(ventana, "_Commands"), "WizardCommands"), "Cancel"), DevComponents.DotNetBar.Command).Execute()
-                Application.DoEvents()
+                Abrir(ventana, d)
                 CType(Miembro(ventana, pestana), DevComponents.DotNetBar.Metro.MetroTabItem).Select()
                 Application.DoEvents()
-                ventana.Refresh()
-                If casillaEmpresa IsNot Nothing Then
-                    CType(Miembro(ventana, comboEmpresa), ComboBox).SelectedValue = Empresa
-                    CType(Miembro(ventana, casillaEmpresa), CheckBox).Checked = True
-                End If
+                If alAbrir IsNot Nothing Then alAbrir(ventana)
                 CType(Miembro(ventana, filtro), Control).Text = texto
                 CType(Miembro(ventana, casilla), CheckBox).Checked = True
                 Pulsar(Miembro(ventana, buscar))
@@ -76,19 +65,25 @@ Public Class ManejadoresTests
         End Using
     End Sub
 
+    ' A client is blocked for one company: the tab's company filter (its combo shows the company
+    ' the free edition works with) is ticked, and the client is linked to that company.
     <Fact>
     Public Sub Cliente_se_bloquea_y_desbloquea_desde_su_pestana()
         Preparar()
         Dim rfc As String = BaseDatosTests.RfcNuevo("BLQ")
-        Ejecutar("INSERT IGNORE INTO cat_empresas (emp_ID, emp_nombre, emp_rfc) VALUES (@p0, 'EMPRESA DE BLOQUEOS', 'AAA010101AAA')", Empresa)
+        Dim empresa As String = ""
         Try
-            Dim id As String = New clsCliente With {.EmpresaID = CStr(Empresa)}.insertar_cliente("", 2, "CLIENTE A BLOQUEAR", rfc, "", "", "", "", "", "", "", 1, 1, 1, "", "", "", "", "", "", "", "", "México", "", "", False)
             BloquearYDesbloquear("tabClientes", "chbRFCCliente", "txtRFCCliente", rfc, "bbClienteBuscar", "dgvClientes", "BORR", "bbClienteBloquear",
-                                 Function() CBool(Valor("SELECT rce_bloqueado FROM rel_cli_emp WHERE rce_clienteID = " & id & " AND rce_empresaID = " & Empresa)),
-                                 "chbEmpresaCli", "cbxEmpresaCli")
+                                 Function() CBool(Valor("SELECT R.rce_bloqueado FROM rel_cli_emp AS R INNER JOIN cat_clientes AS C ON C.cli_ID = R.rce_clienteID WHERE C.cli_rfc = '" & rfc & "' AND R.rce_empresaID = " & empresa)),
+                                 Sub(ventana)
+                                     empresa = CType(Miembro(ventana, "cbxEmpresaCli"), ComboBox).SelectedValue.ToString
+                                     Dim nuevo As New clsCliente With {.EmpresaID = empresa}
+                                     nuevo.insertar_cliente("", 2, "CLIENTE A BLOQUEAR", rfc, "", "", "", "", "", "", "", 1, 1, 1, "", "", "", "", "", "", "", "", "México", "", "", False)
+                                     Assert.Equal("", "" & nuevo.mensajeDeError)
+                                     CType(Miembro(ventana, "chbEmpresaCli"), CheckBox).Checked = True
+                                 End Sub)
         Finally
             BaseDatosTests.BorrarCliente(rfc)
-            Ejecutar("DELETE FROM cat_empresas WHERE emp_ID = @p0", Empresa)
         End Try
     End Sub
 
@@ -122,29 +117,31 @@ Public Class ManejadoresTests
         End Try
     End Sub
 
+    ' An employee is blocked for one company, as a client is.
     <Fact>
     Public Sub Empleado_se_bloquea_y_desbloquea_desde_su_pestana()
         Preparar()
         Dim rfc As String = BaseDatosTests.RfcNuevo("EBL")
-        Dim anterior As Object = Ajustes("EmpresaID")
-        Ejecutar("INSERT IGNORE INTO cat_empresas (emp_ID, emp_nombre, emp_rfc) VALUES (@p0, 'EMPRESA DE BLOQUEOS', 'AAA010101AAA')", Empresa)
+        Dim empresa As String = ""
         Ejecutar("INSERT IGNORE INTO cat_bancos (ban_ID, ban_nombre, ban_codigo, ban_estatus) VALUES (9001, 'BANCO DE PRUEBA', '999', 1)")
+        Dim anterior As Object = Ajustes("EmpresaID")
         Try
-            ' New employees are linked to the company of the settings.
-            Ajustes("EmpresaID") = Empresa
-            Dim e As New clsEmpleados
-            e.insertar_empleado("", "", 1, "EMPLEADO A BLOQUEAR", rfc, "", "XEXX010101HNEXXXA4", "", "", "", "", "", 1, 1, 1, "", "", "", "", "", "", "", "", "México", "", "",
-                                "0099", 2, "", 1, "", 9001, New Date(2020, 1, 15), 1, 1, 1, 1, "500", "1", "520", False, "No", "NLE")
-            Assert.Equal("", "" & e.mensajeDeError)
-            Dim id As String = Valor("SELECT cli_ID FROM cat_clientes WHERE cli_rfc = '" & rfc & "'")
             BloquearYDesbloquear("tabEmpleados", "chbRFCEmpleado", "txtRFCEmpleado", rfc, "bbEmpleadoBuscar", "dgvEmpleados", "ColBloqEmp", "bbEmpleadoBloquear",
-                                 Function() CBool(Valor("SELECT rce_bloqueado FROM rel_cli_emp WHERE rce_clienteID = " & id & " AND rce_empresaID = " & Empresa)),
-                                 "chbEmpresaEmp", "cbxEmpresaEmp")
+                                 Function() CBool(Valor("SELECT R.rce_bloqueado FROM rel_cli_emp AS R INNER JOIN cat_clientes AS C ON C.cli_ID = R.rce_clienteID WHERE C.cli_rfc = '" & rfc & "' AND R.rce_empresaID = " & empresa)),
+                                 Sub(ventana)
+                                     ' New employees are linked to the company of the settings.
+                                     empresa = CType(Miembro(ventana, "cbxEmpresaEmp"), ComboBox).SelectedValue.ToString
+                                     Ajustes("EmpresaID") = CInt(empresa)
+                                     Dim e As New clsEmpleados
+                                     e.insertar_empleado("", "", 1, "EMPLEADO A BLOQUEAR", rfc, "", "XEXX010101HNEXXXA4", "", "", "", "", "", 1, 1, 1, "", "", "", "", "", "", "", "", "México", "", "",
+                                                         "0099", 2, "", 1, "", 9001, New Date(2020, 1, 15), 1, 1, 1, 1, "500", "1", "520", False, "No", "NLE")
+                                     Assert.Equal("", "" & e.mensajeDeError)
+                                     CType(Miembro(ventana, "chbEmpresaEmp"), CheckBox).Checked = True
+                                 End Sub)
         Finally
             Ajustes("EmpresaID") = anterior
             BaseDatosTests.BorrarCliente(rfc)
             Ejecutar("DELETE FROM cat_bancos WHERE ban_ID = 9001")
-            Ejecutar("DELETE FROM cat_empresas WHERE emp_ID = @p0", Empresa)
         End Try
     End Sub
 End Class
@@ -191,13 +188,12 @@ Public Class FacturaTests
         Dim respuesta As Func(Of Form, Boolean) =
             Function(f)
                 If TypeOf f Is frmProductoBusqueda Then
-                    Dim busqueda As frmProductoBusqueda = CType(f, frmProductoBusqueda)
-                    busqueda.BuscarProducto()
+                    ' The search ran when the dialog loaded.
                     Dim lista As DataGridView = CType(PantallasTests.Campo(f, "dgvProducto"), DataGridView)
                     Dim fila As DataGridViewRow = lista.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("CODIGO").Value) = codigos(siguiente))
                     lista.CurrentCell = fila.Cells("CODIGO")
                     siguiente += 1
-                    busqueda.DialogResult = DialogResult.OK
+                    f.DialogResult = DialogResult.OK
                     Return True
                 ElseIf TypeOf f Is frmDescuento Then
                     PantallasTests.Campo(f, "txtImporte").Text = "25"
@@ -208,9 +204,12 @@ Public Class FacturaTests
             End Function
         Using d As New Dialogos With {.Respuesta = respuesta}
             Dim panel As New MetroBill.FacturaControl
-            Using PantallasTests.Mostrar(panel)
+            Dim ventana As Form = PantallasTests.Mostrar(panel)
+            Dim completo As Boolean = False
+            Try
                 Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvProductos"), DataGridView)
                 Clic(grid, "ColumnBuscar", grid.NewRowIndex)
+                Assert.True(1 = siguiente AndAlso 2 = grid.Rows.Count, d.Todo)
                 grid.Rows(0).Cells("ColCantidad").Value = 2
                 Clic(grid, "ColumnBuscar", grid.NewRowIndex)
                 Assert.True(2 = siguiente AndAlso 3 = grid.Rows.Count, d.Todo)
@@ -230,7 +229,14 @@ Public Class FacturaTests
                 Assert.Equal(28D, Importe(panel, "txtIVA"))
                 Assert.Equal(203D, Importe(panel, "txtTotal"))
                 Assert.True(d.Errores.Count = 0, d.Todo)
-            End Using
+                completo = True
+            Finally
+                ' Closing the panel is part of the job; a failure above is the one reported.
+                Try
+                    ventana.Dispose()
+                Catch ex As Exception When Not completo
+                End Try
+            End Try
         End Using
     End Sub
 End Class

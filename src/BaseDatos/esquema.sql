@@ -236,7 +236,7 @@ CREATE TABLE cat_productos (
   prod_codigoproveedor VARCHAR(255) NULL,
   prod_codigobarras VARCHAR(255) NULL,
   prod_rutaimagen LONGTEXT NULL,
-  prod_modulo INT NULL,
+  prod_modulo INT NULL DEFAULT 1,
   prod_cuentapredial VARCHAR(255) NULL
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
@@ -999,6 +999,10 @@ INSERT INTO cat_proveedores (prv_rfc, prv_nombre, prv_empresaID, prv_condicionID
 -- First profile (all permissions) and first user of a new installation
 INSERT INTO cat_perfiles (per_ID, per_descripcion, per_permisos, per_estatus) VALUES (1,'ADMINISTRADOR','TODOS',1);
 INSERT INTO cat_usuarios (usr_ID, usr_usuario, usr_clave, usr_perfilID, usr_estatus) VALUES (1,'ADMIN','ADMIN',1,1);
+
+-- First rows of the catalogues the client and employee screens select from (the import code adds the same).
+INSERT INTO cat_condicionespago (cond_ID, cond_codigo, cond_descripcion, cond_dias, cond_estatus) VALUES (1,'1','CONTADO',0,1);
+INSERT INTO cat_bancos (ban_ID, ban_codigo, ban_nombre, ban_descripcion, ban_estatus) VALUES (1,'GEN','GENERICO','GENERICO',1);
 
 -- The main window opens on the first company; the set-up wizard completes it (RFC of the demo settings).
 INSERT INTO cat_empresas (emp_ID, emp_nombre, emp_rfc) VALUES (1,'MI EMPRESA','AAD990814BP7');

@@ -94,6 +94,14 @@ Namespace DevComponents.DotNetBar.Controls
     Public Class DataGridViewX
         Inherits DataGridView
         Public Property HighlightSelectedColumnHeaders As Boolean
+        ' Mono leaves the base value Nothing while the grid is not on screen; the first row's first
+        ' cell is the one the grid shows first, as the program's scroll code expects.
+        Public Shadows ReadOnly Property FirstDisplayedCell As DataGridViewCell
+            Get
+                If MyBase.FirstDisplayedCell IsNot Nothing OrElse RowCount = 0 OrElse ColumnCount = 0 Then Return MyBase.FirstDisplayedCell
+                Return Rows(Math.Max(0, FirstDisplayedScrollingRowIndex)).Cells(Math.Max(0, FirstDisplayedScrollingColumnIndex))
+            End Get
+        End Property
     End Class
 
     ''' <summary>Button column whose buttons show the column's Image (and its Text when the cell has no value).</summary>
