@@ -89,13 +89,15 @@ Public Class BaseDatosTests
             ' A price of zero is refused before anything is written.
             Assert.Equal("0", New clsProductos().guardarDatos(False, codigo, "Sin precio", 9001, 9001, "", 0, 0, "", 0, ""))
 
-            ' eliminar_producto blocks it; frmPrincipal's product list still shows it, flagged in BORRA.
+            ' eliminar_producto blocks it (the row stays); called again, it unblocks it.
             Dim baja As New clsProductos
             baja.eliminar_producto(codigo)
             Assert.Equal("", "" & baja.mensajeDeError)
-            Dim lista As DataTable = baja.busqueda_productos(codigo, "", "", "")
-            Assert.Equal(1, lista.Rows.Count)
-            Assert.True(CBool(lista.Rows(0)("BORRA")))
+            Dim bloqueado As Func(Of Boolean) = Function() CBool(Conector().ejecutar_escalar("SELECT prod_bloqueado FROM cat_productos WHERE prod_codigo = '" & codigo & "'"))
+            Assert.True(bloqueado())
+            baja.eliminar_producto(codigo)
+            Assert.Equal("Producto desbloqueado", baja.mensajeDeError)
+            Assert.False(bloqueado())
         Finally
             Ejecutar("DELETE FROM cat_productos WHERE prod_codigo = @p0", codigo)
             Ejecutar("DELETE FROM cat_tipoproductos WHERE tpp_ID = 9001")

@@ -1,9 +1,10 @@
 Imports System.Reflection
 Imports Xunit
 
-' frmPrincipal's block buttons of the client, product, supplier and employee tabs: the row is found
+' frmPrincipal's block buttons of the client, supplier and employee tabs: the row is found
 ' with the tab's own search, selected, and the button pressed twice (confirming each time); the row
-' and the database show it blocked, then unblocked.
+' and the database show it blocked, then unblocked. (The products tab's search is the free edition's
+' SELECT TOP 2, an Access-only query, so its button is tested through clsProductos in BaseDatosTests.)
 Public Class ManejadoresTests
     Private Shared Function Miembro(ByVal objeto As Object, ByVal nombre As String) As Object
         Const todos As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
@@ -88,23 +89,6 @@ Public Class ManejadoresTests
     End Sub
 
     <Fact>
-    Public Sub Producto_se_bloquea_y_desbloquea_desde_su_pestana()
-        Preparar()
-        Dim codigo As String = "BLQ" & Guid.NewGuid().ToString("N").Substring(0, 6)
-        Ejecutar("INSERT IGNORE INTO cat_tipoproductos (tpp_ID, tpp_descripcion, tpp_tasaiva, tpp_tasaieps, tpp_tasaivaret) VALUES (9001, 'Tipo de prueba', 16, 0, 0)")
-        Ejecutar("INSERT IGNORE INTO cat_unidadmedida (um_ID, um_descripcion) VALUES (9001, 'PIEZA')")
-        Ejecutar("INSERT INTO cat_productos (prod_codigo, prod_descripcion, prod_tipoID, prod_unidadID, prod_precio, prod_costo, prod_utilidad, prod_codigobarras, prod_rutaimagen, prod_bloqueado, prod_modulo) VALUES (@p0, 'PRODUCTO A BLOQUEAR', 9001, 9001, 10, 0, 0, '', '', 0, 1)", codigo)
-        Try
-            BloquearYDesbloquear("tabProductos", "chbCodigoProducto", "txtCodigoProducto", codigo, "bbProductoBuscar", "dgvProductos", "BORRA", "bbProductoBloquear",
-                                 Function() CBool(Valor("SELECT prod_bloqueado FROM cat_productos WHERE prod_codigo = '" & codigo & "'")))
-        Finally
-            Ejecutar("DELETE FROM cat_productos WHERE prod_codigo = @p0", codigo)
-            Ejecutar("DELETE FROM cat_tipoproductos WHERE tpp_ID = 9001")
-            Ejecutar("DELETE FROM cat_unidadmedida WHERE um_ID = 9001")
-        End Try
-    End Sub
-
-    <Fact>
     Public Sub Proveedor_se_bloquea_y_desbloquea_desde_su_pestana()
         Preparar()
         Dim rfc As String = BaseDatosTests.RfcNuevo("PBL")
@@ -146,8 +130,9 @@ Public Class ManejadoresTests
     End Sub
 End Class
 
-' The invoice panel (FacturaControl): its totals follow the lines added (through the product search)
-' and removed, and the discount given in its discount dialog.
+' The invoice panel (FacturaControl): its totals follow the lines added (a product code put in a
+' new line's code cell, which the panel looks up) and removed, and the discount given in its
+' discount dialog. (Its search button opens the free edition's SELECT TOP 2, an Access-only query.)
 Public Class FacturaTests
 
     Private Shared Function Importe(ByVal panel As Control, ByVal campo As String) As Double
@@ -157,6 +142,15 @@ Public Class FacturaTests
     Private Shared Sub Clic(ByVal grid As DataGridView, ByVal columna As String, ByVal fila As Integer)
         grid.CurrentCell = grid.Rows(fila).Cells(columna)
         GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(grid.Columns(columna).Index, fila)})
+    End Sub
+
+    ''' <summary>
+    ''' Adds a line and puts the product code in its code cell, as the panel's search does with the
+    ''' product chosen; the panel looks the code up and fills the line.
+    ''' </summary>
+    Private Shared Sub Agregar(ByVal grid As DataGridView, ByVal codigo As String)
+        grid.Rows.Add()
+        grid.Rows(grid.NewRowIndex - 1).Cells("ColCodigo").Value = codigo
     End Sub
 
     <Fact>
@@ -183,24 +177,13 @@ Public Class FacturaTests
     End Sub
 
     Private Shared Sub Totales(ByVal codigos As String())
-        Dim siguiente As Integer = 0
-        ' The product search picks the next product; the discount dialog gets 25 off, accepted.
+        ' The discount dialog gets 25 off, accepted.
         Dim respuesta As Func(Of Form, Boolean) =
             Function(f)
-                If TypeOf f Is frmProductoBusqueda Then
-                    ' The search ran when the dialog loaded.
-                    Dim lista As DataGridView = CType(PantallasTests.Campo(f, "dgvProducto"), DataGridView)
-                    Dim fila As DataGridViewRow = lista.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("CODIGO").Value) = codigos(siguiente))
-                    lista.CurrentCell = fila.Cells("CODIGO")
-                    siguiente += 1
-                    f.DialogResult = DialogResult.OK
-                    Return True
-                ElseIf TypeOf f Is frmDescuento Then
-                    PantallasTests.Campo(f, "txtImporte").Text = "25"
-                    CType(PantallasTests.Campo(f, "btnAceptar"), Button).PerformClick()
-                    Return True
-                End If
-                Return False
+                If Not TypeOf f Is frmDescuento Then Return False
+                PantallasTests.Campo(f, "txtImporte").Text = "25"
+                CType(PantallasTests.Campo(f, "btnAceptar"), Button).PerformClick()
+                Return True
             End Function
         Using d As New Dialogos With {.Respuesta = respuesta}
             Dim panel As New MetroBill.FacturaControl
@@ -208,11 +191,11 @@ Public Class FacturaTests
             Dim completo As Boolean = False
             Try
                 Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvProductos"), DataGridView)
-                Clic(grid, "ColumnBuscar", grid.NewRowIndex)
-                Assert.True(1 = siguiente AndAlso 2 = grid.Rows.Count, d.Todo)
+                Agregar(grid, codigos(0))
+                Assert.True(2 = grid.Rows.Count AndAlso "ARTICULO UNO" = CStr(grid.Rows(0).Cells("ColDescripcion").Value), d.Todo)
                 grid.Rows(0).Cells("ColCantidad").Value = 2
-                Clic(grid, "ColumnBuscar", grid.NewRowIndex)
-                Assert.True(2 = siguiente AndAlso 3 = grid.Rows.Count, d.Todo)
+                Agregar(grid, codigos(1))
+                Assert.True(3 = grid.Rows.Count AndAlso "ARTICULO DOS" = CStr(grid.Rows(1).Cells("ColDescripcion").Value), d.Todo)
                 Assert.Equal(250D, Importe(panel, "txtSubtotal"))
                 Assert.Equal(40D, Importe(panel, "txtIVA"))
                 Assert.Equal(290D, Importe(panel, "txtTotal"))
