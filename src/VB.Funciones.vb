@@ -175,7 +175,7 @@ Public Class clsFunciones
 
         Select Case CType(My.Settings.TipoConexion, Integer)
 
-            Case tipo_de_conexion.SQLSERVER
+            Case tipo_de_conexion.SQL_Server
 
                 bd.ejecuta_sentencia("sp_configure 'show advanced options',1 reconfigure with override;")
                 bd.ejecuta_sentencia("sp_configure 'Ad Hoc Distributed Queries',1 reconfigure with override;")

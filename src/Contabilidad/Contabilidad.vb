@@ -1,9 +1,6 @@
 Imports System.Globalization
-Imports System.Security.Cryptography.X509Certificates
 Imports System.Text
 Imports System.Xml
-Imports Org.BouncyCastle.Crypto
-Imports Org.BouncyCastle.Security
 
 Namespace Contabilidad
 
@@ -298,34 +295,29 @@ Namespace Contabilidad
                 res._mensajeInterno = "No se ha agregado la cabecera del documento a sellar."
                 Return res
             End If
+            ' The company's certificate and key are read and used as for a CFDI (RVCertificados).
+            Dim certificado As New RVCertificados.Certificado
+            Dim llave As New RVCertificados.LlavePrivada
             Try
-                Dim certificado As New X509Certificate2(Convert.FromBase64String(certificadoBase64))
-                Dim llave As AsymmetricKeyParameter = PrivateKeyFactory.DecryptKey(If(claveLlave, "").ToCharArray, Convert.FromBase64String(llaveBase64))
-                Dim firmador As ISigner = SignerUtilities.GetSigner("SHA256withRSA")
-                firmador.Init(True, llave)
-                Dim datos As Byte() = Encoding.UTF8.GetBytes(CadenaOriginal(doc))
-                firmador.BlockUpdate(datos, 0, datos.Length)
-                Dim raiz As XmlElement = doc.DocumentElement
-                raiz.SetAttribute("Sello", Convert.ToBase64String(firmador.GenerateSignature()))
-                raiz.SetAttribute("noCertificado", NumeroCertificado(certificado))
-                raiz.SetAttribute("Certificado", Convert.ToBase64String(certificado.RawData))
-            Catch ex As Exception
+                certificado.cargarBytes(Convert.FromBase64String(If(certificadoBase64, "")))
+                llave.cargarBytes(Convert.FromBase64String(If(llaveBase64, "")), claveLlave)
+            Catch ex As FormatException
                 res._mensajeInterno = "No se pudo sellar el documento con el certificado y la llave de la empresa: " & ex.Message
+                Return res
             End Try
+            Dim sello As String = ""
+            If certificado.MensajeDeError = "" And llave.MensajeDeError = "" Then sello = llave.sellar(CadenaOriginal(doc), "SHA-256withRSA")
+            If sello = "" Then
+                res._mensajeInterno = "No se pudo sellar el documento con el certificado y la llave de la empresa: " & certificado.MensajeDeError & llave.MensajeDeError
+                Return res
+            End If
+            Dim raiz As XmlElement = doc.DocumentElement
+            raiz.SetAttribute("Sello", sello)
+            raiz.SetAttribute("noCertificado", certificado.NoSerie)
+            raiz.SetAttribute("Certificado", certificado.exportarB64())
             Return res
         End Function
 
-        ' The SAT writes the 20-digit certificate number as the ASCII bytes of the serial number.
-        Private Shared Function NumeroCertificado(ByVal certificado As X509Certificate2) As String
-            Dim serie As String = certificado.SerialNumber
-            Dim numero As New StringBuilder
-            For i As Integer = 0 To serie.Length - 2 Step 2
-                Dim c As Char = ChrW(Convert.ToInt32(serie.Substring(i, 2), 16))
-                If Not Char.IsDigit(c) Then Return serie
-                numero.Append(c)
-            Next
-            Return numero.ToString
-        End Function
 #End Region
 
     End Class

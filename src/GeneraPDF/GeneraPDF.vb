@@ -383,12 +383,8 @@ Namespace GeneraPDF
         End Function
 
         Private Function CodigoQR(ByVal texto As String) As Byte()
-            Dim encoder As New Gma.QrCodeNet.Encoding.QrEncoder(Gma.QrCodeNet.Encoding.ErrorCorrectionLevel.M)
-            Dim qr As Gma.QrCodeNet.Encoding.QrCode = encoder.Encode(texto)
-            Dim renderer As New Gma.QrCodeNet.Encoding.Windows.Render.GraphicsRenderer(New Gma.QrCodeNet.Encoding.Windows.Render.FixedCodeSize(200, Gma.QrCodeNet.Encoding.Windows.Render.QuietZoneModules.Zero), Brushes.Black, Brushes.White)
-            Using ms As New MemoryStream
-                renderer.WriteToStream(qr.Matrix, System.Drawing.Imaging.ImageFormat.Png, ms)
-                Return ms.ToArray
+            Using evlaFen As New Global.clsEvlaFen
+                Return evlaFen.ConvertirQrCode(texto, 200)
             End Using
         End Function
 

@@ -207,7 +207,7 @@ Partial Public Class EmpresaNuevaControl
         IndicadorDeColores()
     End Sub
 
-    Private Function regresarCodigoApp() As Integer
+    Friend Shared Function regresarCodigoApp() As Integer
         ' Both spellings of the product name map to the same codes. Version type 1 gives 5, and
         ' any other type gives 6. Unknown products also get 6.
         Select Case My.Settings.NombreProducto

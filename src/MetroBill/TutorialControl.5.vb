@@ -358,7 +358,7 @@ Partial Public Class TutorialControl
                 datosAcceso.strPassword = My.Settings.contrasenaCFDI
             End If
             ws.AuthSoapHdValue = datosAcceso
-            Dim respuesta As BelraBex.Structmanifiesto = ws.subirmanifiestoapp(EmpresaNuevaControl.Base64Encode(File.ReadAllText(rutaXML)), regresarCodigoApp(), "ID_APLICACION")
+            Dim respuesta As BelraBex.Structmanifiesto = ws.subirmanifiestoapp(EmpresaNuevaControl.Base64Encode(File.ReadAllText(rutaXML)), EmpresaNuevaControl.regresarCodigoApp(), "ID_APLICACION")
             If respuesta.Status = 0 Or respuesta.Status = 601 Then
                 manifiestoEnviado = True
                 ToastNotification.Show(Me, If(respuesta.Status = 601, "Esta empresa ya había firmado previamente el manifiesto.", "Manifiesto firmado y enviado correctamente."), My.Resources.Aceptar32, 5000, eToastGlowColor.Blue, eToastPosition.BottomCenter)
@@ -372,25 +372,6 @@ Partial Public Class TutorialControl
         Return manifiestoEnviado
     End Function
 
-    ''' <summary>
-    ''' The application code the manifest service knows the product by (as in EmpresaNuevaControl).
-    ''' </summary>
-    Private Function regresarCodigoApp() As Integer
-        Select Case My.Settings.NombreProducto
-            Case "JalriTor Electrónica", "QuaviVel"
-                Return If(My.Settings.TipoVersion = 1, 5, 6)
-            Case "DORRILIA Escritorio"
-                Return 3
-            Case "TF Facturas"
-                Return 8
-            Case "FC Escritorio"
-                Return 9
-            Case "Ecco Facturas"
-                Return 10
-            Case Else
-                Return 6
-        End Select
-    End Function
 #End Region
 
 End Class

@@ -1024,10 +1024,8 @@ Namespace RVCFDI
         ''' The QR code of texto as a PNG image.
         ''' </summary>
         Public Function ConvertirQrCode(ByVal texto As String) As Byte()
-            Using generador As New QRCoder.QRCodeGenerator()
-                Using datos As QRCoder.QRCodeData = generador.CreateQrCode(If(texto, ""), QRCoder.QRCodeGenerator.ECCLevel.M)
-                    Return New QRCoder.PngByteQRCode(datos).GetGraphic(5)
-                End Using
+            Using evlaFen As New Global.clsEvlaFen
+                Return evlaFen.ConvertirQrCode(If(texto, ""), 200)
             End Using
         End Function
 #End Region

@@ -29,7 +29,6 @@ Public Class clsConectorBD
     ''' </summary>
     Public Enum tipo_de_conexion As Integer
         SQL_Server = 1
-        SQLSERVER = 1
         mySQL = 2
         oleDB = 3
         Odbc = 4
