@@ -173,4 +173,76 @@ Public Class PantallasTests
                 End Try
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Factura_de_entrada_se_captura_en_FacturaEntradaControl()
+        Preparar()
+        Const empresaEntradas As Integer = 9103
+        Dim rfc As String = BaseDatosTests.RfcNuevo("ENT")
+        Dim carpeta As String = IO.Path.Combine(IO.Path.GetTempPath(), "entradas" & rfc)
+        Dim archivo As String = IO.Path.Combine(carpeta, "csd.cer")
+        IO.Directory.CreateDirectory(carpeta)
+        IO.File.WriteAllText(archivo, "")
+        ' A company that passes cumple_condiciones: its CSD files and folders exist, they are stored
+        ' in base 64 and it has a regime.
+        Ejecutar("INSERT IGNORE INTO cat_empresas (emp_ID, emp_nombre, emp_rfc, emp_archivocertificado, emp_archivollave, emp_carpetaxml, emp_carpetapdf, emp_calle, emp_municipio, emp_estado, emp_pais, emp_codigopostal) VALUES (@p0, 'EMPRESA DE ENTRADAS', 'AAA010101AAA', @p1, @p1, @p2, @p2, 'Principal', 'Monterrey', 'Nuevo León', 'México', '64000')", empresaEntradas, archivo, carpeta)
+        Ejecutar("INSERT INTO cat_certificados (cer_empresaID, cer_base64certificado, cer_base64llaveprivada) VALUES (@p0, 'MA==', 'MA==')", empresaEntradas)
+        Ejecutar("INSERT INTO rel_empresa_regimen (rel_empresaID, rel_regimenID) VALUES (@p0, 1)", empresaEntradas)
+        ' The supplier search asks for a new supplier, whose form gets its data and is accepted.
+        Dim respuesta As Func(Of Form, Boolean) =
+            Function(f)
+                If TypeOf f Is frmProveedorBusqueda Then
+                    CType(Campo(f, "btnNuevo"), Button).PerformClick()
+                    Return True
+                End If
+                If Not TypeOf f Is frmProveedorEntradas Then Return False
+                Campo(f, "txtRFC").Text = rfc
+                Campo(f, "txtNombre").Text = "PROVEEDOR DE ENTRADA"
+                Campo(f, "txtCalle").Text = "Hidalgo"
+                Campo(f, "txtPais").Text = "México"
+                CType(Campo(f, "btnAceptar"), Button).PerformClick()
+                Return True
+            End Function
+        ' The panel takes its currency symbol from the culture's region, as on the users' machines.
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
+        Try
+            Using d As New Dialogos With {.Respuesta = respuesta}
+                Dim panel As New MetroBill.FacturaEntradaControl
+                Using Mostrar(panel)
+                    CType(Campo(panel, "cbxEmpresa"), ComboBox).SelectedValue = empresaEntradas
+                    ' An invoice without articles is refused.
+                    Assert.False(panel.Guardar())
+                    Assert.Contains("mayor a $0.00", d.Todo)
+                    Dim grid As DataGridView = CType(Campo(panel, "dgvProductos"), DataGridView)
+                    grid.Rows.Add()
+                    With grid.Rows(0)
+                        .Cells("DESCRIPCION").Value = "PAPEL"
+                        .Cells("UNIDAD").Value = "Pieza"
+                        .Cells("CANTIDAD").Value = 2
+                        .Cells("VALOR").Value = 50
+                        .Cells("TASA").Value = 16
+                    End With
+                    CType(Campo(panel, "btnProveedor"), Button).PerformClick()
+                    Assert.Equal(rfc, Campo(panel, "txtRFCProveedor").Text)
+                    Assert.True(panel.Guardar(), d.Todo)
+                End Using
+                Assert.True(d.Errores.Count = 0, d.Todo)
+            End Using
+            ' The incoming-invoices tab lists it: its query joins the supplier and the payment method.
+            Dim fila As DataRow = Conector().obtener_renglon("SELECT ent_ID, ent_total, prv_nombre FROM top_entradas AS A, cat_proveedores AS B, cat_metodopago AS D WHERE ent_proveedorID = prv_ID AND ent_metodopagoID = met_ID AND ent_empresaID = " & empresaEntradas & " AND prv_rfc = '" & rfc & "'")
+            Assert.Equal(116D, CDec(fila("ent_total")))
+            Assert.Equal("PROVEEDOR DE ENTRADA", fila("prv_nombre").ToString())
+            Assert.Equal("100.000000", Conector().ejecutar_escalar("SELECT end_importe FROM top_entradasdet WHERE end_provisionID = " & fila("ent_ID").ToString()))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+            Ejecutar("DELETE FROM top_entradasdet WHERE end_provisionID IN (SELECT ent_ID FROM top_entradas WHERE ent_empresaID = @p0)", empresaEntradas)
+            Ejecutar("DELETE FROM top_entradas WHERE ent_empresaID = @p0", empresaEntradas)
+            Ejecutar("DELETE FROM cat_proveedores WHERE prv_rfc = @p0", rfc)
+            Ejecutar("DELETE FROM rel_empresa_regimen WHERE rel_empresaID = @p0", empresaEntradas)
+            Ejecutar("DELETE FROM cat_certificados WHERE cer_empresaID = @p0", empresaEntradas)
+            Ejecutar("DELETE FROM cat_empresas WHERE emp_ID = @p0", empresaEntradas)
+            IO.Directory.Delete(carpeta, True)
+        End Try
+    End Sub
 End Class

@@ -12,20 +12,20 @@ Partial Public Class FacturaEntradaControl
 
         proveedor.insertar_proveedor(_frmProveedor.txtRFC.Text,
             _frmProveedor.txtNombre.Text,
-            CType(_frmProveedor.cbxPersona.SelectedIndex, clsProveedor.tipo_de_persona).ToString(),
             _frmProveedor.txtCalle.Text,
             _frmProveedor.txtNoExt.Text,
             _frmProveedor.txtNoInt.Text,
             _frmProveedor.txtReferencia.Text,
-            _frmProveedor.txtPais.Text,
-            _frmProveedor.cbxEstado.Text,
-            _frmProveedor.cbxMunicipio.Text,
-            _frmProveedor.cbxLocalidad.Text,
             _frmProveedor.cbxColonia.Text,
+            _frmProveedor.cbxLocalidad.Text,
+            _frmProveedor.cbxMunicipio.Text,
+            _frmProveedor.cbxEstado.Text,
+            _frmProveedor.txtPais.Text,
             _frmProveedor.txtCP.Text,
             _frmProveedor.txtTelefono.Text,
             _frmProveedor.txtFax.Text,
             _frmProveedor.txtCorreo.Text,
+            "",
             0)
 
         ' On success the new supplier code is copied back into the supplier form; on failure the

@@ -799,7 +799,10 @@ Partial Public Class frmPrincipal
     End Sub
 
     Private Sub SaveInvoiceExecutedEnt(ByVal sender As Object, ByVal e As System.EventArgs)
-
+        If _InvoiceControlEntradas.Guardar() Then
+            CloseInvoiceDialogEnt()
+            buscarentradasEnt(True)
+        End If
     End Sub
 
     ''' <summary>

@@ -102,6 +102,17 @@ Namespace DevComponents.DotNetBar.Controls
                 Return Rows(Math.Max(0, FirstDisplayedScrollingRowIndex)).Cells(Math.Max(0, FirstDisplayedScrollingColumnIndex))
             End Get
         End Property
+        ' Mono formats an empty cell as "" where .NET gives its column style's NullValue (e.g. "0"),
+        ' which the program's totals read back with CDbl.
+        Protected Overrides Sub OnCellFormatting(ByVal e As DataGridViewCellFormattingEventArgs)
+            MyBase.OnCellFormatting(e)
+            If e.FormattingApplied OrElse e.ColumnIndex < 0 OrElse Not (e.Value Is Nothing OrElse IsDBNull(e.Value)) Then Return
+            Dim nulo As Object = Columns(e.ColumnIndex).DefaultCellStyle.NullValue
+            If nulo IsNot Nothing AndAlso Not "".Equals(nulo) Then
+                e.Value = nulo
+                e.FormattingApplied = True
+            End If
+        End Sub
     End Class
 
     ''' <summary>Button column whose buttons show the column's Image (and its Text when the cell has no value).</summary>
