@@ -1009,3 +1009,9 @@ INSERT INTO cat_empresas (emp_ID, emp_nombre, emp_rfc) VALUES (1,'MI EMPRESA','A
 
 -- Version the upgrade (clsActualizacionBase.ActualizarBaseDeDatos) ends at
 INSERT INTO configuracion (conf_ID, conf_version) VALUES (1,'1.3.1.1');
+
+-- Access functions the program's SQL calls (the cut reports' IIF, the code generators' VAL and CINT).
+-- Created with the file's empty sql_mode, a text that is no number reads as 0, as in Access's Val.
+CREATE FUNCTION IIF(condicion BOOLEAN, si DOUBLE, no DOUBLE) RETURNS DOUBLE DETERMINISTIC RETURN IF(condicion, si, no);
+CREATE FUNCTION VAL(texto TEXT) RETURNS DOUBLE DETERMINISTIC RETURN texto + 0;
+CREATE FUNCTION CINT(numero TEXT) RETURNS INT DETERMINISTIC RETURN ROUND(numero);

@@ -1,4 +1,5 @@
 Imports System.Data.SqlClient
+Imports System.Text.RegularExpressions
 
 Namespace clsConectorBD
 ''' <summary>
@@ -329,12 +330,12 @@ Public Class clsConectorBD
                 Try
                     For i As Integer = 0 To consultas_sql.Count - 1
                         If Not String.IsNullOrEmpty(consultas_sql(i).ToString) Then
-                            mysqlCom.CommandText = consultas_sql(i).ToString
+                            mysqlCom.CommandText = sql_mySQL(consultas_sql(i).ToString)
                             If consultas_sql(i).ToString.LastIndexOf("SELECT @@IDENTITY") > -1 Then
                                 _id = CInt(mysqlCom.ExecuteScalar())
                                 Me._id = _id.ToString
                             Else
-                                mysqlCom.CommandText = consultas_sql(i).ToString.Replace("@ID", _id.ToString)
+                                mysqlCom.CommandText = sql_mySQL(consultas_sql(i).ToString.Replace("@ID", _id.ToString))
                                 mysqlCom.ExecuteNonQuery()
                             End If
 
@@ -499,7 +500,7 @@ Public Class clsConectorBD
             Case tipo_de_conexion.mySQL
 
                 Dim mysql_con As New MySql.Data.MySqlClient.MySqlConnection(strCadenaConexion)
-                Dim mysql_da As New MySql.Data.MySqlClient.MySqlDataAdapter(consulta_SQL, mysql_con)
+                Dim mysql_da As New MySql.Data.MySqlClient.MySqlDataAdapter(sql_mySQL(consulta_SQL), mysql_con)
                 mysql_da.SelectCommand.CommandTimeout = 0
                 Try
                     mysql_con.Open()
@@ -628,7 +629,7 @@ Public Class clsConectorBD
             Case tipo_de_conexion.mySQL
 
                 Dim mysql_con As New MySql.Data.MySqlClient.MySqlConnection(cadena_de_conexion)
-                Dim mysql_da As New MySql.Data.MySqlClient.MySqlDataAdapter(consulta_SQL, mysql_con)
+                Dim mysql_da As New MySql.Data.MySqlClient.MySqlDataAdapter(sql_mySQL(consulta_SQL), mysql_con)
                 mysql_da.SelectCommand.CommandTimeout = 0
                 Try
                     mysql_con.Open()
@@ -745,7 +746,7 @@ Public Class clsConectorBD
                     For i As Integer = 0 To arrMySQL.Length - 1
 
                         If Not String.IsNullOrEmpty(arrMySQL(i)) Then
-                            mysqlCom.CommandText = arrMySQL(i)
+                            mysqlCom.CommandText = sql_mySQL(arrMySQL(i))
                             mysqlCom.ExecuteNonQuery()
                         End If
 
@@ -936,7 +937,7 @@ Public Class clsConectorBD
                 Try
                     For i As Integer = 0 To consultas_sql.Count - 1
                         If Not String.IsNullOrEmpty(consultas_sql(i).ToString) Then
-                            mysqlCom.CommandText = consultas_sql(i).ToString
+                            mysqlCom.CommandText = sql_mySQL(consultas_sql(i).ToString)
                             mysqlCom.ExecuteNonQuery()
                         End If
 
@@ -1021,7 +1022,7 @@ Public Class clsConectorBD
 
             Case tipo_de_conexion.mySQL
                 Dim mysqlCon As New MySql.Data.MySqlClient.MySqlConnection(strCadenaConexion)
-                Dim mysqlCom As New MySql.Data.MySqlClient.MySqlCommand(consulta_SQL, mysqlCon)
+                Dim mysqlCom As New MySql.Data.MySqlClient.MySqlCommand(sql_mySQL(consulta_SQL), mysqlCon)
                 mysqlCom.CommandTimeout = 0
 
                 Try
@@ -1189,7 +1190,7 @@ Public Class clsConectorBD
             Case tipo_de_conexion.mySQL
 
                 Dim mysqlCon As New MySql.Data.MySqlClient.MySqlConnection(strCadenaConexion)
-                Dim mysqlCom As New MySql.Data.MySqlClient.MySqlCommand(strSql, mysqlCon)
+                Dim mysqlCom As New MySql.Data.MySqlClient.MySqlCommand(sql_mySQL(strSql), mysqlCon)
                 mysqlCom.CommandTimeout = 0
 
                 Try
@@ -1331,7 +1332,7 @@ Public Class clsConectorBD
 
             Case tipo_de_conexion.mySQL
                 Dim sqlCon As New MySql.Data.MySqlClient.MySqlConnection(strCadenaConexion)
-                Dim sqlDa As New MySql.Data.MySqlClient.MySqlDataAdapter(consulta_SQL, sqlCon)
+                Dim sqlDa As New MySql.Data.MySqlClient.MySqlDataAdapter(sql_mySQL(consulta_SQL), sqlCon)
                 sqlDa.SelectCommand.CommandTimeout = 0
                 Try
 
@@ -1580,7 +1581,7 @@ Public Class clsConectorBD
             Case tipo_de_conexion.mySQL
 
                 Dim mysql_con As New MySql.Data.MySqlClient.MySqlConnection(strCadenaConexion)
-                Dim mysql_da As New MySql.Data.MySqlClient.MySqlDataAdapter(consulta_SQL, mysql_con)
+                Dim mysql_da As New MySql.Data.MySqlClient.MySqlDataAdapter(sql_mySQL(consulta_SQL), mysql_con)
                 mysql_da.SelectCommand.CommandTimeout = 0
                 Try
                     mysql_con.Open()
@@ -1843,7 +1844,7 @@ Public Class clsConectorBD
             Case tipo_de_conexion.mySQL
 
                 Using mysql_con As New MySql.Data.MySqlClient.MySqlConnection(strCadenaConexion)
-                    Dim mysql_da As New MySql.Data.MySqlClient.MySqlDataAdapter(sentencia_sql, mysql_con)
+                    Dim mysql_da As New MySql.Data.MySqlClient.MySqlDataAdapter(sql_mySQL(sentencia_sql), mysql_con)
 
                     mysql_da.MissingSchemaAction = MissingSchemaAction.AddWithKey
                     Dim mysql_cmb As New MySql.Data.MySqlClient.MySqlCommandBuilder(mysql_da)
@@ -2280,6 +2281,30 @@ Public Class clsConectorBD
 
 #End Region
 
+
+    ''' <summary>
+    ''' The mySQL type's reading of the Access forms the program's SQL uses that MariaDB reads
+    ''' otherwise: a statement that begins SELECT TOP n ends with LIMIT n; name + 'text' + name joins
+    ''' with CONCAT; ISNULL gives Access's True, -1; a column "text" AS name is a text, not a name,
+    ''' and a column NULL AS name is Binary, as Access types it; INSERT INTO t SELECT with no column
+    ''' list gets the names of its SELECT list, which Access matches by name. (Backslashes in
+    ''' literals, IIF, VAL and CINT are the database's: see run and esquema.sql.)
+    ''' </summary>
+    Private Shared Function sql_mySQL(ByVal sql As String) As String
+        Const opciones As RegexOptions = RegexOptions.IgnoreCase Or RegexOptions.Singleline
+        sql = Regex.Replace(sql, "^\s*SELECT\s+TOP\s+(\d+)\s+(.*?)[\s;]*$", "SELECT $2 LIMIT $1", opciones)
+        sql = Regex.Replace(sql, "(?<![\w.])([\w.]+)\s*\+\s*('[^']*')\s*\+\s*([\w.]+)", "CONCAT($1, $2, $3)")
+        sql = Regex.Replace(sql, "(?<![-\w])ISNULL\s*\(", "-ISNULL(", opciones)
+        sql = Regex.Replace(sql, "(?<=(?:,|SELECT)\s*)""([^""']*)""(?=\s+AS\s)", "'$1'", opciones)
+        sql = Regex.Replace(sql, "(?<=(?:,|SELECT)\s*)NULL(?=\s+AS\s)", "CAST(NULL AS BINARY)", opciones)
+        Dim insercion As Match = Regex.Match(sql, "^\s*INSERT\s+INTO\s+\S+\s+(?=SELECT\s+(?:DISTINCT\s+)?([^*]*?)\s+FROM\s)", opciones)
+        If insercion.Success Then
+            ' Each item of the list (commas inside one level of brackets stay in it) ends with its name.
+            Dim nombres = From c As Match In Regex.Matches(insercion.Groups(1).Value, "(?:[^,()]|\([^()]*\))+") Select Regex.Match(c.Value, "\w+(?=\s*$)").Value
+            sql = sql.Insert(insercion.Length, "(" & String.Join(", ", nombres) & ") ")
+        End If
+        Return sql
+    End Function
 
 #Region "IDisposable Support"
     Private disposedValue As Boolean ' Para detectar llamadas redundantes
