@@ -987,6 +987,8 @@ INSERT INTO cat_clasificacion (clas_ID, clas_descripcion, clas_tipocomprobanteID
  (1,'Factura',1,'','rptVisor.rpt'),(2,'Nota de crédito',2,'','rptVisor.rpt'),(3,'Nota de débito',1,'','rptVisor.rpt'),
  (4,'Recibo de honorarios',1,'','rptVisor.rpt'),(5,'Carta porte',3,'','rptCartaPorte.rpt'),(6,'Recibo de arrendamiento',1,'','rptVisor.rpt'),
  (7,'Recibo de nómina',1,'','rptNomina.rpt'),(8,'Contrato constructor',1,'','rptConstructor.rpt');
+-- Five per thousand (0.5 %), the retention the construction panel offers.
+INSERT INTO cat_imp_locales (loc_ID, loc_nombre, loc_tasa, loc_tipoimpuestoID, loc_usar) VALUES (1,'5 al Millar',0.5,2,0);
 
 -- Default rows the upgrade adds when missing
 INSERT INTO cat_vendedor (ven_ID, ven_nombre, ven_serieID, ven_estatus) VALUES (1,'VENDEDOR GENERAL',NULL,1);
@@ -1003,6 +1005,24 @@ INSERT INTO cat_usuarios (usr_ID, usr_usuario, usr_clave, usr_perfilID, usr_esta
 -- First rows of the catalogues the client and employee screens select from (the import code adds the same).
 INSERT INTO cat_condicionespago (cond_ID, cond_codigo, cond_descripcion, cond_dias, cond_estatus) VALUES (1,'1','CONTADO',0,1);
 INSERT INTO cat_bancos (ban_ID, ban_codigo, ban_nombre, ban_descripcion, ban_estatus) VALUES (1,'GEN','GENERICO','GENERICO',1);
+
+-- Catalogues the product, invoice and payroll screens select from, with the SAT's codes. The unit
+-- table has no key column: the key (c_ClaveUnidad) leads the name. Rates are percentages. The
+-- invoice panels turn the currency's name into its code (Peso = MXN, Dólar = USD), and the XML
+-- import takes MXN as ID 1. The payroll receipt sends inc_codigo as TipoIncapacidad (c_TipoIncapacidad).
+INSERT INTO cat_unidadmedida (um_ID, um_descripcion, um_estatus) VALUES
+ (1,'H87 - Pieza',1),(2,'E48 - Unidad de servicio',1),(3,'ACT - Actividad',1),(4,'KGM - Kilogramo',1),
+ (5,'LTR - Litro',1),(6,'MTR - Metro',1),(7,'XBX - Caja',1);
+INSERT INTO cat_tipoproductos (tpp_ID, tpp_descripcion, tpp_tasaiva, tpp_tasaieps, tpp_tasaivaret) VALUES
+ (1,'IVA 16%',16,0,0),(2,'IVA 0%',0,0,0),(3,'IVA 16% con retención de dos terceras partes del IVA',16,0,10.666667),
+ (4,'IVA 0% e IEPS 8% (alimentos no básicos)',0,8,0);
+INSERT INTO cat_monedas (mon_ID, mon_descripcion, mon_estatus, mon_tipocambio) VALUES (1,'Peso',1,1),(2,'Dólar',1,NULL);
+INSERT INTO cat_incapacidades (inc_ID, inc_codigo, inc_descripcion, inc_estatus) VALUES
+ (1,'01','Riesgo de trabajo',1),(2,'02','Enfermedad en general',1),(3,'03','Maternidad',1),
+ (4,'04','Licencia por cuidados médicos de hijos diagnosticados con cáncer',1);
+INSERT INTO cat_periodicidad (per_ID, per_descripcion, per_estatus) VALUES
+ (1,'Diario',1),(2,'Semanal',1),(3,'Catorcenal',1),(4,'Quincenal',1),(5,'Mensual',1),
+ (6,'Bimestral',1),(7,'Unidad obra',1),(8,'Comisión',1),(9,'Precio alzado',1),(10,'Otra Periodicidad',1);
 
 -- The main window opens on the first company; the set-up wizard completes it (RFC of the demo settings).
 INSERT INTO cat_empresas (emp_ID, emp_nombre, emp_rfc) VALUES (1,'MI EMPRESA','AAD990814BP7');
