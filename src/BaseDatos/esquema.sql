@@ -1014,8 +1014,7 @@ INSERT INTO cat_unidadmedida (um_ID, um_descripcion, um_estatus) VALUES
  (1,'H87 - Pieza',1),(2,'E48 - Unidad de servicio',1),(3,'ACT - Actividad',1),(4,'KGM - Kilogramo',1),
  (5,'LTR - Litro',1),(6,'MTR - Metro',1),(7,'XBX - Caja',1);
 INSERT INTO cat_tipoproductos (tpp_ID, tpp_descripcion, tpp_tasaiva, tpp_tasaieps, tpp_tasaivaret) VALUES
- (1,'IVA 16%',16,0,0),(2,'IVA 0%',0,0,0),(3,'IVA 16% con retención de dos terceras partes del IVA',16,0,10.666667),
- (4,'IVA 0% e IEPS 8% (alimentos no básicos)',0,8,0);
+ (1,'IVA 16%',16,0,0),(2,'IVA 0%',0,0,0),(3,'IVA 16% ret. 2/3 IVA',16,0,10.666667),(4,'IVA 0% e IEPS 8%',0,8,0);
 INSERT INTO cat_monedas (mon_ID, mon_descripcion, mon_estatus, mon_tipocambio) VALUES (1,'Peso',1,1),(2,'Dólar',1,NULL);
 INSERT INTO cat_incapacidades (inc_ID, inc_codigo, inc_descripcion, inc_estatus) VALUES
  (1,'01','Riesgo de trabajo',1),(2,'02','Enfermedad en general',1),(3,'03','Maternidad',1),
