@@ -479,7 +479,7 @@ Partial Public Class NominaControl
     End Sub
 
     Private Sub MostrarCliente(sender As Object, e As EventArgs) Handles btnCliente.Click
-
+        MostrarEmpleado()
     End Sub
 
     Private Sub btnInfPago_Click(sender As Object, e As EventArgs) Handles btnInfPago.Click

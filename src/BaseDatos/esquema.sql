@@ -966,6 +966,10 @@ INSERT INTO rel_empresa_otrospagos (reo_ID, reo_empresaID, reo_codigo, reo_clave
 INSERT INTO rel_empresa_otrospagos (reo_ID, reo_empresaID, reo_codigo, reo_clave, reo_descripcion, reo_estatus) VALUES(3,1,'003','003','Viáticos (entregados al trabajador', TRUE);
 INSERT INTO rel_empresa_otrospagos (reo_ID, reo_empresaID, reo_codigo, reo_clave, reo_descripcion, reo_estatus) VALUES(4,1,'004','004','Aplicación de saldo a favor por compensación anual.', TRUE);
 INSERT INTO rel_empresa_otrospagos (reo_ID, reo_empresaID, reo_codigo, reo_clave, reo_descripcion, reo_estatus) VALUES(999,1,'999','999','Pagos distintos a los listados y que no deben considerarse como ingreso por sueldos, salarios o ingresos asimilados.', TRUE);
+-- The first company's perceptions and deductions: the upgrade to 1.2.1.0 links every catalogue row to each
+-- company (ID = catalogue ID + 42 * (company - 1)), and a receipt offers only the linked ones
+INSERT INTO rel_empresa_percepciones (rep_ID, rep_empresaID, rep_codigo, rep_clave, rep_descripcion, rep_estatus) SELECT per_ID, 1, per_codigo, per_codigo, per_descripcion, TRUE FROM cat_percepciones;
+INSERT INTO rel_empresa_deducciones (red_ID, red_empresaID, red_codigo, red_clave, red_descripcion, red_estatus) SELECT ded_ID, 1, ded_codigo, ded_codigo, ded_descripcion, TRUE FROM cat_deducciones;
 
 -- Catalogue rows the upgrade changes in place by ID (it assumes they exist)
 INSERT INTO cat_tipocontrato (con_ID, con_descripcion, con_clave) VALUES
