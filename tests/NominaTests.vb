@@ -24,11 +24,16 @@ Public Class NominaTests
                End Function
     End Function
 
+    ''' <summary>The user opens one of the screen's side tabs (Empresa, Empleado, Info. Pago).</summary>
+    Private Shared Sub Pestana(ByVal panel As NominaControl, ByVal nombre As String)
+        Dim pestanas As DevComponents.DotNetBar.SuperTabControl = CType(PantallasTests.Campo(panel, "SuperTabControl2"), DevComponents.DotNetBar.SuperTabControl)
+        pestanas.SelectedTab = CType(pestanas.Tabs(nombre), DevComponents.DotNetBar.SuperTabItem)
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>The user opens the "Empleado" tab and presses its "Empleado" button.</summary>
     Private Shared Sub PulsarEmpleado(ByVal panel As NominaControl)
-        Dim pestanas As DevComponents.DotNetBar.SuperTabControl = CType(PantallasTests.Campo(panel, "SuperTabControl2"), DevComponents.DotNetBar.SuperTabControl)
-        pestanas.SelectedTab = CType(pestanas.Tabs("TabEmpleado"), DevComponents.DotNetBar.SuperTabItem)
-        Application.DoEvents()
+        Pestana(panel, "TabEmpleado")
         CType(PantallasTests.Campo(panel, "btnCliente"), Button).PerformClick()
     End Sub
 
@@ -52,6 +57,55 @@ Public Class NominaTests
             End Using
         Finally
             BaseDatosTests.BorrarCliente(rfc)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Recibo_con_una_percepcion_llega_a_la_licencia()
+        Preparar()
+        Const empresa As Integer = 9125
+        Dim rfc As String = BaseDatosTests.RfcNuevo("NOR")
+        Dim csd As CsdPrueba = CsdPrueba.Principal
+        ' The amounts are shown and read back as currency of the users' culture.
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
+        Try
+            ' A company with its CSD and a regime, saved as the company screen saves it, with the
+            ' perception its Percepciones tile links to it.
+            Dim e As New clsEmpresas
+            e.agregar_regimen(1)
+            e.insertar_empresa(empresa, "EMPRESA DE NOMINA", "", "", "", "", "", "", "Principal", "10", "", "Centro", "", "", "Monterrey", "Nuevo León", "México", "64000",
+                               csd.RutaCer, csd.RutaKey, CsdPrueba.Clave, csd.Carpeta, csd.Carpeta, csd.Carpeta, "", "", "", CsdPrueba.Rfc, "", "")
+            Assert.Equal("", "" & e.mensajeDeError)
+            Ejecutar("INSERT INTO rel_empresa_percepciones (rep_empresaID, rep_codigo, rep_clave, rep_descripcion, rep_estatus) VALUES (@p0, '001', '001', 'Sueldos', TRUE)", empresa)
+            ' The payment dialog takes its currency from cat_monedas (seeded under issue 18).
+            Ejecutar("INSERT INTO cat_monedas (mon_ID, mon_descripcion, mon_estatus, mon_tipocambio) VALUES (@p0, 'MXN', TRUE, 1)", empresa)
+            Ejecutar("UPDATE rel_cli_emp SET rce_empresaID = @p0 WHERE rce_clienteID = @p1", empresa, Empleado(rfc))
+            Using d As New Dialogos With {.Respuesta = Elegir(rfc)}
+                Dim panel As New NominaControl
+                Using PantallasTests.Mostrar(panel)
+                    CType(PantallasTests.Campo(panel, "cbxEmpresa"), ComboBox).SelectedValue = empresa
+                    PulsarEmpleado(panel)
+                    Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvPercepciones"), DataGridView)
+                    grid.Rows.Add()
+                    ' The concept chosen from the company's list gives the SAT code; then the key.
+                    grid.Rows(0).Cells("conceptoPercepcion").Value = "001"
+                    grid.Rows(0).Cells("clavePercepcion").Value = "001"
+                    grid.Rows(0).Cells("importeGravadoPer").Value = 1000
+                    ' The user checks the payment dates (Mono's date picker has no text until shown).
+                    Pestana(panel, "TabInfoPago")
+                    Assert.False(panel.Generar())
+                End Using
+                Assert.True(d.Todo.Contains("Error al cargar la licencia"), d.Todo)
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+            BaseDatosTests.BorrarCliente(rfc)
+            Ejecutar("DELETE FROM cat_monedas WHERE mon_ID = @p0", empresa)
+            Ejecutar("DELETE FROM rel_empresa_percepciones WHERE rep_empresaID = @p0", empresa)
+            Ejecutar("DELETE FROM rel_empresa_regimen WHERE rel_empresaID = @p0", empresa)
+            Ejecutar("DELETE FROM cat_certificados WHERE cer_empresaID = @p0", empresa)
+            Ejecutar("DELETE FROM cat_empresas WHERE emp_ID = @p0", empresa)
         End Try
     End Sub
 End Class
