@@ -127,8 +127,8 @@ Public Class frmImpuestosLocales
         For Each fila As DataGridViewRow In dgvImpuestosLocales.Rows
             _estaLlenando = True
             ' CBool turns Nothing into False, so the new-row placeholder is never copied.
-            If CBool(fila.Cells("Usar").Value) Then
-                _ImpLocRet.Rows.Add(fila.Cells("loc_ID").Value, fila.Cells("loc_nombre").Value, fila.Cells("loc_tasa").Value, fila.Cells("loc_tipoImpuestoID").Value)
+            If CBool(fila.Cells("usar").Value) Then
+                _ImpLocRet.Rows.Add(fila.Cells("loc_ID").Value, fila.Cells("loc_nombre").Value, fila.Cells("loc_tasa").Value, fila.Cells("loc_tipoimpuestoID").Value)
             End If
         Next
         _estaLlenando = False
@@ -153,7 +153,7 @@ Public Class frmImpuestosLocales
                     row.Cells("loc_tasa").Selected = True
                     Return False
                 End If
-                If row.Cells("loc_tipoImpuestoID").Value Is Nothing Then
+                If row.Cells("loc_tipoimpuestoID").Value Is Nothing Then
                     MessageBoxes.Show("Debe especificar un tipo de impuesto: Trasladado o Retenido", "Registro incompleto o incorrecto", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     row.Cells("loc_tasa").Selected = True
                     Return False

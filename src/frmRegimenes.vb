@@ -26,7 +26,7 @@ Public Class frmRegimenes
 
     Private Sub btnAgregarRegimen_Click(sender As System.Object, e As System.EventArgs) Handles btnAgregarRegimen.Click
         For Each fila As DataGridViewRow In dgvRegimenes.Rows
-            If fila.Cells("Usar").Value Then
+            If fila.Cells("usar").Value Then
                 _Regimenes.Rows.Add(fila.Cells("reg_ID").Value, fila.Cells("reg_descripcion").Value)
             End If
         Next

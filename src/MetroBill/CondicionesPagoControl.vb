@@ -106,7 +106,7 @@ Public Class CondicionesPagoControl
         If e.RowIndex >= 0 Then
             With Me.dgvCondicionesPago.Rows(e.RowIndex)
                 Select Case (e.ColumnIndex)
-                    Case .Cells("Eliminar").ColumnIndex
+                    Case .Cells("eliminar").ColumnIndex
                         EliminarRenglon()
                 End Select
             End With

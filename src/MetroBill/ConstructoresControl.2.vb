@@ -179,10 +179,10 @@ Partial Public Class ConstructoresControl
                 For Each Row As DataGridViewRow In dgvOtrosGastos.Rows
                     If Not Row.IsNewRow Then
                         If Not Row.IsNewRow Then
-                            cfd_Objeto.agrega_otro_gasto(Row.Cells("colGastos").FormattedValue.ToString, Row.Cells("colImporteGastos").FormattedValue.ToString)
+                            cfd_Objeto.agrega_otro_gasto(Row.Cells("ColGastos").FormattedValue.ToString, Row.Cells("ColImporteGastos").FormattedValue.ToString)
 
                             ' CDbl throws if the importe cell's formatted text is not a number.
-                            fact_pdf.agregar_cfdi_gastos(Row.Cells("colGastos").FormattedValue.ToString, CDbl(Row.Cells("colImporteGastos").FormattedValue.ToString))
+                            fact_pdf.agregar_cfdi_gastos(Row.Cells("ColGastos").FormattedValue.ToString, CDbl(Row.Cells("ColImporteGastos").FormattedValue.ToString))
 
                         End If
                     End If

@@ -211,9 +211,9 @@ Partial Public Class ConstructoresControl
                     If Not fila.IsNewRow Then
                         'impuesto
                         If fila.Cells("ColTipoImpuesto").FormattedValue.ToString() = "1" Then
-                            sumTra += Math.Round(CDbl(fila.Cells("ColImporte").Value), 2)
+                            sumTra += Math.Round(CDbl(fila.Cells("Colimporte").Value), 2)
                         Else
-                            sumaRet += Math.Round(CDbl(fila.Cells("ColImporte").Value), 2)
+                            sumaRet += Math.Round(CDbl(fila.Cells("Colimporte").Value), 2)
                         End If
                     End If
                 Next
@@ -224,11 +224,11 @@ Partial Public Class ConstructoresControl
                     If Not fila.IsNewRow Then
                         'impuesto
                         If fila.Cells("ColTipoImpuesto").FormattedValue.ToString() = "1" Then
-                            obj_Xml.agregarTrasladosLocales(fila.Cells("ColImpuesto").Value.ToString(), fila.Cells("ColTasa").Value, fila.Cells("ColImporte").Value)
-                            claseComprobante.agregar_impuestoLocal(fila.Cells("ColID").Value, fila.Cells("ColImporte").Value)
+                            obj_Xml.agregarTrasladosLocales(fila.Cells("ColImpuesto").Value.ToString(), fila.Cells("Coltasa").Value, fila.Cells("Colimporte").Value)
+                            claseComprobante.agregar_impuestoLocal(fila.Cells("ColID").Value, fila.Cells("Colimporte").Value)
                         Else
-                            obj_Xml.agregarRetencionesLocales(fila.Cells("ColImpuesto").Value.ToString(), fila.Cells("ColTasa").Value, fila.Cells("ColImporte").Value)
-                            claseComprobante.agregar_impuestoLocal(fila.Cells("ColID").FormattedValue, fila.Cells("ColImporte").Value)
+                            obj_Xml.agregarRetencionesLocales(fila.Cells("ColImpuesto").Value.ToString(), fila.Cells("Coltasa").Value, fila.Cells("Colimporte").Value)
+                            claseComprobante.agregar_impuestoLocal(fila.Cells("ColID").FormattedValue, fila.Cells("Colimporte").Value)
                         End If
                     End If
                 Next
@@ -336,7 +336,7 @@ Partial Public Class ConstructoresControl
                 ' Count - 2.
                 Me.dgvDeducciones.Rows(Me.dgvDeducciones.Rows.Count - 2).Cells("ColID").Value = fila("loc_ID").ToString()
                 Me.dgvDeducciones.Rows(Me.dgvDeducciones.Rows.Count - 2).Cells("ColImpuesto").Value = fila("loc_nombre").ToString()
-                Me.dgvDeducciones.Rows(Me.dgvDeducciones.Rows.Count - 2).Cells("ColTasa").Value = fila("loc_tasa").ToString()
+                Me.dgvDeducciones.Rows(Me.dgvDeducciones.Rows.Count - 2).Cells("Coltasa").Value = fila("loc_tasa").ToString()
                 ' Type "2" marks the row as a retention. Any type other than "1" is treated as a
                 ' retention when the XML is built.
                 Me.dgvDeducciones.Rows(Me.dgvDeducciones.Rows.Count - 2).Cells("ColTipoImpuesto").Value = "2"

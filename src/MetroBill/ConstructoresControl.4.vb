@@ -228,7 +228,7 @@ Partial Public Class ConstructoresControl
         ' Stops one row short, skipping the grid's last row, which is the new-entry row when users
         ' may add rows.
         For i As Integer = 0 To dgvDeducciones.Rows.Count - 2
-            _importeDeduccion = dgvDeducciones.Rows(i).Cells("ColImporte").Value
+            _importeDeduccion = dgvDeducciones.Rows(i).Cells("Colimporte").Value
             ' Each deduction is rounded to 2 decimals before summing, whatever NumDecimales says.
             ' So 33.333 + 33.333 gives 66.66, not 66.67.
             suma += Math.Round(_importeDeduccion, 2)
@@ -248,7 +248,7 @@ Partial Public Class ConstructoresControl
 
         For i As Integer = 0 To dgvOtrosGastos.Rows.Count - 2
             ' Unlike deductions, other expenses are summed without rounding.
-            suma += dgvOtrosGastos.Rows(i).Cells("colImporteGastos").Value
+            suma += dgvOtrosGastos.Rows(i).Cells("ColImporteGastos").Value
         Next
 
 
@@ -345,12 +345,12 @@ Partial Public Class ConstructoresControl
                 ' The base is always the estimate less other expenses, whether or not
                 ' chbAfectaTotal is checked.
                 importeReal = Estimacion - _SumaOtrosGastos
-                tasa = row.Cells("ColTasa").Value
+                tasa = row.Cells("Coltasa").Value
 
                 ' Rate is a percentage. (10000 − 500) × 5 / 100 = 475. An empty rate cell yields
                 ' 0.
                 importeDeduccion = importeReal * (tasa / 100)
-                row.Cells("ColImporte").Value = importeDeduccion
+                row.Cells("Colimporte").Value = importeDeduccion
             Next
         Catch ex As Exception
             MessageBoxes.Show("Ocurrio un error al calcular las deducciones" & vbCrLf & "Contacte a soporte tecnico", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -327,7 +327,7 @@ Partial Public Class ConstructoresControl
             FormateaDatosDeducciones(e.RowIndex, e.ColumnIndex)
             With Me.dgvDeducciones.Rows(e.RowIndex)
                 Select Case e.ColumnIndex
-                    Case .Cells("ColTasa").ColumnIndex
+                    Case .Cells("Coltasa").ColumnIndex
                         CalculaDeducciones()
                         CalculoTotales()
                 End Select
@@ -363,7 +363,7 @@ Partial Public Class ConstructoresControl
                 Dim datoCapturado As String = .Cells(columna).FormattedValue.ToString.Trim
 
                 Select Case columna
-                    Case .Cells("ColImporte").ColumnIndex, .Cells("ColTasa").ColumnIndex
+                    Case .Cells("Colimporte").ColumnIndex, .Cells("Coltasa").ColumnIndex
 
                         If IsNumeric(datoCapturado) = False Then
                             .Cells(columna).Value = 0

@@ -67,7 +67,7 @@ Partial Public Class EmpresaNuevaControl
 
 
             CType(dgvSeries.DataSource, DataTable).Rows.Add(row)
-            dgvSeries.Columns("sucursal").Visible = False
+            dgvSeries.Columns("Sucursal").Visible = False
 
         Catch ex As Exception
             MessageBoxes.Show("Error interno:" & ControlChars.NewLine & ex.Message, _

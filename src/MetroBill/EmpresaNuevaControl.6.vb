@@ -200,7 +200,7 @@ Partial Public Class EmpresaNuevaControl
         If e.RowIndex >= 0 Then
             With dgvSeries.Rows.Item(e.RowIndex)
                 Select Case e.ColumnIndex
-                    Case .Cells("Eliminar").ColumnIndex
+                    Case .Cells("eliminar").ColumnIndex
                         EliminarRenglon()
                 End Select
             End With

@@ -331,7 +331,7 @@ Partial Public Class EmpresaNuevaControl
                             For Each filaRegimen As DataGridViewRow In dgvRegimen.Rows
                                 If Not filaRegimen.IsNewRow Then
                                     'Verificamos si existe el régimen
-                                    If filaRegimen.Cells("idRegimen").Value.ToString = dato(i) And filaRegimen.Cells("Regimen").Value.ToString = dato(i + 1) Then
+                                    If filaRegimen.Cells("idRegimen").Value.ToString = dato(i) And filaRegimen.Cells("REGIMEN").Value.ToString = dato(i + 1) Then
                                         existe = True
                                     End If
                                 End If

@@ -26,7 +26,7 @@ Partial Public Class FacturaControl
             ' once every cell is set.
             _estaLlenando = True
             With dgvProductos.Rows(renglon)
-                .Cells("ColId").Value = id
+                .Cells("ColID").Value = id
                 .Cells("ColCodigo").Value = codigo
                 .Cells("ColDescripcion").Value = descripcion
                 .Cells("ColUnidad").Value = unidad
@@ -37,8 +37,8 @@ Partial Public Class FacturaControl
                 .Cells("ColDescuento").Value = descuento
                 .Cells("ColTasaIVA").Value = tasa_iva
                 .Cells("ColImporteIVA").Value = importe_iva
-                .Cells("ColTasaIEPs").Value = tasa_ieps
-                .Cells("ColImporteIEPs").Value = importe_ieps
+                .Cells("ColTasaIEPS").Value = tasa_ieps
+                .Cells("ColImporteIEPS").Value = importe_ieps
                 .Cells("ColTasaIVARet").Value = tasa_ivaret
                 .Cells("ColImporteIVARet").Value = importe_ivaret
                 .Cells("ColImporte").Value = importe
@@ -126,12 +126,12 @@ Partial Public Class FacturaControl
 
                 ' The code has the form serie-folio-pago/pagos. Example: serie A, folio 15,
                 ' payment 2 of 3 gives "A-15-2/3".
-                dgvProductos.Rows(0).Cells("colCodigo").Value = frm.cbxSerieOriginal.Text + "-" + frm.cbxFolioOriginal.Text + "-" + frm.txtPago.Text + "/" + frm.txtPagos.Text
-                dgvProductos.Rows(0).Cells("colDescripcion").Value =
+                dgvProductos.Rows(0).Cells("ColCodigo").Value = frm.cbxSerieOriginal.Text + "-" + frm.cbxFolioOriginal.Text + "-" + frm.txtPago.Text + "/" + frm.txtPagos.Text
+                dgvProductos.Rows(0).Cells("ColDescripcion").Value =
                     "Pago parcial No. " + frm.txtPago.Text + " de " + frm.txtPagos.Text +
                     " por la factura con serie """ + frm.cbxSerieOriginal.Text + """ y folio """ + frm.cbxFolioOriginal.Text +
                     """ con fecha de  " + frm.txtFechaOriginal.Text + ", monto de la factura " + FormatCurrency(frm.txtMontoOriginal.Text, My.Settings.NumDecimales)
-                dgvProductos.Rows(0).Cells("colUnidad").Value = "No Aplica"
+                dgvProductos.Rows(0).Cells("ColUnidad").Value = "No Aplica"
             End If
 
         End If
@@ -306,7 +306,7 @@ Partial Public Class FacturaControl
         ' Returns True as soon as any row has the flag. An empty grid gives False.
         For index = 0 To dgvProductos.RowCount - 1
             With dgvProductos.Rows(index)
-                If .Cells("ColumnComplementoIEDU").Value Then
+                If .Cells("ColIncluyeIEDU").Value Then
                     Return True
                 End If
             End With

@@ -125,9 +125,9 @@ Partial Public Class FacturaControl
                     ' A read-only IVA rate marks a package item. For these items the rate is
                     ' passed as -1 instead of the cell value.
                     If .Cells("ColTasaIVA").ReadOnly Then ' es producto de un paquete
-                        obj_CFDI.agregar_concepto(CInt(.Cells("ColID").Value), CDbl(.Cells("ColCantidad").FormattedValue), CDbl(.Cells("ColPrecio").Tag), CDbl(.Cells("ColImporte").FormattedValue), CDbl(.Cells("ColDescuento").FormattedValue), -1, CDbl(.Cells("ColImporteIVA").FormattedValue), CDbl(.Cells("ColTasaIEPS").FormattedValue), CDbl(.Cells("ColImporteIEPS").FormattedValue), CDbl(.Cells("ColTasaIVARet").FormattedValue), CDbl(.Cells("ColImporteIVaRet").FormattedValue))
+                        obj_CFDI.agregar_concepto(CInt(.Cells("ColID").Value), CDbl(.Cells("ColCantidad").FormattedValue), CDbl(.Cells("ColPrecio").Tag), CDbl(.Cells("ColImporte").FormattedValue), CDbl(.Cells("ColDescuento").FormattedValue), -1, CDbl(.Cells("ColImporteIVA").FormattedValue), CDbl(.Cells("ColTasaIEPS").FormattedValue), CDbl(.Cells("ColImporteIEPS").FormattedValue), CDbl(.Cells("ColTasaIVARet").FormattedValue), CDbl(.Cells("ColImporteIVARet").FormattedValue))
                     Else
-                        obj_CFDI.agregar_concepto(CInt(.Cells("ColID").Value), CDbl(.Cells("ColCantidad").FormattedValue), CDbl(.Cells("ColPrecio").Tag), CDbl(.Cells("ColImporte").FormattedValue), CDbl(.Cells("ColDescuento").FormattedValue), CDbl(.Cells("ColTasaIVA").FormattedValue), CDbl(.Cells("ColImporteIVA").FormattedValue), CDbl(.Cells("ColTasaIEPS").FormattedValue), CDbl(.Cells("ColImporteIEPS").FormattedValue), CDbl(.Cells("ColTasaIVARet").FormattedValue), CDbl(.Cells("ColImporteIVaRet").FormattedValue))
+                        obj_CFDI.agregar_concepto(CInt(.Cells("ColID").Value), CDbl(.Cells("ColCantidad").FormattedValue), CDbl(.Cells("ColPrecio").Tag), CDbl(.Cells("ColImporte").FormattedValue), CDbl(.Cells("ColDescuento").FormattedValue), CDbl(.Cells("ColTasaIVA").FormattedValue), CDbl(.Cells("ColImporteIVA").FormattedValue), CDbl(.Cells("ColTasaIEPS").FormattedValue), CDbl(.Cells("ColImporteIEPS").FormattedValue), CDbl(.Cells("ColTasaIVARet").FormattedValue), CDbl(.Cells("ColImporteIVARet").FormattedValue))
                     End If
                 End If
             End With
@@ -215,7 +215,7 @@ Partial Public Class FacturaControl
                 ' When the column is hidden, the rate is taken from local tax ID 1, or 0 if that
                 ' ID is absent.
                 If colTasaISH.Visible Then
-                    tasaISH = CDbl(.Cells("ColTasaISH").FormattedValue)
+                    tasaISH = CDbl(.Cells("colTasaISH").FormattedValue)
                 Else
                     tasaISH = buscarTasaImpLocal(1)
                 End If
@@ -259,7 +259,7 @@ Partial Public Class FacturaControl
                 ' these writes. It is cleared after the Try whether or not the writes fail.
                 _estaLlenando = True
                 Try
-                    .Cells("colImporte").Value = intTotalLinea
+                    .Cells("ColImporte").Value = intTotalLinea
                     ' A manually edited IVA amount is kept instead of being recomputed from the
                     ' rate.
                     If Not importeIVACambiado Then

@@ -29,7 +29,7 @@ Partial Public Class FacturaControl
 				dgvImpuestosLocales.Rows(dgvImpuestosLocales.Rows.Count - 2).Cells("loc_ID").Value = row("loc_ID").ToString
 				dgvImpuestosLocales.Rows(dgvImpuestosLocales.Rows.Count - 2).Cells("loc_nombre").Value = row("loc_nombre").ToString
 				dgvImpuestosLocales.Rows(dgvImpuestosLocales.Rows.Count - 2).Cells("loc_tasa").Value = row("loc_tasa").ToString
-				dgvImpuestosLocales.Rows(dgvImpuestosLocales.Rows.Count - 2).Cells("loc_tipoImpuestoID").Value = row("loc_tipoImpuestoID").ToString
+				dgvImpuestosLocales.Rows(dgvImpuestosLocales.Rows.Count - 2).Cells("loc_tipoimpuestoID").Value = row("loc_tipoImpuestoID").ToString
 				If row("loc_nombre").ToString = "ISH" Then
 					VerificarISH()
 				End If
@@ -64,7 +64,7 @@ Partial Public Class FacturaControl
 					dgvImpuestosLocales.Rows(dgvImpuestosLocales.Rows.Count - 2).Cells("loc_ID").Value = row("loc_ID").ToString
 					dgvImpuestosLocales.Rows(dgvImpuestosLocales.Rows.Count - 2).Cells("loc_nombre").Value = row("loc_nombre").ToString
 					dgvImpuestosLocales.Rows(dgvImpuestosLocales.Rows.Count - 2).Cells("loc_tasa").Value = row("loc_tasa").ToString
-					dgvImpuestosLocales.Rows(dgvImpuestosLocales.Rows.Count - 2).Cells("loc_tipoImpuestoID").Value = row("loc_tipoImpuestoID").ToString
+					dgvImpuestosLocales.Rows(dgvImpuestosLocales.Rows.Count - 2).Cells("loc_tipoimpuestoID").Value = row("loc_tipoImpuestoID").ToString
 					If row("loc_nombre").ToString = "ISH" Then
 						' The ISH rate becomes the column's NullValue, so product rows with no
 						' rate of their own show it.

@@ -162,6 +162,9 @@ Partial Public Class FacturaControl33
 
     End Sub
     Private Sub dgvProductos_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvProductos.CellValueChanged
+        ' Under Mono a row typed in is still the new row (its cells read empty) until the edit ends;
+        ' .NET adds the row first. The change is handled once the row is added.
+        If e.RowIndex = dgvProductos.NewRowIndex AndAlso dgvProductos.IsCurrentCellInEditMode Then BeginInvoke(New Action(Sub() dgvProductos_CellValueChanged(sender, e))) : Return
         ' Recalculation runs only when the grid is not being filled, modified or loaded from XML,
         ' and not when the first row is still the new-row placeholder. Without these flags, the
         ' values written below would fire this handler again.
@@ -182,7 +185,7 @@ Partial Public Class FacturaControl33
                         CalculoTotales()
                     ' A local tax rate change only reruns the local taxes. It does not recalculate
                     ' the line or the invoice totals.
-                    Case .Cells("ColTasaISH").ColumnIndex
+                    Case .Cells("colTasaISH").ColumnIndex
                         calcular_impuestos_locales()
                     Case .Cells("ColCodigo").ColumnIndex
                         buscar_producto_por_codigo(e.RowIndex, .Cells("ColCodigo").Value.ToString)

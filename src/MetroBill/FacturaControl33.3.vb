@@ -18,7 +18,7 @@ Partial Public Class FacturaControl33
             ' The flag makes CalculoTotales return without summing while cells are being written
             ' one by one, so totals are never computed from a half-filled row.
             With dgvProductos.Rows(renglon)
-                .Cells("ColId").Value = id
+                .Cells("ColID").Value = id
                 .Cells("ColCodigo").Value = codigo
                 .Cells("ColDescripcion").Value = descripcion
                 .Cells("ColUnidad").Value = unidad
@@ -30,8 +30,8 @@ Partial Public Class FacturaControl33
 
                 .Cells("ColTasaIVA").Value = tasa_iva
                 .Cells("ColImporteIVA").Value = importe_iva
-                .Cells("ColTasaIEPs").Value = tasa_ieps
-                .Cells("ColImporteIEPs").Value = importe_ieps
+                .Cells("ColTasaIEPS").Value = tasa_ieps
+                .Cells("ColImporteIEPS").Value = importe_ieps
                 .Cells("ColTasaIVARet").Value = tasa_ivaret
                 .Cells("ColImporteIVARet").Value = importe_ivaret
                 .Cells("ColImporte").Value = importe
@@ -106,9 +106,9 @@ Partial Public Class FacturaControl33
                     dgvProductos.Rows.Clear()
                     dgvProductos.Rows.Add()
                     ' Example: series A, folio 15, payment 2 of 3 gives the code "A-15-2/3".
-                    dgvProductos.Rows(0).Cells("colCodigo").Value = .cbxSerieOriginal.Text & "-" & .cbxFolioOriginal.Text & "-" & .txtPago.Text & "/" & .txtPagos.Text
-                    dgvProductos.Rows(0).Cells("colDescripcion").Value = "Pago parcial No. " & .txtPago.Text & " de " & .txtPagos.Text & " por la factura con serie " & Chr(34) & .cbxSerieOriginal.Text & Chr(34) & " y folio " & Chr(34) & .cbxFolioOriginal.Text & Chr(34) & " con fecha de  " & .txtFechaOriginal.Text & ", monto de la factura " & FormatCurrency(.txtMontoOriginal.Text, My.Settings.NumDecimales)
-                    dgvProductos.Rows(0).Cells("colUnidad").Value = "No Aplica"
+                    dgvProductos.Rows(0).Cells("ColCodigo").Value = .cbxSerieOriginal.Text & "-" & .cbxFolioOriginal.Text & "-" & .txtPago.Text & "/" & .txtPagos.Text
+                    dgvProductos.Rows(0).Cells("ColDescripcion").Value = "Pago parcial No. " & .txtPago.Text & " de " & .txtPagos.Text & " por la factura con serie " & Chr(34) & .cbxSerieOriginal.Text & Chr(34) & " y folio " & Chr(34) & .cbxFolioOriginal.Text & Chr(34) & " con fecha de  " & .txtFechaOriginal.Text & ", monto de la factura " & FormatCurrency(.txtMontoOriginal.Text, My.Settings.NumDecimales)
+                    dgvProductos.Rows(0).Cells("ColUnidad").Value = "No Aplica"
                 End If
             End If
         End With
@@ -276,7 +276,7 @@ Partial Public Class FacturaControl33
     Private Function existeIEDU() As Boolean
         For indice As Integer = 0 To dgvProductos.RowCount - 1
             With dgvProductos.Rows(indice)
-                If CBool(.Cells("ColumnComplementoIEDU").Value) Then Return True
+                If CBool(.Cells("ColIncluyeIEDU").Value) Then Return True
             End With
         Next
         Return False

@@ -143,10 +143,10 @@ Partial Public Class FacturaControl33
                 ' the IVA amount is still passed.
                 If fila.Cells("ColTasaIVA").ReadOnly Then
                     'Evlafen
-                    obj_CFDI.agregar_concepto(fila.Cells("ColID").Value, CDbl(fila.Cells("ColCantidad").FormattedValue), CDbl(fila.Cells("ColPrecio").Tag), CDbl(fila.Cells("ColImporte").FormattedValue), CDbl(fila.Cells("ColDescuento").FormattedValue), -1.0, CDbl(fila.Cells("ColImporteIVA").FormattedValue), CDbl(fila.Cells("ColTasaIEPS").FormattedValue), CDbl(fila.Cells("ColImporteIEPS").FormattedValue), CDbl(fila.Cells("ColTasaIVARet").FormattedValue), CDbl(fila.Cells("ColImporteIVaRet").FormattedValue))
+                    obj_CFDI.agregar_concepto(fila.Cells("ColID").Value, CDbl(fila.Cells("ColCantidad").FormattedValue), CDbl(fila.Cells("ColPrecio").Tag), CDbl(fila.Cells("ColImporte").FormattedValue), CDbl(fila.Cells("ColDescuento").FormattedValue), -1.0, CDbl(fila.Cells("ColImporteIVA").FormattedValue), CDbl(fila.Cells("ColTasaIEPS").FormattedValue), CDbl(fila.Cells("ColImporteIEPS").FormattedValue), CDbl(fila.Cells("ColTasaIVARet").FormattedValue), CDbl(fila.Cells("ColImporteIVARet").FormattedValue))
                 Else
                     'Evlafen
-                    obj_CFDI.agregar_concepto(fila.Cells("ColID").Value, CDbl(fila.Cells("ColCantidad").FormattedValue), CDbl(fila.Cells("ColPrecio").Tag), CDbl(fila.Cells("ColImporte").FormattedValue), CDbl(fila.Cells("ColDescuento").FormattedValue), CDbl(fila.Cells("ColTasaIVA").FormattedValue), CDbl(fila.Cells("ColImporteIVA").FormattedValue), CDbl(fila.Cells("ColTasaIEPS").FormattedValue), CDbl(fila.Cells("ColImporteIEPS").FormattedValue), CDbl(fila.Cells("ColTasaIVARet").FormattedValue), CDbl(fila.Cells("ColImporteIVaRet").FormattedValue))
+                    obj_CFDI.agregar_concepto(fila.Cells("ColID").Value, CDbl(fila.Cells("ColCantidad").FormattedValue), CDbl(fila.Cells("ColPrecio").Tag), CDbl(fila.Cells("ColImporte").FormattedValue), CDbl(fila.Cells("ColDescuento").FormattedValue), CDbl(fila.Cells("ColTasaIVA").FormattedValue), CDbl(fila.Cells("ColImporteIVA").FormattedValue), CDbl(fila.Cells("ColTasaIEPS").FormattedValue), CDbl(fila.Cells("ColImporteIEPS").FormattedValue), CDbl(fila.Cells("ColTasaIVARet").FormattedValue), CDbl(fila.Cells("ColImporteIVARet").FormattedValue))
                 End If
 
             End If
@@ -235,7 +235,7 @@ Partial Public Class FacturaControl33
             ' The ISH rate comes from the row when the column is shown. Otherwise it comes from
             ' the local tax whose loc_ID is 1, or 0 if there is none.
             If colTasaISH.Visible Then
-                varISH = fila.Cells("ColTasaISH").FormattedValue
+                varISH = fila.Cells("colTasaISH").FormattedValue
             Else
                 varISH = buscarTasaImpLocal(1) 'ISH Imp. Local
             End If
@@ -289,7 +289,7 @@ Partial Public Class FacturaControl33
                 ' colImporte holds the amount before the discount, while taxes use varBase after
                 ' it. For example, with unit 100, quantity 2 and discount 20, the import is 200,
                 ' the base is 180 and 16% IVA is 28.8.
-                fila.Cells("colImporte").Value = subTotal
+                fila.Cells("ColImporte").Value = subTotal
                 ' When the caller says the IVA amount was edited by hand, it is kept rather than
                 ' recomputed from the rate.
                 If Not importeIVACambiado Then

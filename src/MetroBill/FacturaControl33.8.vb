@@ -17,7 +17,7 @@ Partial Public Class FacturaControl33
                 dgvImpuestosLocales.Rows(dgvImpuestosLocales.Rows.Count - 2).Cells("loc_ID").Value = row("loc_ID").ToString
                 dgvImpuestosLocales.Rows(dgvImpuestosLocales.Rows.Count - 2).Cells("loc_nombre").Value = row("loc_nombre").ToString
                 dgvImpuestosLocales.Rows(dgvImpuestosLocales.Rows.Count - 2).Cells("loc_tasa").Value = row("loc_tasa").ToString
-                dgvImpuestosLocales.Rows(dgvImpuestosLocales.Rows.Count - 2).Cells("loc_tipoImpuestoID").Value = row("loc_tipoImpuestoID").ToString
+                dgvImpuestosLocales.Rows(dgvImpuestosLocales.Rows.Count - 2).Cells("loc_tipoimpuestoID").Value = row("loc_tipoImpuestoID").ToString
                 ' Picking the lodging tax from the catalog also runs VerificarISH.
                 If row("loc_nombre").ToString = "ISH" Then
                     VerificarISH()
@@ -54,7 +54,7 @@ Partial Public Class FacturaControl33
                     dgvImpuestosLocales.Rows(dgvImpuestosLocales.Rows.Count - 2).Cells("loc_ID").Value = row("loc_ID").ToString
                     dgvImpuestosLocales.Rows(dgvImpuestosLocales.Rows.Count - 2).Cells("loc_nombre").Value = row("loc_nombre").ToString
                     dgvImpuestosLocales.Rows(dgvImpuestosLocales.Rows.Count - 2).Cells("loc_tasa").Value = row("loc_tasa").ToString
-                    dgvImpuestosLocales.Rows(dgvImpuestosLocales.Rows.Count - 2).Cells("loc_tipoImpuestoID").Value = row("loc_tipoImpuestoID").ToString
+                    dgvImpuestosLocales.Rows(dgvImpuestosLocales.Rows.Count - 2).Cells("loc_tipoimpuestoID").Value = row("loc_tipoImpuestoID").ToString
                     If row("loc_nombre").ToString = "ISH" Then
                         ' The ISH rate becomes the null value of colTasaISH, so any product row
                         ' without its own rate shows this rate.
@@ -347,6 +347,8 @@ Partial Public Class FacturaControl33
         CalculoTotales()
     End Sub
     Private Sub dgvProductos_RowsRemoved_CalculoTotales(sender As Object, e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles dgvProductos.RowsRemoved
+        ' The grid also empties while the panel is being disposed; there is nothing to total then.
+        If Disposing OrElse IsDisposed Then Return
         CalculoTotales()
     End Sub
     Private Sub dgvProductos_RowsRemoved_Numeros(sender As Object, e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles dgvProductos.RowsRemoved

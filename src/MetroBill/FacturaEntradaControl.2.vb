@@ -186,9 +186,9 @@ Partial Public Class FacturaEntradaControl
                                 .Cells("VALOR").Value = renglon("PLISTA")
                             End If
                             If renglon("COSTO").ToString().Trim() = "" Then
-                                .Cells("COSTO").Value = 0
+                                .Cells("Costo").Value = 0
                             Else
-                                .Cells("COSTO").Value = CDbl(renglon("COSTO").ToString())
+                                .Cells("Costo").Value = CDbl(renglon("COSTO").ToString())
                             End If
                             CalculoLinea(e.RowIndex)
                             CalculoTotales()
@@ -272,7 +272,7 @@ Partial Public Class FacturaEntradaControl
                     .Cells("UNIDAD").Value = dialogoBusqueda.dgvProducto.CurrentRow.Cells("UNIDAD").Value
                     .Cells("TASA").Value = dialogoBusqueda.dgvProducto.CurrentRow.Cells("IVA").Value
                     .Cells("IEPS").Value = dialogoBusqueda.dgvProducto.CurrentRow.Cells("IEPS").Value
-                    .Cells("COSTO").Value = dialogoBusqueda.dgvProducto.CurrentRow.Cells("ColumnCosto").Value
+                    .Cells("Costo").Value = dialogoBusqueda.dgvProducto.CurrentRow.Cells("ColumnCosto").Value
                     _estaModificando = False
                     CalculoLinea(indice)
                     CalculoTotales()

@@ -125,11 +125,11 @@ Partial Public Class FacturaEntradaControl
 
                 ' An empty COSTO is set to 0 so the multiplication below does not fail on
                 ' conversion.
-                If rowIesimo.Cells("COSTO").Value Is Nothing Or rowIesimo.Cells("COSTO").Value Is "" Then
-                    rowIesimo.Cells("COSTO").Value = 0
+                If rowIesimo.Cells("Costo").Value Is Nothing Or rowIesimo.Cells("Costo").Value Is "" Then
+                    rowIesimo.Cells("Costo").Value = 0
                 End If
                 rowIesimo.Cells("IMPORTE").Value = CDbl(rowIesimo.Cells("CANTIDAD").FormattedValue) * CDbl(rowIesimo.Cells("VALOR").FormattedValue)
-                rowIesimo.Cells("COSTO").Value = CDbl(rowIesimo.Cells("CANTIDAD").FormattedValue) * CDbl(rowIesimo.Cells("COSTO").FormattedValue)
+                rowIesimo.Cells("Costo").Value = CDbl(rowIesimo.Cells("CANTIDAD").FormattedValue) * CDbl(rowIesimo.Cells("Costo").FormattedValue)
                 _importe = CDbl(rowIesimo.Cells("IMPORTE").FormattedValue)
 
                 ' DESCUENTO is rewritten only when the discount percentage is a number. Otherwise

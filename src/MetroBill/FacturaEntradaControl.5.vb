@@ -33,7 +33,7 @@ Partial Public Class FacturaEntradaControl
         For x As Integer = 0 To dgvProductos.RowCount - 2
             With dgvProductos.Rows(x)
                 entradas.agregar_concepto(CInt(Val(productos.obtenerProductoIDProveedor(.Cells("CODIGO").FormattedValue.ToString))),
-                    CDbl(.Cells("CANTIDAD").FormattedValue), CDbl(.Cells("VALOR").FormattedValue), CDbl(.Cells("IMPORTE").FormattedValue), CDbl(.Cells("COSTO").FormattedValue))
+                    CDbl(.Cells("CANTIDAD").FormattedValue), CDbl(.Cells("VALOR").FormattedValue), CDbl(.Cells("IMPORTE").FormattedValue), CDbl(.Cells("Costo").FormattedValue))
             End With
         Next
         entradas.guardar_comprobante("")

@@ -118,7 +118,7 @@ Public Class MetodosPagoControl
 
             With dgvMetodos.Rows(e.RowIndex)
                 Select Case e.ColumnIndex
-                    Case .Cells("Eliminar").ColumnIndex
+                    Case .Cells("eliminar").ColumnIndex
 
                         EliminarRenglon()
                 End Select

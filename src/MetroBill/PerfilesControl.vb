@@ -111,7 +111,7 @@ Partial Public Class PerfilesControl
         If e.RowIndex >= 0 Then
             With dgvPerfiles.Rows(e.RowIndex)
                 Select Case e.ColumnIndex
-                    Case .Cells("Eliminar").ColumnIndex
+                    Case .Cells("eliminar").ColumnIndex
                         EliminarRenglon()
                 End Select
             End With

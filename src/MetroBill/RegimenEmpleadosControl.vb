@@ -99,7 +99,7 @@ Partial Public Class RegimenEmpleadosControl
     Private Sub dgvRegimen_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgvRegimenEmpleado.CellValidating
         If estaLlenando = False Then
             If dgvRegimenEmpleado.CurrentRow.IsNewRow = False Then
-                If dgvRegimenEmpleado.CurrentRow.Cells("reg_descripcion").ColumnIndex = e.ColumnIndex Then
+                If dgvRegimenEmpleado.CurrentRow.Cells("REG_DESCRIPCION").ColumnIndex = e.ColumnIndex Then
                     ' Cancelling keeps focus in the cell until a description is typed. Text made
                     ' only of spaces still passes.
                     If e.FormattedValue.ToString = "" Then

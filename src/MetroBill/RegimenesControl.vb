@@ -79,7 +79,7 @@ Public Class RegimenesControl
         If My.Settings.TipoVersion = 1 Then
             dgvRegimen.AllowUserToAddRows = False
             dgvRegimen.Columns("DESCRIPCION").ReadOnly = True
-            dgvRegimen.Columns("Eliminar").Visible = False
+            dgvRegimen.Columns("eliminar").Visible = False
         End If
         conexion_a_BD.Dispose()
         GC.Collect()
@@ -105,7 +105,7 @@ Public Class RegimenesControl
         If e.RowIndex >= 0 Then
             With dgvRegimen.Rows(e.RowIndex)
                 Select Case e.ColumnIndex
-                    Case .Cells("Eliminar").ColumnIndex
+                    Case .Cells("eliminar").ColumnIndex
                         EliminarRenglon()
                 End Select
             End With

@@ -166,9 +166,7 @@ Public Class TiposProductoControl
         ' Se examina el nombre de la columna para saber cuál botón se hizo clic
         With dgvTipoProductos.Rows(e.RowIndex)
             Select Case e.ColumnIndex
-                ' Column name lookup is case-insensitive, so "Eliminar" finds the column named
-                ' "eliminar".
-                Case .Cells("Eliminar").ColumnIndex
+                Case .Cells("eliminar").ColumnIndex
                     EliminarRenglon()
 
             End Select

@@ -138,7 +138,7 @@ Public Class UsuariosControl
     If e.RowIndex >= 0 Then
       With Me.dgvUsuarios.Rows(e.RowIndex)
         Select Case e.ColumnIndex
-          Case .Cells("Eliminar").ColumnIndex
+          Case .Cells("eliminar").ColumnIndex
             EliminarRenglon()
         End Select
       End With
