@@ -1,8 +1,9 @@
 Imports System.Reflection
 Imports Xunit
 
-' Screens whose grids look their columns up by name: under Mono the name must be the one the grid
-' gives the column, letter case included (.NET ignores case).
+' Screens whose grids behave unlike .NET under Mono: a column looked up by a name in another letter
+' case is not found, a disposed grid still raises RowsRemoved, and a row typed in is added only when
+' its edit ends.
 Public Class ColumnasTests
     Private Const Empresa As Integer = 9105
 
