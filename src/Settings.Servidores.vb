@@ -67,4 +67,23 @@ Partial Friend NotInheritable Class Settings
             Return CType(Me("PuertoSMTPLite"),Integer)
         End Get
     End Property
+
+    ''' <summary>Mail server of the support tickets, SoporteControl.Enviar.</summary>
+    <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.Configuration.DefaultSettingValueAttribute("smtp.mandrillapp.com")>  _
+    Public ReadOnly Property ServidorSMTPSoporte() As String
+        Get
+            Return CType(Me("ServidorSMTPSoporte"),String)
+        End Get
+    End Property
+
+    <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+     Global.System.Configuration.DefaultSettingValueAttribute("587")>  _
+    Public ReadOnly Property PuertoSMTPSoporte() As Integer
+        Get
+            Return CType(Me("PuertoSMTPSoporte"),Integer)
+        End Get
+    End Property
 End Class

@@ -225,8 +225,8 @@ Partial Public Class EmpresaNuevaControl
                                                    "Error al actualizar", MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Information)
                         Else
                             ' Accounts and the manifest are handled only after everything else
-                            ' succeeded. manifiestoConfirmado is True only after an existing
-                            ' company was loaded.
+                            ' succeeded. manifiestoConfirmado is True only once the manifest
+                            ' service accepted the signed manifest or says it was signed.
                             empresa.actualizar_cuentas_empresas()
                             empresa.firmarManifiestoEmpresa(_empresaID, manifiestoConfirmado)
                             resultadoEnvio = True
@@ -514,9 +514,6 @@ Partial Public Class EmpresaNuevaControl
                     Me.txtConfirmar.Text = .clavellave
                     _estaLlenando = False
                     asignar_carpeta_defatul(.carpetaxml, .carpetapdf, .carpetapagos)
-                    ' Loading an existing company marks the manifest as confirmed; Guardar passes
-                    ' this flag to firmarManifiestoEmpresa.
-                    manifiestoConfirmado = True
 
                     If My.Settings.TipoDesarrollo < 4 Then
                         If Me.txtRFCCertidicado.Text <> My.Settings.RFCEmisor Then

@@ -49,7 +49,7 @@ Partial Public Class EmpresaNuevaControl
                 Exit Sub
             End If
             'LA CARTA
-            manifiesto.agrega_detalle(quitarEtiquetasHTML(wbManifiesto.DocumentText))
+            manifiesto.agrega_detalle(quitarEtiquetasHTML(If(IO.File.Exists(rutaManifiesto), IO.File.ReadAllText(rutaManifiesto), "")))
             If manifiesto.MensajeDeError <> "" Then
                 MessageBoxes.Show("Error en datos generales: " & manifiesto.MensajeDeError, "Error al generar manifiesto", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub

@@ -140,8 +140,8 @@ Public Class SoporteControl
                 listaDeCorreosDestino.Add("contacto@mail.example")
                 Dim correoOrigen = "tickets@sender.example"
                 Dim claveCorreoOrigen = "YOUR_SMTP_PASSWORD"
-                Dim hostOrigen = "smtp.mandrillapp.com"
-                Dim puertoOrigen = 587
+                Dim hostOrigen = My.Settings.ServidorSMTPSoporte
+                Dim puertoOrigen = My.Settings.PuertoSMTPSoporte
 
                 'pasos para enviar correo ocn mandrill
                 Dim correoRV As New clsCorreo

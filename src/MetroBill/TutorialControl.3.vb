@@ -25,6 +25,9 @@ Partial Public Class TutorialControl
     Private Sub TutorialControl_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         pageManifiesto.Visible = False
+        If File.Exists(rutaManifiesto) Then
+            wbManifiesto.Url = New Uri(rutaManifiesto)
+        End If
 
         Dim objBD As New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, My.Settings.TipoConexion)
         Dim objEmpresa As New clsEmpresas
@@ -589,6 +592,19 @@ Partial Public Class TutorialControl
         Else
             txtLicArchivo.Enabled = False
             btnLicArchivo.Enabled = False
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The RFC box works only when recovering a licence is chosen; its button follows the RFC typed.
+    ''' </summary>
+    Private Sub rdbRecuperarLic_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdbRecuperarLic.CheckedChanged
+        If rdbRecuperarLic.Checked = True Then
+            txtRFCRecuperarLic.Enabled = True
+            btnRecuperarLic.Enabled = txtRFCRecuperarLic.Text.Trim.Length >= 12
+        Else
+            txtRFCRecuperarLic.Enabled = False
+            btnRecuperarLic.Enabled = False
         End If
     End Sub
 

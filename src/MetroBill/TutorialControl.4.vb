@@ -414,7 +414,7 @@ Partial Public Class TutorialControl
                                   "Error al actualizar", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else
                 empresa.actualizar_cuentas_empresas()
-                empresa.firmarManifiestoEmpresa(_codigoSucursal, manifiestoConfirmado)
+                If manifiestoEnviado Then empresa.firmarManifiestoEmpresa(_codigoSucursal, True)
                 resultadoEnvio = True
                 MessageBoxes.Show("Se ha guardado la información de forma correcta", "Éxito", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If

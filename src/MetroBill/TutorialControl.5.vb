@@ -286,6 +286,12 @@ Partial Public Class TutorialControl
 #End Region
 
 #Region "Manifiesto"
+    ''' <summary>
+    ''' The manifest the user accepts, shown in wbManifiesto (Load). Under Mono a WebBrowser has no
+    ''' engine and its DocumentText stays empty, so btnFirmar signs this file's text.
+    ''' </summary>
+    Private ReadOnly rutaManifiesto As String = My.Application.Info.DirectoryPath & "\legal\Manifiesto.htm"
+
     Private Sub pxTitulo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pxTitulo.Click
         txtCertificadoFIEL.Select(0, 0)
         txtCertificadoFIEL.Focus()
@@ -300,7 +306,7 @@ Partial Public Class TutorialControl
 
     ''' <summary>
     ''' Builds the manifest shown in wbManifiesto, seals it with the FIEL and sends it, as
-    ''' EmpresaNuevaControl.btnFirmar_Click does. Guardar records the confirmation.
+    ''' EmpresaNuevaControl.btnFirmar_Click does. Guardar records it once the service accepted it.
     ''' </summary>
     Private Sub btnFirmar_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnFirmar.Click
         Using correo As New clsCorreo
@@ -319,7 +325,7 @@ Partial Public Class TutorialControl
         Dim ruta As String = Application.StartupPath & "\manifiestos\" & "man_" & txtRFC.Text & "_" & Now.ToString("yyyy-MM-dd") & ".xml"
         manifiesto.agrega_datos_generales(Now.ToString("yyyy-MM-ddTHH:mm:ss"), txtRFC.Text, txtRazonSocial.Text, txtNombreComercial.Text, txtCorreoElectronico.Text, txtTelefono.Text)
         If manifiesto.MensajeDeError = "" Then
-            Dim carta As String = Regex.Replace(Regex.Replace(wbManifiesto.DocumentText, "<((.|\n)*?)>", "").Trim.Replace("_", ""), "\s+", " ")
+            Dim carta As String = Regex.Replace(Regex.Replace(If(File.Exists(rutaManifiesto), File.ReadAllText(rutaManifiesto), ""), "<((.|\n)*?)>", "").Trim.Replace("_", ""), "\s+", " ")
             manifiesto.agrega_detalle(carta)
         End If
         If manifiesto.MensajeDeError = "" Then manifiesto.genera_cadena_original()

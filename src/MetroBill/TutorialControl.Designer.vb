@@ -606,6 +606,7 @@ Partial Class TutorialControl
         Me.btnRecuperarLic.AccessibleRole = System.Windows.Forms.AccessibleRole.PushButton
         Me.btnRecuperarLic.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.btnRecuperarLic.ColorTable = DevComponents.DotNetBar.eButtonColor.OrangeWithBackground
+        Me.btnRecuperarLic.Enabled = False
         Me.btnRecuperarLic.Location = New System.Drawing.Point(537, 248)
         Me.btnRecuperarLic.Name = "btnRecuperarLic"
         Me.btnRecuperarLic.Size = New System.Drawing.Size(76, 31)
