@@ -39,6 +39,7 @@ Public Class AsistenteTests
                 Assert.True(soporte.Enviar(), d.Todo)
             End Using
         End Using
+        File.Delete(adjunto)
         Dim mensajes As String() = Directory.GetFiles(correo)
         Assert.Equal(antes + 1, mensajes.Length)
         Dim texto As String = File.ReadAllText(mensajes.OrderBy(Function(m) File.GetLastWriteTime(m)).Last())
@@ -78,6 +79,7 @@ Public Class AsistenteTests
 
                     ' A wrong FIEL password signs nothing, and saving marks nothing.
                     Campo(asistente, "txtContrasenaFIEL").Text = "equivocada"
+                    Assert.False(firmar.Enabled)
                     firmar.PerformClick()
                     Assert.True(asistente.Guardar(), d.Todo)
                     Assert.False(File.Exists(guardado))
