@@ -130,7 +130,7 @@ Partial Public Class ConstructoresControl
             Select Case importeTxt
                 Case "Peso"
                     currencyCode = "MXN"
-                Case "Dolar"
+                Case "Dólar"
                     currencyCode = "USD"
                 Case "Euro"
                     currencyCode = "EUR"
