@@ -62,7 +62,7 @@ Partial Public Class frmPrincipal
                             ' Single quotes are doubled so a serie or folio containing an
                             ' apostrophe stays inside the SQL literal. Val reads the leading
                             ' number of EMPRESA and returns 0 if there is none.
-                            xml_local = connEstablecimiento.ejecutar_escalar("SELECT cfdi_archivoxml FROM top_cfd WHERE cfdi_empresaID =" & Val(fila.Cells("EMPRESA").Value.ToString) & " AND cfdi_serie='" & serieComprobante.Replace("'", "''") & "' AND cfdi_folio='" & folioComprobante.Replace("'", "''") & "';")
+                            xml_local = connEstablecimiento.ejecutar_escalar("SELECT cfdi_archivoxml FROM top_cfd WHERE cfdi_empresaID =" & Val(fila.Cells("empresa").Value.ToString) & " AND cfdi_serie='" & serieComprobante.Replace("'", "''") & "' AND cfdi_folio='" & folioComprobante.Replace("'", "''") & "';")
                         End Using
                         ' An empty result means the XML was never stored in the database. The row
                         ' is reported and skipped.
@@ -169,12 +169,12 @@ Partial Public Class frmPrincipal
             For Each fila As DataGridViewRow In dgvComprobantes.SelectedRows
                 ' ToString of a DBNull UUID gives an empty string, so an unstamped row reaches the
                 ' Else branch instead of throwing.
-                If fila.Cells("uuid").Value.ToString <> "" Then 'solo exporta los pdf de comrpobtnes ya timbrados
+                If fila.Cells("UUID").Value.ToString <> "" Then 'solo exporta los pdf de comrpobtnes ya timbrados
                     Dim fic As String 'String para ruta de archivo
                     With fila
                         ' The file name is <RFCEmisor>_<serie>_<folio>.pdf. For example, serie "A"
                         ' with folio "15" gives <RFC>_A_15.pdf.
-                        fic = fbConf.SelectedPath & "\" & My.Settings.RFCEmisor & "_" & .Cells("serie").Value.ToString & "_" & .Cells("folio").Value.ToString & ".pdf"
+                        fic = fbConf.SelectedPath & "\" & My.Settings.RFCEmisor & "_" & .Cells("SERIE").Value.ToString & "_" & .Cells("FOLIO").Value.ToString & ".pdf"
                         Dim exportando As Boolean = timbrado.exportar_pdf(CInt(cbxEmpresa.SelectedValue), .Cells("SERIE").Value.ToString, .Cells("FOLIO").Value.ToString, fic, True)
                         ' Success is judged by MensajeDeError, not by the return value of
                         ' exportar_pdf.
@@ -403,7 +403,7 @@ Partial Public Class frmPrincipal
             progreso.Cerrar()
             If cancelados > 0 Then
                 If cancelados = 1 Then
-                    ToastNotification.Show(Me, "Cancelación exitosa" & vbNewLine & "Se canceló el comprobante: " & dgvComprobantes.SelectedRows(0).Cells("folio").Value.ToString, My.Resources.Resources.Aceptar32, 5000, eToastGlowColor.Green, eToastPosition.BottomRight)
+                    ToastNotification.Show(Me, "Cancelación exitosa" & vbNewLine & "Se canceló el comprobante: " & dgvComprobantes.SelectedRows(0).Cells("FOLIO").Value.ToString, My.Resources.Resources.Aceptar32, 5000, eToastGlowColor.Green, eToastPosition.BottomRight)
                 Else
                     ToastNotification.Show(Me, "Cancelación exitosa" & vbNewLine & "Se cancelaron " & cancelados & " comprobantes", My.Resources.Resources.Aceptar32, 5000, eToastGlowColor.Green, eToastPosition.BottomRight)
                 End If

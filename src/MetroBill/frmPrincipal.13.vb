@@ -106,7 +106,7 @@ Partial Public Class frmPrincipal
                         Dim uuid As String = ""
                         Dim xmlCFDI As String = ""
                         Dim resulta As New resumenXML
-                        Dim estatus As Boolean = CBool(fila.Cells("estatus").Value)
+                        Dim estatus As Boolean = CBool(fila.Cells("ESTATUS").Value)
                         uuid = fila.Cells("UUID").Value.ToString
                         ' Single quotes are doubled so the UUID stays inside the SQL string
                         ' literal.
@@ -182,7 +182,7 @@ Partial Public Class frmPrincipal
                 ' Only rows marked active with a stored XML are emailed; others get a message and
                 ' are skipped.
                 If CBool(fila.Cells("ESTATUS").Value) And CBool(fila.Cells("XML").Value) Then
-                    cfd.enviar_comprobante(cbxEmpresa.SelectedValue, My.Settings.RFCEmisor, fila.Cells("serie").Value.ToString, fila.Cells("folio").Value.ToString, fila.Cells("fecha").Value.ToString, txtCorreo.Text, fila.Cells("CODCLI").Value.ToString)
+                    cfd.enviar_comprobante(cbxEmpresa.SelectedValue, My.Settings.RFCEmisor, fila.Cells("SERIE").Value.ToString, fila.Cells("FOLIO").Value.ToString, fila.Cells("FECHA").Value.ToString, txtCorreo.Text, fila.Cells("CODCLI").Value.ToString)
                     If cfd.MensajeDeError = "" Then
                         enviados += 1
                     Else
@@ -376,7 +376,7 @@ Partial Public Class frmPrincipal
             Dim fila As DataGridViewRow
             ' Acts on the first selected row only. Rows whose PAGO cell is DBNull cannot receive
             ' an attachment.
-            If Not IsDBNull(dgvComprobantes.Rows(dgvComprobantes.SelectedRows(0).Index).Cells("PAGO").Value) Then
+            If Not IsDBNull(dgvComprobantes.Rows(dgvComprobantes.SelectedRows(0).Index).Cells("pago").Value) Then
                 ofdArchivoPago.RestoreDirectory = True
                 ofdArchivoPago.Title = "Seleccione el comprobante de pago del CFDI"
                 ofdArchivoPago.Multiselect = False
@@ -385,7 +385,7 @@ Partial Public Class frmPrincipal
                     ' Rows are located through the index of the first selected row; additional
                     ' selected rows are ignored.
                     fila = dgvComprobantes.Rows(dgvComprobantes.SelectedRows(0).Index)
-                    resultDialog = adjuntar_archivo_pago(fila.Cells("Empresa").FormattedValue.ToString(), fila.Cells("Serie").FormattedValue.ToString(), fila.Cells("Folio").FormattedValue.ToString(), ofdArchivoPago.FileName)
+                    resultDialog = adjuntar_archivo_pago(fila.Cells("empresa").FormattedValue.ToString(), fila.Cells("SERIE").FormattedValue.ToString(), fila.Cells("FOLIO").FormattedValue.ToString(), ofdArchivoPago.FileName)
                     ' Search again so the grid's PAGO and archivoPago cells show the new file.
                     If resultDialog = "" Then
                         Buscar_click()
@@ -452,8 +452,8 @@ Partial Public Class frmPrincipal
         If dgvComprobantes.RowCount > 0 Then
             ' Only the first selected row's payment file is shown.
             Dim fila As DataGridViewRow = dgvComprobantes.Rows(dgvComprobantes.SelectedRows(0).Index)
-            If Not IsDBNull(fila.Cells("PAGO").FormattedValue) Then
-                If CBool(dgvComprobantes.Rows(dgvComprobantes.SelectedRows(0).Index).Cells("PAGO").FormattedValue) Then
+            If Not IsDBNull(fila.Cells("pago").FormattedValue) Then
+                If CBool(dgvComprobantes.Rows(dgvComprobantes.SelectedRows(0).Index).Cells("pago").FormattedValue) Then
                     ' The payments folder is loaded only if no attachment or earlier view has
                     ' already set it. In that case it comes from the company selected in
                     ' cbxEmpresa, not from the row.

@@ -15,7 +15,7 @@ Partial Public Class frmPrincipal
 
             ' SelectedRows(0) assumes at least one row is selected. A DBNull payment cell is
             ' ignored.
-            If Not IsDBNull(dgvComprobantes.Rows(dgvComprobantes.SelectedRows(0).Index).Cells("PAGO").FormattedValue) Then
+            If Not IsDBNull(dgvComprobantes.Rows(dgvComprobantes.SelectedRows(0).Index).Cells("pago").FormattedValue) Then
                 Dim pagado = CBool(dgvComprobantes.SelectedRows(0).Cells("pago").Value) 'Obtengo si esta seleccionado o no
 
                 If pagado = False Then 'Si no esta checkeado
@@ -27,7 +27,7 @@ Partial Public Class frmPrincipal
                     If ofdArchivoPago.ShowDialog = Windows.Forms.DialogResult.OK Then
                         Dim resp As String
                         With dgvComprobantes.Rows(dgvComprobantes.SelectedRows(0).Index)
-                            resp = adjuntar_archivo_pago(.Cells("Empresa").Value.ToString(), .Cells("Serie").Value.ToString(), .Cells("Folio").Value.ToString(), ofdArchivoPago.FileName)
+                            resp = adjuntar_archivo_pago(.Cells("empresa").Value.ToString(), .Cells("SERIE").Value.ToString(), .Cells("FOLIO").Value.ToString(), ofdArchivoPago.FileName)
                             If resp = "" Then
                                 ' The grid is reloaded before the success message, so the payment
                                 ' check shows the saved state while the message is open.
@@ -44,7 +44,7 @@ Partial Public Class frmPrincipal
                     With dgvComprobantes.Rows(dgvComprobantes.SelectedRows(0).Index)
                         ' An empty file path clears the attached proof. The grid is then reloaded
                         ' without showing a message.
-                        resp = adjuntar_archivo_pago(.Cells("Empresa").Value.ToString(), .Cells("Serie").Value.ToString(), .Cells("Folio").Value.ToString(), "")
+                        resp = adjuntar_archivo_pago(.Cells("empresa").Value.ToString(), .Cells("SERIE").Value.ToString(), .Cells("FOLIO").Value.ToString(), "")
 
                     End With
 
@@ -464,13 +464,13 @@ Partial Public Class frmPrincipal
 
                 ' Only stamped rows, those with a non-empty UUID, are exported. Each unstamped row
                 ' shows its own warning.
-                If Not row.Cells("uuid").Value.ToString() = "" Then
+                If Not row.Cells("uuidEnt").Value.ToString() = "" Then
 
                     With row
                         ' The file name is RFCEmisor_serie_folio.pdf, for example RFC_A_15.pdf for
                         ' serie A and folio 15.
-                        Dim direccionPDF As String = carpeta.SelectedPath & "\" & My.Settings.RFCEmisor & "_" & .Cells("serie").Value.ToString() & "_" & .Cells("folio").Value.ToString() & ".pdf"
-                        Dim exportado As Boolean = multiFactura.exportar_pdf(cbxEmpresaEnt.SelectedValue, .Cells("SERIE").Value.ToString(), .Cells("FOLIO").Value.ToString(), direccionPDF, True)
+                        Dim direccionPDF As String = carpeta.SelectedPath & "\" & My.Settings.RFCEmisor & "_" & .Cells("serieEnt").Value.ToString() & "_" & .Cells("folioEnt").Value.ToString() & ".pdf"
+                        Dim exportado As Boolean = multiFactura.exportar_pdf(cbxEmpresaEnt.SelectedValue, .Cells("serieEnt").Value.ToString(), .Cells("folioEnt").Value.ToString(), direccionPDF, True)
                         ' Success is counted from an empty MensajeDeError. The Boolean result
                         ' exportado is not consulted.
                         If multiFactura.MensajeDeError = "" Then

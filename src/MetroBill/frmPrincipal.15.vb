@@ -42,10 +42,10 @@ Partial Public Class frmPrincipal
             fProgreso.Show()
             ' Rows without a UUID are skipped without a message and are not counted.
             For Each ComprobanteEnt As DataGridViewRow In dgvComprobantesEnt.SelectedRows
-                serieEnt = ComprobanteEnt.Cells("SERIE").Value.ToString()
-                folioEnt = ComprobanteEnt.Cells("FOLIO").Value.ToString()
+                serieEnt = ComprobanteEnt.Cells("serieEnt").Value.ToString()
+                folioEnt = ComprobanteEnt.Cells("folioEnt").Value.ToString()
                 'En lugar de generar en XML desde el sistema, se debe recuperar de la BD
-                If Not IsDBNull(ComprobanteEnt.Cells("UUID").Value) Then
+                If Not IsDBNull(ComprobanteEnt.Cells("uuidEnt").Value) Then
                     generadorDeXML = New GeneraCFDI
                     ' Decimales is only overridden for settings from 0 to 6; any other value
                     ' leaves the generator's own default.
@@ -90,7 +90,7 @@ Partial Public Class frmPrincipal
             Dim rutaPDF As String
             If dgvComprobantesEnt.RowCount > 0 Then
                 Dim ComprobanteEnt As DataGridViewRow = dgvComprobantesEnt.Rows(dgvComprobantesEnt.SelectedRows(0).Index)
-                If IsDBNull(ComprobanteEnt.Cells("UUIDEnt").Value) = False Then
+                If IsDBNull(ComprobanteEnt.Cells("uuidEnt").Value) = False Then
                     Using comprobante_tic As New clsEvlaFen()
                         Using gce As New clsEmpresas()
                             gce.obtener_datos(CInt(cbxEmpresaEnt.SelectedValue))
@@ -98,10 +98,10 @@ Partial Public Class frmPrincipal
                         End Using
                         ' The path is the folder returned by crear_carpetas for the invoice date,
                         ' plus the name from obtener_nombre_archivo and ".pdf".
-                        rutaPDF = comprobante_tic.crear_carpetas(_carpetaPDF, CDate(ComprobanteEnt.Cells("FECHAEENT").Value.ToString)) & "\" & comprobante_tic.obtener_nombre_archivo(My.Settings.RFCEmisor, ComprobanteEnt.Cells("SERIEENT").Value.ToString, ComprobanteEnt.Cells("FOLIOENT").Value.ToString) & ".pdf"
+                        rutaPDF = comprobante_tic.crear_carpetas(_carpetaPDF, CDate(ComprobanteEnt.Cells("fechaeEnt").Value.ToString)) & "\" & comprobante_tic.obtener_nombre_archivo(My.Settings.RFCEmisor, ComprobanteEnt.Cells("serieEnt").Value.ToString, ComprobanteEnt.Cells("folioEnt").Value.ToString) & ".pdf"
                         ' A failed export only shows a message; if a PDF already exists at rutaPDF
                         ' it is still opened below.
-                        If comprobante_tic.exportar_pdf(CInt(cbxEmpresaEnt.SelectedValue), ComprobanteEnt.Cells("SERIEENT").Value.ToString, ComprobanteEnt.Cells("FOLIOENT").Value.ToString, rutaPDF, True) = False Then
+                        If comprobante_tic.exportar_pdf(CInt(cbxEmpresaEnt.SelectedValue), ComprobanteEnt.Cells("serieEnt").Value.ToString, ComprobanteEnt.Cells("folioEnt").Value.ToString, rutaPDF, True) = False Then
                             MessageBoxes.Show("Ocurrio un error al visualizar el archivo PDF del comprobante" & vbCrLf & comprobante_tic.MensajeDeError, "Error al visualizar el PDF", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         End If
                         If System.IO.File.Exists(rutaPDF) Then
@@ -165,9 +165,9 @@ Partial Public Class frmPrincipal
             For Each row As DataGridViewRow In dgvComprobantesEnt.SelectedRows
                 ' Only rows with ESTATUS and XML set are sent; every other row shows its own
                 ' message.
-                If CBool(row.Cells("ESTATUS").Value) And CBool(row.Cells("XML").Value) Then
-                    comprobante_tic.enviar_comprobante(CInt(cbxEmpresaEnt.SelectedValue), My.Settings.RFCEmisor, row.Cells("serie").Value.ToString, row.Cells("folio").Value.ToString, CDate(row.Cells("fecha").Value.ToString), txtCorreoEnt.Text,
-                                                     row.Cells("CODCLI").Value.ToString)
+                If CBool(row.Cells("estatusEnt").Value) And CBool(row.Cells("xmlEnt").Value) Then
+                    comprobante_tic.enviar_comprobante(CInt(cbxEmpresaEnt.SelectedValue), My.Settings.RFCEmisor, row.Cells("serieEnt").Value.ToString, row.Cells("folioEnt").Value.ToString, CDate(row.Cells("fechaeEnt").Value.ToString), txtCorreoEnt.Text,
+                                                     row.Cells("codigoProveedor").Value.ToString)
                     ' The same instance is used for every row, so this check depends on
                     ' enviar_comprobante clearing MensajeDeError on each call.
                     If comprobante_tic.MensajeDeError = "" Then
@@ -205,10 +205,10 @@ Partial Public Class frmPrincipal
             For Each ComprobanteEnt As DataGridViewRow In dgvComprobantesEnt.SelectedRows
                 ' Rows need a UUID plus ESTATUS and XML set; the rest are skipped without a
                 ' message.
-                If IsDBNull(ComprobanteEnt.Cells("UUID").Value) = False And CBool(ComprobanteEnt.Cells("ESTATUS").Value) And CBool(ComprobanteEnt.Cells("XML").Value) Then
+                If IsDBNull(ComprobanteEnt.Cells("uuidEnt").Value) = False And CBool(ComprobanteEnt.Cells("estatusEnt").Value) And CBool(ComprobanteEnt.Cells("xmlEnt").Value) Then
                     ' The printer is taken from the combo box text, and rbtTicket selects the
                     ' ticket layout.
-                    comprobante_tic.imprimir(CInt(cbxEmpresaEnt.SelectedValue), ComprobanteEnt.Cells("SERIE").Value.ToString, ComprobanteEnt.Cells("FOLIO").Value.ToString, cbxImpresoraEnt.Text, rbtTicket.Checked)
+                    comprobante_tic.imprimir(CInt(cbxEmpresaEnt.SelectedValue), ComprobanteEnt.Cells("serieEnt").Value.ToString, ComprobanteEnt.Cells("folioEnt").Value.ToString, cbxImpresoraEnt.Text, rbtTicket.Checked)
                     If comprobante_tic.MensajeDeError = "" Then
                         contador += 1
                     Else
@@ -338,10 +338,10 @@ Partial Public Class frmPrincipal
     Private Sub dgvComprobantesEnt_CellFormatting(sender As Object, e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles dgvComprobantesEnt.CellFormatting
         ' Cancelled rows are Bisque; stamped rows with XML "1" are LemonChiffon without a UUID and
         ' light green with one, and any other row keeps the default colour.
-        If CBool(dgvComprobantesEnt.Rows(e.RowIndex).Cells("ESTATUSENT").Value) Then
-            If dgvComprobantesEnt.Columns.Contains("XMLENT") Then
-                If dgvComprobantesEnt.Rows(e.RowIndex).Cells("XMLENT").Value.ToString = "1" Then
-                    If dgvComprobantesEnt.Rows(e.RowIndex).Cells("UUIDENT").Value.ToString = "" Then
+        If CBool(dgvComprobantesEnt.Rows(e.RowIndex).Cells("estatusEnt").Value) Then
+            If dgvComprobantesEnt.Columns.Contains("xmlEnt") Then
+                If dgvComprobantesEnt.Rows(e.RowIndex).Cells("xmlEnt").Value.ToString = "1" Then
+                    If dgvComprobantesEnt.Rows(e.RowIndex).Cells("uuidEnt").Value.ToString = "" Then
                         e.CellStyle.BackColor = Color.LemonChiffon
                     Else
                         e.CellStyle.BackColor = Color.FromArgb(255, 215, 255, 220)

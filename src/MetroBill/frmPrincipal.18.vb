@@ -347,7 +347,7 @@ Partial Public Class frmPrincipal
 
             ' Invoices are repointed before the delete so that no invoice is left referring to the
             ' removed client ID.
-            cBd.ejecuta_sentencia("UPDATE top_cfd SET cfdi_cliente = " & IdMin.ToString() & " WHERE cfid_cliente = " & IdMax.ToString())
+            cBd.ejecuta_sentencia("UPDATE top_cfd SET cfdi_clienteID = " & IdMin.ToString() & " WHERE cfdi_clienteID = " & IdMax.ToString())
             cBd.ejecuta_sentencia("DELETE FROM cat_clientes WHERE cli_ID = " & IdMax.ToString())
         Next
 

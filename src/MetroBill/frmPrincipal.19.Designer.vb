@@ -16,7 +16,6 @@ Partial Class frmPrincipal
         Me.btnEncinas.Size = New System.Drawing.Size(75, 23)
         Me.btnEncinas.TabIndex = 9
         Me.btnEncinas.Text = "Encinas"
-        Me.btnEncinas.Visible = False
         '
         'toolbarCFDI
         '
@@ -28,7 +27,6 @@ Partial Class frmPrincipal
         Me.toolbarCFDI.Size = New System.Drawing.Size(163, 25)
         Me.toolbarCFDI.TabIndex = 8
         Me.toolbarCFDI.Text = "Facturas"
-        Me.toolbarCFDI.Visible = False
         '
         'deleteButton
         '
@@ -169,7 +167,6 @@ Partial Class frmPrincipal
         Me.bbFacturaEditar.Tag = "True"
         Me.bbFacturaEditar.TagString = "True"
         Me.bbFacturaEditar.TooltipText = "Editar factura"
-        Me.bbFacturaEditar.Visible = False
         '
         'bbFacturaVisualizar
         '

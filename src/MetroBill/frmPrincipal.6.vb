@@ -827,9 +827,9 @@ Partial Public Class frmPrincipal
                 Dim InvoiceXML As String
                 Dim ContenidoXML As String
 
-                ' The stored XML is looked up by the company code plus the SERIEORI and FACTURAORI
+                ' The stored XML is looked up by the company code plus the SERIE and FOLIO
                 ' cells of the first selected row only.
-                InvoiceXML = invoiceControl.obtener_xml_comprobante(codigo, dgvComprobantes.SelectedRows(0).Cells("SERIEORI").Value.ToString(), dgvComprobantes.SelectedRows(0).Cells("FACTURAORI").Value.ToString)
+                InvoiceXML = invoiceControl.obtener_xml_comprobante(codigo, dgvComprobantes.SelectedRows(0).Cells("SERIE").Value.ToString(), dgvComprobantes.SelectedRows(0).Cells("FOLIO").Value.ToString)
 
                 If Not InvoiceXML = "" Then
                     ContenidoXML = invoiceControl.servicio_web_validar_xml_(InvoiceXML)
