@@ -159,8 +159,8 @@ Public Class FacturasTabTests
     End Sub
 
     ' The incoming-invoices tab (shown from the Nómina edition on) writes the selected invoice's
-    ' stored XML into the folder chosen, named after the issuer's RFC, its series and folio. (Its
-    ' check of the written file looks for the bare file name, so it then reports 0 files written.)
+    ' stored XML into the folder chosen, named after the issuer's RFC, its series and folio, and
+    ' counts it.
     <Fact>
     Public Sub Factura_de_entrada_se_exporta_a_XML_desde_su_pestana()
         Preparar()
@@ -186,6 +186,7 @@ Public Class FacturasTabTests
                     archivo = Path.Combine(carpeta, Ajustes("RFCEmisor").ToString() & "_" & rfc & "_7.xml")
                     Assert.True(d.Errores.Count = 0, d.Todo)
                 End Using
+                Assert.True(d.Vistos.Any(Function(v) v.Contains("Se crearon 1 archivo(s) XML")), d.Todo)
             End Using
             Assert.Equal(Xml, File.ReadAllText(archivo))
         Finally

@@ -62,7 +62,7 @@ Partial Public Class frmPrincipal
                         XML = dbEmpresa.ejecutar_escalar(qEnt)
                     End Using
                     generadorDeXML.escribirXML(XML, FolderBrowserDialog1.SelectedPath, archivoDestinoEnt)
-                    If (System.IO.File.Exists(archivoDestinoEnt)) Then
+                    If (System.IO.File.Exists(FolderBrowserDialog1.SelectedPath & "\" & archivoDestinoEnt)) Then
                         contadorExitos += 1
                     Else
                         MessageBoxes.Show("Error al guardar el archivo XML." & vbCrLf & gc_comprobante.MensajeDeError, "Error al escribir XML", MessageBoxButtons.OK, MessageBoxIcon.Error)
