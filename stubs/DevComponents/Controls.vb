@@ -94,12 +94,13 @@ Namespace DevComponents.DotNetBar.Controls
     Public Class DataGridViewX
         Inherits DataGridView
         Public Property HighlightSelectedColumnHeaders As Boolean
-        ' Mono leaves the base value Nothing while the grid is not on screen; the first row's first
-        ' cell is the one the grid shows first, as the program's scroll code expects.
+        ' Mono leaves the base value Nothing and keeps FirstDisplayedScrollingRowIndex as the program
+        ' last set it, also past the rows of a new data source; the cell of that row (or the last) is
+        ' the one the grid shows first, as the program's scroll code expects.
         Public Shadows ReadOnly Property FirstDisplayedCell As DataGridViewCell
             Get
                 If MyBase.FirstDisplayedCell IsNot Nothing OrElse RowCount = 0 OrElse ColumnCount = 0 Then Return MyBase.FirstDisplayedCell
-                Return Rows(Math.Max(0, FirstDisplayedScrollingRowIndex)).Cells(Math.Max(0, FirstDisplayedScrollingColumnIndex))
+                Return Rows(Math.Min(RowCount - 1, Math.Max(0, FirstDisplayedScrollingRowIndex))).Cells(Math.Min(ColumnCount - 1, Math.Max(0, FirstDisplayedScrollingColumnIndex)))
             End Get
         End Property
         ' Mono formats an empty cell as "" where .NET gives its column style's NullValue (e.g. "0"),

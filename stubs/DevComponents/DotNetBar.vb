@@ -775,15 +775,22 @@ Namespace DevComponents.DotNetBar
         Private Sub _Items_Changed(ByVal sender As Object, ByVal e As EventArgs) Handles _Items.Changed
             RecalcLayout()
         End Sub
+        ''' <summary>The control that shows the items' views.</summary>
+        Protected Overridable ReadOnly Property ItemRow As Control
+            Get
+                Return Me
+            End Get
+        End Property
         Public Overridable Sub RecalcLayout()
-            SuspendLayout()
-            Controls.Clear()
+            Dim row As Control = ItemRow
+            row.SuspendLayout()
+            row.Controls.Clear()
             For Each i As BaseItem In _Items
                 Dim v As Control = i.GetView()
-                If v IsNot Nothing Then Controls.Add(v)
+                If v IsNot Nothing Then row.Controls.Add(v)
             Next
             FitItems()
-            ResumeLayout()
+            row.ResumeLayout()
         End Sub
         Protected Overrides Sub OnSizeChanged(ByVal e As EventArgs)
             MyBase.OnSizeChanged(e)
@@ -832,6 +839,7 @@ Namespace DevComponents.DotNetBar
             End Get
             Set(ByVal value As String)
                 Tooltip = value
+                UpdateView()
             End Set
         End Property
         Public Property TagString As String
@@ -850,7 +858,7 @@ Namespace DevComponents.DotNetBar
             ' Without a usable image the button shows its tooltip text, so that it stays visible.
             If View Is Nothing Then Return
             View.Text = If(Image Is Nothing OrElse Image.Width < 8, PlainText(Tooltip), "")
-            If View.Text <> "" Then View.Width = Math.Max(View.Height, TextRenderer.MeasureText(View.Text, View.Font).Width + 8)
+            View.Width = BubbleBar.Ancho(View.Text, View.Font, View.Height)
         End Sub
     End Class
 
@@ -889,17 +897,19 @@ Namespace DevComponents.DotNetBar
         Public Property BackColor As Color
     End Class
 
-    ''' <summary>Tabs of bubble buttons, laid out in one row: the tab buttons, then the buttons of the selected tab.</summary>
+    ''' <summary>Tabs of bubble buttons, laid out in a row: the tab buttons, then the buttons of the selected tab.</summary>
     Public Class BubbleBar
         Inherits Control
         Implements ISupportInitialize
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
+        ''' <summary>The designer sets the tabs' and buttons' texts after adding them.</summary>
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+            RecalcLayout()
         End Sub
         Private WithEvents _Tabs As New ItemList(Of BubbleBarTab)
         Private _Selected As BubbleBarTab
-        Private ReadOnly _Row As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .WrapContents = False, .BackColor = Color.Transparent}
+        Private ReadOnly _Row As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .BackColor = Color.Transparent}
         Public Sub New()
             SetStyle(ControlStyles.SupportsTransparentBackColor, True)
             Controls.Add(_Row)
@@ -927,9 +937,14 @@ Namespace DevComponents.DotNetBar
                 RecalcLayout()
             End Set
         End Property
-        Protected Overrides Sub OnSizeChanged(ByVal e As EventArgs)
-            MyBase.OnSizeChanged(e)
-            RecalcLayout()
+        ' Placed as the program's designers place every bubble bar: centred on the bottom edge of its parent
+        ' (Mono's anchoring moves a control anchored neither left nor right off centre in a padded panel).
+        Protected Overrides Sub SetBoundsCore(ByVal x As Integer, ByVal y As Integer, ByVal width As Integer, ByVal height As Integer, ByVal specified As BoundsSpecified)
+            If Parent IsNot Nothing Then
+                x = Math.Max(0, (Parent.ClientSize.Width - width) \ 2)
+                y = Parent.ClientSize.Height - height
+            End If
+            MyBase.SetBoundsCore(x, y, width, height, specified)
         End Sub
         Private Sub _Tabs_Changed(ByVal sender As Object, ByVal e As EventArgs) Handles _Tabs.Changed
             For Each t As BubbleBarTab In _Tabs
@@ -942,7 +957,8 @@ Namespace DevComponents.DotNetBar
             If _Row Is Nothing Then Return
             _Row.SuspendLayout()
             _Row.Controls.Clear()
-            Dim h As Integer = Math.Max(20, Math.Min(ImageSizeNormal.Height + 6, ClientSize.Height - 2))
+            Dim h As Integer = Math.Max(20, ImageSizeNormal.Height + 4)
+            Dim vistas As New List(Of Control)
             If _Tabs.Count > 1 Then
                 For Each t As BubbleBarTab In _Tabs
                     Dim tab As BubbleBarTab = t
@@ -950,19 +966,46 @@ Namespace DevComponents.DotNetBar
                     If tab Is _Selected Then b.Font = New Font(b.Font, FontStyle.Bold) : b.BackColor = tab.BackColor
                     AddHandler b.Click, Sub(s, e) SelectedTab = tab
                     _Row.Controls.Add(b)
+                    vistas.Add(b)
                 Next
             End If
             If _Selected IsNot Nothing Then
                 For Each i As BaseItem In _Selected.Buttons
                     Dim v As Control = i.GetView()
                     If v Is Nothing Then Continue For
-                    v.Size = New Size(If(v.Text = "", h, Math.Max(h, TextRenderer.MeasureText(v.Text, v.Font).Width + 8)), h)
+                    v.Size = New Size(Ancho(v.Text, v.Font, h), h)
                     v.Margin = New System.Windows.Forms.Padding(1)
                     _Row.Controls.Add(v)
+                    If i.Visible Then vistas.Add(v)
                 Next
             End If
             _Row.ResumeLayout()
+            If Parent IsNot Nothing Then Acomodar(vistas, h + 2)
         End Sub
+        ''' <summary>
+        ''' Widens the bar (in front of the controls beside it) as far as its parent allows when its buttons
+        ''' need more room, then gives it as many rows as they need at that width.
+        ''' </summary>
+        Private Sub Acomodar(ByVal vistas As List(Of Control), ByVal fila As Integer)
+            Dim w As Integer = Math.Max(Width, Math.Min(vistas.Sum(Function(v) v.Width + 2) + 4, Parent.DisplayRectangle.Width))
+            Dim filas As Integer = 1, x As Integer = 0
+            For Each v As Control In vistas
+                If x > 0 AndAlso x + v.Width + 2 > w Then filas += 1 : x = 0
+                x += v.Width + 2
+            Next
+            If w > Width Then BringToFront()
+            Size = New Size(w, filas * fila + 2)
+        End Sub
+        ''' <summary>Width of a button that shows its text (its image being unusable) in at most two lines.</summary>
+        Friend Shared Function Ancho(ByVal texto As String, ByVal fuente As Font, ByVal h As Integer) As Integer
+            If texto = "" Then Return h
+            Dim una As Size = TextRenderer.MeasureText(texto, fuente)
+            Dim a As Integer = una.Width \ 2
+            Do While a < una.Width AndAlso TextRenderer.MeasureText(texto, fuente, New Size(a, 0), TextFormatFlags.WordBreak).Height > 2 * una.Height
+                a += 4
+            Loop
+            Return Math.Max(h, Math.Min(a, una.Width) + 8)
+        End Function
     End Class
 
     ''' <summary>Push button that runs its Command when clicked.</summary>

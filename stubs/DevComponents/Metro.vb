@@ -356,8 +356,29 @@ Namespace DevComponents.DotNetBar.Metro
         End Sub
     End Class
 
+    ''' <summary>Its items in a row from the left; a control the designer puts on the bar (the folio bar)
+    ''' keeps its own place and anchors over the row.</summary>
     Public Class MetroStatusBar
         Inherits ItemHostControl
+        Private Shared ReadOnly Sitio As Layout.LayoutEngine = New Panel().LayoutEngine
+        Private ReadOnly _Row As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .WrapContents = False, .BackColor = Color.Transparent}
+        Public Sub New()
+            Controls.Add(_Row)
+        End Sub
+        Public Overrides ReadOnly Property LayoutEngine As Layout.LayoutEngine
+            Get
+                Return Sitio
+            End Get
+        End Property
+        Protected Overrides ReadOnly Property ItemRow As Control
+            Get
+                Return _Row
+            End Get
+        End Property
+        Protected Overrides Sub OnControlAdded(ByVal e As ControlEventArgs)
+            MyBase.OnControlAdded(e)
+            _Row.SendToBack()
+        End Sub
     End Class
 
     Public Class MetroToolbar
