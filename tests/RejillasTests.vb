@@ -54,4 +54,44 @@ Public Class RejillasTests
             Next
         End Try
     End Sub
+
+    ' The invoice panel: a product line (its code put in the line, which the panel looks up, as its
+    ' search does) shows the product's unit by name, and the panel's concepts carry that name into the
+    ' CFDI.
+    <Fact>
+    Public Sub Unidad_del_concepto_llega_al_xml_por_su_nombre()
+        Preparar()
+        Dim codigo As String = "UNI" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Ejecutar("INSERT IGNORE INTO cat_tipoproductos (tpp_ID, tpp_descripcion, tpp_tasaiva, tpp_tasaieps, tpp_tasaivaret) VALUES (9002, 'Tipo de prueba', 16, 0, 0)")
+        Ejecutar("INSERT IGNORE INTO cat_unidadmedida (um_ID, um_descripcion, um_estatus) VALUES (9002, 'CAJA DE PRUEBA', 1)")
+        Ejecutar("INSERT INTO cat_productos (prod_codigo, prod_descripcion, prod_tipoID, prod_unidadID, prod_precio, prod_costo, prod_utilidad, prod_codigobarras, prod_rutaimagen, prod_bloqueado, prod_modulo) VALUES (@p0, 'ARTICULO EN CAJA', 9002, 9002, 100, 0, 0, '', '', 0, 1)", codigo)
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
+        Try
+            Using d As New Dialogos
+                Dim panel As New MetroBill.FacturaControl
+                Dim ventana As Form = PantallasTests.Mostrar(panel)
+                Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvProductos"), DataGridView)
+                grid.Rows.Add()
+                grid.Rows(grid.NewRowIndex - 1).Cells("ColCodigo").Value = codigo
+                Assert.True("CAJA DE PRUEBA" = CStr(grid.Rows(0).Cells("ColUnidad").FormattedValue), d.Todo)
+                Dim xml As New RVCFDI.GeneraCFDI
+                xml.agregarComprobante("3.2", "A", "1", "2026-12-15T10:00:00", "Pago en una sola exhibición", "", 100, 0, "", "1", "MXN", 116, "ingreso", "Efectivo", "64000", "", Nothing, Nothing, Nothing, 0)
+                panel.GetType().GetMethod("agregar_los_conceptos", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(panel, {xml, New clsEvlaFen})
+                Dim concepto As XElement = XDocument.Parse(xml.Xml).Descendants(XNamespace.Get("http://www.sat.gob.mx/cfd/3") + "Concepto").Single()
+                Assert.Equal("CAJA DE PRUEBA", concepto.@unidad)
+                Assert.True(d.Errores.Count = 0, d.Todo)
+                ' Closing the panel is not the job tried here (FacturaTests).
+                Try
+                    ventana.Dispose()
+                Catch
+                End Try
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+            Ejecutar("DELETE FROM cat_productos WHERE prod_codigo = @p0", codigo)
+            Ejecutar("DELETE FROM cat_tipoproductos WHERE tpp_ID = 9002")
+            Ejecutar("DELETE FROM cat_unidadmedida WHERE um_ID = 9002")
+        End Try
+    End Sub
 End Class

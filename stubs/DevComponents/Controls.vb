@@ -104,10 +104,25 @@ Namespace DevComponents.DotNetBar.Controls
             End Get
         End Property
         ' Mono formats an empty cell as "" where .NET gives its column style's NullValue (e.g. "0"),
-        ' which the program's totals read back with CDbl.
+        ' which the program's totals read back with CDbl; and a combo-box cell as its value where .NET
+        ' gives the DisplayMember text of the item with that value (a unit's name for its ID).
         Protected Overrides Sub OnCellFormatting(ByVal e As DataGridViewCellFormattingEventArgs)
             MyBase.OnCellFormatting(e)
-            If e.FormattingApplied OrElse e.ColumnIndex < 0 OrElse Not (e.Value Is Nothing OrElse IsDBNull(e.Value)) Then Return
+            If e.FormattingApplied OrElse e.ColumnIndex < 0 Then Return
+            Dim combo As DataGridViewComboBoxCell = If(e.RowIndex < 0, Nothing, TryCast(Rows(e.RowIndex).Cells(e.ColumnIndex), DataGridViewComboBoxCell))
+            If combo IsNot Nothing AndAlso combo.DataSource IsNot Nothing AndAlso combo.ValueMember <> "" AndAlso combo.DisplayMember <> "" AndAlso e.Value IsNot Nothing Then
+                Dim lista As IList = ListBindingHelper.GetList(combo.DataSource)
+                Dim campos As PropertyDescriptorCollection = ListBindingHelper.GetListItemProperties(lista)
+                Dim valor As PropertyDescriptor = campos.Find(combo.ValueMember, True)
+                For Each item As Object In lista
+                    If Convert.ToString(valor.GetValue(item)) = Convert.ToString(e.Value) Then
+                        e.Value = campos.Find(combo.DisplayMember, True).GetValue(item)
+                        e.FormattingApplied = True
+                        Return
+                    End If
+                Next
+            End If
+            If Not (e.Value Is Nothing OrElse IsDBNull(e.Value)) Then Return
             Dim nulo As Object = Columns(e.ColumnIndex).DefaultCellStyle.NullValue
             If nulo IsNot Nothing AndAlso Not "".Equals(nulo) Then
                 e.Value = nulo
