@@ -94,4 +94,37 @@ Public Class RejillasTests
             Ejecutar("DELETE FROM cat_unidadmedida WHERE um_ID = 9002")
         End Try
     End Sub
+
+    ' Catálogo puestos, as a user adds a position: the new row's description typed, Tab to its status
+    ' (ticked), Enter (down to the next new row), then Guardar (the grid left for the button). One row
+    ' typed, one row stored.
+    <Fact>
+    Public Sub Renglon_agregado_al_catalogo_de_puestos_se_guarda_una_vez()
+        Preparar()
+        Dim puesto As String = "PUESTO " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim antes As String = Conector().ejecutar_escalar("SELECT COUNT(*) FROM cat_puestos")
+        Try
+            Using d As New Dialogos
+                Dim panel As New MetroBill.PuestosControl
+                Using ventana As Form = PantallasTests.Mostrar(panel)
+                    Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvPuestos"), DataGridView)
+                    grid.Focus()
+                    grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("pto_descripcion")
+                    grid.BeginEdit(True)
+                    grid.EditingControl.Text = puesto
+                    grid.NotifyCurrentCellDirty(True)
+                    grid.CurrentCell = grid.CurrentRow.Cells("pto_estatus")
+                    grid.CurrentCell.Value = True
+                    grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("pto_descripcion")
+                    PantallasTests.Campo(panel, "saveButton").Select()
+                    Assert.True(panel.Guardar(), d.Todo)
+                    Assert.True(d.Errores.Count = 0, d.Todo)
+                End Using
+            End Using
+            Assert.Equal("1", Conector().ejecutar_escalar("SELECT COUNT(*) FROM cat_puestos WHERE pto_descripcion = '" & puesto & "' AND pto_estatus = 1"))
+            Assert.Equal(CInt(antes) + 1, CInt(Conector().ejecutar_escalar("SELECT COUNT(*) FROM cat_puestos")))
+        Finally
+            Ejecutar("DELETE FROM cat_puestos WHERE pto_descripcion = @p0 OR pto_descripcion IS NULL", puesto)
+        End Try
+    End Sub
 End Class

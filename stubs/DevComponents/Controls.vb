@@ -103,24 +103,76 @@ Namespace DevComponents.DotNetBar.Controls
                 Return Rows(Math.Min(RowCount - 1, Math.Max(0, FirstDisplayedScrollingRowIndex))).Cells(Math.Min(ColumnCount - 1, Math.Max(0, FirstDisplayedScrollingColumnIndex)))
             End Get
         End Property
+        ' The new row of a grid bound to a table (the catalogues): on entering it Mono adds an item to
+        ' the list twice, commits it with a second ItemAdded that leaves a row too many, and on ending an
+        ' edit in it moves on to the next new row (or fails, on Tab). As on .NET: entering the new row
+        ' adds one row to the table, and new rows left empty are dropped when the grid is left.
+        Protected Overrides Sub OnUserAddedRow(ByVal e As DataGridViewRowEventArgs)
+            If Tabla() Is Nothing Then
+                MyBase.OnUserAddedRow(e)
+            Else
+                Dim columna As Integer = CurrentCellAddress.X
+                Tabla().Rows.Add(Tabla().NewRow())
+                CurrentCell = Rows(NewRowIndex - 1).Cells(columna)
+            End If
+        End Sub
+        Protected Overrides Sub OnLeave(ByVal e As EventArgs)
+            MyBase.OnLeave(e)
+            If Tabla() Is Nothing Then Return
+            For Each r As DataRow In Tabla().Select("", "", DataViewRowState.Added)
+                If Not r.ItemArray.All(Function(v) IsDBNull(v)) Then Continue For
+                If CurrentRow IsNot Nothing AndAlso CurrentRow.DataBoundItem IsNot Nothing AndAlso CType(CurrentRow.DataBoundItem, DataRowView).Row Is r Then CurrentCell = Nothing
+                r.Delete()
+            Next
+        End Sub
+        ' Its text cells keep a value given to the new row of a bound grid (DataGridViewTextBoxXCell).
+        Protected Overrides Sub OnColumnAdded(ByVal e As DataGridViewColumnEventArgs)
+            If e.Column.CellTemplate IsNot Nothing AndAlso e.Column.CellTemplate.GetType() Is GetType(DataGridViewTextBoxCell) Then e.Column.CellTemplate = New DataGridViewTextBoxXCell
+            MyBase.OnColumnAdded(e)
+        End Sub
+        ' Mono keeps the text chosen in a combo-box cell as its value; .NET its item's ValueMember value.
+        Protected Overrides Sub OnCellEndEdit(ByVal e As DataGridViewCellEventArgs)
+            Dim combo As DataGridViewComboBoxCell = Lista(e.RowIndex, e.ColumnIndex)
+            If combo IsNot Nothing AndAlso Elemento(combo, combo.ValueMember, combo.Value) Is Nothing Then
+                Dim item As Object = Elemento(combo, combo.DisplayMember, combo.Value)
+                If item IsNot Nothing Then combo.Value = Leer(item, combo.ValueMember)
+            End If
+            MyBase.OnCellEndEdit(e)
+        End Sub
+        ''' <summary>The cell, when it is a combo-box cell with a list of values and texts.</summary>
+        Private Function Lista(ByVal fila As Integer, ByVal columna As Integer) As DataGridViewComboBoxCell
+            Dim combo As DataGridViewComboBoxCell = If(fila < 0 OrElse columna < 0, Nothing, TryCast(Rows(fila).Cells(columna), DataGridViewComboBoxCell))
+            If combo Is Nothing OrElse combo.DataSource Is Nothing OrElse combo.ValueMember = "" OrElse combo.DisplayMember = "" Then Return Nothing
+            Return combo
+        End Function
+        ''' <summary>The item of the cell's list whose member reads as the given value.</summary>
+        Private Shared Function Elemento(ByVal combo As DataGridViewComboBoxCell, ByVal miembro As String, ByVal valor As Object) As Object
+            If valor Is Nothing OrElse IsDBNull(valor) Then Return Nothing
+            For Each item As Object In ListBindingHelper.GetList(combo.DataSource)
+                If Convert.ToString(Leer(item, miembro)) = Convert.ToString(valor) Then Return item
+            Next
+            Return Nothing
+        End Function
+        Private Shared Function Leer(ByVal item As Object, ByVal miembro As String) As Object
+            Return TypeDescriptor.GetProperties(item).Find(miembro, True).GetValue(item)
+        End Function
+        Private Function Tabla() As DataTable
+            If DataSource Is Nothing OrElse BindingContext Is Nothing Then Return Nothing
+            Dim vista As DataView = TryCast(CType(BindingContext(DataSource, DataMember), CurrencyManager).List, DataView)
+            Return If(vista Is Nothing, Nothing, vista.Table)
+        End Function
         ' Mono formats an empty cell as "" where .NET gives its column style's NullValue (e.g. "0"),
         ' which the program's totals read back with CDbl; and a combo-box cell as its value where .NET
         ' gives the DisplayMember text of the item with that value (a unit's name for its ID).
         Protected Overrides Sub OnCellFormatting(ByVal e As DataGridViewCellFormattingEventArgs)
             MyBase.OnCellFormatting(e)
             If e.FormattingApplied OrElse e.ColumnIndex < 0 Then Return
-            Dim combo As DataGridViewComboBoxCell = If(e.RowIndex < 0, Nothing, TryCast(Rows(e.RowIndex).Cells(e.ColumnIndex), DataGridViewComboBoxCell))
-            If combo IsNot Nothing AndAlso combo.DataSource IsNot Nothing AndAlso combo.ValueMember <> "" AndAlso combo.DisplayMember <> "" AndAlso e.Value IsNot Nothing Then
-                Dim lista As IList = ListBindingHelper.GetList(combo.DataSource)
-                Dim campos As PropertyDescriptorCollection = ListBindingHelper.GetListItemProperties(lista)
-                Dim valor As PropertyDescriptor = campos.Find(combo.ValueMember, True)
-                For Each item As Object In lista
-                    If Convert.ToString(valor.GetValue(item)) = Convert.ToString(e.Value) Then
-                        e.Value = campos.Find(combo.DisplayMember, True).GetValue(item)
-                        e.FormattingApplied = True
-                        Return
-                    End If
-                Next
+            Dim combo As DataGridViewComboBoxCell = Lista(e.RowIndex, e.ColumnIndex)
+            Dim item As Object = If(combo Is Nothing, Nothing, Elemento(combo, combo.ValueMember, e.Value))
+            If item IsNot Nothing Then
+                e.Value = Leer(item, combo.DisplayMember)
+                e.FormattingApplied = True
+                Return
             End If
             If Not (e.Value Is Nothing OrElse IsDBNull(e.Value)) Then Return
             Dim nulo As Object = Columns(e.ColumnIndex).DefaultCellStyle.NullValue
@@ -129,6 +181,19 @@ Namespace DevComponents.DotNetBar.Controls
                 e.FormattingApplied = True
             End If
         End Sub
+    End Class
+
+    ''' <summary>
+    ''' Text cell that takes a value given to the new row of a grid bound to a list (the catalogues give
+    ''' every visible row the chosen company before saving) and stores none, as .NET stores none there;
+    ''' Mono sets it on the row's item, which the new row does not have, and fails.
+    ''' </summary>
+    Public Class DataGridViewTextBoxXCell
+        Inherits DataGridViewTextBoxCell
+        Protected Overrides Function SetValue(ByVal rowIndex As Integer, ByVal value As Object) As Boolean
+            If DataGridView IsNot Nothing AndAlso DataGridView.DataSource IsNot Nothing AndAlso rowIndex = DataGridView.NewRowIndex Then Return True
+            Return MyBase.SetValue(rowIndex, value)
+        End Function
     End Class
 
     ''' <summary>Button column whose buttons show the column's Image (and its Text when the cell has no value).</summary>
