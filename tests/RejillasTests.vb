@@ -1,0 +1,130 @@
+Imports System.Reflection
+Imports Xunit
+
+' The program's grids as Mono runs them: the main window's client search that keeps the row
+' selected across searches, a concept's unit in the CFDI, and a row added to a payroll catalogue.
+Public Class RejillasTests
+    Private Shared Function Miembro(ByVal objeto As Object, ByVal nombre As String) As Object
+        Const todos As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
+        Dim p As PropertyInfo = objeto.GetType().GetProperty(nombre, todos)
+        If p IsNot Nothing Then Return p.GetValue(objeto)
+        Return objeto.GetType().GetField(nombre, todos).GetValue(objeto)
+    End Function
+
+    ' CLIENTES (the free edition holds two clients): the name of one typed (one row, selected), the
+    ' name filter unticked (two rows, the selection kept in the second), then the other's RFC typed
+    ' letter by letter (two rows, then one). Each search reads the grid's first displayed row to keep
+    ' the selection in view.
+    <Fact>
+    Public Sub Busqueda_de_clientes_pasa_de_dos_renglones_a_uno()
+        Preparar()
+        Dim marca As String = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim nombres As String() = {"OTRO CLIENTE " & marca, "CLIENTE REJILLA " & marca}
+        Dim rfcs As String() = {BaseDatosTests.RfcNuevo("REJ"), BaseDatosTests.RfcNuevo("REK")}
+        Try
+            Using d As New Dialogos
+                Using ventana As New MetroBill.frmPrincipal
+                    ventana.Show()
+                    Application.DoEvents()
+                    CType(Miembro(Miembro(Miembro(ventana, "_Commands"), "WizardCommands"), "Cancel"), DevComponents.DotNetBar.Command).Execute()
+                    CType(Miembro(ventana, "tabClientes"), DevComponents.DotNetBar.Metro.MetroTabItem).Select()
+                    Application.DoEvents()
+                    For i As Integer = 0 To 1
+                        Dim nuevo As New clsCliente With {.EmpresaID = CType(Miembro(ventana, "cbxEmpresaCli"), ComboBox).SelectedValue.ToString}
+                        nuevo.insertar_cliente("", 2, nombres(i), rfcs(i), "", "", "", "", "", "", "", 1, 1, 1, "", "", "", "", "", "", "", "", "México", "", "", False)
+                        Assert.Equal("", "" & nuevo.mensajeDeError)
+                    Next
+                    Dim grid As DataGridView = CType(Miembro(ventana, "dgvClientes"), DataGridView)
+                    CType(Miembro(ventana, "txtNombreCliente"), Control).Text = nombres(1)
+                    CType(Miembro(ventana, "chbNombreCliente"), CheckBox).Checked = True
+                    Assert.True(1 = grid.Rows.Count, d.Todo)
+                    CType(Miembro(ventana, "chbNombreCliente"), CheckBox).Checked = False
+                    Assert.True(2 = grid.Rows.Count, d.Todo)
+                    CType(Miembro(ventana, "chbRFCCliente"), CheckBox).Checked = True
+                    For i As Integer = 1 To rfcs(0).Length
+                        CType(Miembro(ventana, "txtRFCCliente"), Control).Text = rfcs(0).Substring(0, i)
+                    Next
+                    Assert.True(1 = grid.Rows.Count AndAlso rfcs(0) = CStr(grid.Rows(0).Cells("RFC").Value), d.Todo)
+                    Assert.True(d.Errores.Count = 0, d.Todo)
+                End Using
+            End Using
+        Finally
+            For Each rfc As String In rfcs
+                BaseDatosTests.BorrarCliente(rfc)
+            Next
+        End Try
+    End Sub
+
+    ' The invoice panel: a product line (its code put in the line, which the panel looks up, as its
+    ' search does) shows the product's unit by name, and the panel's concepts carry that name into the
+    ' CFDI.
+    <Fact>
+    Public Sub Unidad_del_concepto_llega_al_xml_por_su_nombre()
+        Preparar()
+        Dim codigo As String = "UNI" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Ejecutar("INSERT IGNORE INTO cat_tipoproductos (tpp_ID, tpp_descripcion, tpp_tasaiva, tpp_tasaieps, tpp_tasaivaret) VALUES (9002, 'Tipo de prueba', 16, 0, 0)")
+        Ejecutar("INSERT IGNORE INTO cat_unidadmedida (um_ID, um_descripcion, um_estatus) VALUES (9002, 'CAJA DE PRUEBA', 1)")
+        Ejecutar("INSERT INTO cat_productos (prod_codigo, prod_descripcion, prod_tipoID, prod_unidadID, prod_precio, prod_costo, prod_utilidad, prod_codigobarras, prod_rutaimagen, prod_bloqueado, prod_modulo) VALUES (@p0, 'ARTICULO EN CAJA', 9002, 9002, 100, 0, 0, '', '', 0, 1)", codigo)
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
+        Try
+            Using d As New Dialogos
+                Dim panel As New MetroBill.FacturaControl
+                Dim ventana As Form = PantallasTests.Mostrar(panel)
+                Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvProductos"), DataGridView)
+                grid.Rows.Add()
+                grid.Rows(grid.NewRowIndex - 1).Cells("ColCodigo").Value = codigo
+                Assert.True("CAJA DE PRUEBA" = CStr(grid.Rows(0).Cells("ColUnidad").FormattedValue), d.Todo)
+                Dim xml As New RVCFDI.GeneraCFDI
+                xml.agregarComprobante("3.2", "A", "1", "2026-12-15T10:00:00", "Pago en una sola exhibición", "", 100, 0, "", "1", "MXN", 116, "ingreso", "Efectivo", "64000", "", Nothing, Nothing, Nothing, 0)
+                panel.GetType().GetMethod("agregar_los_conceptos", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(panel, {xml, New clsEvlaFen})
+                Dim concepto As XElement = XDocument.Parse(xml.Xml).Descendants(XNamespace.Get("http://www.sat.gob.mx/cfd/3") + "Concepto").Single()
+                Assert.Equal("CAJA DE PRUEBA", concepto.@unidad)
+                Assert.True(d.Errores.Count = 0, d.Todo)
+                ' Closing the panel is not the job tried here (FacturaTests).
+                Try
+                    ventana.Dispose()
+                Catch
+                End Try
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+            Ejecutar("DELETE FROM cat_productos WHERE prod_codigo = @p0", codigo)
+            Ejecutar("DELETE FROM cat_tipoproductos WHERE tpp_ID = 9002")
+            Ejecutar("DELETE FROM cat_unidadmedida WHERE um_ID = 9002")
+        End Try
+    End Sub
+
+    ' Catálogo puestos, as a user adds a position: the new row's description typed, Tab to its status
+    ' (ticked), Enter (down to the next new row), then Guardar (the grid left for the button). One row
+    ' typed, one row stored.
+    <Fact>
+    Public Sub Renglon_agregado_al_catalogo_de_puestos_se_guarda_una_vez()
+        Preparar()
+        Dim puesto As String = "PUESTO " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim antes As String = Conector().ejecutar_escalar("SELECT COUNT(*) FROM cat_puestos")
+        Try
+            Using d As New Dialogos
+                Dim panel As New MetroBill.PuestosControl
+                Using ventana As Form = PantallasTests.Mostrar(panel)
+                    Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvPuestos"), DataGridView)
+                    grid.Focus()
+                    grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("pto_descripcion")
+                    grid.BeginEdit(True)
+                    grid.EditingControl.Text = puesto
+                    grid.NotifyCurrentCellDirty(True)
+                    grid.CurrentCell = grid.CurrentRow.Cells("pto_estatus")
+                    grid.CurrentCell.Value = True
+                    grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("pto_descripcion")
+                    PantallasTests.Campo(panel, "saveButton").Select()
+                    Assert.True(panel.Guardar(), d.Todo)
+                    Assert.True(d.Errores.Count = 0, d.Todo)
+                End Using
+            End Using
+            Assert.Equal("1", Conector().ejecutar_escalar("SELECT COUNT(*) FROM cat_puestos WHERE pto_descripcion = '" & puesto & "' AND pto_estatus = 1"))
+            Assert.Equal(CInt(antes) + 1, CInt(Conector().ejecutar_escalar("SELECT COUNT(*) FROM cat_puestos")))
+        Finally
+            Ejecutar("DELETE FROM cat_puestos WHERE pto_descripcion = @p0 OR pto_descripcion IS NULL", puesto)
+        End Try
+    End Sub
+End Class
