@@ -4,7 +4,7 @@ Imports Xunit
 ' frmPrincipal's block buttons of the client, supplier and employee tabs: the row is found
 ' with the tab's own search, selected, and the button pressed twice (confirming each time); the row
 ' and the database show it blocked, then unblocked. (The products tab's search is the free edition's
-' SELECT TOP 2, an Access-only query, so its button is tested through clsProductos in BaseDatosTests.)
+' first two products, so its button is tested through clsProductos in BaseDatosTests.)
 Public Class ManejadoresTests
     Private Shared Function Miembro(ByVal objeto As Object, ByVal nombre As String) As Object
         Const todos As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
@@ -132,7 +132,7 @@ End Class
 
 ' The invoice panel (FacturaControl): its totals follow the lines added (a product code put in a
 ' new line's code cell, which the panel looks up) and removed, and the discount given in its
-' discount dialog. (Its search button opens the free edition's SELECT TOP 2, an Access-only query.)
+' discount dialog.
 Public Class FacturaTests
 
     Private Shared Function Importe(ByVal panel As Control, ByVal campo As String) As Double
