@@ -37,7 +37,10 @@ Partial Public Class CartaPorteControl
                 ' Each amount is rewritten as currency text with NumDecimales decimals. This runs
                 ' after the sums, so the totals above come from the values as they were before
                 ' this rewrite.
-                .Cells("ColImporte").Value = FormatCurrency(.Cells("ColImporte").FormattedValue.ToString.Replace("$", ""), My.Settings.NumDecimales)
+                ' Set only when it changes: Mono raises CellValueChanged (which calls this again) for
+                ' an equal value too, and the rewrite never ended.
+                Dim importe As String = FormatCurrency(.Cells("ColImporte").FormattedValue.ToString.Replace("$", ""), My.Settings.NumDecimales)
+                If Not importe.Equals(.Cells("ColImporte").Value) Then .Cells("ColImporte").Value = importe
             End With
         Next
 
@@ -191,6 +194,8 @@ Partial Public Class CartaPorteControl
             txtDireccion.Select()
             Return False
         End If
+        ' A recipient typed after the search's "Nuevo" is stored once all its fields are in.
+        If _destinatarios.Select("dest_rfc = '" & txtRFCDestinatario.Text.Replace("'", "''") & "'").Length = 0 Then agregar_destinatario_nuevo()
         If Not cen.mensajeDeError = "" Then
             MessageBoxes.Show(cen.mensajeDeError, "Campos faltantes", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
@@ -374,8 +379,6 @@ Partial Public Class CartaPorteControl
         End If
     End Sub
 
-    Private Sub MostrarPago(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPago.Click
-    End Sub
     Private Sub txtRFCDestinatario_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtRFCDestinatario.KeyPress
         ' RFCs may contain "&". Control keys pass so Backspace and paste shortcuts still work.
         If Not (Char.IsLetterOrDigit(e.KeyChar) Or e.KeyChar = "&" Or Char.IsControl(e.KeyChar)) Then
@@ -471,6 +474,9 @@ Partial Public Class CartaPorteControl
     End Sub
 
     Private Function agregar_destinatario_nuevo() As Boolean
+        AgregarDestinatario()
+        ' Reloaded, so the RFC and name lookups find the new recipient.
+        cargar_destinatarios()
     End Function
 
     Private Sub txtRFCDestinatario_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRFCDestinatario.LostFocus

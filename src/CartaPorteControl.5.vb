@@ -265,10 +265,6 @@ Partial Public Class CartaPorteControl
         CalculaTotal()
     End Sub
 
-    Private Sub btnPago_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPago.Click
-        MostrarPago()
-    End Sub
-
     Private Sub btnDestinatario_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDestinatario.Click
         MostrarDestinatario()
     End Sub

@@ -152,13 +152,14 @@ Public Class frmCFDPago
 
     Private Sub mostrar_parcialidades(ByVal mostrar As Boolean)
         If mostrar Then
-            ' 550 and 350 match MaximumSize and MinimumSize. GroupBox1 starts at x=350, so the
-            ' narrow width hides it.
-            Me.Width = 550
+            ' The widths follow GroupBox1 as the form's font scaling placed it (the designer's 550
+            ' and 350 at its 6x13 font; Mono's wider default font moves it right). The narrow
+            ' width hides it.
+            Me.Width += GroupBox1.Right + 12 - Me.ClientSize.Width
             GroupBox1.Enabled = True
             cargar_series_parcialidades()
         Else
-            Me.Width = 350
+            Me.Width += GroupBox1.Left - 10 - Me.ClientSize.Width
             GroupBox1.Enabled = False
         End If
     End Sub
@@ -166,9 +167,9 @@ Public Class frmCFDPago
     Private Sub cargar_series_parcialidades()
         Using conexion_parcialidades As New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, My.Settings.TipoConexion)
             ' GROUP BY yields one row per distinct series. Binding the data selects a row, which
-            ' loads that series' folios.
-            cbxSerieOriginal.DataSource = conexion_parcialidades.consultar_tabla("SELECT cfdi_serie FROM top_cfd GROUP BY cfdi_serie")
+            ' loads that series' folios: the display member comes first, as that handler reads Text.
             cbxSerieOriginal.DisplayMember = "cfdi_serie"
+            cbxSerieOriginal.DataSource = conexion_parcialidades.consultar_tabla("SELECT cfdi_serie FROM top_cfd GROUP BY cfdi_serie")
         End Using
     End Sub
 
@@ -178,8 +179,8 @@ Public Class frmCFDPago
             Dim where_serie As String = "= '" & serie.Replace("'", "''") & "'"
             ' An empty series matches rows stored as '' or NULL.
             If serie = "" Then where_serie = "='' OR cfdi_serie is null"
-            cbxFolioOriginal.DataSource = conexion_parcialidades.consultar_tabla("SELECT cfdi_folio FROM top_cfd WHERE cfdi_serie " & where_serie)
             cbxFolioOriginal.DisplayMember = "cfdi_folio"
+            cbxFolioOriginal.DataSource = conexion_parcialidades.consultar_tabla("SELECT cfdi_folio FROM top_cfd WHERE cfdi_serie " & where_serie)
         Finally
             If Not conexion_parcialidades Is Nothing Then conexion_parcialidades.Dispose()
         End Try
