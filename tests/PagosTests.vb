@@ -27,11 +27,13 @@ Public Class PagosTests
         Dim sinPeso As Boolean = ConPeso()
         Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
-        Dim fecha As String = "", monto As String = "", entero As Boolean = False
+        Dim fecha As String = "", monto As String = "", entero As Boolean = False, folios As Integer = 0
         Dim respuesta As Func(Of Form, Boolean) =
             Function(f)
                 If TypeOf f Is frmCFDPago Then
                     Combo(f, "cbxFormaDePago").SelectedIndex = 2
+                    ' The series the list selects first shows its folios.
+                    folios = Combo(f, "cbxFolioOriginal").Items.Count
                     Combo(f, "cbxSerieOriginal").SelectedIndex = Combo(f, "cbxSerieOriginal").FindStringExact("PAGT")
                     fecha = PantallasTests.Campo(f, "txtFechaOriginal").Text
                     monto = PantallasTests.Campo(f, "txtMontoOriginal").Text
@@ -53,7 +55,7 @@ Public Class PagosTests
                 Dim panel As New MetroBill.FacturaControl
                 Using PantallasTests.Mostrar(panel)
                     CType(PantallasTests.Campo(panel, "btnPago"), Button).PerformClick()
-                    Assert.True(fecha = "2026-12-01" AndAlso monto = "$1,500.50", fecha & " " & monto & " " & d.Todo)
+                    Assert.True(folios > 0 AndAlso fecha = "2026-12-01" AndAlso monto = "$1,500.50", folios & " " & fecha & " " & monto & " " & d.Todo)
                     Assert.True(entero, "El grupo de parcialidades queda fuera del diálogo")
                     Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvProductos"), DataGridView)
                     Dim linea As String = CStr(grid.Rows(0).Cells("ColDescripcion").Value)
