@@ -126,7 +126,7 @@ Partial Public Class CartaPorteControl
             Case "Peso"
                 monedaTipo = "MXN"
 
-            Case "Dolar"
+            Case "Dólar"
                 monedaTipo = "USD"
 
             Case "Euro"
