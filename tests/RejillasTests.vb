@@ -2,7 +2,8 @@ Imports System.Reflection
 Imports Xunit
 
 ' The program's grids as Mono runs them: the main window's client search that keeps the row
-' selected across searches, a concept's unit in the CFDI, and a row added to a payroll catalogue.
+' selected across searches, a concept's unit in the CFDI, a row added to a payroll catalogue, the
+' invoice list's payment ticks and the concept chosen in a payroll receipt's first row.
 Public Class RejillasTests
     Private Shared Function Miembro(ByVal objeto As Object, ByVal nombre As String) As Object
         Const todos As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
@@ -126,5 +127,60 @@ Public Class RejillasTests
         Finally
             Ejecutar("DELETE FROM cat_puestos WHERE pto_descripcion = @p0 OR pto_descripcion IS NULL", puesto)
         End Try
+    End Sub
+
+    ' FACTURAS: the tab's search by RFC lists two invoices, one with a payment file attached; the
+    ' query gives its "pago" as 0 or 1, and the Pago column ticks the one with the file.
+    <Fact>
+    Public Sub Lista_de_facturas_marca_la_que_tiene_pago()
+        Preparar()
+        Dim rfc As String = BaseDatosTests.RfcNuevo("PAG")
+        Try
+            Using d As New Dialogos
+                Using ventana As New MetroBill.frmPrincipal
+                    ventana.Show()
+                    Application.DoEvents()
+                    CType(Miembro(Miembro(Miembro(ventana, "_Commands"), "WizardCommands"), "Cancel"), DevComponents.DotNetBar.Command).Execute()
+                    Ejecutar("INSERT INTO cat_clientes (cli_rfc, cli_razonsocial, cli_codigo) VALUES (@p0, 'CLIENTE CON PAGO', @p0)", rfc)
+                    For Each folio As String In {"1", "2"}
+                        Ejecutar("INSERT INTO top_cfd (cfdi_serie, cfdi_folio, cfdi_empresaID, cfdi_archivoxml, cfdi_fecha, cfdi_total, cfdi_uuid, cfdi_clienteID, cfdi_estatus, cfdi_clasificacionID, cfdi_metodopagoID, cfdi_tipocomprobanteID, cfdi_version, cfdi_archivopago) " &
+                                 "SELECT @p0, @p1, @p2, '<Comprobante/>', '2026-12-15T10:00:00', 116, UUID(), MAX(cli_ID), 1, 1, 1, 1, 3.3, @p3 FROM cat_clientes WHERE cli_rfc = @p0",
+                                 rfc, folio, CType(Miembro(ventana, "cbxEmpresa"), ComboBox).SelectedValue, If(folio = "1", "pago.pdf", Nothing))
+                    Next
+                    CType(Miembro(ventana, "txtRFC"), Control).Text = rfc
+                    CType(Miembro(ventana, "chbRFC"), CheckBox).Checked = True
+                    Dim grid As DataGridView = CType(Miembro(ventana, "dgvComprobantes"), DataGridView)
+                    Assert.True(2 = grid.Rows.Count, d.Todo)
+                    Assert.Equal(True, grid.Rows(0).Cells("pago").FormattedValue)
+                    Assert.Equal(False, grid.Rows(1).Cells("pago").FormattedValue)
+                    Assert.True(d.Errores.Count = 0, d.Todo)
+                End Using
+            End Using
+        Finally
+            Ejecutar("DELETE FROM top_cfd WHERE cfdi_serie = @p0", rfc)
+            BaseDatosTests.BorrarCliente(rfc)
+        End Try
+    End Sub
+
+    ' Nueva nómina: in the first perception row (there when the screen loads its concepts) the user
+    ' opens the concept's list, picks Sueldos (clave 001) and goes on to its amount; the row gets its
+    ' SAT code and keeps the concept that "Vista prev." asks for.
+    <Fact>
+    Public Sub Primera_percepcion_del_recibo_guarda_su_concepto()
+        Preparar()
+        Using d As New Dialogos
+            Dim panel As New NominaControl
+            Using PantallasTests.Mostrar(panel)
+                Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvPercepciones"), DataGridView)
+                grid.Focus()
+                grid.CurrentCell = grid.Rows(0).Cells("conceptoPercepcion")
+                grid.BeginEdit(True)
+                CType(grid.EditingControl, ComboBox).SelectedValue = "001"
+                grid.NotifyCurrentCellDirty(True)
+                grid.CurrentCell = grid.Rows(0).Cells("importeGravadoPer")
+                Assert.True("001" = CStr(grid.Rows(0).Cells("codigoPercepcion").Value), d.Todo)
+                Assert.NotEqual("", "" & CStr(grid.Rows(0).Cells("conceptoPercepcion").Value))
+            End Using
+        End Using
     End Sub
 End Class

@@ -130,6 +130,18 @@ Namespace DevComponents.DotNetBar.Controls
             If e.Column.CellTemplate IsNot Nothing AndAlso e.Column.CellTemplate.GetType() Is GetType(DataGridViewTextBoxCell) Then e.Column.CellTemplate = New DataGridViewTextBoxXCell
             MyBase.OnColumnAdded(e)
         End Sub
+        ' Mono gives a combo-box column's list only to cells made after it is set; .NET to the grid's
+        ' rows too (the payroll receipt's first row exists when its Load sets the concepts).
+        Protected Overrides Sub OnCellBeginEdit(ByVal e As DataGridViewCellCancelEventArgs)
+            Dim combo As DataGridViewComboBoxCell = If(e.RowIndex < 0 OrElse e.ColumnIndex < 0, Nothing, TryCast(Rows(e.RowIndex).Cells(e.ColumnIndex), DataGridViewComboBoxCell))
+            Dim columna As DataGridViewComboBoxColumn = If(combo Is Nothing, Nothing, TryCast(Columns(e.ColumnIndex), DataGridViewComboBoxColumn))
+            If columna IsNot Nothing AndAlso combo.DataSource Is Nothing AndAlso columna.DataSource IsNot Nothing Then
+                combo.DataSource = columna.DataSource
+                combo.DisplayMember = columna.DisplayMember
+                combo.ValueMember = columna.ValueMember
+            End If
+            MyBase.OnCellBeginEdit(e)
+        End Sub
         ' Mono keeps the text chosen in a combo-box cell as its value; .NET its item's ValueMember value.
         Protected Overrides Sub OnCellEndEdit(ByVal e As DataGridViewCellEventArgs)
             Dim combo As DataGridViewComboBoxCell = Lista(e.RowIndex, e.ColumnIndex)
@@ -236,6 +248,18 @@ Namespace DevComponents.DotNetBar.Controls
         Public Property CheckState As CheckState
         Public Property CheckValue As Object
         Public Property CheckBoxStyle As eCheckBoxStyle
+        Public Sub New()
+            CellTemplate = New DataGridViewCheckBoxXCell
+        End Sub
+    End Class
+
+    ''' <summary>Check-box cell that ticks for a number other than 0 (the queries' 0/1 flags), as .NET does; Mono does not.</summary>
+    Public Class DataGridViewCheckBoxXCell
+        Inherits DataGridViewCheckBoxCell
+        Protected Overrides Function GetFormattedValue(ByVal value As Object, ByVal rowIndex As Integer, ByRef cellStyle As DataGridViewCellStyle, ByVal valueTypeConverter As TypeConverter, ByVal formattedValueTypeConverter As TypeConverter, ByVal context As DataGridViewDataErrorContexts) As Object
+            If value IsNot Nothing AndAlso Not IsDBNull(value) AndAlso Not TypeOf value Is Boolean AndAlso Not TypeOf value Is CheckState AndAlso Not TypeOf value Is String Then value = Convert.ToBoolean(value)
+            Return MyBase.GetFormattedValue(value, rowIndex, cellStyle, valueTypeConverter, formattedValueTypeConverter, context)
+        End Function
     End Class
 
     Public Class DataGridViewComboBoxExColumn

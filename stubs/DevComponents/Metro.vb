@@ -381,9 +381,17 @@ Namespace DevComponents.DotNetBar.Metro
         End Sub
     End Class
 
+    ''' <summary>
+    ''' Its items in a row from the button at its start, kept within its parent; that button expands it
+    ''' (Expanded) to show every item and the ExtraItems in rows, growing in its ExpandDirection (up unless
+    ''' Bottom), and folds it back to its own size.
+    ''' </summary>
     Public Class MetroToolbar
         Inherits ItemHostControl
         Private WithEvents _Extra As New SubItemsCollection
+        Private WithEvents _Expand As New Button With {.Text = "...", .AutoSize = True, .AutoSizeMode = AutoSizeMode.GrowAndShrink, .FlatStyle = FlatStyle.Flat}
+        Private _Expanded As Boolean
+        Private _Plegada As Rectangle
         Public ReadOnly Property ExtraItems As SubItemsCollection
             Get
                 Return _Extra
@@ -391,16 +399,58 @@ Namespace DevComponents.DotNetBar.Metro
         End Property
         Public Property ExpandDirection As eExpandDirection
         Public Property Expanded As Boolean
+            Get
+                Return _Expanded
+            End Get
+            Set(ByVal value As Boolean)
+                If value AndAlso Not _Expanded Then _Plegada = Bounds
+                _Expanded = value
+                If Not value AndAlso Not _Plegada.IsEmpty Then Bounds = _Plegada
+                RecalcLayout()
+            End Set
+        End Property
         Private Sub _Extra_Changed(ByVal sender As Object, ByVal e As EventArgs) Handles _Extra.Changed
             RecalcLayout()
+        End Sub
+        Private Sub _Expand_Click(ByVal sender As Object, ByVal e As EventArgs) Handles _Expand.Click
+            Expanded = Not Expanded
         End Sub
         Public Overrides Sub RecalcLayout()
             MyBase.RecalcLayout()
             If _Extra Is Nothing Then Return
+            Controls.Add(_Expand) : Controls.SetChildIndex(_Expand, 0)
             For Each i As BaseItem In _Extra
                 Dim v As Control = i.GetView()
-                If v IsNot Nothing Then Controls.Add(v)
+                If v IsNot Nothing AndAlso _Expanded Then Controls.Add(v)
             Next
+            Acomodar()
+        End Sub
+        ' The designer sets the items' texts after adding them; the parent may be resized, and bring other
+        ' controls (a widened bubble bar) in front of it.
+        Protected Overrides Sub OnLayout(ByVal e As LayoutEventArgs)
+            MyBase.OnLayout(e)
+            Acomodar()
+        End Sub
+        Protected Overrides Sub OnParentChanged(ByVal e As EventArgs)
+            MyBase.OnParentChanged(e)
+            If Parent IsNot Nothing Then AddHandler Parent.Layout, Sub(s, a) Acomodar()
+            Acomodar()
+        End Sub
+        ''' <summary>Expanded, as wide as its items (or its parent) and as high as their rows.</summary>
+        Private Sub Acomodar()
+            If Parent Is Nothing OrElse _Extra Is Nothing Then Return
+            Dim w As Integer = Width, h As Integer = Height
+            If _Expanded Then
+                w = Math.Min(Controls.Cast(Of Control)().Sum(Function(v) v.Width + v.Margin.Horizontal) + Padding.Horizontal, Parent.ClientSize.Width)
+                h = Controls.Cast(Of Control)().Max(Function(v) v.Bottom + v.Margin.Bottom) + Padding.Bottom
+            End If
+            Dim y As Integer = If(ExpandDirection = eExpandDirection.Bottom, Math.Min(Top, Parent.ClientSize.Height - h), Math.Min(Bottom, Parent.ClientSize.Height) - h)
+            Colocar(New Rectangle(Math.Max(0, Math.Min(Left, Parent.ClientSize.Width - w)), Math.Max(0, y), w, h))
+        End Sub
+        ''' <summary>Places it in front of the controls it covers.</summary>
+        Private Sub Colocar(ByVal sitio As Rectangle)
+            If sitio <> Bounds Then Bounds = sitio
+            If Parent.Controls.GetChildIndex(Me) > 0 Then BringToFront()
         End Sub
     End Class
 End Namespace
