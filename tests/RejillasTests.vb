@@ -3,7 +3,7 @@ Imports Xunit
 
 ' The program's grids as Mono runs them: the main window's client search that keeps the row
 ' selected across searches, a concept's unit in the CFDI, a row added to a payroll catalogue, the
-' invoice list's payment ticks and the concept chosen in a payroll receipt's first row.
+' invoice list's payment ticks and toolbar, and the concept chosen in a payroll receipt's first row.
 Public Class RejillasTests
     Private Shared Function Miembro(ByVal objeto As Object, ByVal nombre As String) As Object
         Const todos As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
@@ -153,6 +153,19 @@ Public Class RejillasTests
                     Assert.True(2 = grid.Rows.Count, d.Todo)
                     Assert.Equal(True, grid.Rows(0).Cells("pago").FormattedValue)
                     Assert.Equal(False, grid.Rows(1).Cells("pago").FormattedValue)
+                    ' As the grid draws them: a tick (dark pixels) in the middle of the first row's box only.
+                    grid.ClearSelection()
+                    Using imagen As New Bitmap(grid.Width, grid.Height)
+                        grid.DrawToBitmap(imagen, New Rectangle(0, 0, grid.Width, grid.Height))
+                        Dim marcada As Func(Of Integer, Boolean) =
+                            Function(fila)
+                                Dim celda As Rectangle = grid.GetCellDisplayRectangle(grid.Columns("pago").Index, fila, False)
+                                Dim centro As New Point(celda.X + celda.Width \ 2, celda.Y + celda.Height \ 2)
+                                Return Enumerable.Range(-3, 7).Any(Function(x) Enumerable.Range(-3, 7).Any(Function(y) imagen.GetPixel(centro.X + x, centro.Y + y).GetBrightness() < 0.4))
+                            End Function
+                        Assert.True(marcada(0))
+                        Assert.False(marcada(1))
+                    End Using
                     Assert.True(d.Errores.Count = 0, d.Todo)
                 End Using
             End Using
@@ -180,6 +193,29 @@ Public Class RejillasTests
                 grid.CurrentCell = grid.Rows(0).Cells("importeGravadoPer")
                 Assert.True("001" = CStr(grid.Rows(0).Cells("codigoPercepcion").Value), d.Todo)
                 Assert.NotEqual("", "" & CStr(grid.Rows(0).Cells("conceptoPercepcion").Value))
+            End Using
+        End Using
+    End Sub
+
+    ' FACTURAS at the window's designed size: the toolbar over the grid's bottom right, once its "..."
+    ' is pressed, shows every button (the extra "Cancelar factura" too) within the tab, uncovered.
+    <Fact>
+    Public Sub Barra_de_facturas_muestra_todos_sus_botones()
+        Preparar()
+        Using d As New Dialogos
+            Using ventana As New MetroBill.frmPrincipal
+                ventana.Show()
+                Application.DoEvents()
+                CType(Miembro(Miembro(Miembro(ventana, "_Commands"), "WizardCommands"), "Cancel"), DevComponents.DotNetBar.Command).Execute()
+                Dim barra As DevComponents.DotNetBar.Metro.MetroToolbar = CType(Miembro(ventana, "toolbarCFDI"), DevComponents.DotNetBar.Metro.MetroToolbar)
+                barra.Controls.OfType(Of Button)().First(Function(b) b.Text = "...").PerformClick()
+                Application.DoEvents()
+                For Each item As DevComponents.DotNetBar.BaseItem In barra.Items.Cast(Of DevComponents.DotNetBar.BaseItem)().Concat(barra.ExtraItems.Cast(Of DevComponents.DotNetBar.BaseItem)())
+                    Dim vista As Control = CType(Miembro(item, "View"), Control)
+                    Dim centro As New Point(barra.Left + vista.Left + vista.Width \ 2, barra.Top + vista.Top + vista.Height \ 2)
+                    Assert.True(barra.Parent.ClientRectangle.Contains(centro) AndAlso barra.Parent.GetChildAtPoint(centro) Is barra, item.Text)
+                Next
+                Assert.True(d.Errores.Count = 0, d.Todo)
             End Using
         End Using
     End Sub

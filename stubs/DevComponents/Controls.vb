@@ -253,12 +253,24 @@ Namespace DevComponents.DotNetBar.Controls
         End Sub
     End Class
 
-    ''' <summary>Check-box cell that ticks for a number other than 0 (the queries' 0/1 flags), as .NET does; Mono does not.</summary>
+    ''' <summary>Check-box cell that shows and draws a tick for a number other than 0 (the queries' 0/1 flags), as .NET does; Mono does not.</summary>
     Public Class DataGridViewCheckBoxXCell
         Inherits DataGridViewCheckBoxCell
         Protected Overrides Function GetFormattedValue(ByVal value As Object, ByVal rowIndex As Integer, ByRef cellStyle As DataGridViewCellStyle, ByVal valueTypeConverter As TypeConverter, ByVal formattedValueTypeConverter As TypeConverter, ByVal context As DataGridViewDataErrorContexts) As Object
-            If value IsNot Nothing AndAlso Not IsDBNull(value) AndAlso Not TypeOf value Is Boolean AndAlso Not TypeOf value Is CheckState AndAlso Not TypeOf value Is String Then value = Convert.ToBoolean(value)
+            If Numero(value) Then value = Convert.ToBoolean(value)
             Return MyBase.GetFormattedValue(value, rowIndex, cellStyle, valueTypeConverter, formattedValueTypeConverter, context)
+        End Function
+        ' Mono draws the tick from the cell's value, not its formatted value.
+        Protected Overrides Sub Paint(ByVal graphics As Graphics, ByVal clipBounds As Rectangle, ByVal cellBounds As Rectangle, ByVal rowIndex As Integer, ByVal elementState As DataGridViewElementStates, ByVal value As Object, ByVal formattedValue As Object, ByVal errorText As String, ByVal cellStyle As DataGridViewCellStyle, ByVal advancedBorderStyle As DataGridViewAdvancedBorderStyle, ByVal paintParts As DataGridViewPaintParts)
+            If Not Numero(value) Then
+                MyBase.Paint(graphics, clipBounds, cellBounds, rowIndex, elementState, value, formattedValue, errorText, cellStyle, advancedBorderStyle, paintParts)
+                Return
+            End If
+            MyBase.Paint(graphics, clipBounds, cellBounds, rowIndex, elementState, value, formattedValue, errorText, cellStyle, advancedBorderStyle, paintParts And Not DataGridViewPaintParts.ContentForeground)
+            ControlPaint.DrawCheckBox(graphics, cellBounds.X + (cellBounds.Width - 13) \ 2, cellBounds.Y + (cellBounds.Height - 13) \ 2, 13, 13, If(Convert.ToBoolean(value), ButtonState.Checked, ButtonState.Normal) Or ButtonState.Flat)
+        End Sub
+        Private Shared Function Numero(ByVal value As Object) As Boolean
+            Return value IsNot Nothing AndAlso Not IsDBNull(value) AndAlso Not TypeOf value Is Boolean AndAlso Not TypeOf value Is CheckState AndAlso Not TypeOf value Is String
         End Function
     End Class
 
