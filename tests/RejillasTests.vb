@@ -176,8 +176,8 @@ Public Class RejillasTests
     End Sub
 
     ' Nueva nómina: in the first perception row (there when the screen loads its concepts) the user
-    ' opens the concept's list, picks Sueldos (clave 001) and goes on to its amount; the row gets its
-    ' SAT code and keeps the concept that "Vista prev." asks for.
+    ' types the clave 001, which puts its concept in the row (shown by name), opens the concept's list
+    ' and goes on to the amount; the row keeps the concept (the text "Vista prev." puts in the receipt).
     <Fact>
     Public Sub Primera_percepcion_del_recibo_guarda_su_concepto()
         Preparar()
@@ -185,14 +185,19 @@ Public Class RejillasTests
             Dim panel As New NominaControl
             Using PantallasTests.Mostrar(panel)
                 Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvPercepciones"), DataGridView)
+                Dim conceptos As DataTable = CType(grid.Columns("conceptoPercepcion"), DataGridViewComboBoxColumn).DataSource
+                Dim sueldos As String = CStr(conceptos.Select("rep_clave = '001'")(0)("rep_descripcion"))
                 grid.Focus()
-                grid.CurrentCell = grid.Rows(0).Cells("conceptoPercepcion")
+                grid.CurrentCell = grid.Rows(0).Cells("clavePercepcion")
                 grid.BeginEdit(True)
-                CType(grid.EditingControl, ComboBox).SelectedValue = "001"
+                grid.EditingControl.Text = "001"
+                grid.NotifyCurrentCellDirty(True)
+                grid.CurrentCell = grid.Rows(0).Cells("conceptoPercepcion")
+                Assert.True(sueldos = CStr(grid.CurrentCell.FormattedValue), d.Todo)
+                grid.BeginEdit(True)
                 grid.NotifyCurrentCellDirty(True)
                 grid.CurrentCell = grid.Rows(0).Cells("importeGravadoPer")
-                Assert.True("001" = CStr(grid.Rows(0).Cells("codigoPercepcion").Value), d.Todo)
-                Assert.NotEqual("", "" & CStr(grid.Rows(0).Cells("conceptoPercepcion").Value))
+                Assert.Equal(sueldos, CStr(grid.Rows(0).Cells("conceptoPercepcion").FormattedValue))
             End Using
         End Using
     End Sub

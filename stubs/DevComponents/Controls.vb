@@ -133,13 +133,7 @@ Namespace DevComponents.DotNetBar.Controls
         ' Mono gives a combo-box column's list only to cells made after it is set; .NET to the grid's
         ' rows too (the payroll receipt's first row exists when its Load sets the concepts).
         Protected Overrides Sub OnCellBeginEdit(ByVal e As DataGridViewCellCancelEventArgs)
-            Dim combo As DataGridViewComboBoxCell = If(e.RowIndex < 0 OrElse e.ColumnIndex < 0, Nothing, TryCast(Rows(e.RowIndex).Cells(e.ColumnIndex), DataGridViewComboBoxCell))
-            Dim columna As DataGridViewComboBoxColumn = If(combo Is Nothing, Nothing, TryCast(Columns(e.ColumnIndex), DataGridViewComboBoxColumn))
-            If columna IsNot Nothing AndAlso combo.DataSource Is Nothing AndAlso columna.DataSource IsNot Nothing Then
-                combo.DataSource = columna.DataSource
-                combo.DisplayMember = columna.DisplayMember
-                combo.ValueMember = columna.ValueMember
-            End If
+            Lista(e.RowIndex, e.ColumnIndex)
             MyBase.OnCellBeginEdit(e)
         End Sub
         ' Mono keeps the text chosen in a combo-box cell as its value; .NET its item's ValueMember value.
@@ -151,9 +145,15 @@ Namespace DevComponents.DotNetBar.Controls
             End If
             MyBase.OnCellEndEdit(e)
         End Sub
-        ''' <summary>The cell, when it is a combo-box cell with a list of values and texts.</summary>
+        ''' <summary>The cell, when it is a combo-box cell with a list of values and texts (its column's, when it has none).</summary>
         Private Function Lista(ByVal fila As Integer, ByVal columna As Integer) As DataGridViewComboBoxCell
             Dim combo As DataGridViewComboBoxCell = If(fila < 0 OrElse columna < 0, Nothing, TryCast(Rows(fila).Cells(columna), DataGridViewComboBoxCell))
+            Dim col As DataGridViewComboBoxColumn = If(combo Is Nothing, Nothing, TryCast(Columns(columna), DataGridViewComboBoxColumn))
+            If col IsNot Nothing AndAlso combo.DataSource Is Nothing AndAlso col.DataSource IsNot Nothing Then
+                combo.DataSource = col.DataSource
+                combo.DisplayMember = col.DisplayMember
+                combo.ValueMember = col.ValueMember
+            End If
             If combo Is Nothing OrElse combo.DataSource Is Nothing OrElse combo.ValueMember = "" OrElse combo.DisplayMember = "" Then Return Nothing
             Return combo
         End Function
