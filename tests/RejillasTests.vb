@@ -2,7 +2,8 @@ Imports System.Reflection
 Imports Xunit
 
 ' The program's grids as Mono runs them: the main window's client search that keeps the row
-' selected across searches, a concept's unit in the CFDI, and a row added to a payroll catalogue.
+' selected across searches, a concept's unit in the CFDI, a row added to a payroll catalogue, the
+' invoice list's payment ticks and toolbar, and the concept chosen in a payroll receipt's first row.
 Public Class RejillasTests
     Private Shared Function Miembro(ByVal objeto As Object, ByVal nombre As String) As Object
         Const todos As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
@@ -126,5 +127,101 @@ Public Class RejillasTests
         Finally
             Ejecutar("DELETE FROM cat_puestos WHERE pto_descripcion = @p0 OR pto_descripcion IS NULL", puesto)
         End Try
+    End Sub
+
+    ' FACTURAS: the tab's search by RFC lists two invoices, one with a payment file attached; the
+    ' query gives its "pago" as 0 or 1, and the Pago column ticks the one with the file.
+    <Fact>
+    Public Sub Lista_de_facturas_marca_la_que_tiene_pago()
+        Preparar()
+        Dim rfc As String = BaseDatosTests.RfcNuevo("PAG")
+        Try
+            Using d As New Dialogos
+                Using ventana As New MetroBill.frmPrincipal
+                    ventana.Show()
+                    Application.DoEvents()
+                    CType(Miembro(Miembro(Miembro(ventana, "_Commands"), "WizardCommands"), "Cancel"), DevComponents.DotNetBar.Command).Execute()
+                    Ejecutar("INSERT INTO cat_clientes (cli_rfc, cli_razonsocial, cli_codigo) VALUES (@p0, 'CLIENTE CON PAGO', @p0)", rfc)
+                    For Each folio As String In {"1", "2"}
+                        Ejecutar("INSERT INTO top_cfd (cfdi_serie, cfdi_folio, cfdi_empresaID, cfdi_archivoxml, cfdi_fecha, cfdi_total, cfdi_uuid, cfdi_clienteID, cfdi_estatus, cfdi_clasificacionID, cfdi_metodopagoID, cfdi_tipocomprobanteID, cfdi_version, cfdi_archivopago) " &
+                                 "SELECT @p0, @p1, @p2, '<Comprobante/>', '2026-12-15T10:00:00', 116, UUID(), MAX(cli_ID), 1, 1, 1, 1, 3.3, @p3 FROM cat_clientes WHERE cli_rfc = @p0",
+                                 rfc, folio, CType(Miembro(ventana, "cbxEmpresa"), ComboBox).SelectedValue, If(folio = "1", "pago.pdf", Nothing))
+                    Next
+                    CType(Miembro(ventana, "txtRFC"), Control).Text = rfc
+                    CType(Miembro(ventana, "chbRFC"), CheckBox).Checked = True
+                    Dim grid As DataGridView = CType(Miembro(ventana, "dgvComprobantes"), DataGridView)
+                    Assert.True(2 = grid.Rows.Count, d.Todo)
+                    Assert.Equal(True, grid.Rows(0).Cells("pago").FormattedValue)
+                    Assert.Equal(False, grid.Rows(1).Cells("pago").FormattedValue)
+                    ' As the grid draws them: a tick (dark pixels) in the middle of the first row's box only.
+                    grid.ClearSelection()
+                    Using imagen As New Bitmap(grid.Width, grid.Height)
+                        grid.DrawToBitmap(imagen, New Rectangle(0, 0, grid.Width, grid.Height))
+                        Dim marcada As Func(Of Integer, Boolean) =
+                            Function(fila)
+                                Dim celda As Rectangle = grid.GetCellDisplayRectangle(grid.Columns("pago").Index, fila, False)
+                                Dim centro As New Point(celda.X + celda.Width \ 2, celda.Y + celda.Height \ 2)
+                                Return Enumerable.Range(-3, 7).Any(Function(x) Enumerable.Range(-3, 7).Any(Function(y) imagen.GetPixel(centro.X + x, centro.Y + y).GetBrightness() < 0.4))
+                            End Function
+                        Assert.True(marcada(0))
+                        Assert.False(marcada(1))
+                    End Using
+                    Assert.True(d.Errores.Count = 0, d.Todo)
+                End Using
+            End Using
+        Finally
+            Ejecutar("DELETE FROM top_cfd WHERE cfdi_serie = @p0", rfc)
+            BaseDatosTests.BorrarCliente(rfc)
+        End Try
+    End Sub
+
+    ' Nueva nómina: in the first perception row (there when the screen loads its concepts) the user
+    ' types the clave 001, which puts its concept in the row (shown by name), opens the concept's list
+    ' and goes on to the amount; the row keeps the concept (the text "Vista prev." puts in the receipt).
+    <Fact>
+    Public Sub Primera_percepcion_del_recibo_guarda_su_concepto()
+        Preparar()
+        Using d As New Dialogos
+            Dim panel As New NominaControl
+            Using PantallasTests.Mostrar(panel)
+                Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvPercepciones"), DataGridView)
+                Dim conceptos As DataTable = CType(grid.Columns("conceptoPercepcion"), DataGridViewComboBoxColumn).DataSource
+                Dim sueldos As String = CStr(conceptos.Select("rep_clave = '001'")(0)("rep_descripcion"))
+                grid.Focus()
+                grid.CurrentCell = grid.Rows(0).Cells("clavePercepcion")
+                grid.BeginEdit(True)
+                grid.EditingControl.Text = "001"
+                grid.NotifyCurrentCellDirty(True)
+                grid.CurrentCell = grid.Rows(0).Cells("conceptoPercepcion")
+                Assert.True(sueldos = CStr(grid.CurrentCell.FormattedValue), d.Todo)
+                grid.BeginEdit(True)
+                grid.NotifyCurrentCellDirty(True)
+                grid.CurrentCell = grid.Rows(0).Cells("importeGravadoPer")
+                Assert.Equal(sueldos, CStr(grid.Rows(0).Cells("conceptoPercepcion").FormattedValue))
+            End Using
+        End Using
+    End Sub
+
+    ' FACTURAS at the window's designed size: the toolbar over the grid's bottom right, once its "..."
+    ' is pressed, shows every button (the extra "Cancelar factura" too) within the tab, uncovered.
+    <Fact>
+    Public Sub Barra_de_facturas_muestra_todos_sus_botones()
+        Preparar()
+        Using d As New Dialogos
+            Using ventana As New MetroBill.frmPrincipal
+                ventana.Show()
+                Application.DoEvents()
+                CType(Miembro(Miembro(Miembro(ventana, "_Commands"), "WizardCommands"), "Cancel"), DevComponents.DotNetBar.Command).Execute()
+                Dim barra As DevComponents.DotNetBar.Metro.MetroToolbar = CType(Miembro(ventana, "toolbarCFDI"), DevComponents.DotNetBar.Metro.MetroToolbar)
+                barra.Controls.OfType(Of Button)().First(Function(b) b.Text = "...").PerformClick()
+                Application.DoEvents()
+                For Each item As DevComponents.DotNetBar.BaseItem In barra.Items.Cast(Of DevComponents.DotNetBar.BaseItem)().Concat(barra.ExtraItems.Cast(Of DevComponents.DotNetBar.BaseItem)())
+                    Dim vista As Control = CType(Miembro(item, "View"), Control)
+                    Dim centro As New Point(barra.Left + vista.Left + vista.Width \ 2, barra.Top + vista.Top + vista.Height \ 2)
+                    Assert.True(barra.Parent.ClientRectangle.Contains(centro) AndAlso barra.Parent.GetChildAtPoint(centro) Is barra, item.Text)
+                Next
+                Assert.True(d.Errores.Count = 0, d.Todo)
+            End Using
+        End Using
     End Sub
 End Class

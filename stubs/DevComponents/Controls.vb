@@ -130,6 +130,12 @@ Namespace DevComponents.DotNetBar.Controls
             If e.Column.CellTemplate IsNot Nothing AndAlso e.Column.CellTemplate.GetType() Is GetType(DataGridViewTextBoxCell) Then e.Column.CellTemplate = New DataGridViewTextBoxXCell
             MyBase.OnColumnAdded(e)
         End Sub
+        ' Mono gives a combo-box column's list only to cells made after it is set; .NET to the grid's
+        ' rows too (the payroll receipt's first row exists when its Load sets the concepts).
+        Protected Overrides Sub OnCellBeginEdit(ByVal e As DataGridViewCellCancelEventArgs)
+            Lista(e.RowIndex, e.ColumnIndex)
+            MyBase.OnCellBeginEdit(e)
+        End Sub
         ' Mono keeps the text chosen in a combo-box cell as its value; .NET its item's ValueMember value.
         Protected Overrides Sub OnCellEndEdit(ByVal e As DataGridViewCellEventArgs)
             Dim combo As DataGridViewComboBoxCell = Lista(e.RowIndex, e.ColumnIndex)
@@ -139,9 +145,15 @@ Namespace DevComponents.DotNetBar.Controls
             End If
             MyBase.OnCellEndEdit(e)
         End Sub
-        ''' <summary>The cell, when it is a combo-box cell with a list of values and texts.</summary>
+        ''' <summary>The cell, when it is a combo-box cell with a list of values and texts (its column's, when it has none).</summary>
         Private Function Lista(ByVal fila As Integer, ByVal columna As Integer) As DataGridViewComboBoxCell
             Dim combo As DataGridViewComboBoxCell = If(fila < 0 OrElse columna < 0, Nothing, TryCast(Rows(fila).Cells(columna), DataGridViewComboBoxCell))
+            Dim col As DataGridViewComboBoxColumn = If(combo Is Nothing, Nothing, TryCast(Columns(columna), DataGridViewComboBoxColumn))
+            If col IsNot Nothing AndAlso combo.DataSource Is Nothing AndAlso col.DataSource IsNot Nothing Then
+                combo.DataSource = col.DataSource
+                combo.DisplayMember = col.DisplayMember
+                combo.ValueMember = col.ValueMember
+            End If
             If combo Is Nothing OrElse combo.DataSource Is Nothing OrElse combo.ValueMember = "" OrElse combo.DisplayMember = "" Then Return Nothing
             Return combo
         End Function
@@ -236,6 +248,30 @@ Namespace DevComponents.DotNetBar.Controls
         Public Property CheckState As CheckState
         Public Property CheckValue As Object
         Public Property CheckBoxStyle As eCheckBoxStyle
+        Public Sub New()
+            CellTemplate = New DataGridViewCheckBoxXCell
+        End Sub
+    End Class
+
+    ''' <summary>Check-box cell that shows and draws a tick for a number other than 0 (the queries' 0/1 flags), as .NET does; Mono does not.</summary>
+    Public Class DataGridViewCheckBoxXCell
+        Inherits DataGridViewCheckBoxCell
+        Protected Overrides Function GetFormattedValue(ByVal value As Object, ByVal rowIndex As Integer, ByRef cellStyle As DataGridViewCellStyle, ByVal valueTypeConverter As TypeConverter, ByVal formattedValueTypeConverter As TypeConverter, ByVal context As DataGridViewDataErrorContexts) As Object
+            If Numero(value) Then value = Convert.ToBoolean(value)
+            Return MyBase.GetFormattedValue(value, rowIndex, cellStyle, valueTypeConverter, formattedValueTypeConverter, context)
+        End Function
+        ' Mono draws the tick from the cell's value, not its formatted value.
+        Protected Overrides Sub Paint(ByVal graphics As Graphics, ByVal clipBounds As Rectangle, ByVal cellBounds As Rectangle, ByVal rowIndex As Integer, ByVal elementState As DataGridViewElementStates, ByVal value As Object, ByVal formattedValue As Object, ByVal errorText As String, ByVal cellStyle As DataGridViewCellStyle, ByVal advancedBorderStyle As DataGridViewAdvancedBorderStyle, ByVal paintParts As DataGridViewPaintParts)
+            If Not Numero(value) Then
+                MyBase.Paint(graphics, clipBounds, cellBounds, rowIndex, elementState, value, formattedValue, errorText, cellStyle, advancedBorderStyle, paintParts)
+                Return
+            End If
+            MyBase.Paint(graphics, clipBounds, cellBounds, rowIndex, elementState, value, formattedValue, errorText, cellStyle, advancedBorderStyle, paintParts And Not DataGridViewPaintParts.ContentForeground)
+            ControlPaint.DrawCheckBox(graphics, cellBounds.X + (cellBounds.Width - 13) \ 2, cellBounds.Y + (cellBounds.Height - 13) \ 2, 13, 13, If(Convert.ToBoolean(value), ButtonState.Checked, ButtonState.Normal) Or ButtonState.Flat)
+        End Sub
+        Private Shared Function Numero(ByVal value As Object) As Boolean
+            Return value IsNot Nothing AndAlso Not IsDBNull(value) AndAlso Not TypeOf value Is Boolean AndAlso Not TypeOf value Is CheckState AndAlso Not TypeOf value Is String
+        End Function
     End Class
 
     Public Class DataGridViewComboBoxExColumn
