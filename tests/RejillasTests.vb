@@ -176,8 +176,9 @@ Public Class RejillasTests
     End Sub
 
     ' Nueva nómina: in the first perception row (there when the screen loads its concepts) the user
-    ' types the clave 001, which puts its concept in the row (shown by name), opens the concept's list
-    ' and goes on to the amount; the row keeps the concept (the text "Vista prev." puts in the receipt).
+    ' types the clave 003, which puts its concept in the row (shown by name), opens the concept's list
+    ' (on that concept) and goes on to the amount; the row keeps the concept (the text "Vista prev."
+    ' puts in the receipt).
     <Fact>
     Public Sub Primera_percepcion_del_recibo_guarda_su_concepto()
         Preparar()
@@ -186,18 +187,18 @@ Public Class RejillasTests
             Using PantallasTests.Mostrar(panel)
                 Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvPercepciones"), DataGridView)
                 Dim conceptos As DataTable = CType(grid.Columns("conceptoPercepcion"), DataGridViewComboBoxColumn).DataSource
-                Dim sueldos As String = CStr(conceptos.Select("rep_clave = '001'")(0)("rep_descripcion"))
+                Dim ptu As String = CStr(conceptos.Select("rep_clave = '003'")(0)("rep_descripcion"))
                 grid.Focus()
                 grid.CurrentCell = grid.Rows(0).Cells("clavePercepcion")
                 grid.BeginEdit(True)
-                grid.EditingControl.Text = "001"
+                grid.EditingControl.Text = "003"
                 grid.NotifyCurrentCellDirty(True)
                 grid.CurrentCell = grid.Rows(0).Cells("conceptoPercepcion")
-                Assert.True(sueldos = CStr(grid.CurrentCell.FormattedValue), d.Todo)
+                Assert.True(ptu = CStr(grid.CurrentCell.FormattedValue), d.Todo)
                 grid.BeginEdit(True)
                 grid.NotifyCurrentCellDirty(True)
                 grid.CurrentCell = grid.Rows(0).Cells("importeGravadoPer")
-                Assert.Equal(sueldos, CStr(grid.Rows(0).Cells("conceptoPercepcion").FormattedValue))
+                Assert.Equal(ptu, CStr(grid.Rows(0).Cells("conceptoPercepcion").FormattedValue))
             End Using
         End Using
     End Sub

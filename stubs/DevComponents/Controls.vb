@@ -136,6 +136,14 @@ Namespace DevComponents.DotNetBar.Controls
             Lista(e.RowIndex, e.ColumnIndex)
             MyBase.OnCellBeginEdit(e)
         End Sub
+        ' Mono opens a combo-box cell's list on its first item; .NET on the cell's own (its value, or the
+        ' text Mono keeps as its value).
+        Protected Overrides Sub OnEditingControlShowing(ByVal e As DataGridViewEditingControlShowingEventArgs)
+            MyBase.OnEditingControlShowing(e)
+            Dim combo As DataGridViewComboBoxCell = Lista(CurrentCellAddress.Y, CurrentCellAddress.X)
+            Dim item As Object = If(combo Is Nothing OrElse Not TypeOf e.Control Is ComboBox, Nothing, If(Elemento(combo, combo.ValueMember, combo.Value), Elemento(combo, combo.DisplayMember, combo.Value)))
+            If item IsNot Nothing Then CType(e.Control, ComboBox).SelectedValue = Leer(item, combo.ValueMember)
+        End Sub
         ' Mono keeps the text chosen in a combo-box cell as its value; .NET its item's ValueMember value.
         Protected Overrides Sub OnCellEndEdit(ByVal e As DataGridViewCellEventArgs)
             Dim combo As DataGridViewComboBoxCell = Lista(e.RowIndex, e.ColumnIndex)
