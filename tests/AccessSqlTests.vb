@@ -8,13 +8,6 @@ Public Class AccessSqlTests
     Private Const Empresa As Integer = 9171
     Private Const Otra As Integer = 9172
 
-    Private Shared Function Miembro(ByVal objeto As Object, ByVal nombre As String) As Object
-        Const todos As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
-        Dim p As PropertyInfo = objeto.GetType().GetProperty(nombre, todos)
-        If p IsNot Nothing Then Return p.GetValue(objeto)
-        Return objeto.GetType().GetField(nombre, todos).GetValue(objeto)
-    End Function
-
     ''' <summary>The main window as the start shows it, with the set-up wizard left by the user.</summary>
     Private Shared Sub Abrir(ByVal ventana As MetroBill.frmPrincipal, ByVal d As Dialogos)
         ventana.Show()
@@ -38,11 +31,6 @@ Public Class AccessSqlTests
         BaseDatosTests.BorrarCliente(nombre)
         Ejecutar("DELETE FROM cat_certificados WHERE cer_empresaID IN (@p0, @p1)", Empresa, Otra)
         Ejecutar("DELETE FROM cat_empresas WHERE emp_ID IN (@p0, @p1)", Empresa, Otra)
-    End Sub
-
-    ''' <summary>A press of a bubble-bar button, as a click raises it.</summary>
-    Private Shared Sub Pulsar(ByVal boton As Object)
-        GetType(DevComponents.DotNetBar.BaseItem).GetMethod("RaiseClick", BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, Type.EmptyTypes, Nothing).Invoke(boton, Nothing)
     End Sub
 
     ' 1. The company's certificate, key and folders keep their backslashes.

@@ -1,4 +1,5 @@
 Imports System.Configuration
+Imports System.Reflection
 Imports Xunit
 
 ' The tests share the program's settings, its database and its Configuracion.txt: one at a time.
@@ -62,6 +63,19 @@ Public Module BaseDatos
                 com.ExecuteNonQuery()
             End Using
         End Using
+    End Sub
+
+    ''' <summary>A member of the program's window or control, public or not (its controls are Friend).</summary>
+    Public Function Miembro(ByVal objeto As Object, ByVal nombre As String) As Object
+        Const todos As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
+        Dim p As PropertyInfo = objeto.GetType().GetProperty(nombre, todos)
+        If p IsNot Nothing Then Return p.GetValue(objeto)
+        Return objeto.GetType().GetField(nombre, todos).GetValue(objeto)
+    End Function
+
+    ''' <summary>A press of a ribbon or bubble-bar button, as a click raises it.</summary>
+    Public Sub Pulsar(ByVal boton As DevComponents.DotNetBar.BaseItem)
+        GetType(DevComponents.DotNetBar.BaseItem).GetMethod("RaiseClick", BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, Type.EmptyTypes, Nothing).Invoke(boton, Nothing)
     End Sub
 End Module
 

@@ -7,13 +7,6 @@ Imports Xunit
 Public Class ColumnasTests
     Private Const Empresa As Integer = 9105
 
-    Private Shared Function Miembro(ByVal objeto As Object, ByVal nombre As String) As Object
-        Const todos As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
-        Dim p As PropertyInfo = objeto.GetType().GetProperty(nombre, todos)
-        If p IsNot Nothing Then Return p.GetValue(objeto)
-        Return objeto.GetType().GetField(nombre, todos).GetValue(objeto)
-    End Function
-
     ''' <summary>A code typed by the user in a row's code cell, as the keyboard does it.</summary>
     Private Shared Sub Teclear(ByVal grid As DataGridView, ByVal fila As Integer, ByVal codigo As String)
         grid.CurrentCell = grid.Rows(fila).Cells("ColCodigo")

@@ -8,13 +8,6 @@ Imports Xunit
 Public Class FacturasTabTests
     Private Const Xml As String = "<Comprobante><Total>116.00</Total></Comprobante>"
 
-    Private Shared Function Miembro(ByVal objeto As Object, ByVal nombre As String) As Object
-        Const todos As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
-        Dim p As PropertyInfo = objeto.GetType().GetProperty(nombre, todos)
-        If p IsNot Nothing Then Return p.GetValue(objeto)
-        Return objeto.GetType().GetField(nombre, todos).GetValue(objeto)
-    End Function
-
     ''' <summary>A click on the button a toolbar item shows (nothing happens while it is hidden).</summary>
     Private Shared Sub Clic(ByVal ventana As MetroBill.frmPrincipal, ByVal item As String)
         CType(Miembro(Miembro(ventana, item), "View"), Button).PerformClick()
@@ -182,7 +175,7 @@ Public Class FacturasTabTests
                     Assert.True(1 = grid.Rows.Count, d.Todo)
                     grid.Rows(0).Selected = True
                     CType(Miembro(ventana, "FolderBrowserDialog1"), FolderBrowserDialog).SelectedPath = carpeta
-                    GetType(DevComponents.DotNetBar.BaseItem).GetMethod("RaiseClick", BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, Type.EmptyTypes, Nothing).Invoke(Miembro(ventana, "bbEntradasGenerarXML"), Nothing)
+                    Pulsar(Miembro(ventana, "bbEntradasGenerarXML"))
                     archivo = Path.Combine(carpeta, Ajustes("RFCEmisor").ToString() & "_" & rfc & "_7.xml")
                     Assert.True(d.Errores.Count = 0, d.Todo)
                 End Using

@@ -6,18 +6,6 @@ Imports Xunit
 ' and the database show it blocked, then unblocked. (The products tab's search is the free edition's
 ' first two products, so its button is tested through clsProductos in BaseDatosTests.)
 Public Class ManejadoresTests
-    Private Shared Function Miembro(ByVal objeto As Object, ByVal nombre As String) As Object
-        Const todos As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
-        Dim p As PropertyInfo = objeto.GetType().GetProperty(nombre, todos)
-        If p IsNot Nothing Then Return p.GetValue(objeto)
-        Return objeto.GetType().GetField(nombre, todos).GetValue(objeto)
-    End Function
-
-    ''' <summary>A press of a ribbon or bubble-bar button, as a click raises it.</summary>
-    Private Shared Sub Pulsar(ByVal boton As DevComponents.DotNetBar.BaseItem)
-        GetType(DevComponents.DotNetBar.BaseItem).GetMethod("RaiseClick", BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, Type.EmptyTypes, Nothing).Invoke(boton, Nothing)
-    End Sub
-
     ''' <summary>
     ''' Shows the main window as the start does; without a licence it opens the set-up wizard over
     ''' the tabs, and the user leaves it.

@@ -5,13 +5,6 @@ Imports Xunit
 ' selected across searches, a concept's unit in the CFDI, a row added to a payroll catalogue, the
 ' invoice list's payment ticks and toolbar, and the concept chosen in a payroll receipt's first row.
 Public Class RejillasTests
-    Private Shared Function Miembro(ByVal objeto As Object, ByVal nombre As String) As Object
-        Const todos As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
-        Dim p As PropertyInfo = objeto.GetType().GetProperty(nombre, todos)
-        If p IsNot Nothing Then Return p.GetValue(objeto)
-        Return objeto.GetType().GetField(nombre, todos).GetValue(objeto)
-    End Function
-
     ' CLIENTES (the free edition holds two clients): the name of one typed (one row, selected), the
     ' name filter unticked (two rows, the selection kept in the second), then the other's RFC typed
     ' letter by letter (two rows, then one). Each search reads the grid's first displayed row to keep
