@@ -8,15 +8,6 @@ Public Class AccessSqlTests
     Private Const Empresa As Integer = 9171
     Private Const Otra As Integer = 9172
 
-    ''' <summary>The main window as the start shows it, with the set-up wizard left by the user.</summary>
-    Private Shared Sub Abrir(ByVal ventana As MetroBill.frmPrincipal, ByVal d As Dialogos)
-        ventana.Show()
-        Application.DoEvents()
-        CType(Miembro(Miembro(Miembro(ventana, "_Commands"), "WizardCommands"), "Cancel"), DevComponents.DotNetBar.Command).Execute()
-        Application.DoEvents()
-        Assert.True(d.Errores.Count = 0, d.Todo)
-    End Sub
-
     ''' <summary>A client (name and RFC <paramref name="nombre"/>) of company <paramref name="empresa"/>.</summary>
     Private Shared Function Cliente(ByVal empresa As Object, ByVal nombre As String) As String
         Ejecutar("INSERT INTO cat_clientes (cli_codigo, cli_rfc, cli_razonsocial) VALUES ('ASQ', @p0, @p0)", nombre)

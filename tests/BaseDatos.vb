@@ -77,5 +77,18 @@ Public Module BaseDatos
     Public Sub Pulsar(ByVal boton As DevComponents.DotNetBar.BaseItem)
         GetType(DevComponents.DotNetBar.BaseItem).GetMethod("RaiseClick", BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, Type.EmptyTypes, Nothing).Invoke(boton, Nothing)
     End Sub
+
+    ''' <summary>
+    ''' Shows the main window as the start does; without a licence it opens the set-up wizard over
+    ''' the tabs, and the user leaves it.
+    ''' </summary>
+    Public Sub Abrir(ByVal ventana As MetroBill.frmPrincipal, ByVal d As Dialogos)
+        ventana.Show()
+        Application.DoEvents()
+        Assert.True(d.Errores.Count = 0, d.Todo)
+        CType(Miembro(Miembro(Miembro(ventana, "_Commands"), "WizardCommands"), "Cancel"), DevComponents.DotNetBar.Command).Execute()
+        Application.DoEvents()
+        Assert.True(d.Errores.Count = 0, d.Todo)
+    End Sub
 End Module
 

@@ -14,17 +14,6 @@ Public Class FacturasTabTests
         Application.DoEvents()
     End Sub
 
-    ''' <summary>The main window as the start shows it, with the set-up wizard left.</summary>
-    Private Shared Function Abrir(ByVal d As Dialogos) As MetroBill.frmPrincipal
-        Dim ventana As New MetroBill.frmPrincipal
-        ventana.Show()
-        Application.DoEvents()
-        CType(Miembro(Miembro(Miembro(ventana, "_Commands"), "WizardCommands"), "Cancel"), DevComponents.DotNetBar.Command).Execute()
-        Application.DoEvents()
-        Assert.True(d.Errores.Count = 0, d.Todo)
-        Return ventana
-    End Function
-
     ''' <summary>A client with the RFC; its invoices take the RFC as their series.</summary>
     Private Shared Function Cliente(ByVal rfc As String, ByVal nombre As String) As String
         Ejecutar("INSERT INTO cat_clientes (cli_rfc, cli_razonsocial, cli_codigo) VALUES (@p0, @p1, @p0)", rfc, nombre)
@@ -57,7 +46,8 @@ Public Class FacturasTabTests
         Dim archivo As String = Path.Combine(Path.GetTempPath(), "facturas-" & rfc & ".xls")
         Try
             Using d As New Dialogos(archivo)
-                Using ventana As MetroBill.frmPrincipal = Abrir(d)
+                Using ventana As New MetroBill.frmPrincipal
+                    Abrir(ventana, d)
                     Dim cliente As String = FacturasTabTests.Cliente(rfc, "CLIENTE DE EXCEL")
                     Dim empresa As Object = CType(Miembro(ventana, "cbxEmpresa"), ComboBox).SelectedValue
                     Factura(empresa, cliente, rfc, "1")
@@ -105,7 +95,8 @@ Public Class FacturasTabTests
                 Ejecutar("UPDATE cat_empresas SET " & campos(i) & " = @p0 WHERE emp_ID = @p1", valores(i), empresa)
             Next
             Using d As New Dialogos
-                Using ventana As MetroBill.frmPrincipal = Abrir(d)
+                Using ventana As New MetroBill.frmPrincipal
+                    Abrir(ventana, d)
                     Factura(empresa, Cliente(rfc, "CLIENTE A EDITAR"), rfc, "5")
                     Buscar(ventana, rfc, 1, d).Rows(0).Selected = True
                     Clic(ventana, "editInvoiceButton")
@@ -133,7 +124,8 @@ Public Class FacturasTabTests
         Dim rfc As String = BaseDatosTests.RfcNuevo("UNE")
         Try
             Using d As New Dialogos
-                Using ventana As MetroBill.frmPrincipal = Abrir(d)
+                Using ventana As New MetroBill.frmPrincipal
+                    Abrir(ventana, d)
                     Dim empresa As Object = CType(Miembro(ventana, "cbxEmpresa"), ComboBox).SelectedValue
                     Factura(empresa, Cliente(rfc, "CLIENTE PRIMERO"), rfc, "1")
                     Factura(empresa, Cliente(rfc, "CLIENTE SEGUNDO"), rfc, "2")
@@ -164,7 +156,8 @@ Public Class FacturasTabTests
         Dim archivo As String
         Try
             Using d As New Dialogos
-                Using ventana As MetroBill.frmPrincipal = Abrir(d)
+                Using ventana As New MetroBill.frmPrincipal
+                    Abrir(ventana, d)
                     CType(Miembro(ventana, "tabEntradas"), DevComponents.DotNetBar.Metro.MetroTabItem).Select()
                     Application.DoEvents()
                     Ejecutar("INSERT INTO top_entradas (ent_empresaID, ent_serie, ent_folio, ent_fecha, ent_proveedorID, ent_metodopagoID, ent_archivoxml, ent_uuid, ent_total, ent_estatus) " &

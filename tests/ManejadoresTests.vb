@@ -6,19 +6,6 @@ Imports Xunit
 ' and the database show it blocked, then unblocked. (The products tab's search is the free edition's
 ' first two products, so its button is tested through clsProductos in BaseDatosTests.)
 Public Class ManejadoresTests
-    ''' <summary>
-    ''' Shows the main window as the start does; without a licence it opens the set-up wizard over
-    ''' the tabs, and the user leaves it.
-    ''' </summary>
-    Private Shared Sub Abrir(ByVal ventana As MetroBill.frmPrincipal, ByVal d As Dialogos)
-        ventana.Show()
-        Application.DoEvents()
-        Assert.True(d.Errores.Count = 0, d.Todo)
-        CType(Miembro(Miembro(Miembro(ventana, "_Commands"), "WizardCommands"), "Cancel"), DevComponents.DotNetBar.Command).Execute()
-        Application.DoEvents()
-        Assert.True(d.Errores.Count = 0, d.Todo)
-    End Sub
-
     Private Shared Function Valor(ByVal sql As String) As String
         Return Conector().ejecutar_escalar(sql)
     End Function

@@ -18,9 +18,7 @@ Public Class RejillasTests
         Try
             Using d As New Dialogos
                 Using ventana As New MetroBill.frmPrincipal
-                    ventana.Show()
-                    Application.DoEvents()
-                    CType(Miembro(Miembro(Miembro(ventana, "_Commands"), "WizardCommands"), "Cancel"), DevComponents.DotNetBar.Command).Execute()
+                    Abrir(ventana, d)
                     CType(Miembro(ventana, "tabClientes"), DevComponents.DotNetBar.Metro.MetroTabItem).Select()
                     Application.DoEvents()
                     For i As Integer = 0 To 1
@@ -131,9 +129,7 @@ Public Class RejillasTests
         Try
             Using d As New Dialogos
                 Using ventana As New MetroBill.frmPrincipal
-                    ventana.Show()
-                    Application.DoEvents()
-                    CType(Miembro(Miembro(Miembro(ventana, "_Commands"), "WizardCommands"), "Cancel"), DevComponents.DotNetBar.Command).Execute()
+                    Abrir(ventana, d)
                     Ejecutar("INSERT INTO cat_clientes (cli_rfc, cli_razonsocial, cli_codigo) VALUES (@p0, 'CLIENTE CON PAGO', @p0)", rfc)
                     For Each folio As String In {"1", "2"}
                         Ejecutar("INSERT INTO top_cfd (cfdi_serie, cfdi_folio, cfdi_empresaID, cfdi_archivoxml, cfdi_fecha, cfdi_total, cfdi_uuid, cfdi_clienteID, cfdi_estatus, cfdi_clasificacionID, cfdi_metodopagoID, cfdi_tipocomprobanteID, cfdi_version, cfdi_archivopago) " &
@@ -203,9 +199,7 @@ Public Class RejillasTests
         Preparar()
         Using d As New Dialogos
             Using ventana As New MetroBill.frmPrincipal
-                ventana.Show()
-                Application.DoEvents()
-                CType(Miembro(Miembro(Miembro(ventana, "_Commands"), "WizardCommands"), "Cancel"), DevComponents.DotNetBar.Command).Execute()
+                Abrir(ventana, d)
                 Dim barra As DevComponents.DotNetBar.Metro.MetroToolbar = CType(Miembro(ventana, "toolbarCFDI"), DevComponents.DotNetBar.Metro.MetroToolbar)
                 barra.Controls.OfType(Of Button)().First(Function(b) b.Text = "...").PerformClick()
                 Application.DoEvents()
