@@ -162,9 +162,6 @@ Partial Public Class FacturaControl
     Private Sub dgvProductos_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvProductos.CellValueChanged
 
 
-        ' Under Mono a row typed in is still the new row (its cells read empty) until the edit ends;
-        ' .NET adds the row first. The change is handled once the row is added.
-        If e.RowIndex = dgvProductos.NewRowIndex AndAlso dgvProductos.IsCurrentCellInEditMode Then BeginInvoke(New Action(Sub() dgvProductos_CellValueChanged(sender, e))) : Return
         ' Edits are ignored while filling, modifying or importing XML, or when row 0 is the
         ' new-row placeholder, meaning the grid has no real lines yet.
         If (Not dgvProductos.Rows(0).IsNewRow And _estaModificando = False And _estaLlenando = False And e.RowIndex > -1 And Me._estaImportandoXML = 0) Then

@@ -162,9 +162,6 @@ Partial Public Class FacturaControl33
 
     End Sub
     Private Sub dgvProductos_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvProductos.CellValueChanged
-        ' Under Mono a row typed in is still the new row (its cells read empty) until the edit ends;
-        ' .NET adds the row first. The change is handled once the row is added.
-        If e.RowIndex = dgvProductos.NewRowIndex AndAlso dgvProductos.IsCurrentCellInEditMode Then BeginInvoke(New Action(Sub() dgvProductos_CellValueChanged(sender, e))) : Return
         ' Recalculation runs only when the grid is not being filled, modified or loaded from XML,
         ' and not when the first row is still the new-row placeholder. Without these flags, the
         ' values written below would fire this handler again.

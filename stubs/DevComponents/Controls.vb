@@ -103,6 +103,15 @@ Namespace DevComponents.DotNetBar.Controls
                 Return Rows(Math.Min(RowCount - 1, Math.Max(0, FirstDisplayedScrollingRowIndex))).Cells(Math.Min(ColumnCount - 1, Math.Max(0, FirstDisplayedScrollingColumnIndex)))
             End Get
         End Property
+        ' A row typed into the new row of an unbound grid: Mono adds it only when the edit ends (its
+        ' cells read empty until then), .NET first; the change is raised once the row is added.
+        Protected Overrides Sub OnCellValueChanged(ByVal e As DataGridViewCellEventArgs)
+            If e.RowIndex = NewRowIndex AndAlso IsCurrentCellInEditMode AndAlso IsHandleCreated Then
+                BeginInvoke(New Action(Sub() MyBase.OnCellValueChanged(e)))
+            Else
+                MyBase.OnCellValueChanged(e)
+            End If
+        End Sub
         ' The new row of a grid bound to a table (the catalogues): on entering it Mono adds an item to
         ' the list twice, commits it with a second ItemAdded that leaves a row too many, and on ending an
         ' edit in it moves on to the next new row (or fails, on Tab). As on .NET: entering the new row
