@@ -92,8 +92,6 @@ Public Class NominaTests
                     grid.Rows(0).Cells("conceptoPercepcion").Value = "001"
                     grid.Rows(0).Cells("clavePercepcion").Value = "001"
                     grid.Rows(0).Cells("importeGravadoPer").Value = 1000
-                    ' The user checks the payment dates (Mono's date picker has no text until shown).
-                    Pestana(panel, "TabInfoPago")
                     Assert.False(panel.Generar())
                 End Using
                 Assert.True(d.Todo.Contains("Error al cargar la licencia"), d.Todo)

@@ -179,6 +179,26 @@ Namespace DevComponents.Editors.DateTimeAdv
                 End If
             End Set
         End Property
+        ''' <summary>The value as its format shows it, also before the control is shown (Mono's is empty until then); empty when it holds no value.</summary>
+        Public Overrides Property Text As String
+            Get
+                If _Empty Then Return ""
+                Select Case MyBase.Format
+                    Case DateTimePickerFormat.Long : Return MyBase.Value.ToString("D")
+                    Case DateTimePickerFormat.Short : Return MyBase.Value.ToString("d")
+                    Case DateTimePickerFormat.Time : Return MyBase.Value.ToString("T")
+                    Case Else : Return MyBase.Value.ToString(CustomFormat)
+                End Select
+            End Get
+            Set(ByVal v As String)
+                MyBase.Text = v
+            End Set
+        End Property
+        ''' <summary>A change of value changes the text too (Mono's picker never raises TextChanged).</summary>
+        Protected Overrides Sub OnValueChanged(ByVal eventargs As EventArgs)
+            MyBase.OnValueChanged(eventargs)
+            OnTextChanged(eventargs)
+        End Sub
         Protected Overrides Sub OnCloseUp(ByVal eventargs As EventArgs)
             _Empty = False
             MyBase.OnCloseUp(eventargs)
