@@ -74,6 +74,30 @@ Public Class FacturasTabTests
         End Try
     End Sub
 
+    ' The date range takes its whole "Hasta" day; a change of "Desde" searches again.
+    <Fact>
+    Public Sub Rango_de_un_dia_lista_las_facturas_del_dia()
+        Preparar()
+        Dim rfc As String = BaseDatosTests.RfcNuevo("DIA")
+        Try
+            Using d As New Dialogos
+                Using ventana As New MetroBill.frmPrincipal
+                    Abrir(ventana, d)
+                    Factura(CType(Miembro(ventana, "cbxEmpresa"), ComboBox).SelectedValue, Cliente(rfc, "CLIENTE DEL DIA"), rfc, "1")
+                    CType(Miembro(ventana, "chbRango"), CheckBox).Checked = True
+                    CType(Miembro(ventana, "dtpFechaFin"), DevComponents.Editors.DateTimeAdv.DateTimeInput).Value = New Date(2026, 12, 15)
+                    CType(Miembro(ventana, "dtpFechaInicio"), DevComponents.Editors.DateTimeAdv.DateTimeInput).Value = New Date(2026, 12, 16)
+                    Dim grid As DataGridView = Buscar(ventana, rfc, 0, d)
+                    CType(Miembro(ventana, "dtpFechaInicio"), DevComponents.Editors.DateTimeAdv.DateTimeInput).Value = New Date(2026, 12, 15)
+                    Assert.True(1 = grid.Rows.Count, d.Todo)
+                    Assert.True(d.Errores.Count = 0, d.Todo)
+                End Using
+            End Using
+        Finally
+            Borrar(rfc)
+        End Try
+    End Sub
+
     ' "Editar factura" looks the selected invoice's XML up by its series and folio, checks it, and
     ' opens the invoice panel. The company it checks (the first one) gets what cumple_condiciones
     ' asks for: a CSD (the tests' own) and folders, address, the stored certificate and a regime.

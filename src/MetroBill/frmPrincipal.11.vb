@@ -346,9 +346,9 @@ Partial Public Class frmPrincipal
             Dim sqlP As String = ""
 
             Dim xFechaInicio As String = Format(dtpFechaInicio.Value, "yyyy-MM-dd")
-            ' The format keeps only the date, so the added time of day matters only if it carries
-            ' the value into the next day.
-            Dim xFechaFin As String = Format(dtpFechaFin.Value.Add(Now.TimeOfDay), "yyyy-MM-dd")
+            ' cfdi_fecha holds 'yyyy-MM-ddTHH:mm:ss': the end bound is the last second of the end
+            ' day, so that the whole day counts.
+            Dim xFechaFin As String = Format(dtpFechaFin.Value, "yyyy-MM-dd") & "T23:59:59"
 
             Dim cadena As New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, My.Settings.TipoConexion)
 
