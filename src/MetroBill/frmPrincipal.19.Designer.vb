@@ -30,7 +30,6 @@ Partial Class frmPrincipal
         '
         'deleteButton
         '
-        Me.deleteButton.Enabled = False
         Me.deleteButton.Name = "deleteButton"
         Me.deleteButton.Text = "Cancelar factura"
         Me.deleteButton.Tooltip = "Cancelar la factura seleccionada"
