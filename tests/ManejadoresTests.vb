@@ -151,6 +151,44 @@ Public Class FacturaTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Free edition: leaving the second line's cell turns adding rows off (the grid keeps no new
+    ''' row), and the totals still count both lines.
+    ''' </summary>
+    <Fact>
+    Public Sub Totales_cuentan_los_dos_renglones_de_la_edicion_gratuita()
+        Preparar()
+        Dim codigo As String = "FAC" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Ejecutar("INSERT INTO cat_productos (prod_codigo, prod_descripcion, prod_tipoID, prod_unidadID, prod_precio, prod_costo, prod_utilidad, prod_codigobarras, prod_rutaimagen, prod_bloqueado, prod_modulo) VALUES (@p0, 'ARTICULO UNO', 1, 1, 100, 0, 0, '', '', 0, 1)", codigo)
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
+        Try
+            Using d As New Dialogos
+                Dim panel As New MetroBill.FacturaControl
+                Dim ventana As Form = PantallasTests.Mostrar(panel)
+                Try
+                    Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvProductos"), DataGridView)
+                    Agregar(grid, codigo)
+                    Agregar(grid, codigo)
+                    ' The second line's quantity typed, and its cell left.
+                    grid.CurrentCell = grid.Rows(1).Cells("ColCantidad")
+                    grid.BeginEdit(False)
+                    grid.EditingControl.Text = "2"
+                    grid.CurrentCell = grid.Rows(0).Cells("ColCantidad")
+                    Assert.True(2 = grid.Rows.Count AndAlso Not grid.AllowUserToAddRows, d.Todo)
+                    Assert.Equal(300D, Importe(panel, "txtSubtotal"))
+                    Assert.Equal(348D, Importe(panel, "txtTotal"))
+                    Assert.True(d.Errores.Count = 0, d.Todo)
+                Finally
+                    ventana.Dispose()
+                End Try
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+            Ejecutar("DELETE FROM cat_productos WHERE prod_codigo = @p0", codigo)
+        End Try
+    End Sub
+
     Private Shared Sub Totales(ByVal codigos As String())
         ' The discount dialog gets 25 off, accepted.
         Dim respuesta As Func(Of Form, Boolean) =

@@ -336,10 +336,10 @@ Partial Public Class FacturaControl
         ' The flag is cleared before the single recalculation at the end.
         _estaLlenando = True
         Try
-            ' RowCount - 2 stops before the grid's new row, which is assumed to be the last one.
-            For index As Integer = 0 To dgvProductos.RowCount - 2
+            ' The last article is the row before the new row, or the last once adding rows is off.
+            For index As Integer = 0 To dgvProductos.RowCount - If(dgvProductos.AllowUserToAddRows, 2, 1)
                 Dim row = dgvProductos.Rows(index)
-                If index = (dgvProductos.RowCount - 2) Then
+                If index = dgvProductos.RowCount - If(dgvProductos.AllowUserToAddRows, 2, 1) Then
                     dgvProductos.Rows(index).Cells("ColDescuento").Value = impDescuentoAux
                 Else
                     porcentaje = Math.Round(CDbl(dgvProductos.Rows(index).Cells("ColImporte").Value), My.Settings.NumDecimales)
@@ -374,7 +374,7 @@ Partial Public Class FacturaControl
             Dim retIVAtotal As Double = 0
             Dim desctotal As Double = 0
             Dim retISRTotal As Double = 0
-            For index As Integer = 0 To dgvProductos.RowCount - 2
+            For index As Integer = 0 To dgvProductos.RowCount - 1
                 Dim row = dgvProductos.Rows(index)
                 If Not row.IsNewRow Then
                     subtotal = subtotal + CDbl(row.Cells("ColImporte").Value)

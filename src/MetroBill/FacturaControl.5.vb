@@ -282,9 +282,9 @@ Partial Public Class FacturaControl
                 ' currency format.
                 obj_Xml.agregarAllowanceCharge("ALLOWANCE_GLOBAL", "OFF_INVOICE", "", "AJ", "INVOICE_VALUE", FormatCurrency(_frmDescuento.txtPorcentaje.Text, 2))
 
-                ' Count - 2 stops before the new-row placeholder, and x is the zero-based line
-                ' number.
-                For x As Integer = 0 To dgvProductos.Rows.Count - 2
+                ' The loop stops before the new-row placeholder (if adding rows is on), and x is the
+                ' zero-based line number.
+                For x As Integer = 0 To dgvProductos.Rows.Count - If(dgvProductos.AllowUserToAddRows, 2, 1)
                     With dgvProductos.Rows(x)
                         obj_Xml.agregarLineItem("SimpleInvoiceLineItemType", x, .Cells("ColCodigo").FormattedValue.ToString)
                         obj_Xml.agregarLineItemAlternateTradeItemIdentification(.Cells("ColCodigo").FormattedValue.ToString, "BUYER_ASSIGNED")

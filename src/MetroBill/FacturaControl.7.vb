@@ -59,15 +59,15 @@ Partial Public Class FacturaControl
         End If
 
         ' The last grid row is the empty row for new entries, so a count of 1 means no articles
-        ' were typed.
-        If Me.dgvProductos.RowCount <= 1 Then
+        ' were typed (0 once the free edition's two-row rule has turned adding rows off).
+        If Me.dgvProductos.RowCount <= If(Me.dgvProductos.AllowUserToAddRows, 1, 0) Then
             MensajeError(mostrarMensajes, "No ha introducido ningún articulo", "Sin articulos", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return False
         Else
             Dim unFila As DataGridViewRow
-            ' Stops at RowCount - 2 to skip that empty entry row. Only the first missing field is
-            ' reported per call; articles are numbered from 1 in the message.
-            For i As Integer = 0 To Me.dgvProductos.RowCount - 2
+            ' Stops before that empty entry row. Only the first missing field is reported per call;
+            ' articles are numbered from 1 in the message.
+            For i As Integer = 0 To Me.dgvProductos.RowCount - If(Me.dgvProductos.AllowUserToAddRows, 2, 1)
                 unFila = Me.dgvProductos.Rows(i)
                 If unFila.Cells("ColDescripcion").Value Is "" Or unFila.Cells("ColDescripcion").Value Is Nothing Then
                     'Si la descripción está vacía o nula, mandar mensaje de error.

@@ -298,15 +298,15 @@ Partial Public Class FacturaControl33
         'colocar el importe en cada uno de los productos
         _estaLlenando = True
         Try
-            ' RowCount - 2 is the last data row, because the grid's new-entry row is always last.
-            ' With only that new row, the loop does not run.
-            For indice As Integer = 0 To dgvProductos.RowCount - 2
+            ' The last data row is the one before the grid's new-entry row, or the last once adding
+            ' rows is off (the free edition's two-row rule). With no data row, the loop does not run.
+            For indice As Integer = 0 To dgvProductos.RowCount - If(dgvProductos.AllowUserToAddRows, 2, 1)
                 Dim renglon As DataGridViewRow = dgvProductos.Rows(indice)
 
                 ' The last data row takes whatever is left instead of its own rounded share, so
                 ' the line discounts always add up to exactly the amount entered. Example: 100
                 ' spread over three lines of 100 at 2 decimals gives 33.33, 33.33 and 33.34.
-                If indice = dgvProductos.RowCount - 2 Then
+                If indice = dgvProductos.RowCount - If(dgvProductos.AllowUserToAddRows, 2, 1) Then
                     dgvProductos.Rows(indice).Cells("ColDescuento").Value = importe_pendiente
                 Else
                     importe_a_descontar = Math.Round(CDbl(dgvProductos.Rows(indice).Cells("ColImporte").Value), My.Settings.NumDecimales)
@@ -347,7 +347,7 @@ Partial Public Class FacturaControl33
             Dim descuento As Double = 0
             Dim mirow As DataGridViewRow
 
-            For indice As Integer = 0 To dgvProductos.RowCount - 2
+            For indice As Integer = 0 To dgvProductos.RowCount - 1
                 With dgvProductos
                     mirow = .Rows(indice)
                     If Not mirow.IsNewRow Then

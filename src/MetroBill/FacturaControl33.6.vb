@@ -50,16 +50,16 @@ Partial Public Class FacturaControl33
         End If
 
         'Validar que se tenga al menos UNA fila en el grid (2 por la fila vacia)
-        If dgvProductos.RowCount <= 1 Then
+        If dgvProductos.RowCount <= If(dgvProductos.AllowUserToAddRows, 1, 0) Then
             ' RowCount includes the new-row placeholder, so a count of 1 means no item has been
-            ' entered.
+            ' entered (0 once the free edition's two-row rule has turned adding rows off).
             MensajeError(mostrarMensajes, "No ha introducido ningún articulo", "Sin articulos", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return False
         End If
 
         'Validar que no exista ninguna fila vacia o incompleta. 
-        For i = 0 To dgvProductos.RowCount - 2
-            ' The loop stops at RowCount - 2 to skip the placeholder row. The first missing field
+        For i = 0 To dgvProductos.RowCount - If(dgvProductos.AllowUserToAddRows, 2, 1)
+            ' The loop stops before the placeholder row. The first missing field
             ' is reported, with the article numbered from 1.
             Dim IVA As Integer = 0
             With dgvProductos.Rows(i)
