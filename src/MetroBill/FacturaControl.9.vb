@@ -325,6 +325,14 @@ Partial Public Class FacturaControl
 		End If
 	End Sub
 
+	''' <summary>
+	''' Mono focuses a clicked RichTextBox (a TextBox focuses itself) only while the window holds the
+	''' focus, which it doesn't get back when a dialog over the panel closes; the text typed went nowhere.
+	''' </summary>
+	Private Sub txtObservacion_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles txtObservacion.MouseDown
+		txtObservacion.Focus()
+	End Sub
+
 	Private Sub txtObservacion_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles txtObservacion.MouseDoubleClick
 		Using frm As New frmObservaciones
 			frm.rtb.Rtf = txtObservacion.Rtf
