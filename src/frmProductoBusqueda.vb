@@ -54,7 +54,7 @@ Public Class frmProductoBusqueda
                 End If
 
             Case System.Windows.Forms.Keys.Escape
-                Me.Dispose()
+                Me.Close()
                 GC.Collect()
         End Select
 
