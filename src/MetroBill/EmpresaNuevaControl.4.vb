@@ -184,6 +184,7 @@ Partial Public Class EmpresaNuevaControl
                             arcLogo = ""
                         End If
                         ' An ID of 0 marks a new company, the same convention LlenarDatos uses.
+                        ' Below TipoDesarrollo 4 nothing verifies the RFC (strRFC): the RFC shown is saved.
                         If _empresaID = 0 Then
                             empresa.insertar_empresa(_empresaID, Me.txtRazonSocial.Text, Me.txtCURP.Text,
                                                      Me.txtNombreComercial.Text, Me.txtTelefono.Text,
@@ -195,7 +196,7 @@ Partial Public Class EmpresaNuevaControl
                                                      Me.cbxEstado.Text, Me.txtPais.Text,
                                                      Me.txtCP.Text, Me.txtArchivoCertificado.Text,
                                                      Me.txtArchivoLlavePrivada.Text, Me.txtContrasena.Text,
-                                                     Me.txtCarpetaXML.Text, Me.txtCarpetaPDF.Text, Me.txtCarpetaPagos.Text, arcLogo, txtPagare.Text, txtRegistroPatronal.Text, strRFC, txtUsuarioCuenta.Text, txtContrasenaCuenta.Text)
+                                                     Me.txtCarpetaXML.Text, Me.txtCarpetaPDF.Text, Me.txtCarpetaPagos.Text, arcLogo, txtPagare.Text, txtRegistroPatronal.Text, If(My.Settings.TipoDesarrollo < 4, txtRFC.Text, strRFC), txtUsuarioCuenta.Text, txtContrasenaCuenta.Text)
                         Else
                             ' Unlike insertar_empresa, the company ID goes after
                             ' txtRegistroPatronal, not first.
@@ -209,7 +210,7 @@ Partial Public Class EmpresaNuevaControl
                                                      Me.cbxEstado.Text, Me.txtPais.Text,
                                                      Me.txtCP.Text, Me.txtArchivoCertificado.Text,
                                                      Me.txtArchivoLlavePrivada.Text, Me.txtContrasena.Text,
-                                                     Me.txtCarpetaXML.Text, Me.txtCarpetaPDF.Text, Me.txtCarpetaPagos.Text, arcLogo, txtPagare.Text, txtRegistroPatronal.Text, _empresaID, strRFC, txtUsuarioCuenta.Text, txtContrasenaCuenta.Text)
+                                                     Me.txtCarpetaXML.Text, Me.txtCarpetaPDF.Text, Me.txtCarpetaPagos.Text, arcLogo, txtPagare.Text, txtRegistroPatronal.Text, _empresaID, If(My.Settings.TipoDesarrollo < 4, txtRFC.Text, strRFC), txtUsuarioCuenta.Text, txtContrasenaCuenta.Text)
                         End If
 
                         ' Series are saved only if the company itself was saved without error. The
@@ -225,8 +226,9 @@ Partial Public Class EmpresaNuevaControl
                                                    "Error al actualizar", MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Information)
                         Else
                             ' Accounts and the manifest are handled only after everything else
-                            ' succeeded. manifiestoConfirmado is True only once the manifest
-                            ' service accepted the signed manifest or says it was signed.
+                            ' succeeded. manifiestoConfirmado is True once an existing company was
+                            ' loaded or the manifest service accepted the signed manifest or says it
+                            ' was signed.
                             empresa.actualizar_cuentas_empresas()
                             empresa.firmarManifiestoEmpresa(_empresaID, manifiestoConfirmado)
                             resultadoEnvio = True
@@ -514,6 +516,9 @@ Partial Public Class EmpresaNuevaControl
                     Me.txtConfirmar.Text = .clavellave
                     _estaLlenando = False
                     asignar_carpeta_defatul(.carpetaxml, .carpetapdf, .carpetapagos)
+                    ' Loading an existing company marks the manifest as confirmed; Guardar passes
+                    ' this flag to firmarManifiestoEmpresa.
+                    manifiestoConfirmado = True
 
                     If My.Settings.TipoDesarrollo < 4 Then
                         If Me.txtRFCCertidicado.Text <> My.Settings.RFCEmisor Then
