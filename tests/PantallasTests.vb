@@ -174,6 +174,39 @@ Public Class PantallasTests
             End Sub)
     End Sub
 
+    ' The company screen of EMPRESAS' "Editar empresa": a change saved keeps the company's RFC.
+    <Fact>
+    Public Sub Empresa_guardada_en_EmpresaNuevaControl_conserva_su_RFC()
+        Preparar()
+        Const empresaEditada As Integer = 9104
+        Dim csd As CsdPrueba = CsdPrueba.Principal
+        ' Guardar copies the CSD into the program's csd folder.
+        Dim copias As String = IO.Path.Combine(Application.StartupPath, "csd")
+        Dim habiaCopias As Boolean = IO.Directory.Exists(copias)
+        Try
+            Dim e As New clsEmpresas
+            e.agregar_regimen(1)
+            e.insertar_empresa(empresaEditada, "EMPRESA EDITADA", "", "", "", "", "", "", "Principal", "10", "", "Centro", "", "", "Monterrey", "Nuevo León", "México", "64000",
+                               csd.RutaCer, csd.RutaKey, CsdPrueba.Clave, csd.Carpeta, csd.Carpeta, csd.Carpeta, "", "", "", CsdPrueba.Rfc, "", "")
+            Assert.Equal("", "" & e.mensajeDeError)
+            Using d As New Dialogos
+                Dim edicion As New MetroBill.EmpresaNuevaControl With {.empresaID = empresaEditada}
+                Using Mostrar(edicion)
+                    Assert.Equal(CsdPrueba.Rfc, Campo(edicion, "txtRFC").Text)
+                    Campo(edicion, "txtNombreComercial").Text = "EDITADA"
+                    Assert.True(edicion.Guardar(), d.Todo)
+                End Using
+            End Using
+            Assert.Equal(CsdPrueba.Rfc, Conector().ejecutar_escalar("SELECT emp_rfc FROM cat_empresas WHERE emp_ID = " & empresaEditada))
+        Finally
+            Ejecutar("DELETE FROM cat_series WHERE ser_empresaID = @p0", empresaEditada)
+            Ejecutar("DELETE FROM rel_empresa_regimen WHERE rel_empresaID = @p0", empresaEditada)
+            Ejecutar("DELETE FROM cat_certificados WHERE cer_empresaID = @p0", empresaEditada)
+            Ejecutar("DELETE FROM cat_empresas WHERE emp_ID = @p0", empresaEditada)
+            If Not habiaCopias AndAlso IO.Directory.Exists(copias) Then IO.Directory.Delete(copias, True)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Factura_de_entrada_se_captura_en_FacturaEntradaControl()
         Preparar()
