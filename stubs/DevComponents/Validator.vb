@@ -36,7 +36,8 @@ Namespace DevComponents.DotNetBar.Validator
             Dim c As Control = DirectCast(sender, Control)
             Dim old As Color
             If _Saved.TryGetValue(c, old) Then
-                c.BackColor = old
+                ' The program's own colour, set in its Leave check (which runs first), stays.
+                If c.BackColor = Color.FromArgb(204, 228, 247) Then c.BackColor = old
                 _Saved.Remove(c)
             End If
         End Sub
