@@ -858,7 +858,11 @@ Namespace DevComponents.DotNetBar
             ' Without a usable image the button shows its tooltip text, so that it stays visible.
             If View Is Nothing Then Return
             View.Text = If(Image Is Nothing OrElse Image.Width < 8, PlainText(Tooltip), "")
-            View.Width = BubbleBar.Ancho(View.Text, View.Font, View.Height)
+            Dim ancho As Integer = BubbleBar.Ancho(View.Text, View.Font, View.Height)
+            If ancho = View.Width Then Return
+            View.Width = ancho
+            ' The bar lays its buttons out again, so that the wider button stays inside it.
+            If TypeOf View.Parent?.Parent Is BubbleBar Then DirectCast(View.Parent.Parent, BubbleBar).RecalcLayout()
         End Sub
     End Class
 
