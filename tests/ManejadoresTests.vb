@@ -48,10 +48,28 @@ Public Class ManejadoresTests
         Preparar()
         Dim rfc As String = BaseDatosTests.RfcNuevo("BLQ")
         Dim empresa As String = ""
+        Dim principal As MetroBill.frmPrincipal = Nothing
         Try
             BloquearYDesbloquear("tabClientes", "chbRFCCliente", "txtRFCCliente", rfc, "bbClienteBuscar", "dgvClientes", "BORR", "bbClienteBloquear",
-                                 Function() CBool(Valor("SELECT R.rce_bloqueado FROM rel_cli_emp AS R INNER JOIN cat_clientes AS C ON C.cli_ID = R.rce_clienteID WHERE C.cli_rfc = '" & rfc & "' AND R.rce_empresaID = " & empresa)),
+                                 Function()
+                                     Dim bloqueado As Boolean = CBool(Valor("SELECT R.rce_bloqueado FROM rel_cli_emp AS R INNER JOIN cat_clientes AS C ON C.cli_ID = R.rce_clienteID WHERE C.cli_rfc = '" & rfc & "' AND R.rce_empresaID = " & empresa))
+                                     ' Blocked, the button that unblocks it ("Desbloquear cliente", pressed next) is what a
+                                     ' click in the bubble bar's visible area reaches.
+                                     If bloqueado Then
+                                         Dim barra As Control = CType(Miembro(principal, "BubbleBarClientes"), Control)
+                                         Dim boton As Control = CType(Miembro(Miembro(principal, "bbClienteBloquear"), "View"), Control)
+                                         Dim centro As Point = boton.PointToScreen(New Point(boton.Width \ 2, boton.Height \ 2))
+                                         Dim alcanzado As Control = barra
+                                         Do While alcanzado.GetChildAtPoint(alcanzado.PointToClient(centro)) IsNot Nothing
+                                             alcanzado = alcanzado.GetChildAtPoint(alcanzado.PointToClient(centro))
+                                         Loop
+                                         Assert.True(barra.RectangleToScreen(barra.ClientRectangle).Contains(centro) AndAlso alcanzado Is boton AndAlso boton.Enabled, boton.Text)
+                                         Assert.Equal("Desbloquear cliente", boton.Text)
+                                     End If
+                                     Return bloqueado
+                                 End Function,
                                  Sub(ventana)
+                                     principal = ventana
                                      empresa = CType(Miembro(ventana, "cbxEmpresaCli"), ComboBox).SelectedValue.ToString
                                      Dim nuevo As New clsCliente With {.EmpresaID = empresa}
                                      nuevo.insertar_cliente("", 2, "CLIENTE A BLOQUEAR", rfc, "", "", "", "", "", "", "", 1, 1, 1, "", "", "", "", "", "", "", "", "México", "", "", False)
