@@ -37,6 +37,74 @@ Public Class NominaTests
         CType(PantallasTests.Campo(panel, "btnCliente"), Button).PerformClick()
     End Sub
 
+    ''' <summary>The user types a text in a row's cell and goes on to another cell of the row.</summary>
+    Private Shared Sub Teclear(ByVal grid As DataGridView, ByVal fila As Integer, ByVal columna As String, ByVal texto As String, ByVal siguiente As String)
+        grid.Focus()
+        grid.CurrentCell = grid.Rows(fila).Cells(columna)
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = texto
+        grid.NotifyCurrentCellDirty(True)
+        grid.CurrentCell = grid.Rows(fila).Cells(siguiente)
+        Application.DoEvents()
+    End Sub
+
+    ' In the entry rows of a new receipt the user types the perception's clave 001 (Sueldos) and the
+    ' deduction's clave 002 (ISR), then their amounts: each keeps its own SAT code, and the ISR counts
+    ' under Impuestos.
+    <Fact>
+    Public Sub Percepcion_y_deduccion_tecleadas_por_clave_guardan_su_codigo()
+        Preparar()
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
+        Try
+            Using d As New Dialogos
+                Dim panel As New NominaControl
+                Using PantallasTests.Mostrar(panel)
+                    Dim percepciones As DataGridView = CType(PantallasTests.Campo(panel, "dgvPercepciones"), DataGridView)
+                    Dim fila As Integer = percepciones.NewRowIndex
+                    Teclear(percepciones, fila, "clavePercepcion", "001", "importeGravadoPer")
+                    Teclear(percepciones, fila, "importeGravadoPer", "1000", "clavePercepcion")
+                    Dim deducciones As DataGridView = CType(PantallasTests.Campo(panel, "dgvDeducciones"), DataGridView)
+                    Dim renglon As Integer = deducciones.NewRowIndex
+                    Teclear(deducciones, renglon, "claveDeduccion", "002", "importeDed")
+                    Teclear(deducciones, renglon, "importeDed", "100", "claveDeduccion")
+                    Assert.True("001" = CStr(percepciones.Rows(fila).Cells("codigoPercepcion").Value), d.Todo)
+                    Assert.True("002" = CStr(deducciones.Rows(renglon).Cells("codigoDeduccion").Value), d.Todo)
+                    Assert.Equal(FormatCurrency(100, 2), PantallasTests.Campo(panel, "lblDedImpuestos").Text)
+                    Assert.True(d.Errores.Count = 0, d.Todo)
+                End Using
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+    End Sub
+
+    ' A concept picked from the Concepto list of a new receipt's entry row (Premios por puntualidad)
+    ' keeps its SAT code 010.
+    <Fact>
+    Public Sub Concepto_elegido_de_la_lista_guarda_su_codigo()
+        Preparar()
+        Using d As New Dialogos
+            Dim panel As New NominaControl
+            Using PantallasTests.Mostrar(panel)
+                Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvPercepciones"), DataGridView)
+                Dim conceptos As DataTable = CType(grid.Columns("conceptoPercepcion"), DataGridViewComboBoxColumn).DataSource
+                Dim premio As DataRow = conceptos.Select("rep_codigo = '010'")(0)
+                Dim fila As Integer = grid.NewRowIndex
+                grid.Focus()
+                grid.CurrentCell = grid.Rows(fila).Cells("conceptoPercepcion")
+                grid.BeginEdit(True)
+                CType(grid.EditingControl, ComboBox).SelectedValue = premio("rep_clave")
+                grid.NotifyCurrentCellDirty(True)
+                grid.CurrentCell = grid.Rows(fila).Cells("importeGravadoPer")
+                Application.DoEvents()
+                Assert.True("010" = CStr(grid.Rows(fila).Cells("codigoPercepcion").Value), d.Todo)
+                Assert.Equal(CStr(premio("rep_descripcion")), CStr(grid.Rows(fila).Cells("conceptoPercepcion").FormattedValue))
+                Assert.True(d.Errores.Count = 0, d.Todo)
+            End Using
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Boton_Empleado_carga_el_empleado_elegido()
         Preparar()

@@ -87,6 +87,51 @@ Public Class RejillasTests
         End Try
     End Sub
 
+    ' Both invoice panels: in a product's line the user picks another unit from the Unidad list and
+    ' goes on to the quantity; the line keeps the unit's ID and the CFDI's concept carries its name.
+    <Fact>
+    Public Sub Unidad_elegida_en_el_renglon_llega_al_xml()
+        Preparar()
+        Dim codigo As String = "UNE" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Ejecutar("INSERT IGNORE INTO cat_tipoproductos (tpp_ID, tpp_descripcion, tpp_tasaiva, tpp_tasaieps, tpp_tasaivaret) VALUES (9002, 'Tipo de prueba', 16, 0, 0)")
+        Ejecutar("INSERT INTO cat_productos (prod_codigo, prod_descripcion, prod_tipoID, prod_unidadID, prod_precio, prod_costo, prod_utilidad, prod_codigobarras, prod_rutaimagen, prod_bloqueado, prod_modulo) VALUES (@p0, 'ARTICULO POR PIEZA', 9002, 1, 100, 0, 0, '', '', 0, 1)", codigo)
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
+        Try
+            For Each panel As Control In {New MetroBill.FacturaControl, CType(New MetroBill.FacturaControl33, Control)}
+                Using d As New Dialogos
+                    Dim ventana As Form = PantallasTests.Mostrar(panel)
+                    Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvProductos"), DataGridView)
+                    grid.Rows.Add()
+                    grid.Rows(0).Cells("ColCodigo").Value = codigo
+                    Assert.True("H87 - Pieza" = CStr(grid.Rows(0).Cells("ColUnidad").FormattedValue), d.Todo)
+                    grid.Focus()
+                    grid.CurrentCell = grid.Rows(0).Cells("ColUnidad")
+                    grid.BeginEdit(True)
+                    CType(grid.EditingControl, ComboBox).SelectedValue = 2
+                    grid.NotifyCurrentCellDirty(True)
+                    grid.CurrentCell = grid.Rows(0).Cells("ColCantidad")
+                    Assert.True(Not grid.IsCurrentCellInEditMode AndAlso grid.CurrentCell Is grid.Rows(0).Cells("ColCantidad"), d.Todo)
+                    Assert.Equal("2", Convert.ToString(grid.Rows(0).Cells("ColUnidad").Value))
+                    Dim xml As New RVCFDI.GeneraCFDI
+                    xml.agregarComprobante("3.2", "A", "1", "2026-12-15T10:00:00", "Pago en una sola exhibición", "", 100, 0, "", "1", "MXN", 116, "ingreso", "Efectivo", "64000", "", Nothing, Nothing, Nothing, 0)
+                    panel.GetType().GetMethod("agregar_los_conceptos", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(panel, {xml, New clsEvlaFen})
+                    Dim concepto As XElement = XDocument.Parse(xml.Xml).Descendants(XNamespace.Get("http://www.sat.gob.mx/cfd/3") + "Concepto").Single()
+                    Assert.Equal("E48 - Unidad de servicio", concepto.@unidad)
+                    Assert.True(d.Errores.Count = 0, d.Todo)
+                    Try
+                        ventana.Dispose()
+                    Catch
+                    End Try
+                End Using
+            Next
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+            Ejecutar("DELETE FROM cat_productos WHERE prod_codigo = @p0", codigo)
+            Ejecutar("DELETE FROM cat_tipoproductos WHERE tpp_ID = 9002")
+        End Try
+    End Sub
+
     ' Catálogo puestos, as a user adds a position: the new row's description typed, Tab to its status
     ' (ticked), Enter (down to the next new row), then Guardar (the grid left for the button). One row
     ' typed, one row stored.

@@ -103,10 +103,19 @@ Namespace DevComponents.DotNetBar.Controls
                 Return Rows(Math.Min(RowCount - 1, Math.Max(0, FirstDisplayedScrollingRowIndex))).Cells(Math.Min(ColumnCount - 1, Math.Max(0, FirstDisplayedScrollingColumnIndex)))
             End Get
         End Property
-        ' A row typed into the new row of an unbound grid: Mono adds it only when the edit ends (its
-        ' cells read empty until then), .NET first; the change is raised once the row is added.
+        ' A row typed into the new row: Mono adds it only when the edit ends (its cells read empty until
+        ' then), .NET at the first key, before the cell is validated and its value committed. Once the
+        ' row is added the typed cell is validated again (the program's row rules count the row) and its
+        ' committed change is raised; the cells the program sets meanwhile raise theirs at once.
+        Private _confirmando As Boolean
+        Protected Overrides Sub OnCellValidating(ByVal e As DataGridViewCellValidatingEventArgs)
+            MyBase.OnCellValidating(e)
+            _confirmando = Not e.Cancel AndAlso e.RowIndex = NewRowIndex AndAlso IsCurrentCellInEditMode AndAlso IsHandleCreated
+            If _confirmando Then BeginInvoke(New Action(Sub() MyBase.OnCellValidating(e)))
+        End Sub
         Protected Overrides Sub OnCellValueChanged(ByVal e As DataGridViewCellEventArgs)
-            If e.RowIndex = NewRowIndex AndAlso IsCurrentCellInEditMode AndAlso IsHandleCreated Then
+            If _confirmando AndAlso e.RowIndex = CurrentCellAddress.Y AndAlso e.ColumnIndex = CurrentCellAddress.X Then
+                _confirmando = False
                 BeginInvoke(New Action(Sub() MyBase.OnCellValueChanged(e)))
             Else
                 MyBase.OnCellValueChanged(e)
@@ -134,9 +143,16 @@ Namespace DevComponents.DotNetBar.Controls
                 r.Delete()
             Next
         End Sub
-        ' Its text cells keep a value given to the new row of a bound grid (DataGridViewTextBoxXCell).
+        ' Its text cells keep a value given to the new row of a bound grid (DataGridViewTextBoxXCell);
+        ' its combo-box cells commit the chosen item's value (DataGridViewComboBoxXCell).
         Protected Overrides Sub OnColumnAdded(ByVal e As DataGridViewColumnEventArgs)
             If e.Column.CellTemplate IsNot Nothing AndAlso e.Column.CellTemplate.GetType() Is GetType(DataGridViewTextBoxCell) Then e.Column.CellTemplate = New DataGridViewTextBoxXCell
+            Dim combo As DataGridViewComboBoxCell = TryCast(e.Column.CellTemplate, DataGridViewComboBoxCell)
+            If combo IsNot Nothing AndAlso combo.GetType() Is GetType(DataGridViewComboBoxCell) Then
+                Dim x As New DataGridViewComboBoxXCell With {.DataSource = combo.DataSource, .DisplayMember = combo.DisplayMember, .ValueMember = combo.ValueMember, .DisplayStyle = combo.DisplayStyle}
+                x.Items.AddRange(combo.Items.Cast(Of Object)().ToArray())
+                e.Column.CellTemplate = x
+            End If
             MyBase.OnColumnAdded(e)
         End Sub
         ' Mono gives a combo-box column's list only to cells made after it is set; .NET to the grid's
@@ -153,13 +169,8 @@ Namespace DevComponents.DotNetBar.Controls
             Dim item As Object = If(combo Is Nothing OrElse Not TypeOf e.Control Is ComboBox, Nothing, If(Elemento(combo, combo.ValueMember, combo.Value), Elemento(combo, combo.DisplayMember, combo.Value)))
             If item IsNot Nothing Then CType(e.Control, ComboBox).SelectedValue = Leer(item, combo.ValueMember)
         End Sub
-        ' Mono keeps the text chosen in a combo-box cell as its value; .NET its item's ValueMember value.
         Protected Overrides Sub OnCellEndEdit(ByVal e As DataGridViewCellEventArgs)
-            Dim combo As DataGridViewComboBoxCell = Lista(e.RowIndex, e.ColumnIndex)
-            If combo IsNot Nothing AndAlso Elemento(combo, combo.ValueMember, combo.Value) Is Nothing Then
-                Dim item As Object = Elemento(combo, combo.DisplayMember, combo.Value)
-                If item IsNot Nothing Then combo.Value = Leer(item, combo.ValueMember)
-            End If
+            _confirmando = False
             MyBase.OnCellEndEdit(e)
         End Sub
         ''' <summary>The cell, when it is a combo-box cell with a list of values and texts (its column's, when it has none).</summary>
@@ -175,14 +186,14 @@ Namespace DevComponents.DotNetBar.Controls
             Return combo
         End Function
         ''' <summary>The item of the cell's list whose member reads as the given value.</summary>
-        Private Shared Function Elemento(ByVal combo As DataGridViewComboBoxCell, ByVal miembro As String, ByVal valor As Object) As Object
+        Friend Shared Function Elemento(ByVal combo As DataGridViewComboBoxCell, ByVal miembro As String, ByVal valor As Object) As Object
             If valor Is Nothing OrElse IsDBNull(valor) Then Return Nothing
             For Each item As Object In ListBindingHelper.GetList(combo.DataSource)
                 If Convert.ToString(Leer(item, miembro)) = Convert.ToString(valor) Then Return item
             Next
             Return Nothing
         End Function
-        Private Shared Function Leer(ByVal item As Object, ByVal miembro As String) As Object
+        Friend Shared Function Leer(ByVal item As Object, ByVal miembro As String) As Object
             Return TypeDescriptor.GetProperties(item).Find(miembro, True).GetValue(item)
         End Function
         Private Function Tabla() As DataTable
@@ -221,6 +232,26 @@ Namespace DevComponents.DotNetBar.Controls
         Inherits DataGridViewTextBoxCell
         Protected Overrides Function SetValue(ByVal rowIndex As Integer, ByVal value As Object) As Boolean
             If DataGridView IsNot Nothing AndAlso DataGridView.DataSource IsNot Nothing AndAlso rowIndex = DataGridView.NewRowIndex Then Return True
+            Return MyBase.SetValue(rowIndex, value)
+        End Function
+    End Class
+
+    ''' <summary>
+    ''' Combo-box cell that commits the chosen item's ValueMember value, as .NET does (Mono parses the
+    ''' item's text as the value, and fails where the value is a number: a unit's ID), and, in an
+    ''' unbound grid, raises no change for a value equal to its own (Mono raises one for any other object).
+    ''' </summary>
+    Public Class DataGridViewComboBoxXCell
+        Inherits DataGridViewComboBoxCell
+        Private _valor As Object
+        Public Overrides Function ParseFormattedValue(ByVal formattedValue As Object, ByVal cellStyle As DataGridViewCellStyle, ByVal formattedValueTypeConverter As TypeConverter, ByVal valueTypeConverter As TypeConverter) As Object
+            Dim item As Object = If(DataSource Is Nothing OrElse ValueMember = "" OrElse DisplayMember = "", Nothing, DataGridViewX.Elemento(Me, DisplayMember, formattedValue))
+            If item IsNot Nothing Then Return DataGridViewX.Leer(item, ValueMember)
+            Return MyBase.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter)
+        End Function
+        Protected Overrides Function SetValue(ByVal rowIndex As Integer, ByVal value As Object) As Boolean
+            If DataGridView IsNot Nothing AndAlso DataGridView.DataSource Is Nothing AndAlso Object.Equals(_valor, value) Then Return True
+            _valor = value
             Return MyBase.SetValue(rowIndex, value)
         End Function
     End Class
