@@ -165,6 +165,48 @@ Public Class RejillasTests
         End Try
     End Sub
 
+    ' Catálogo puestos, two positions typed one after the other as on the keyboard: a description, Tab
+    ' to its status (ticked), Tab out of the row (onto the next row's delete button), Tab to its
+    ' description, where the next one is typed. Guardar stores each once, and nothing else.
+    <Fact>
+    Public Sub Dos_renglones_tecleados_en_puestos_se_guardan_una_vez_cada_uno()
+        Preparar()
+        Dim marca As String = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim puestos As String() = {"PUESTO A " & marca, "PUESTO B " & marca}
+        Dim antes As String = Conector().ejecutar_escalar("SELECT COUNT(*) FROM cat_puestos")
+        Dim tab As MethodInfo = GetType(DataGridView).GetMethod("ProcessDialogKey", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Try
+            Using d As New Dialogos
+                Dim panel As New MetroBill.PuestosControl
+                Using ventana As Form = PantallasTests.Mostrar(panel)
+                    Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvPuestos"), DataGridView)
+                    grid.Focus()
+                    grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("pto_descripcion")
+                    For Each puesto As String In puestos
+                        Assert.True("pto_descripcion" = grid.CurrentCell.OwningColumn.Name, d.Todo)
+                        grid.BeginEdit(True)
+                        grid.EditingControl.Text = puesto
+                        grid.NotifyCurrentCellDirty(True)
+                        tab.Invoke(grid, {Keys.Tab})
+                        grid.CurrentCell.Value = True
+                        tab.Invoke(grid, {Keys.Tab})
+                        tab.Invoke(grid, {Keys.Tab})
+                        Application.DoEvents()
+                    Next
+                    PantallasTests.Campo(panel, "saveButton").Select()
+                    Assert.True(panel.Guardar(), d.Todo)
+                    Assert.True(d.Errores.Count = 0, d.Todo)
+                End Using
+            End Using
+            For Each puesto As String In puestos
+                Assert.Equal("1", Conector().ejecutar_escalar("SELECT COUNT(*) FROM cat_puestos WHERE pto_descripcion = '" & puesto & "' AND pto_estatus = 1"))
+            Next
+            Assert.Equal(CInt(antes) + 2, CInt(Conector().ejecutar_escalar("SELECT COUNT(*) FROM cat_puestos")))
+        Finally
+            Ejecutar("DELETE FROM cat_puestos WHERE pto_descripcion IN (@p0, @p1) OR pto_descripcion IS NULL OR pto_descripcion = ' '", puestos(0), puestos(1))
+        End Try
+    End Sub
+
     ' FACTURAS: the tab's search by RFC lists two invoices, one with a payment file attached; the
     ' query gives its "pago" as 0 or 1, and the Pago column ticks the one with the file.
     <Fact>

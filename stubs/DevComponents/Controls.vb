@@ -105,14 +105,26 @@ Namespace DevComponents.DotNetBar.Controls
         End Property
         ' A row typed into the new row: Mono adds it only when the edit ends (its cells read empty until
         ' then), .NET at the first key, before the cell is validated and its value committed. Once the
-        ' row is added the typed cell is validated again (the program's row rules count the row) and its
-        ' committed change is raised; the cells the program sets meanwhile raise theirs at once.
+        ' row is added (still the current cell) the typed cell is validated again, so that the program's
+        ' row rules count it, and its committed change is raised after; the cells the program sets
+        ' meanwhile raise theirs at once.
         Private _confirmando As Boolean
+        Private _validado As DataGridViewCellValidatingEventArgs
         Protected Overrides Sub OnCellValidating(ByVal e As DataGridViewCellValidatingEventArgs)
             MyBase.OnCellValidating(e)
-            _confirmando = Not e.Cancel AndAlso e.RowIndex = NewRowIndex AndAlso IsCurrentCellInEditMode AndAlso IsHandleCreated
-            If _confirmando Then BeginInvoke(New Action(Sub() MyBase.OnCellValidating(e)))
+            _validado = If(Not e.Cancel AndAlso e.RowIndex = NewRowIndex AndAlso IsCurrentCellInEditMode, e, Nothing)
+            _confirmando = _validado IsNot Nothing AndAlso IsHandleCreated
         End Sub
+        Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
+            Dim validado As DataGridViewCellValidatingEventArgs = _validado
+            If validado IsNot Nothing AndAlso Not IsCurrentCellInEditMode Then
+                _validado = Nothing
+                If validado.RowIndex <> NewRowIndex Then MyBase.OnCellValidating(validado)
+                ' The program's row rule may have taken the new row away: there is no row to move on to.
+                If rowIndex >= RowCount Then Return False
+            End If
+            Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+        End Function
         Protected Overrides Sub OnCellValueChanged(ByVal e As DataGridViewCellEventArgs)
             If _confirmando AndAlso e.RowIndex = CurrentCellAddress.Y AndAlso e.ColumnIndex = CurrentCellAddress.X Then
                 _confirmando = False
