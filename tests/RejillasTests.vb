@@ -87,6 +87,51 @@ Public Class RejillasTests
         End Try
     End Sub
 
+    ' Both invoice panels: in a product's line the user picks another unit from the Unidad list and
+    ' goes on to the quantity; the line keeps the unit's ID and the CFDI's concept carries its name.
+    <Fact>
+    Public Sub Unidad_elegida_en_el_renglon_llega_al_xml()
+        Preparar()
+        Dim codigo As String = "UNE" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Ejecutar("INSERT IGNORE INTO cat_tipoproductos (tpp_ID, tpp_descripcion, tpp_tasaiva, tpp_tasaieps, tpp_tasaivaret) VALUES (9002, 'Tipo de prueba', 16, 0, 0)")
+        Ejecutar("INSERT INTO cat_productos (prod_codigo, prod_descripcion, prod_tipoID, prod_unidadID, prod_precio, prod_costo, prod_utilidad, prod_codigobarras, prod_rutaimagen, prod_bloqueado, prod_modulo) VALUES (@p0, 'ARTICULO POR PIEZA', 9002, 1, 100, 0, 0, '', '', 0, 1)", codigo)
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
+        Try
+            For Each panel As Control In {New MetroBill.FacturaControl, CType(New MetroBill.FacturaControl33, Control)}
+                Using d As New Dialogos
+                    Dim ventana As Form = PantallasTests.Mostrar(panel)
+                    Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvProductos"), DataGridView)
+                    grid.Rows.Add()
+                    grid.Rows(0).Cells("ColCodigo").Value = codigo
+                    Assert.True("H87 - Pieza" = CStr(grid.Rows(0).Cells("ColUnidad").FormattedValue), d.Todo)
+                    grid.Focus()
+                    grid.CurrentCell = grid.Rows(0).Cells("ColUnidad")
+                    grid.BeginEdit(True)
+                    CType(grid.EditingControl, ComboBox).SelectedValue = 2
+                    grid.NotifyCurrentCellDirty(True)
+                    grid.CurrentCell = grid.Rows(0).Cells("ColCantidad")
+                    Assert.True(Not grid.IsCurrentCellInEditMode AndAlso grid.CurrentCell Is grid.Rows(0).Cells("ColCantidad"), d.Todo)
+                    Assert.Equal("2", Convert.ToString(grid.Rows(0).Cells("ColUnidad").Value))
+                    Dim xml As New RVCFDI.GeneraCFDI
+                    xml.agregarComprobante("3.2", "A", "1", "2026-12-15T10:00:00", "Pago en una sola exhibición", "", 100, 0, "", "1", "MXN", 116, "ingreso", "Efectivo", "64000", "", Nothing, Nothing, Nothing, 0)
+                    panel.GetType().GetMethod("agregar_los_conceptos", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(panel, {xml, New clsEvlaFen})
+                    Dim concepto As XElement = XDocument.Parse(xml.Xml).Descendants(XNamespace.Get("http://www.sat.gob.mx/cfd/3") + "Concepto").Single()
+                    Assert.Equal("E48 - Unidad de servicio", concepto.@unidad)
+                    Assert.True(d.Errores.Count = 0, d.Todo)
+                    Try
+                        ventana.Dispose()
+                    Catch
+                    End Try
+                End Using
+            Next
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+            Ejecutar("DELETE FROM cat_productos WHERE prod_codigo = @p0", codigo)
+            Ejecutar("DELETE FROM cat_tipoproductos WHERE tpp_ID = 9002")
+        End Try
+    End Sub
+
     ' Catálogo puestos, as a user adds a position: the new row's description typed, Tab to its status
     ' (ticked), Enter (down to the next new row), then Guardar (the grid left for the button). One row
     ' typed, one row stored.
@@ -117,6 +162,48 @@ Public Class RejillasTests
             Assert.Equal(CInt(antes) + 1, CInt(Conector().ejecutar_escalar("SELECT COUNT(*) FROM cat_puestos")))
         Finally
             Ejecutar("DELETE FROM cat_puestos WHERE pto_descripcion = @p0 OR pto_descripcion IS NULL", puesto)
+        End Try
+    End Sub
+
+    ' Catálogo puestos, two positions typed one after the other as on the keyboard: a description, Tab
+    ' to its status (ticked), Tab out of the row (onto the next row's delete button), Tab to its
+    ' description, where the next one is typed. Guardar stores each once, and nothing else.
+    <Fact>
+    Public Sub Dos_renglones_tecleados_en_puestos_se_guardan_una_vez_cada_uno()
+        Preparar()
+        Dim marca As String = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim puestos As String() = {"PUESTO A " & marca, "PUESTO B " & marca}
+        Dim antes As String = Conector().ejecutar_escalar("SELECT COUNT(*) FROM cat_puestos")
+        Dim tab As MethodInfo = GetType(DataGridView).GetMethod("ProcessDialogKey", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Try
+            Using d As New Dialogos
+                Dim panel As New MetroBill.PuestosControl
+                Using ventana As Form = PantallasTests.Mostrar(panel)
+                    Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvPuestos"), DataGridView)
+                    grid.Focus()
+                    grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("pto_descripcion")
+                    For Each puesto As String In puestos
+                        Assert.True("pto_descripcion" = grid.CurrentCell.OwningColumn.Name, d.Todo)
+                        grid.BeginEdit(True)
+                        grid.EditingControl.Text = puesto
+                        grid.NotifyCurrentCellDirty(True)
+                        tab.Invoke(grid, {Keys.Tab})
+                        grid.CurrentCell.Value = True
+                        tab.Invoke(grid, {Keys.Tab})
+                        tab.Invoke(grid, {Keys.Tab})
+                        Application.DoEvents()
+                    Next
+                    PantallasTests.Campo(panel, "saveButton").Select()
+                    Assert.True(panel.Guardar(), d.Todo)
+                    Assert.True(d.Errores.Count = 0, d.Todo)
+                End Using
+            End Using
+            For Each puesto As String In puestos
+                Assert.Equal("1", Conector().ejecutar_escalar("SELECT COUNT(*) FROM cat_puestos WHERE pto_descripcion = '" & puesto & "' AND pto_estatus = 1"))
+            Next
+            Assert.Equal(CInt(antes) + 2, CInt(Conector().ejecutar_escalar("SELECT COUNT(*) FROM cat_puestos")))
+        Finally
+            Ejecutar("DELETE FROM cat_puestos WHERE pto_descripcion IN (@p0, @p1) OR pto_descripcion IS NULL OR pto_descripcion = ' '", puestos(0), puestos(1))
         End Try
     End Sub
 
