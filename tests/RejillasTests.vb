@@ -166,15 +166,18 @@ Public Class RejillasTests
     End Sub
 
     ' Catálogo puestos, two positions typed one after the other as on the keyboard: a description, Tab
-    ' to its status (ticked), Tab out of the row (onto the next row's delete button), Tab to its
-    ' description, where the next one is typed. Guardar stores each once, and nothing else.
+    ' to its status, space to tick it, Tab out of the row (onto the next row's delete button), Tab to its
+    ' description, where the next one is typed; after the second, a space lands on the delete button of
+    ' the blank row below (Mono clicks it at once, and the program asks to delete it). Guardar stores
+    ' each once, and nothing else.
     <Fact>
     Public Sub Dos_renglones_tecleados_en_puestos_se_guardan_una_vez_cada_uno()
         Preparar()
         Dim marca As String = Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim puestos As String() = {"PUESTO A " & marca, "PUESTO B " & marca}
         Dim antes As String = Conector().ejecutar_escalar("SELECT COUNT(*) FROM cat_puestos")
-        Dim tab As MethodInfo = GetType(DataGridView).GetMethod("ProcessDialogKey", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim dialogo As MethodInfo = GetType(DataGridView).GetMethod("ProcessDialogKey", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim tecla As MethodInfo = GetType(DataGridView).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance)
         Try
             Using d As New Dialogos
                 Dim panel As New MetroBill.PuestosControl
@@ -183,16 +186,18 @@ Public Class RejillasTests
                     grid.Focus()
                     grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("pto_descripcion")
                     For Each puesto As String In puestos
+                        If grid.CurrentCell.OwningColumn.Name = "Eliminar" Then dialogo.Invoke(grid, {Keys.Tab})
                         Assert.True("pto_descripcion" = grid.CurrentCell.OwningColumn.Name, d.Todo)
                         grid.BeginEdit(True)
                         grid.EditingControl.Text = puesto
                         grid.NotifyCurrentCellDirty(True)
-                        tab.Invoke(grid, {Keys.Tab})
-                        grid.CurrentCell.Value = True
-                        tab.Invoke(grid, {Keys.Tab})
-                        tab.Invoke(grid, {Keys.Tab})
+                        dialogo.Invoke(grid, {Keys.Tab})
+                        tecla.Invoke(grid, {New KeyEventArgs(Keys.Space)})
+                        dialogo.Invoke(grid, {Keys.Tab})
                         Application.DoEvents()
                     Next
+                    tecla.Invoke(grid, {New KeyEventArgs(Keys.Space)})
+                    Application.DoEvents()
                     PantallasTests.Campo(panel, "saveButton").Select()
                     Assert.True(panel.Guardar(), d.Todo)
                     Assert.True(d.Errores.Count = 0, d.Todo)
@@ -207,8 +212,6 @@ Public Class RejillasTests
         End Try
     End Sub
 
-    ' FACTURAS: the tab's search by RFC lists two invoices, one with a payment file attached; the
-    ' query gives its "pago" as 0 or 1, and the Pago column ticks the one with the file.
     <Fact>
     Public Sub Lista_de_facturas_marca_la_que_tiene_pago()
         Preparar()

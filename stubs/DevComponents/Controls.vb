@@ -136,9 +136,10 @@ Namespace DevComponents.DotNetBar.Controls
         ' The new row of a grid bound to a table (the catalogues): on entering it Mono adds an item to
         ' the list twice, commits it with a second ItemAdded that leaves a row too many, and on ending an
         ' edit in it moves on to the next new row (or fails, on Tab). As on .NET: entering the new row
-        ' adds one row to the table, and new rows left empty are dropped when the grid is left.
+        ' adds one row to the table, and new rows left empty are dropped when the grid is left; Mono
+        ' entering it again while the grid is left (a row deleted, the grid left) adds none.
         Protected Overrides Sub OnUserAddedRow(ByVal e As DataGridViewRowEventArgs)
-            If Tabla() Is Nothing Then
+            If Tabla() Is Nothing OrElse Not ContainsFocus Then
                 MyBase.OnUserAddedRow(e)
             Else
                 Dim columna As Integer = CurrentCellAddress.X
