@@ -72,44 +72,11 @@ Public Class ColumnasTests
         End Try
     End Sub
 
-    ' A code typed once in each row of "Crear nuevo CFDI" fills each row with its product.
+    ' A code typed once in each row of "Crear nuevo CFDI" fills each row with its product. The free
+    ' edition takes two articles: once the second code is typed the grid keeps no entry row, as on
+    ' .NET, so a third code finds none and the second row keeps its product.
     <Fact>
-    Public Sub Dos_codigos_tecleados_llenan_dos_renglones()
-        Preparar()
-        Dim codigos As String() = {"COL" & Guid.NewGuid().ToString("N").Substring(0, 6), "COL" & Guid.NewGuid().ToString("N").Substring(0, 6)}
-        Ejecutar("INSERT IGNORE INTO cat_tipoproductos (tpp_ID, tpp_descripcion, tpp_tasaiva, tpp_tasaieps, tpp_tasaivaret) VALUES (9002, 'Tipo de columnas', 16, 0, 0)")
-        Ejecutar("INSERT IGNORE INTO cat_unidadmedida (um_ID, um_descripcion) VALUES (9002, 'PIEZA')")
-        For Each codigo As String In codigos
-            Ejecutar("INSERT INTO cat_productos (prod_codigo, prod_descripcion, prod_tipoID, prod_unidadID, prod_precio, prod_costo, prod_utilidad, prod_codigobarras, prod_rutaimagen, prod_bloqueado, prod_modulo) VALUES (@p0, @p0, 9002, 9002, 100, 0, 0, '', '', 0, 1)", codigo)
-        Next
-        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
-        Try
-            Using d As New Dialogos
-                Dim panel As New MetroBill.FacturaControl
-                Using PantallasTests.Mostrar(panel)
-                    Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvProductos"), DataGridView)
-                    Teclear(grid, 0, codigos(0))
-                    Teclear(grid, 1, codigos(1))
-                    Assert.Equal(codigos(0), CStr(grid.Rows(0).Cells("ColDescripcion").Value))
-                    Assert.Equal(codigos(1), CStr(grid.Rows(1).Cells("ColDescripcion").Value))
-                    Assert.True(d.Errores.Count = 0, d.Todo)
-                End Using
-            End Using
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = cultura
-            For Each codigo As String In codigos
-                Ejecutar("DELETE FROM cat_productos WHERE prod_codigo = @p0", codigo)
-            Next
-            Ejecutar("DELETE FROM cat_tipoproductos WHERE tpp_ID = 9002")
-            Ejecutar("DELETE FROM cat_unidadmedida WHERE um_ID = 9002")
-        End Try
-    End Sub
-
-    ' The free edition takes two articles: once the second code is typed the grid keeps no entry row,
-    ' as on .NET, so a third code finds none and the second row keeps its product.
-    <Fact>
-    Public Sub Tercer_codigo_tecleado_no_reemplaza_el_segundo_renglon()
+    Public Sub Codigos_tecleados_llenan_sus_renglones_y_un_tercero_no_reemplaza_el_segundo()
         Preparar()
         Dim codigos As String() = Enumerable.Range(0, 3).Select(Function(i) "TER" & Guid.NewGuid().ToString("N").Substring(0, 6)).ToArray()
         Ejecutar("INSERT IGNORE INTO cat_tipoproductos (tpp_ID, tpp_descripcion, tpp_tasaiva, tpp_tasaieps, tpp_tasaivaret) VALUES (9002, 'Tipo de columnas', 16, 0, 0)")
@@ -128,6 +95,7 @@ Public Class ColumnasTests
                         If grid.AllowUserToAddRows Then Teclear(grid, grid.NewRowIndex, codigo)
                     Next
                     Assert.True(2 = grid.Rows.Count AndAlso Not grid.AllowUserToAddRows, d.Todo)
+                    Assert.Equal(codigos(0), CStr(grid.Rows(0).Cells("ColDescripcion").Value))
                     Assert.Equal(codigos(1), CStr(grid.Rows(1).Cells("ColDescripcion").Value))
                     Assert.True(d.Errores.Count = 0, d.Todo)
                 End Using
