@@ -205,4 +205,37 @@ Public Class FacturasTabTests
             Directory.Delete(carpeta, True)
         End Try
     End Sub
+
+    ' The incoming-invoices tab's date range takes its whole "Hasta" day, and not the next one.
+    <Fact>
+    Public Sub Rango_de_un_dia_lista_las_facturas_de_entrada_del_dia()
+        Preparar()
+        Dim rfc As String = BaseDatosTests.RfcNuevo("END")
+        Ejecutar("INSERT INTO cat_proveedores (prv_codigo, prv_rfc, prv_nombre, prv_correo, prv_bloqueado) VALUES (@p0, @p0, 'PROVEEDOR DEL DIA', '', 0)", rfc)
+        Try
+            Using d As New Dialogos
+                Using ventana As New MetroBill.frmPrincipal
+                    Abrir(ventana, d)
+                    CType(Miembro(ventana, "tabEntradas"), DevComponents.DotNetBar.Metro.MetroTabItem).Select()
+                    Application.DoEvents()
+                    For Each dia As String In {"15", "16"}
+                        Ejecutar("INSERT INTO top_entradas (ent_empresaID, ent_serie, ent_folio, ent_fecha, ent_proveedorID, ent_metodopagoID, ent_uuid, ent_total, ent_estatus) " &
+                                 "SELECT @p0, @p1, @p2, @p3, prv_ID, 1, @p4, 116, 1 FROM cat_proveedores WHERE prv_rfc = @p1",
+                                 CType(Miembro(ventana, "cbxEmpresaEnt"), ComboBox).SelectedValue, rfc, dia, "2026-12-" & dia & "T10:00:00", Guid.NewGuid().ToString().ToUpper())
+                    Next
+                    CType(Miembro(ventana, "chbRangoEnt"), CheckBox).Checked = True
+                    CType(Miembro(ventana, "dtpFechaFinEnt"), DevComponents.Editors.DateTimeAdv.DateTimeInput).Value = New Date(2026, 12, 15)
+                    CType(Miembro(ventana, "dtpFechaInicioEnt"), DevComponents.Editors.DateTimeAdv.DateTimeInput).Value = New Date(2026, 12, 15)
+                    CType(Miembro(ventana, "txtRFCEnt"), Control).Text = rfc
+                    Dim grid As DataGridView = CType(Miembro(ventana, "dgvComprobantesEnt"), DataGridView)
+                    Assert.True(1 = grid.Rows.Count, d.Todo)
+                    Assert.Equal("15", grid.Rows(0).Cells("folioEnt").Value.ToString())
+                    Assert.True(d.Errores.Count = 0, d.Todo)
+                End Using
+            End Using
+        Finally
+            Ejecutar("DELETE FROM top_entradas WHERE ent_serie = @p0", rfc)
+            Ejecutar("DELETE FROM cat_proveedores WHERE prv_rfc = @p0", rfc)
+        End Try
+    End Sub
 End Class

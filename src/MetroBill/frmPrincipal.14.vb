@@ -359,7 +359,9 @@ Partial Public Class frmPrincipal
             consulta = ""
             fechainicio = Format(dtpFechaInicioEnt.Value, "yyyy-MM-dd")
 
-            fechaFIN = Format(dtpFechaFinEnt.Value.Add(Now.TimeOfDay), "yyyy-MM-dd")
+            ' ent_fecha holds 'yyyy-MM-ddTHH:mm:ss': the end bound is the last second of the end
+            ' day, so that the whole day counts.
+            fechaFIN = Format(dtpFechaFinEnt.Value, "yyyy-MM-dd") & "T23:59:59"
 
             Dim conectorBD As New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, CInt(My.Settings.TipoConexion))
 
