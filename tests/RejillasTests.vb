@@ -212,6 +212,34 @@ Public Class RejillasTests
         End Try
     End Sub
 
+    ' Catálogo puestos with three positions: the middle one's Eliminar cell clicked, OK on the
+    ' question, then Guardar. Only that one is gone from the table.
+    <Fact>
+    Public Sub Puesto_eliminado_de_tres_es_el_unico_que_se_borra()
+        Preparar()
+        Dim marca As String = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim puestos As String() = {"PUESTO A " & marca, "PUESTO B " & marca, "PUESTO C " & marca}
+        For Each puesto As String In puestos
+            Ejecutar("INSERT INTO cat_puestos (pto_descripcion, pto_estatus) VALUES (@p0, 1)", puesto)
+        Next
+        Try
+            Using d As New Dialogos
+                Dim panel As New MetroBill.PuestosControl
+                Using ventana As Form = PantallasTests.Mostrar(panel)
+                    Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvPuestos"), DataGridView)
+                    Dim fila As Integer = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) puestos(1).Equals(r.Cells("pto_descripcion").Value)).Index
+                    grid.CurrentCell = grid.Rows(fila).Cells("Eliminar")
+                    GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(grid.Columns("Eliminar").Index, fila)})
+                    Assert.True(panel.Guardar(), d.Todo)
+                    Assert.True(d.Errores.Count = 0, d.Todo)
+                End Using
+            End Using
+            Assert.Equal("PUESTO A " & marca & ",PUESTO C " & marca, Conector().ejecutar_escalar("SELECT GROUP_CONCAT(pto_descripcion ORDER BY pto_descripcion) FROM cat_puestos WHERE pto_descripcion LIKE '%" & marca & "'"))
+        Finally
+            Ejecutar("DELETE FROM cat_puestos WHERE pto_descripcion LIKE @p0", "%" & marca)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Lista_de_facturas_marca_la_que_tiene_pago()
         Preparar()

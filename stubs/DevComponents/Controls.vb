@@ -214,6 +214,25 @@ Namespace DevComponents.DotNetBar.Controls
             Dim vista As DataView = TryCast(CType(BindingContext(DataSource, DataMember), CurrencyManager).List, DataView)
             Return If(vista Is Nothing, Nothing, vista.Table)
         End Function
+        ' Removing a row of a bound grid: .NET removes its item from the bound list (a table's row is
+        ' deleted, and the grid drops that row as the list tells it); Mono drops a grid row only, and
+        ' the rows then show the list from the top, so the last one goes. The new row is refused by both.
+        Protected Overrides Function CreateRowsInstance() As DataGridViewRowCollection
+            Return New Renglones(Me)
+        End Function
+        Private Class Renglones
+            Inherits DataGridViewRowCollection
+            Public Sub New(ByVal grid As DataGridView)
+                MyBase.New(grid)
+            End Sub
+            Public Overrides Sub RemoveAt(ByVal index As Integer)
+                If DataGridView.DataSource Is Nothing OrElse Me(index).IsNewRow Then
+                    MyBase.RemoveAt(index)
+                Else
+                    CType(DataGridView.BindingContext(DataGridView.DataSource, DataGridView.DataMember), CurrencyManager).List.RemoveAt(index)
+                End If
+            End Sub
+        End Class
         ' Mono formats an empty cell as "" where .NET gives its column style's NullValue (e.g. "0"),
         ' which the program's totals read back with CDbl; and a combo-box cell as its value where .NET
         ' gives the DisplayMember text of the item with that value (a unit's name for its ID).
