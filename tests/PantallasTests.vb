@@ -278,4 +278,30 @@ Public Class PantallasTests
             IO.Directory.Delete(carpeta, True)
         End Try
     End Sub
+
+    ' The 3.3 invoice panel: once Def. pago's dialog has closed, a click in Observaciones (sent to the
+    ' box as the mouse sends it) gives the box the focus, so the text typed goes into it.
+    <Fact>
+    Public Sub Observaciones_del_panel_33_toman_el_foco_con_un_clic_tras_un_dialogo()
+        Preparar()
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
+        Try
+            Using d As New Dialogos
+                Dim panel As New MetroBill.FacturaControl33
+                Using Mostrar(panel)
+                    CType(Campo(panel, "btnPago"), Button).PerformClick()
+                    Dim caja As Control = Campo(panel, "txtObservacion")
+                    Dim wndProc As Reflection.MethodInfo = GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                    For Each mensaje As Integer In {&H201, &H202} ' WM_LBUTTONDOWN, WM_LBUTTONUP
+                        wndProc.Invoke(caja, {Message.Create(caja.Handle, mensaje, IntPtr.Zero, New IntPtr(&H50005))})
+                    Next
+                    Application.DoEvents()
+                    Assert.True(caja.Focused AndAlso d.Errores.Count = 0, d.Todo)
+                End Using
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+    End Sub
 End Class

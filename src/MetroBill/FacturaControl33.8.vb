@@ -304,6 +304,14 @@ Partial Public Class FacturaControl33
     End Sub
 #End Region
 
+    ''' <summary>
+    ''' Mono focuses a clicked RichTextBox (a TextBox focuses itself) only while the window holds the
+    ''' focus, which it doesn't get back when a dialog over the panel closes; the text typed went nowhere.
+    ''' </summary>
+    Private Sub txtObservacion_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles txtObservacion.MouseDown
+        txtObservacion.Focus()
+    End Sub
+
     Private Sub txtObservacion_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles txtObservacion.MouseDoubleClick
         Using fObs As New frmObservaciones
             ' The notes are edited in a larger dialog as RTF so formatting survives. They are
