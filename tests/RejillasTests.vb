@@ -240,6 +240,31 @@ Public Class RejillasTests
         End Try
     End Sub
 
+    ' Catálogo puestos with two positions, the first one current: the blank new row's Eliminar cell
+    ' clicked. As on .NET, nothing happens: no question, no row added (nor the last position deleted).
+    <Fact>
+    Public Sub Eliminar_en_el_renglon_nuevo_de_puestos_no_hace_nada()
+        Preparar()
+        Dim puesto As String = "PUESTO " & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Ejecutar("INSERT INTO cat_puestos (pto_descripcion, pto_estatus) VALUES (@p0, 1)", puesto)
+        Try
+            Using d As New Dialogos
+                Dim panel As New MetroBill.PuestosControl
+                Using ventana As Form = PantallasTests.Mostrar(panel)
+                    Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvPuestos"), DataGridView)
+                    Dim filas As Integer = grid.RowCount
+                    Dim fila As Integer = grid.NewRowIndex
+                    grid.Focus()
+                    grid.CurrentCell = grid.Rows(fila).Cells("Eliminar")
+                    GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(grid.Columns("Eliminar").Index, fila)})
+                    Assert.True(d.Vistos.Count = 0 AndAlso filas = grid.RowCount, d.Todo)
+                End Using
+            End Using
+        Finally
+            Ejecutar("DELETE FROM cat_puestos WHERE pto_descripcion = @p0", puesto)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Lista_de_facturas_marca_la_que_tiene_pago()
         Preparar()

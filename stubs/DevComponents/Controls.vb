@@ -137,10 +137,16 @@ Namespace DevComponents.DotNetBar.Controls
         ' the list twice, commits it with a second ItemAdded that leaves a row too many, and on ending an
         ' edit in it moves on to the next new row (or fails, on Tab). As on .NET: entering the new row
         ' adds one row to the table, and new rows left empty are dropped when the grid is left; Mono
-        ' entering it again while the grid is left (a row deleted, the grid left) adds none.
+        ' entering it again while the grid is left (a row deleted, the grid left) adds none. Entered on a
+        ' button cell (a catalogue's delete button, whose click Mono raises right after, on the mouse
+        ' down) it adds none and stays the current row, which the program's click leaves alone as on
+        ' .NET; Mono has meanwhile moved the current cell to the list's last row (the binding position
+        ' it set past the list's end). A cell that takes a value adds the row.
         Protected Overrides Sub OnUserAddedRow(ByVal e As DataGridViewRowEventArgs)
             If Tabla() Is Nothing OrElse Not ContainsFocus Then
                 MyBase.OnUserAddedRow(e)
+            ElseIf TypeOf CurrentCell Is DataGridViewButtonCell Then
+                CurrentCell = e.Row.Cells(CurrentCellAddress.X)
             Else
                 Dim columna As Integer = CurrentCellAddress.X
                 Tabla().Rows.Add(Tabla().NewRow())
