@@ -168,7 +168,7 @@ Public Class RejillasTests
     ' Catálogo puestos, two positions typed one after the other as on the keyboard: a description, Tab
     ' to its status, space to tick it, Tab out of the row (onto the next row's delete button), Tab to its
     ' description, where the next one is typed; after the second, a space lands on the delete button of
-    ' the blank row below (Mono clicks it at once, and the program asks to delete it). Guardar stores
+    ' the blank row below (Mono clicks it at once; as on .NET the program asks nothing). Guardar stores
     ' each once, and nothing else.
     <Fact>
     Public Sub Dos_renglones_tecleados_en_puestos_se_guardan_una_vez_cada_uno()
