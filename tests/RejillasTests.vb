@@ -2,8 +2,9 @@ Imports System.Reflection
 Imports Xunit
 
 ' The program's grids as Mono runs them: the main window's client search that keeps the row
-' selected across searches, a concept's unit in the CFDI, a row added to a payroll catalogue, the
-' invoice list's payment ticks and toolbar, and the concept chosen in a payroll receipt's first row.
+' selected across searches, a concept's unit in the CFDI, a row added to or deleted from a payroll
+' catalogue, a catalogue sorted by its header, the invoice list's payment ticks and toolbar, and the
+' concept chosen in a payroll receipt's first row.
 Public Class RejillasTests
     ' CLIENTES (the free edition holds two clients): the name of one typed (one row, selected), the
     ' name filter unticked (two rows, the selection kept in the second), then the other's RFC typed
@@ -263,6 +264,28 @@ Public Class RejillasTests
         Finally
             Ejecutar("DELETE FROM cat_puestos WHERE pto_descripcion = @p0", puesto)
         End Try
+    End Sub
+
+    ' Catálogo régimen empleados: its "Régimen" header clicked, then again. The rows sort by the
+    ' regime's name, ascending, then descending (the designer binds the column to REG_DESCRIPCION, the
+    ' query gives reg_descripcion), and nothing is thrown.
+    <Fact>
+    Public Sub Regimen_empleados_se_ordena_por_su_encabezado_regimen()
+        Preparar()
+        Using d As New Dialogos
+            Dim panel As New MetroBill.RegimenEmpleadosControl
+            Using ventana As Form = PantallasTests.Mostrar(panel)
+                Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvRegimenEmpleado"), DataGridView)
+                Dim nombres As Func(Of List(Of String)) = Function() grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("REG_DESCRIPCION").Value)).ToList()
+                Dim ascendente As List(Of String) = nombres().OrderBy(Function(n) n, StringComparer.CurrentCultureIgnoreCase).ToList()
+                Dim encabezado As New DataGridViewCellMouseEventArgs(grid.Columns("REG_DESCRIPCION").Index, -1, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                For Each orden As List(Of String) In {ascendente, Enumerable.Reverse(ascendente).ToList()}
+                    GetType(DataGridView).GetMethod("OnColumnHeaderMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {encabezado})
+                    Assert.Equal(orden, nombres())
+                Next
+                Assert.True(ascendente.Count > 1 AndAlso d.Errores.Count = 0, d.Todo)
+            End Using
+        End Using
     End Sub
 
     <Fact>

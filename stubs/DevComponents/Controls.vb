@@ -162,6 +162,14 @@ Namespace DevComponents.DotNetBar.Controls
                 r.Delete()
             Next
         End Sub
+        ' Sorting by a bound column: .NET finds the list's property of its DataPropertyName ignoring case;
+        ' Mono by exact case, and sorts by Nothing (and fails) where the case differs (Régimen empleados'
+        ' REG_DESCRIPCION, the table's reg_descripcion). The column takes the property's own name first.
+        Public Overrides Sub Sort(ByVal dataGridViewColumn As DataGridViewColumn, ByVal direction As ListSortDirection)
+            Dim propiedad As PropertyDescriptor = If(dataGridViewColumn.IsDataBound, BindingContext(DataSource, DataMember).GetItemProperties().Find(dataGridViewColumn.DataPropertyName, True), Nothing)
+            If propiedad IsNot Nothing Then dataGridViewColumn.DataPropertyName = propiedad.Name
+            MyBase.Sort(dataGridViewColumn, direction)
+        End Sub
         ' Its text cells keep a value given to the new row of a bound grid (DataGridViewTextBoxXCell);
         ' its combo-box cells commit the chosen item's value (DataGridViewComboBoxXCell).
         Protected Overrides Sub OnColumnAdded(ByVal e As DataGridViewColumnEventArgs)
