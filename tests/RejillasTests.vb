@@ -266,6 +266,46 @@ Public Class RejillasTests
         End Try
     End Sub
 
+    ' Catálogo deptos. with three more departments, sorted by Descripción (descending): the middle
+    ' one's Eliminar cell clicked, OK on the question, then the blank new row's Eliminar cell clicked
+    ' (Mono raises a cell's click on the mouse down; after the question the grid has no focus). As on
+    ' .NET the second click does nothing: no question, no row added; Guardar deletes only the first
+    ' one and stores nothing else.
+    <Fact>
+    Public Sub Eliminar_en_el_renglon_nuevo_tras_borrar_en_departamentos_ordenados_no_hace_nada()
+        Preparar()
+        Dim marca As String = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim deptos As String() = {"DEPTO A " & marca, "DEPTO B " & marca, "DEPTO C " & marca}
+        For Each depto As String In deptos
+            Ejecutar("INSERT INTO cat_departamentos (dep_descripcion, dep_estatus) VALUES (@p0, 1)", depto)
+        Next
+        Dim antes As String = Conector().ejecutar_escalar("SELECT COUNT(*) FROM cat_departamentos")
+        Try
+            Using d As New Dialogos
+                Dim panel As New MetroBill.DepartamentosControl
+                Using ventana As Form = PantallasTests.Mostrar(panel)
+                    Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvDepartamentos"), DataGridView)
+                    Dim clic As Action(Of Integer) =
+                        Sub(fila)
+                            Dim celda As Rectangle = grid.GetCellDisplayRectangle(grid.Columns("Eliminar").Index, fila, False)
+                            GetType(DataGridView).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New MouseEventArgs(MouseButtons.Left, 1, celda.X + celda.Width \ 2, celda.Y + celda.Height \ 2, 0)})
+                        End Sub
+                    grid.Sort(grid.Columns("dep_descripcion"), ComponentModel.ListSortDirection.Descending)
+                    clic(grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) deptos(1).Equals(r.Cells("dep_descripcion").Value)).Index)
+                    Dim filas As Integer = grid.RowCount
+                    clic(grid.NewRowIndex)
+                    Assert.True(d.Vistos.Count = 1 AndAlso filas = grid.RowCount, d.Todo)
+                    Assert.True(panel.Guardar(), d.Todo)
+                    Assert.True(d.Errores.Count = 0, d.Todo)
+                End Using
+            End Using
+            Assert.Equal("DEPTO A " & marca & ",DEPTO C " & marca, Conector().ejecutar_escalar("SELECT GROUP_CONCAT(dep_descripcion ORDER BY dep_descripcion) FROM cat_departamentos WHERE dep_descripcion LIKE '%" & marca & "'"))
+            Assert.Equal(CInt(antes) - 1, CInt(Conector().ejecutar_escalar("SELECT COUNT(*) FROM cat_departamentos")))
+        Finally
+            Ejecutar("DELETE FROM cat_departamentos WHERE dep_descripcion LIKE @p0 OR dep_descripcion IS NULL", "%" & marca)
+        End Try
+    End Sub
+
     ' Catálogo régimen empleados: its "Régimen" header clicked, then again. The rows sort by the
     ' regime's name, ascending, then descending (the designer binds the column to REG_DESCRIPCION, the
     ' query gives reg_descripcion), and nothing is thrown.

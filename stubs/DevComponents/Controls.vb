@@ -136,8 +136,9 @@ Namespace DevComponents.DotNetBar.Controls
         ' The new row of a grid bound to a table (the catalogues): on entering it Mono adds an item to
         ' the list twice, commits it with a second ItemAdded that leaves a row too many, and on ending an
         ' edit in it moves on to the next new row (or fails, on Tab). As on .NET: entering the new row
-        ' adds one row to the table, and new rows left empty are dropped when the grid is left; Mono
-        ' entering it again while the grid is left (a row deleted, the grid left) adds none. Entered on a
+        ' adds one row to the table, and new rows left empty are dropped when the grid is left. The user
+        ' enters it in the focused grid (a click focuses it first, below); Mono entering it again on its
+        ' own does so while the grid is left (a row deleted, the grid left), which adds none. Entered on a
         ' button cell (a catalogue's delete button, whose click Mono raises right after, on the mouse
         ' down) it adds none and stays the current row, which the program's click leaves alone as on
         ' .NET; Mono has meanwhile moved the current cell to the list's last row (the binding position
@@ -152,6 +153,13 @@ Namespace DevComponents.DotNetBar.Controls
                 Tabla().Rows.Add(Tabla().NewRow())
                 CurrentCell = Rows(NewRowIndex - 1).Cells(columna)
             End If
+        End Sub
+        ' A click focuses the grid before it moves the current cell, as on .NET; Mono, once a message
+        ' box over the window has closed (a catalogue's delete question), leaves the focus elsewhere, so
+        ' the keys typed then were lost and the new row clicked read as entered by Mono on its own.
+        Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+            Focus()
+            MyBase.OnMouseDown(e)
         End Sub
         Protected Overrides Sub OnLeave(ByVal e As EventArgs)
             MyBase.OnLeave(e)
