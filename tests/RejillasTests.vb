@@ -306,11 +306,12 @@ Public Class RejillasTests
         End Try
     End Sub
 
-    ' Catálogo régimen empleados: its "Régimen" header clicked, then again. The rows sort by the
-    ' regime's name, ascending, then descending (the designer binds the column to REG_DESCRIPCION, the
-    ' query gives reg_descripcion), and nothing is thrown.
+    ' Catálogo régimen empleados: its "Régimen" header clicked twice, then "Estatus". The rows sort by
+    ' the regime's name, ascending, then descending (the designer binds the column to REG_DESCRIPCION,
+    ' the query gives reg_descripcion); Estatus, bound to REG_ESTATUS, which the query lacks, sorts
+    ' nothing, as on .NET. Nothing is thrown.
     <Fact>
-    Public Sub Regimen_empleados_se_ordena_por_su_encabezado_regimen()
+    Public Sub Regimen_empleados_se_ordena_por_sus_encabezados()
         Preparar()
         Using d As New Dialogos
             Dim panel As New MetroBill.RegimenEmpleadosControl
@@ -318,10 +319,11 @@ Public Class RejillasTests
                 Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvRegimenEmpleado"), DataGridView)
                 Dim nombres As Func(Of List(Of String)) = Function() grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells("REG_DESCRIPCION").Value)).ToList()
                 Dim ascendente As List(Of String) = nombres().OrderBy(Function(n) n, StringComparer.CurrentCultureIgnoreCase).ToList()
-                Dim encabezado As New DataGridViewCellMouseEventArgs(grid.Columns("REG_DESCRIPCION").Index, -1, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
-                For Each orden As List(Of String) In {ascendente, Enumerable.Reverse(ascendente).ToList()}
+                Dim descendente As List(Of String) = Enumerable.Reverse(ascendente).ToList()
+                For Each paso As Tuple(Of String, List(Of String)) In {Tuple.Create("REG_DESCRIPCION", ascendente), Tuple.Create("REG_DESCRIPCION", descendente), Tuple.Create("ESTATUS", descendente)}
+                    Dim encabezado As New DataGridViewCellMouseEventArgs(grid.Columns(paso.Item1).Index, -1, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
                     GetType(DataGridView).GetMethod("OnColumnHeaderMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {encabezado})
-                    Assert.Equal(orden, nombres())
+                    Assert.Equal(paso.Item2, nombres())
                 Next
                 Assert.True(ascendente.Count > 1 AndAlso d.Errores.Count = 0, d.Todo)
             End Using

@@ -170,11 +170,14 @@ Namespace DevComponents.DotNetBar.Controls
                 r.Delete()
             Next
         End Sub
-        ' Sorting by a bound column: .NET finds the list's property of its DataPropertyName ignoring case;
-        ' Mono by exact case, and sorts by Nothing (and fails) where the case differs (Régimen empleados'
-        ' REG_DESCRIPCION, the table's reg_descripcion). The column takes the property's own name first.
+        ' Sorting a bound grid: .NET finds the list's property of the column's DataPropertyName ignoring
+        ' case, and a header click sorts by a bound column only; Mono finds it by exact case and sorts by
+        ' Nothing where the case differs (Régimen empleados' REG_DESCRIPCION, the table's reg_descripcion),
+        ' and sorts the grid's rows by a column the list lacks (its Código and Estatus), reading their
+        ' empty cells as numbers: both fail. The column takes the property's own name; without one, no sort.
         Public Overrides Sub Sort(ByVal dataGridViewColumn As DataGridViewColumn, ByVal direction As ListSortDirection)
-            Dim propiedad As PropertyDescriptor = If(dataGridViewColumn.IsDataBound, BindingContext(DataSource, DataMember).GetItemProperties().Find(dataGridViewColumn.DataPropertyName, True), Nothing)
+            Dim propiedad As PropertyDescriptor = If(DataSource Is Nothing, Nothing, BindingContext(DataSource, DataMember).GetItemProperties().Find(dataGridViewColumn.DataPropertyName, True))
+            If DataSource IsNot Nothing AndAlso propiedad Is Nothing Then Return
             If propiedad IsNot Nothing Then dataGridViewColumn.DataPropertyName = propiedad.Name
             MyBase.Sort(dataGridViewColumn, direction)
         End Sub
