@@ -137,8 +137,8 @@ Namespace DevComponents.DotNetBar.Controls
         ' the list twice, commits it with a second ItemAdded that leaves a row too many, and on ending an
         ' edit in it moves on to the next new row (or fails, on Tab). As on .NET: entering the new row
         ' adds one row to the table, and new rows left empty are dropped when the grid is left. The user
-        ' enters it in the focused grid (a click focuses it first, below); Mono entering it again on its
-        ' own does so while the grid is left (a row deleted, the grid left), which adds none. Entered on a
+        ' enters it in the focused grid (a click focuses it first, below); Mono enters it on its own in the
+        ' grid without focus (a row deleted after the question, the grid left), adding none. Entered on a
         ' button cell (a catalogue's delete button, whose click Mono raises right after, on the mouse
         ' down) it adds none and stays the current row, which the program's click leaves alone as on
         ' .NET; Mono has meanwhile moved the current cell to the list's last row (the binding position
@@ -154,9 +154,9 @@ Namespace DevComponents.DotNetBar.Controls
                 CurrentCell = Rows(NewRowIndex - 1).Cells(columna)
             End If
         End Sub
-        ' A click focuses the grid before it moves the current cell, as on .NET; Mono, once a message
-        ' box over the window has closed (a catalogue's delete question), leaves the focus elsewhere, so
-        ' the keys typed then were lost and the new row clicked read as entered by Mono on its own.
+        ' A click focuses the grid before it moves the current cell, as on .NET; Mono's doesn't once a
+        ' message box over the window has closed (a catalogue's delete question): the keys typed then were
+        ' lost, and the new row clicked was taken for Mono entering it on its own (above).
         Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
             Focus()
             MyBase.OnMouseDown(e)
@@ -173,8 +173,8 @@ Namespace DevComponents.DotNetBar.Controls
         ' Sorting a bound grid: .NET finds the list's property of the column's DataPropertyName ignoring
         ' case, and a header click sorts by a bound column only; Mono finds it by exact case and sorts by
         ' Nothing where the case differs (Régimen empleados' REG_DESCRIPCION, the table's reg_descripcion),
-        ' and sorts the grid's rows by a column the list lacks (its Código and Estatus), reading their
-        ' empty cells as numbers: both fail. The column takes the property's own name; without one, no sort.
+        ' and sorts the grid's rows by a column the list lacks (its Estatus, REG_ESTATUS), reading the
+        ' cells as numbers: both fail. The column takes the property's own name; without one, no sort.
         Public Overrides Sub Sort(ByVal dataGridViewColumn As DataGridViewColumn, ByVal direction As ListSortDirection)
             Dim propiedad As PropertyDescriptor = If(DataSource Is Nothing, Nothing, BindingContext(DataSource, DataMember).GetItemProperties().Find(dataGridViewColumn.DataPropertyName, True))
             If DataSource IsNot Nothing AndAlso propiedad Is Nothing Then Return
