@@ -306,6 +306,59 @@ Public Class RejillasTests
         End Try
     End Sub
 
+    ' Catálogo deptos. with three more departments, sorted by Descripción (ascending): two departments
+    ' typed into the new row one after the other as on the keyboard (as in Catálogo puestos above). As on
+    ' .NET each is a new row (the last row while it is typed, then in its sorted place): Guardar stores
+    ' each once, and the other departments stay as they were (the first went into the last department,
+    ' and the second, moving that row to its sorted place amid the Tab, ended the program).
+    <Fact>
+    Public Sub Dos_renglones_tecleados_en_departamentos_ordenados_se_guardan_sin_tocar_los_demas()
+        Preparar()
+        Dim marca As String = Guid.NewGuid().ToString("N").Substring(0, 6)
+        For Each depto As String In {"ZONA A ", "ZONA C ", "ZONA E "}
+            Ejecutar("INSERT INTO cat_departamentos (dep_descripcion, dep_estatus) VALUES (@p0, 1)", depto & marca)
+        Next
+        Dim nuevos As String() = {"ZONA D " & marca, "ZONA B " & marca}
+        Dim demas As String = "SELECT GROUP_CONCAT(CONCAT(dep_ID, '=', dep_descripcion, '=', IFNULL(dep_estatus, '')) ORDER BY dep_ID) FROM cat_departamentos WHERE dep_descripcion NOT IN ('" & nuevos(0) & "', '" & nuevos(1) & "')"
+        Dim antes As String = Conector().ejecutar_escalar(demas)
+        Dim dialogo As MethodInfo = GetType(DataGridView).GetMethod("ProcessDialogKey", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim tecla As MethodInfo = GetType(DataGridView).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Try
+            Using d As New Dialogos
+                Dim panel As New MetroBill.DepartamentosControl
+                Using ventana As Form = PantallasTests.Mostrar(panel)
+                    Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvDepartamentos"), DataGridView)
+                    grid.Sort(grid.Columns("dep_descripcion"), ComponentModel.ListSortDirection.Ascending)
+                    grid.Focus()
+                    grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("dep_descripcion")
+                    For Each depto As String In nuevos
+                        If grid.CurrentCell.OwningColumn.Name = "Eliminar" Then dialogo.Invoke(grid, {Keys.Tab})
+                        Assert.True("dep_descripcion" = grid.CurrentCell.OwningColumn.Name, d.Todo)
+                        grid.BeginEdit(True)
+                        grid.EditingControl.Text = depto
+                        grid.NotifyCurrentCellDirty(True)
+                        dialogo.Invoke(grid, {Keys.Tab})
+                        tecla.Invoke(grid, {New KeyEventArgs(Keys.Space)})
+                        dialogo.Invoke(grid, {Keys.Tab})
+                        Application.DoEvents()
+                    Next
+                    tecla.Invoke(grid, {New KeyEventArgs(Keys.Space)})
+                    Application.DoEvents()
+                    PantallasTests.Campo(panel, "saveButton").Select()
+                    Assert.True(panel.Guardar(), d.Todo)
+                    Assert.True(d.Errores.Count = 0, d.Todo)
+                End Using
+            End Using
+            For Each depto As String In nuevos
+                Assert.Equal("1", Conector().ejecutar_escalar("SELECT COUNT(*) FROM cat_departamentos WHERE dep_descripcion = '" & depto & "' AND dep_estatus = 1"))
+            Next
+            Assert.Equal(antes, Conector().ejecutar_escalar(demas))
+            Assert.Equal("0", Conector().ejecutar_escalar("SELECT COUNT(*) FROM cat_departamentos WHERE dep_descripcion IS NULL OR dep_descripcion = ' '"))
+        Finally
+            Ejecutar("DELETE FROM cat_departamentos WHERE dep_descripcion LIKE @p0 OR dep_descripcion IS NULL OR dep_descripcion = ' '", "%" & marca)
+        End Try
+    End Sub
+
     ' Catálogo régimen empleados: its "Régimen" header clicked twice, then "Estatus". The rows sort by
     ' the regime's name, ascending, then descending (the designer binds the column to REG_DESCRIPCION,
     ' the query gives reg_descripcion); Estatus, bound to REG_ESTATUS, which the query lacks, sorts

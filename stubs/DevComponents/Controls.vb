@@ -123,6 +123,14 @@ Namespace DevComponents.DotNetBar.Controls
                 ' The program's row rule may have taken the new row away: there is no row to move on to.
                 If rowIndex >= RowCount Then Return False
             End If
+            ' Leaving the list's new item (the last row, or the new row below it) for another row: the item is
+            ' committed first (Mono commits it amid the move, which fails when the item moves to its sorted
+            ' place), and the row moved on to is still the one meant, the rows below that place having moved down.
+            Dim nuevo As DataRowView = If(rowIndex >= 0 AndAlso rowIndex < NewRowIndex - 1 AndAlso Tabla() IsNot Nothing, TryCast(Rows(NewRowIndex - 1).DataBoundItem, DataRowView), Nothing)
+            If nuevo IsNot Nothing AndAlso nuevo.IsNew Then
+                Confirmar()
+                If CType(Vista(), IList).IndexOf(nuevo) <= rowIndex Then rowIndex += 1
+            End If
             Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
         End Function
         Protected Overrides Sub OnCellValueChanged(ByVal e As DataGridViewCellEventArgs)
@@ -136,9 +144,11 @@ Namespace DevComponents.DotNetBar.Controls
         ' The new row of a grid bound to a table (the catalogues): on entering it Mono adds an item to
         ' the list twice, commits it with a second ItemAdded that leaves a row too many, and on ending an
         ' edit in it moves on to the next new row (or fails, on Tab). As on .NET: entering the new row
-        ' adds one row to the table, and new rows left empty are dropped when the grid is left. The user
-        ' enters it in the focused grid (a click focuses it first, below); Mono enters it on its own in the
-        ' grid without focus (a row deleted after the question, the grid left), adding none. Entered on a
+        ' adds one new item to the list (committing the one before), the grid's last row while it is
+        ' edited, also in a sorted grid; it joins the table, in its sorted place, when the row or the
+        ' grid is left, and new rows left empty are dropped when the grid is left. The user enters it in
+        ' the focused grid (a click focuses it first, below); Mono enters it on its own in the grid
+        ' without focus (a row deleted after the question, the grid left), adding none. Entered on a
         ' button cell (a catalogue's delete button, whose click Mono raises right after, on the mouse
         ' down) it adds none and stays the current row, which the program's click leaves alone as on
         ' .NET; Mono has meanwhile moved the current cell to the list's last row (the binding position
@@ -150,7 +160,8 @@ Namespace DevComponents.DotNetBar.Controls
                 CurrentCell = e.Row.Cells(CurrentCellAddress.X)
             Else
                 Dim columna As Integer = CurrentCellAddress.X
-                Tabla().Rows.Add(Tabla().NewRow())
+                Confirmar()
+                Vista().AddNew()
                 CurrentCell = Rows(NewRowIndex - 1).Cells(columna)
             End If
         End Sub
@@ -164,6 +175,7 @@ Namespace DevComponents.DotNetBar.Controls
         Protected Overrides Sub OnLeave(ByVal e As EventArgs)
             MyBase.OnLeave(e)
             If Tabla() Is Nothing Then Return
+            Confirmar()
             For Each r As DataRow In Tabla().Select("", "", DataViewRowState.Added)
                 If Not r.ItemArray.All(Function(v) IsDBNull(v)) Then Continue For
                 If CurrentRow IsNot Nothing AndAlso CurrentRow.DataBoundItem IsNot Nothing AndAlso CType(CurrentRow.DataBoundItem, DataRowView).Row Is r Then CurrentCell = Nothing
@@ -234,11 +246,20 @@ Namespace DevComponents.DotNetBar.Controls
         Friend Shared Function Leer(ByVal item As Object, ByVal miembro As String) As Object
             Return TypeDescriptor.GetProperties(item).Find(miembro, True).GetValue(item)
         End Function
-        Private Function Tabla() As DataTable
+        Private Function Vista() As DataView
             If DataSource Is Nothing OrElse BindingContext Is Nothing Then Return Nothing
-            Dim vista As DataView = TryCast(CType(BindingContext(DataSource, DataMember), CurrencyManager).List, DataView)
-            Return If(vista Is Nothing, Nothing, vista.Table)
+            Return TryCast(CType(BindingContext(DataSource, DataMember), CurrencyManager).List, DataView)
         End Function
+        Private Function Tabla() As DataTable
+            Return If(Vista() Is Nothing, Nothing, Vista().Table)
+        End Function
+        ''' <summary>Commits the list's new item to the table; Mono's view then raises ItemAdded once more (a grid row too many), so the grid reads its rows again.</summary>
+        Private Sub Confirmar()
+            For Each nuevo As DataRowView In Vista().Cast(Of DataRowView)().Where(Function(v) v.IsNew).ToList()
+                nuevo.EndEdit()
+                CType(BindingContext(DataSource, DataMember), CurrencyManager).Refresh()
+            Next
+        End Sub
         ' Removing a row of a bound grid: .NET removes its item from the bound list (a table's row is
         ' deleted, and the grid drops that row as the list tells it); Mono drops a grid row only, and
         ' the rows then show the list from the top, so the last one goes. The new row is refused by both.
