@@ -359,6 +359,53 @@ Public Class RejillasTests
         End Try
     End Sub
 
+    ' Catálogo deptos. with three more departments, sorted by Descripción (ascending): the first one's
+    ' description typed over so that it sorts last, then Tab, Tab as on the keyboard (to Estatus, then
+    ' out of the row). As on .NET the row keeps its place while it is edited and moves to its sorted
+    ' place when it is left, the row after it being the one entered; Guardar stores the new text on its
+    ' id, and the other departments stay as they were (the edited text moved the row amid the first Tab
+    ' and ended the program).
+    <Fact>
+    Public Sub Departamento_editado_en_departamentos_ordenados_se_guarda_en_su_renglon()
+        Preparar()
+        Dim marca As String = Guid.NewGuid().ToString("N").Substring(0, 6)
+        For Each depto As String In {"ZONA A ", "ZONA C ", "ZONA E "}
+            Ejecutar("INSERT INTO cat_departamentos (dep_descripcion, dep_estatus) VALUES (@p0, 1)", depto & marca)
+        Next
+        Dim id As String = Conector().ejecutar_escalar("SELECT dep_ID FROM cat_departamentos WHERE dep_descripcion = 'ZONA A " & marca & "'")
+        Dim demas As String = "SELECT GROUP_CONCAT(CONCAT(dep_ID, '=', dep_descripcion, '=', IFNULL(dep_estatus, '')) ORDER BY dep_ID) FROM cat_departamentos WHERE dep_ID <> " & id
+        Dim antes As String = Conector().ejecutar_escalar(demas)
+        Dim dialogo As MethodInfo = GetType(DataGridView).GetMethod("ProcessDialogKey", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Try
+            Using d As New Dialogos
+                Dim panel As New MetroBill.DepartamentosControl
+                Using ventana As Form = PantallasTests.Mostrar(panel)
+                    Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvDepartamentos"), DataGridView)
+                    grid.Sort(grid.Columns("dep_descripcion"), ComponentModel.ListSortDirection.Ascending)
+                    grid.Focus()
+                    Dim fila As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) ("ZONA A " & marca).Equals(r.Cells("dep_descripcion").Value))
+                    Dim siguiente As Object = grid.Rows(fila.Index + 1).DataBoundItem
+                    grid.CurrentCell = fila.Cells("dep_descripcion")
+                    grid.BeginEdit(True)
+                    grid.EditingControl.Text = "ZONA F " & marca
+                    grid.NotifyCurrentCellDirty(True)
+                    dialogo.Invoke(grid, {Keys.Tab})
+                    dialogo.Invoke(grid, {Keys.Tab})
+                    Application.DoEvents()
+                    Dim textos As List(Of String) = grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(If(IsDBNull(r.Cells("dep_descripcion").Value), "", r.Cells("dep_descripcion").Value))).ToList()
+                    Assert.True(grid.CurrentRow.DataBoundItem Is siguiente AndAlso textos.IndexOf("ZONA F " & marca) > textos.IndexOf("ZONA E " & marca), d.Todo & String.Join("|", textos))
+                    PantallasTests.Campo(panel, "saveButton").Select()
+                    Assert.True(panel.Guardar(), d.Todo)
+                    Assert.True(d.Errores.Count = 0, d.Todo)
+                End Using
+            End Using
+            Assert.Equal("ZONA F " & marca, Conector().ejecutar_escalar("SELECT dep_descripcion FROM cat_departamentos WHERE dep_ID = " & id))
+            Assert.Equal(antes, Conector().ejecutar_escalar(demas))
+        Finally
+            Ejecutar("DELETE FROM cat_departamentos WHERE dep_descripcion LIKE @p0", "%" & marca)
+        End Try
+    End Sub
+
     ' Catálogo régimen empleados: its "Régimen" header clicked twice, then "Estatus". The rows sort by
     ' the regime's name, ascending, then descending (the designer binds the column to REG_DESCRIPCION,
     ' the query gives reg_descripcion); Estatus, bound to REG_ESTATUS, which the query lacks, sorts

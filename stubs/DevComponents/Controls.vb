@@ -123,13 +123,18 @@ Namespace DevComponents.DotNetBar.Controls
                 ' The program's row rule may have taken the new row away: there is no row to move on to.
                 If rowIndex >= RowCount Then Return False
             End If
-            ' Leaving the list's new item (the last row, or the new row below it) for another row: the item is
-            ' committed first (Mono commits it amid the move, which fails when the item moves to its sorted
-            ' place), and the row moved on to is still the one meant, the rows below that place having moved down.
-            Dim nuevo As DataRowView = If(rowIndex >= 0 AndAlso rowIndex < NewRowIndex - 1 AndAlso Tabla() IsNot Nothing, TryCast(Rows(NewRowIndex - 1).DataBoundItem, DataRowView), Nothing)
-            If nuevo IsNot Nothing AndAlso nuevo.IsNew Then
+            ' Moving from the list's item in edit (an existing row whose cell edit began, OnCellBeginEdit below; or
+            ' the list's new item, the last row, to a row above it) to another row: the cell's edit ends and the item
+            ' is committed first (Mono does both amid the move, which fails when the item moves to its sorted place),
+            ' and the row moved on to is still the one meant, the rows between the item's old and new places having
+            ' moved up or down.
+            Dim item As DataRowView = If(rowIndex < 0 OrElse Tabla() Is Nothing, Nothing, Vista().Cast(Of DataRowView)().FirstOrDefault(Function(v) v.IsNew OrElse v.IsEdit))
+            Dim antes As Integer = If(item Is Nothing, rowIndex, CType(Vista(), IList).IndexOf(item))
+            If antes <> rowIndex AndAlso (Not item.IsNew OrElse rowIndex < NewRowIndex - 1) Then
+                If IsCurrentCellInEditMode AndAlso Not EndEdit() Then Return False
                 Confirmar()
-                If CType(Vista(), IList).IndexOf(nuevo) <= rowIndex Then rowIndex += 1
+                If antes < rowIndex Then rowIndex -= 1
+                If CType(Vista(), IList).IndexOf(item) <= rowIndex Then rowIndex += 1
             End If
             Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
         End Function
@@ -206,10 +211,15 @@ Namespace DevComponents.DotNetBar.Controls
             MyBase.OnColumnAdded(e)
         End Sub
         ' Mono gives a combo-box column's list only to cells made after it is set; .NET to the grid's
-        ' rows too (the payroll receipt's first row exists when its Load sets the concepts).
+        ' rows too (the payroll receipt's first row exists when its Load sets the concepts). As on .NET, a
+        ' cell edit in a row of a bound table begins an edit of the row's item, which keeps its place (also
+        ' in a sorted grid) until the row or the grid is left (SetCurrentCellAddressCore and OnLeave commit
+        ' it); Mono set the table's row at once, which moved it to its sorted place amid the move to the next cell.
         Protected Overrides Sub OnCellBeginEdit(ByVal e As DataGridViewCellCancelEventArgs)
             Lista(e.RowIndex, e.ColumnIndex)
             MyBase.OnCellBeginEdit(e)
+            Dim item As DataRowView = If(e.Cancel OrElse e.RowIndex < 0 OrElse e.RowIndex = NewRowIndex OrElse Tabla() Is Nothing, Nothing, TryCast(Rows(e.RowIndex).DataBoundItem, DataRowView))
+            If item IsNot Nothing AndAlso Not item.IsNew Then item.BeginEdit()
         End Sub
         ' Mono opens a combo-box cell's list on its first item; .NET on the cell's own (its value, or the
         ' text Mono keeps as its value).
@@ -253,11 +263,12 @@ Namespace DevComponents.DotNetBar.Controls
         Private Function Tabla() As DataTable
             Return If(Vista() Is Nothing, Nothing, Vista().Table)
         End Function
-        ''' <summary>Commits the list's new item to the table; Mono's view then raises ItemAdded once more (a grid row too many), so the grid reads its rows again.</summary>
+        ''' <summary>Commits the list's items in edit to the table; after the new item's, Mono's view raises ItemAdded once more (a grid row too many), so the grid reads its rows again.</summary>
         Private Sub Confirmar()
-            For Each nuevo As DataRowView In Vista().Cast(Of DataRowView)().Where(Function(v) v.IsNew).ToList()
-                nuevo.EndEdit()
-                CType(BindingContext(DataSource, DataMember), CurrencyManager).Refresh()
+            For Each item As DataRowView In Vista().Cast(Of DataRowView)().Where(Function(v) v.IsNew OrElse v.IsEdit).ToList()
+                Dim nuevo As Boolean = item.IsNew
+                item.EndEdit()
+                If nuevo Then CType(BindingContext(DataSource, DataMember), CurrencyManager).Refresh()
             Next
         End Sub
         ' Removing a row of a bound grid: .NET removes its item from the bound list (a table's row is
