@@ -166,6 +166,29 @@ Public Class RejillasTests
         End Try
     End Sub
 
+    ' The given texts typed into the new row's column one after the other as on the keyboard: each
+    ' typed, Tab to its status, space to tick it, Tab out of the row (onto the next row's delete button,
+    ' then Tab to the column); at the end a space on the blank row's delete button.
+    Private Shared Sub Teclear(ByVal grid As DataGridView, ByVal columna As String, ByVal textos As String(), ByVal d As Dialogos)
+        Dim dialogo As MethodInfo = GetType(DataGridView).GetMethod("ProcessDialogKey", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim tecla As MethodInfo = GetType(DataGridView).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance)
+        grid.Focus()
+        grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells(columna)
+        For Each texto As String In textos
+            If grid.CurrentCell.OwningColumn.Name = "Eliminar" Then dialogo.Invoke(grid, {Keys.Tab})
+            Assert.True(columna = grid.CurrentCell.OwningColumn.Name, d.Todo)
+            grid.BeginEdit(True)
+            grid.EditingControl.Text = texto
+            grid.NotifyCurrentCellDirty(True)
+            dialogo.Invoke(grid, {Keys.Tab})
+            tecla.Invoke(grid, {New KeyEventArgs(Keys.Space)})
+            dialogo.Invoke(grid, {Keys.Tab})
+            Application.DoEvents()
+        Next
+        tecla.Invoke(grid, {New KeyEventArgs(Keys.Space)})
+        Application.DoEvents()
+    End Sub
+
     ' Catálogo puestos, two positions typed one after the other as on the keyboard: a description, Tab
     ' to its status, space to tick it, Tab out of the row (onto the next row's delete button), Tab to its
     ' description, where the next one is typed; after the second, a space lands on the delete button of
@@ -177,28 +200,12 @@ Public Class RejillasTests
         Dim marca As String = Guid.NewGuid().ToString("N").Substring(0, 6)
         Dim puestos As String() = {"PUESTO A " & marca, "PUESTO B " & marca}
         Dim antes As String = Conector().ejecutar_escalar("SELECT COUNT(*) FROM cat_puestos")
-        Dim dialogo As MethodInfo = GetType(DataGridView).GetMethod("ProcessDialogKey", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Dim tecla As MethodInfo = GetType(DataGridView).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance)
         Try
             Using d As New Dialogos
                 Dim panel As New MetroBill.PuestosControl
                 Using ventana As Form = PantallasTests.Mostrar(panel)
                     Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvPuestos"), DataGridView)
-                    grid.Focus()
-                    grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("pto_descripcion")
-                    For Each puesto As String In puestos
-                        If grid.CurrentCell.OwningColumn.Name = "Eliminar" Then dialogo.Invoke(grid, {Keys.Tab})
-                        Assert.True("pto_descripcion" = grid.CurrentCell.OwningColumn.Name, d.Todo)
-                        grid.BeginEdit(True)
-                        grid.EditingControl.Text = puesto
-                        grid.NotifyCurrentCellDirty(True)
-                        dialogo.Invoke(grid, {Keys.Tab})
-                        tecla.Invoke(grid, {New KeyEventArgs(Keys.Space)})
-                        dialogo.Invoke(grid, {Keys.Tab})
-                        Application.DoEvents()
-                    Next
-                    tecla.Invoke(grid, {New KeyEventArgs(Keys.Space)})
-                    Application.DoEvents()
+                    Teclear(grid, "pto_descripcion", puestos, d)
                     PantallasTests.Campo(panel, "saveButton").Select()
                     Assert.True(panel.Guardar(), d.Todo)
                     Assert.True(d.Errores.Count = 0, d.Todo)
@@ -321,29 +328,13 @@ Public Class RejillasTests
         Dim nuevos As String() = {"ZONA D " & marca, "ZONA B " & marca}
         Dim demas As String = "SELECT GROUP_CONCAT(CONCAT(dep_ID, '=', dep_descripcion, '=', IFNULL(dep_estatus, '')) ORDER BY dep_ID) FROM cat_departamentos WHERE dep_descripcion NOT IN ('" & nuevos(0) & "', '" & nuevos(1) & "')"
         Dim antes As String = Conector().ejecutar_escalar(demas)
-        Dim dialogo As MethodInfo = GetType(DataGridView).GetMethod("ProcessDialogKey", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Dim tecla As MethodInfo = GetType(DataGridView).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance)
         Try
             Using d As New Dialogos
                 Dim panel As New MetroBill.DepartamentosControl
                 Using ventana As Form = PantallasTests.Mostrar(panel)
                     Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvDepartamentos"), DataGridView)
                     grid.Sort(grid.Columns("dep_descripcion"), ComponentModel.ListSortDirection.Ascending)
-                    grid.Focus()
-                    grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("dep_descripcion")
-                    For Each depto As String In nuevos
-                        If grid.CurrentCell.OwningColumn.Name = "Eliminar" Then dialogo.Invoke(grid, {Keys.Tab})
-                        Assert.True("dep_descripcion" = grid.CurrentCell.OwningColumn.Name, d.Todo)
-                        grid.BeginEdit(True)
-                        grid.EditingControl.Text = depto
-                        grid.NotifyCurrentCellDirty(True)
-                        dialogo.Invoke(grid, {Keys.Tab})
-                        tecla.Invoke(grid, {New KeyEventArgs(Keys.Space)})
-                        dialogo.Invoke(grid, {Keys.Tab})
-                        Application.DoEvents()
-                    Next
-                    tecla.Invoke(grid, {New KeyEventArgs(Keys.Space)})
-                    Application.DoEvents()
+                    Teclear(grid, "dep_descripcion", nuevos, d)
                     PantallasTests.Campo(panel, "saveButton").Select()
                     Assert.True(panel.Guardar(), d.Todo)
                     Assert.True(d.Errores.Count = 0, d.Todo)
