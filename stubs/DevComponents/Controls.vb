@@ -128,7 +128,7 @@ Namespace DevComponents.DotNetBar.Controls
             ' is committed first (Mono does both amid the move, which fails when the item moves to its sorted place),
             ' and the row moved on to is still the one meant, the rows between the item's old and new places having
             ' moved up or down.
-            Dim item As DataRowView = If(rowIndex < 0 OrElse Tabla() Is Nothing, Nothing, Vista().Cast(Of DataRowView)().FirstOrDefault(Function(v) v.IsNew OrElse v.IsEdit))
+            Dim item As DataRowView = If(rowIndex < 0 OrElse Vista() Is Nothing, Nothing, Vista().Cast(Of DataRowView)().FirstOrDefault(Function(v) v.IsNew OrElse v.IsEdit))
             Dim antes As Integer = If(item Is Nothing, rowIndex, CType(Vista(), IList).IndexOf(item))
             If antes <> rowIndex AndAlso (Not item.IsNew OrElse rowIndex < NewRowIndex - 1) Then
                 If IsCurrentCellInEditMode AndAlso Not EndEdit() Then Return False
@@ -218,7 +218,7 @@ Namespace DevComponents.DotNetBar.Controls
         Protected Overrides Sub OnCellBeginEdit(ByVal e As DataGridViewCellCancelEventArgs)
             Lista(e.RowIndex, e.ColumnIndex)
             MyBase.OnCellBeginEdit(e)
-            Dim item As DataRowView = If(e.Cancel OrElse e.RowIndex < 0 OrElse e.RowIndex = NewRowIndex OrElse Tabla() Is Nothing, Nothing, TryCast(Rows(e.RowIndex).DataBoundItem, DataRowView))
+            Dim item As DataRowView = If(e.Cancel OrElse e.RowIndex < 0 OrElse e.RowIndex = NewRowIndex OrElse Vista() Is Nothing, Nothing, TryCast(Rows(e.RowIndex).DataBoundItem, DataRowView))
             If item IsNot Nothing AndAlso Not item.IsNew Then item.BeginEdit()
         End Sub
         ' Mono opens a combo-box cell's list on its first item; .NET on the cell's own (its value, or the
@@ -261,7 +261,8 @@ Namespace DevComponents.DotNetBar.Controls
             Return TryCast(CType(BindingContext(DataSource, DataMember), CurrencyManager).List, DataView)
         End Function
         Private Function Tabla() As DataTable
-            Return If(Vista() Is Nothing, Nothing, Vista().Table)
+            Dim datos As DataView = Vista()
+            Return If(datos Is Nothing, Nothing, datos.Table)
         End Function
         ''' <summary>Commits the list's items in edit to the table; after the new item's, Mono's view raises ItemAdded once more (a grid row too many), so the grid reads its rows again.</summary>
         Private Sub Confirmar()
