@@ -104,7 +104,7 @@ Partial Public Class TutorialControl
                     Dim regimenes As DataTable = .obtener_regimenes(_codigoSucursal, True)
                     If regimenes IsNot Nothing Then
                         For Each regimen As DataRow In regimenes.Rows
-                            If Not regimenExiste(regimen("Regimen").ToString) Then
+                            If Not regimenExiste(regimen("idRegimen").ToString) Then
                                 dgvRegimen.Rows.Add()
                                 With dgvRegimen.Rows(dgvRegimen.RowCount - 1)
                                     .Cells("idRegimen").Value = regimen("idRegimen").ToString
@@ -124,9 +124,10 @@ Partial Public Class TutorialControl
         GC.Collect()
     End Sub
 
-    Private Function regimenExiste(ByVal strRegimen As String) As Boolean
+    ' Compares the id: the stored list shows a regime without its key, frmRegimenes as "clave-descripcion".
+    Private Function regimenExiste(ByVal idRegimen As String) As Boolean
         For x As Integer = 0 To dgvRegimen.RowCount - 1
-            If dgvRegimen.Rows(x).Cells("REGIMEN").Value.ToString = strRegimen Then
+            If dgvRegimen.Rows(x).Cells("idRegimen").Value.ToString = idRegimen Then
                 Return True
             End If
         Next

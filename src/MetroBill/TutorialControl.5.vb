@@ -106,7 +106,7 @@ Partial Public Class TutorialControl
         Using frm As New frmRegimenes
             If frm.ShowDialog() = DialogResult.OK Then
                 For Each regimen As DataRow In frm._Regimenes.Rows
-                    If Not regimenExiste(regimen("reg_descripcion").ToString) Then
+                    If Not regimenExiste(regimen("reg_ID").ToString) Then
                         dgvRegimen.Rows.Add()
                         With dgvRegimen.Rows(dgvRegimen.RowCount - 1)
                             .Cells("idRegimen").Value = regimen("reg_ID").ToString
