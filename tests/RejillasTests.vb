@@ -133,6 +133,50 @@ Public Class RejillasTests
         End Try
     End Sub
 
+    ' Both invoice panels with two product lines, by the service unit (E48, ID 2) and by the piece (H87,
+    ' ID 1): a click on the Unidad header sorts the lines by the unit's ID, as on .NET, and a second
+    ' click the other way; both lines stay and nothing is thrown (Mono parsed the units' names as
+    ' numbers and ended the program).
+    <Fact>
+    Public Sub Encabezado_unidad_ordena_los_renglones_de_la_factura()
+        Preparar()
+        Dim marca As String = Guid.NewGuid().ToString("N").Substring(0, 6)
+        Dim codigos As String() = {"UNS" & marca, "UNP" & marca}
+        Ejecutar("INSERT IGNORE INTO cat_tipoproductos (tpp_ID, tpp_descripcion, tpp_tasaiva, tpp_tasaieps, tpp_tasaivaret) VALUES (9002, 'Tipo de prueba', 16, 0, 0)")
+        For i As Integer = 0 To 1
+            Ejecutar("INSERT INTO cat_productos (prod_codigo, prod_descripcion, prod_tipoID, prod_unidadID, prod_precio, prod_costo, prod_utilidad, prod_codigobarras, prod_rutaimagen, prod_bloqueado, prod_modulo) VALUES (@p0, 'ARTICULO', 9002, @p1, 100, 0, 0, '', '', 0, 1)", codigos(i), 2 - i)
+        Next
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
+        Try
+            For Each panel As Control In {New MetroBill.FacturaControl, CType(New MetroBill.FacturaControl33, Control)}
+                Using d As New Dialogos
+                    Dim ventana As Form = PantallasTests.Mostrar(panel)
+                    Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvProductos"), DataGridView)
+                    For Each codigo As String In codigos
+                        grid.Rows.Add()
+                        grid.Rows(grid.NewRowIndex - 1).Cells("ColCodigo").Value = codigo
+                    Next
+                    Dim lineas As Func(Of String) = Function() String.Join(",", grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells("ColCodigo").Value))
+                    For Each orden As String In {codigos(1) & "," & codigos(0), codigos(0) & "," & codigos(1)}
+                        Dim encabezado As New DataGridViewCellMouseEventArgs(grid.Columns("ColUnidad").Index, -1, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                        GetType(DataGridView).GetMethod("OnColumnHeaderMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {encabezado})
+                        Assert.Equal(orden, lineas())
+                    Next
+                    Assert.True(d.Errores.Count = 0, d.Todo)
+                    Try
+                        ventana.Dispose()
+                    Catch
+                    End Try
+                End Using
+            Next
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+            Ejecutar("DELETE FROM cat_productos WHERE prod_codigo LIKE @p0", "%" & marca)
+            Ejecutar("DELETE FROM cat_tipoproductos WHERE tpp_ID = 9002")
+        End Try
+    End Sub
+
     ' Catálogo puestos, as a user adds a position: the new row's description typed, Tab to its status
     ' (ticked), Enter (down to the next new row), then Guardar (the grid left for the button). One row
     ' typed, one row stored.
@@ -310,6 +354,41 @@ Public Class RejillasTests
             Assert.Equal(CInt(antes) - 1, CInt(Conector().ejecutar_escalar("SELECT COUNT(*) FROM cat_departamentos")))
         Finally
             Ejecutar("DELETE FROM cat_departamentos WHERE dep_descripcion LIKE @p0 OR dep_descripcion IS NULL", "%" & marca)
+        End Try
+    End Sub
+
+    ' Catálogo puestos with two more positions: the last one's Eliminar cell clicked (the row just above
+    ' the blank new row), OK on the question, then the grid left for Guardar. As on .NET the program
+    ' goes on and Guardar deletes that position only (leaving the grid ended the program).
+    <Fact>
+    Public Sub Eliminar_el_ultimo_renglon_de_puestos_y_guardar_lo_borra()
+        Preparar()
+        Dim marca As String = Guid.NewGuid().ToString("N").Substring(0, 6)
+        For Each puesto As String In {"PUESTO A ", "PUESTO B "}
+            Ejecutar("INSERT INTO cat_puestos (pto_descripcion, pto_estatus) VALUES (@p0, 1)", puesto & marca)
+        Next
+        Dim id As String = Conector().ejecutar_escalar("SELECT MAX(pto_ID) FROM cat_puestos")
+        Dim demas As String = "SELECT GROUP_CONCAT(CONCAT(pto_ID, '=', IFNULL(pto_descripcion, '')) ORDER BY pto_ID) FROM cat_puestos WHERE pto_ID <> " & id
+        Dim antes As String = Conector().ejecutar_escalar(demas)
+        Try
+            Using d As New Dialogos
+                Dim panel As New MetroBill.PuestosControl
+                Using ventana As Form = PantallasTests.Mostrar(panel)
+                    Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvPuestos"), DataGridView)
+                    Dim celda As Rectangle = grid.GetCellDisplayRectangle(grid.Columns("Eliminar").Index, grid.NewRowIndex - 1, False)
+                    GetType(DataGridView).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New MouseEventArgs(MouseButtons.Left, 1, celda.X + celda.Width \ 2, celda.Y + celda.Height \ 2, 0)})
+                    Application.DoEvents()
+                    PantallasTests.Campo(panel, "saveButton").Select()
+                    Application.DoEvents()
+                    Assert.True(d.Vistos.Count = 1 AndAlso d.Errores.Count = 0, d.Todo)
+                    Assert.True(panel.Guardar(), d.Todo)
+                    Assert.True(d.Errores.Count = 0, d.Todo)
+                End Using
+            End Using
+            Assert.Equal("0", Conector().ejecutar_escalar("SELECT COUNT(*) FROM cat_puestos WHERE pto_ID = " & id))
+            Assert.Equal(antes, Conector().ejecutar_escalar(demas))
+        Finally
+            Ejecutar("DELETE FROM cat_puestos WHERE pto_descripcion LIKE @p0 OR pto_descripcion IS NULL", "%" & marca)
         End Try
     End Sub
 

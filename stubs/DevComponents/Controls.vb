@@ -134,7 +134,8 @@ Namespace DevComponents.DotNetBar.Controls
                 If IsCurrentCellInEditMode AndAlso Not EndEdit() Then Return False
                 Confirmar()
                 If antes < rowIndex Then rowIndex -= 1
-                If CType(Vista(), IList).IndexOf(item) <= rowIndex Then rowIndex += 1
+                Dim despues As Integer = CType(Vista(), IList).IndexOf(item)
+                If despues >= 0 AndAlso despues <= rowIndex Then rowIndex += 1
             End If
             Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
         End Function
@@ -151,16 +152,19 @@ Namespace DevComponents.DotNetBar.Controls
         ' edit in it moves on to the next new row (or fails, on Tab). As on .NET: entering the new row
         ' adds one new item to the list (committing the one before), the grid's last row while it is
         ' edited, also in a sorted grid; it joins the table, in its sorted place, when the row or the
-        ' grid is left, and new rows left empty are dropped when the grid is left. The user enters it in
-        ' the focused grid (a click focuses it first, below); Mono enters it on its own in the grid
-        ' without focus (a row deleted after the question, the grid left), adding none. Entered on a
+        ' grid is left, and a new item left untouched is cancelled (Confirmar), no blank row staying. The
+        ' user enters it in the focused grid (a click focuses it first, below); Mono enters it on its own
+        ' in the grid without focus (the last row deleted after the question, the grid left), adding none
+        ' (Mono's item, committed when the grid was left, ended the program). Entered on a
         ' button cell (a catalogue's delete button, whose click Mono raises right after, on the mouse
         ' down) it adds none and stays the current row, which the program's click leaves alone as on
         ' .NET; Mono has meanwhile moved the current cell to the list's last row (the binding position
         ' it set past the list's end). A cell that takes a value adds the row.
         Protected Overrides Sub OnUserAddedRow(ByVal e As DataGridViewRowEventArgs)
-            If Tabla() Is Nothing OrElse Not ContainsFocus Then
+            If Tabla() Is Nothing Then
                 MyBase.OnUserAddedRow(e)
+            ElseIf Not ContainsFocus Then
+                ' Mono's own entry: no item.
             ElseIf TypeOf CurrentCell Is DataGridViewButtonCell Then
                 CurrentCell = e.Row.Cells(CurrentCellAddress.X)
             Else
@@ -192,10 +196,32 @@ Namespace DevComponents.DotNetBar.Controls
         ' Nothing where the case differs (Régimen empleados' REG_DESCRIPCION, the table's reg_descripcion),
         ' and sorts the grid's rows by a column the list lacks (its Estatus, REG_ESTATUS), reading the
         ' cells as numbers: both fail. The column takes the property's own name; without one, no sort.
+        ' An unbound grid (the invoice panels' products, the payroll receipt's concepts): .NET sorts its
+        ' rows by the cells' values (Comparer.Default, equal values keeping their order), the new row
+        ' last; Mono parses the shown texts as numbers where the values are (a unit's name for its ID)
+        ' and fails. The rows are sorted here by a comparer, after which the column is kept as the sorted
+        ' one (a second header click sorts the other way) and the current cell as it was, as on .NET.
         Public Overrides Sub Sort(ByVal dataGridViewColumn As DataGridViewColumn, ByVal direction As ListSortDirection)
-            Dim propiedad As PropertyDescriptor = If(DataSource Is Nothing, Nothing, BindingContext(DataSource, DataMember).GetItemProperties().Find(dataGridViewColumn.DataPropertyName, True))
-            If DataSource IsNot Nothing AndAlso propiedad Is Nothing Then Return
-            If propiedad IsNot Nothing Then dataGridViewColumn.DataPropertyName = propiedad.Name
+            If DataSource Is Nothing Then
+                Dim i As Integer = dataGridViewColumn.Index, signo As Integer = If(direction = ListSortDirection.Ascending, 1, -1)
+                Dim celda As DataGridViewCell = CurrentCell
+                MyBase.Sort(Comparer(Of DataGridViewRow).Create(
+                    Function(x, y)
+                        If x.IsNewRow OrElse y.IsNewRow Then Return x.IsNewRow.CompareTo(y.IsNewRow)
+                        Dim c As Integer = signo * Comparer.Default.Compare(x.Cells(i).Value, y.Cells(i).Value)
+                        Return If(c <> 0, c, x.Index - y.Index)
+                    End Function))
+                Dim campo As Action(Of String, Object) = Sub(nombre, valor) GetType(DataGridView).GetField(nombre, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(Me, valor)
+                campo("sortedColumn", dataGridViewColumn)
+                campo("sortOrder", If(signo = 1, SortOrder.Ascending, SortOrder.Descending))
+                campo("currentCell", celda)
+                campo("currentCellAddress", If(celda Is Nothing, New Point(-1, -1), New Point(celda.ColumnIndex, celda.RowIndex)))
+                dataGridViewColumn.HeaderCell.SortGlyphDirection = SortOrder
+                Return
+            End If
+            Dim propiedad As PropertyDescriptor = BindingContext(DataSource, DataMember).GetItemProperties().Find(dataGridViewColumn.DataPropertyName, True)
+            If propiedad Is Nothing Then Return
+            dataGridViewColumn.DataPropertyName = propiedad.Name
             MyBase.Sort(dataGridViewColumn, direction)
         End Sub
         ' Its text cells keep a value given to the new row of a bound grid (DataGridViewTextBoxXCell);
@@ -264,10 +290,15 @@ Namespace DevComponents.DotNetBar.Controls
             Dim datos As DataView = Vista()
             Return If(datos Is Nothing, Nothing, datos.Table)
         End Function
-        ''' <summary>Commits the list's items in edit to the table; after the new item's, Mono's view raises ItemAdded once more (a grid row too many), so the grid reads its rows again.</summary>
+        ''' <summary>Commits the list's items in edit to the table; after the new item's, Mono's view raises ItemAdded once more (a grid row too many), so the grid reads its rows again. A new item with no value is cancelled, as .NET cancels a new row left untouched, its row left first (Mono would move on into the new row).</summary>
         Private Sub Confirmar()
             For Each item As DataRowView In Vista().Cast(Of DataRowView)().Where(Function(v) v.IsNew OrElse v.IsEdit).ToList()
                 Dim nuevo As Boolean = item.IsNew
+                If nuevo AndAlso item.Row.ItemArray.All(Function(v) IsDBNull(v)) Then
+                    If CurrentRow IsNot Nothing AndAlso CurrentRow.DataBoundItem Is item Then CurrentCell = Nothing
+                    item.CancelEdit()
+                    Continue For
+                End If
                 item.EndEdit()
                 If nuevo Then CType(BindingContext(DataSource, DataMember), CurrencyManager).Refresh()
             Next
