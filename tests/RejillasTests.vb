@@ -92,45 +92,25 @@ Public Class RejillasTests
     ' goes on to the quantity; the line keeps the unit's ID and the CFDI's concept carries its name.
     <Fact>
     Public Sub Unidad_elegida_en_el_renglon_llega_al_xml()
-        Preparar()
-        Dim codigo As String = "UNE" & Guid.NewGuid().ToString("N").Substring(0, 6)
-        Ejecutar("INSERT IGNORE INTO cat_tipoproductos (tpp_ID, tpp_descripcion, tpp_tasaiva, tpp_tasaieps, tpp_tasaivaret) VALUES (9002, 'Tipo de prueba', 16, 0, 0)")
-        Ejecutar("INSERT INTO cat_productos (prod_codigo, prod_descripcion, prod_tipoID, prod_unidadID, prod_precio, prod_costo, prod_utilidad, prod_codigobarras, prod_rutaimagen, prod_bloqueado, prod_modulo) VALUES (@p0, 'ARTICULO POR PIEZA', 9002, 1, 100, 0, 0, '', '', 0, 1)", codigo)
-        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
-        Try
-            For Each panel As Control In {New MetroBill.FacturaControl, CType(New MetroBill.FacturaControl33, Control)}
-                Using d As New Dialogos
-                    Dim ventana As Form = PantallasTests.Mostrar(panel)
-                    Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvProductos"), DataGridView)
-                    grid.Rows.Add()
-                    grid.Rows(0).Cells("ColCodigo").Value = codigo
-                    Assert.True("H87 - Pieza" = CStr(grid.Rows(0).Cells("ColUnidad").FormattedValue), d.Todo)
-                    grid.Focus()
-                    grid.CurrentCell = grid.Rows(0).Cells("ColUnidad")
-                    grid.BeginEdit(True)
-                    CType(grid.EditingControl, ComboBox).SelectedValue = 2
-                    grid.NotifyCurrentCellDirty(True)
-                    grid.CurrentCell = grid.Rows(0).Cells("ColCantidad")
-                    Assert.True(Not grid.IsCurrentCellInEditMode AndAlso grid.CurrentCell Is grid.Rows(0).Cells("ColCantidad"), d.Todo)
-                    Assert.Equal("2", Convert.ToString(grid.Rows(0).Cells("ColUnidad").Value))
-                    Dim xml As New RVCFDI.GeneraCFDI
-                    xml.agregarComprobante("3.2", "A", "1", "2026-12-15T10:00:00", "Pago en una sola exhibición", "", 100, 0, "", "1", "MXN", 116, "ingreso", "Efectivo", "64000", "", Nothing, Nothing, Nothing, 0)
-                    panel.GetType().GetMethod("agregar_los_conceptos", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(panel, {xml, New clsEvlaFen})
-                    Dim concepto As XElement = XDocument.Parse(xml.Xml).Descendants(XNamespace.Get("http://www.sat.gob.mx/cfd/3") + "Concepto").Single()
-                    Assert.Equal("E48 - Unidad de servicio", concepto.@unidad)
-                    Assert.True(d.Errores.Count = 0, d.Todo)
-                    Try
-                        ventana.Dispose()
-                    Catch
-                    End Try
-                End Using
-            Next
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = cultura
-            Ejecutar("DELETE FROM cat_productos WHERE prod_codigo = @p0", codigo)
-            Ejecutar("DELETE FROM cat_tipoproductos WHERE tpp_ID = 9002")
-        End Try
+        EnLosPanelesDeFactura({1},
+            Sub(panel, grid, d, codigos)
+                grid.Rows.Add()
+                grid.Rows(0).Cells("ColCodigo").Value = codigos(0)
+                Assert.True("H87 - Pieza" = CStr(grid.Rows(0).Cells("ColUnidad").FormattedValue), d.Todo)
+                grid.Focus()
+                grid.CurrentCell = grid.Rows(0).Cells("ColUnidad")
+                grid.BeginEdit(True)
+                CType(grid.EditingControl, ComboBox).SelectedValue = 2
+                grid.NotifyCurrentCellDirty(True)
+                grid.CurrentCell = grid.Rows(0).Cells("ColCantidad")
+                Assert.True(Not grid.IsCurrentCellInEditMode AndAlso grid.CurrentCell Is grid.Rows(0).Cells("ColCantidad"), d.Todo)
+                Assert.Equal("2", Convert.ToString(grid.Rows(0).Cells("ColUnidad").Value))
+                Dim xml As New RVCFDI.GeneraCFDI
+                xml.agregarComprobante("3.2", "A", "1", "2026-12-15T10:00:00", "Pago en una sola exhibición", "", 100, 0, "", "1", "MXN", 116, "ingreso", "Efectivo", "64000", "", Nothing, Nothing, Nothing, 0)
+                panel.GetType().GetMethod("agregar_los_conceptos", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(panel, {xml, New clsEvlaFen})
+                Dim concepto As XElement = XDocument.Parse(xml.Xml).Descendants(XNamespace.Get("http://www.sat.gob.mx/cfd/3") + "Concepto").Single()
+                Assert.Equal("E48 - Unidad de servicio", concepto.@unidad)
+            End Sub)
     End Sub
 
     ' Both invoice panels with two product lines, by the service unit (E48, ID 2) and by the piece (H87,
@@ -139,12 +119,31 @@ Public Class RejillasTests
     ' numbers and ended the program).
     <Fact>
     Public Sub Encabezado_unidad_ordena_los_renglones_de_la_factura()
+        EnLosPanelesDeFactura({2, 1},
+            Sub(panel, grid, d, codigos)
+                For Each codigo As String In codigos
+                    grid.Rows.Add()
+                    grid.Rows(grid.NewRowIndex - 1).Cells("ColCodigo").Value = codigo
+                Next
+                Dim lineas As Func(Of String) = Function() String.Join(",", grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells("ColCodigo").Value))
+                For Each orden As String In {codigos(1) & "," & codigos(0), codigos(0) & "," & codigos(1)}
+                    Dim encabezado As New DataGridViewCellMouseEventArgs(grid.Columns("ColUnidad").Index, -1, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                    GetType(DataGridView).GetMethod("OnColumnHeaderMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {encabezado})
+                    Assert.Equal(orden, lineas())
+                Next
+            End Sub)
+    End Sub
+
+    ' Both invoice panels in turn, in Mexico's culture, with a product of the test's type for each unit ID
+    ' given (their codes handed on), each panel's product grid to the test; no error shown, the products
+    ' removed afterwards.
+    Private Sub EnLosPanelesDeFactura(ByVal unidades As Integer(), ByVal prueba As Action(Of Control, DataGridView, Dialogos, String()))
         Preparar()
         Dim marca As String = Guid.NewGuid().ToString("N").Substring(0, 6)
-        Dim codigos As String() = {"UNS" & marca, "UNP" & marca}
+        Dim codigos As String() = unidades.Select(Function(u, i) "UN" & i & marca).ToArray()
         Ejecutar("INSERT IGNORE INTO cat_tipoproductos (tpp_ID, tpp_descripcion, tpp_tasaiva, tpp_tasaieps, tpp_tasaivaret) VALUES (9002, 'Tipo de prueba', 16, 0, 0)")
-        For i As Integer = 0 To 1
-            Ejecutar("INSERT INTO cat_productos (prod_codigo, prod_descripcion, prod_tipoID, prod_unidadID, prod_precio, prod_costo, prod_utilidad, prod_codigobarras, prod_rutaimagen, prod_bloqueado, prod_modulo) VALUES (@p0, 'ARTICULO', 9002, @p1, 100, 0, 0, '', '', 0, 1)", codigos(i), 2 - i)
+        For i As Integer = 0 To codigos.Length - 1
+            Ejecutar("INSERT INTO cat_productos (prod_codigo, prod_descripcion, prod_tipoID, prod_unidadID, prod_precio, prod_costo, prod_utilidad, prod_codigobarras, prod_rutaimagen, prod_bloqueado, prod_modulo) VALUES (@p0, 'ARTICULO', 9002, @p1, 100, 0, 0, '', '', 0, 1)", codigos(i), unidades(i))
         Next
         Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
@@ -152,17 +151,7 @@ Public Class RejillasTests
             For Each panel As Control In {New MetroBill.FacturaControl, CType(New MetroBill.FacturaControl33, Control)}
                 Using d As New Dialogos
                     Dim ventana As Form = PantallasTests.Mostrar(panel)
-                    Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvProductos"), DataGridView)
-                    For Each codigo As String In codigos
-                        grid.Rows.Add()
-                        grid.Rows(grid.NewRowIndex - 1).Cells("ColCodigo").Value = codigo
-                    Next
-                    Dim lineas As Func(Of String) = Function() String.Join(",", grid.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells("ColCodigo").Value))
-                    For Each orden As String In {codigos(1) & "," & codigos(0), codigos(0) & "," & codigos(1)}
-                        Dim encabezado As New DataGridViewCellMouseEventArgs(grid.Columns("ColUnidad").Index, -1, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
-                        GetType(DataGridView).GetMethod("OnColumnHeaderMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {encabezado})
-                        Assert.Equal(orden, lineas())
-                    Next
+                    prueba(panel, CType(PantallasTests.Campo(panel, "dgvProductos"), DataGridView), d, codigos)
                     Assert.True(d.Errores.Count = 0, d.Todo)
                     Try
                         ventana.Dispose()
