@@ -59,8 +59,8 @@ Partial Class CartaPorteControl
         txtTotalIVARet.Text = FormatCurrency(0, My.Settings.NumDecimales)
     End Sub
     Private Sub agregaValoresConfiguracion()
-        ' Any failure, such as a missing variable or a non-boolean flag, silently skips the
-        ' remaining steps. The rates then stay 0 and the labels keep their "X".
+        ' Any failure, such as a missing variable or a non-boolean flag, skips the remaining
+        ' steps and shows an error. The rates then stay 0 and the labels keep their "X".
         Try
             _tasaIva = clsConfiguracion.LeerVariable("TASA_IVA")
             _tasaIvaRet = clsConfiguracion.LeerVariable("TASA_IVA_FLET")
@@ -81,6 +81,7 @@ Partial Class CartaPorteControl
             lblIVA.Text = lblIVA.Text.Replace("X", _tasaIva.ToString)
             lblIVARet.Text = lblIVARet.Text.Replace("X", _tasaIvaRet.ToString)
         Catch
+            MessageBoxes.show("No se pudieron leer los valores de configuración.", "Error de configuración", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -141,6 +142,7 @@ Partial Class CartaPorteControl
             ' This overwrites the "1" set above whenever the lookup succeeds, so that default
             ' shows only if this block fails.
             txtFolio.Text = cfd.FacturaOriginal
+            cfd.Dispose()
             txtFolio.BackColor = Color.White
             txtCorreo.BackColor = Color.White
 
