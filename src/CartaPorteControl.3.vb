@@ -237,7 +237,15 @@ Partial Public Class CartaPorteControl
 
         ' Everything must be loaded into obj before generaXMLBase64. Data added after the XML is
         ' built is not part of the signed document.
-        Configura_CFDI(obj, comprobante)
+        Try
+            Configura_CFDI(obj, comprobante)
+        Catch
+            cliente.Dispose()
+            comprobante.Dispose()
+            configuracion.Dispose()
+            tablaImpuestos.Dispose()
+            Throw
+        End Try
         'Obtiene las variables necesarias
         tablaImpuestos = configuracion.obtener_regimenes(cbxEmpresa.SelectedValue, True)
         configuracion.obtener_datos(cbxEmpresa.SelectedValue)
@@ -290,7 +298,7 @@ Partial Public Class CartaPorteControl
                         MessageBoxes.Show(comprobante.MensajeDeError, "Error al timbrar el comprobante", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
                 Else
-                    MessageBoxes.Show(comprobante.MensajeDeError, "No se pudo guardar datos en BD", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    MessageBoxes.Show(obj.MensajeError, "No se pudo guardar datos en BD", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             Else
                 'Despliega los mensajes de error generado del proceso
@@ -340,6 +348,7 @@ Partial Public Class CartaPorteControl
             End If
             cliente.insertar_destinatario(Me.txtNombreDestinatario.Text, Me.txtRFCDestinatario.Text, Me.txtCorreo.Text, Me.txtTelefonoDestinatario.Text, Me.txtDireccion.Text)
             If cliente.mensajeDeError <> "" Then
+                MessageBoxes.Show(cliente.mensajeDeError, "Error al guardar destinatario", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Using
     End Sub
