@@ -77,6 +77,7 @@ Partial Public Class CartaPorteControl
             Else
             End If
         Else
+            MessageBoxes.Show(cliente.mensajeDeError, "Error al cargar el cliente", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
 
         ' The client object is released as soon as its fields have been copied into the controls.
@@ -103,28 +104,29 @@ Partial Public Class CartaPorteControl
             Me._frmCliente.lblCodigoCliente.Text = "[CODIGO]"
 
             Me._frmCliente.ShowDialog()
+
+            ' Any text other than the placeholder counts as a registered client.
+            Return (Me._frmCliente.lblCodigoCliente.Text <> "[CODIGO]")
         Else
             'No hacemos nada
         End If
 
-        ' Any text other than the placeholder counts as a registered client.
-        Return (Me._frmCliente.lblCodigoCliente.Text <> "[CODIGO]")
+        Return False
     End Function
 
     Private Sub txtRFCRemitente_LostFocus(sender As Object, ByVal e As System.EventArgs) Handles txtRFCRemitente.LostFocus
-        ' And binds tighter than Or, so this reads as length 12, or length 13 with no fill in
-        ' progress. The _estaLlenando guard only applies to the 13-character case.
-        If (Me.txtRFCRemitente.Text.Length = 12 Or Me.txtRFCRemitente.Text.Length = 13 And Not _estaLlenando) Then
+        ' A 12 or 13 character RFC is looked up only when no fill is in progress.
+        If (Me.txtRFCRemitente.Text.Length = 12 Or Me.txtRFCRemitente.Text.Length = 13) And Not _estaLlenando Then
             'Si el RFC es de 12 o 13 caracteres, buscar en la BD..
             _estaLlenando = True
             Try
                 ' Quotes are doubled for the DataTable filter syntax. When no row matches, Select
-                ' returns an empty array and indexing it throws. The catch then treats the RFC as
-                ' not found.
-                Dim clienteID = Me._clientes.Select("cli_rfc = '" & Me.txtRFCRemitente.Text.Replace("'", "''") & "'")(0)("cli_ID").ToString()
+                ' returns an empty array and the ID is left empty.
+                Dim filasCliente = Me._clientes.Select("cli_rfc = '" & Me.txtRFCRemitente.Text.Replace("'", "''") & "'")
+                Dim clienteID = If(filasCliente.Length > 0, filasCliente(0)("cli_ID").ToString(), "")
 
-                ' The Else branch is reached only when the matched row's cli_ID converts to an
-                ' empty string, as DBNull does.
+                ' The Else branch is reached when no row matches, or when the matched row's
+                ' cli_ID converts to an empty string, as DBNull does.
                 If (clienteID <> "") Then
                     buscar_cliente_por_ID(clienteID)
                 Else
@@ -159,8 +161,8 @@ Partial Public Class CartaPorteControl
 
     Private Sub txtNombreCliente_CommandKeyDown(sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNombreRemitente.CommandKeyDown
         If (e.KeyValue = 13) Then
-            Me.txtNombreRemitente.Select()
-            Me.txtNombreRemitente.Focus()
+            Me.txtRFCDestinatario.Select()
+            Me.txtRFCDestinatario.Focus()
         End If
     End Sub
 
