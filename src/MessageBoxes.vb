@@ -21,7 +21,11 @@ Public Class MessageBoxes
             ' in SaveScreen gives the box time to appear before the screen is copied.
             Log2()
 
-            Log(Titulo, Mensaje)
+            Try
+                Log(Titulo, Mensaje)
+            Catch ex As IOException
+            Catch ex As UnauthorizedAccessException
+            End Try
         End If
 
 
@@ -32,7 +36,11 @@ Public Class MessageBoxes
         If icono = MessageBoxIcon.Error Then
 
             Log2()
-            Log(Titulo, Mensaje)
+            Try
+                Log(Titulo, Mensaje)
+            Catch ex As IOException
+            Catch ex As UnauthorizedAccessException
+            End Try
 
         End If
 
@@ -65,7 +73,7 @@ Public Class MessageBoxes
     End Sub
 
     Public Shared Sub backgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs)
-        backgroundWorker1.Dispose()
+        DirectCast(sender, BackgroundWorker).Dispose()
     End Sub
 
 
@@ -102,10 +110,9 @@ Public Class MessageBoxes
                     System.IO.Directory.CreateDirectory(My.Application.Info.DirectoryPath & "\errores")
                 End If
 
-                ' The name uses a 12-hour clock without AM/PM and has one-second resolution. Two
-                ' captures in the same second, or exactly 12 hours apart on the same day, get the
-                ' same name, and Save replaces the file.
-                Dim nombre As String = My.Application.Info.DirectoryPath & "\errores\" & DateTime.Now.ToString("dd-MM-yy_hh-mm-ss") & ".jpg"
+                ' The name uses a 24-hour clock and has millisecond resolution. Two captures in
+                ' the same millisecond get the same name, and Save replaces the file.
+                Dim nombre As String = My.Application.Info.DirectoryPath & "\errores\" & DateTime.Now.ToString("dd-MM-yy_HH-mm-ss-fff") & ".jpg"
 
                 screen.Save(nombre, ImageFormat.Jpeg)
             End Using
