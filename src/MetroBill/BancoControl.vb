@@ -26,12 +26,14 @@ Public Class BancoControl
             Catch ex As Exception
                 MessageBoxes.Show("Ocurrió un error guardar" & vbCrLf & ex.Message, "Error", _
                              MessageBoxButtons.OK, MessageBoxIcon.Error)
+                conector.Dispose()
                 Exit Function
             End Try
             ' A failure can come back through mensajeDeError instead of an exception, so both
             ' paths need checking.
             If clsCat.mensajeDeError <> "" Then
                 MessageBoxes.Show("Ocurrió un error guardar" & vbCrLf & clsCat.mensajeDeError, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                conector.Dispose()
             Else
                 MessageBoxes.Show("Información guardada con éxito", "Éxito", _
                              MessageBoxButtons.OK, MessageBoxIcon.Information)
