@@ -47,6 +47,7 @@ Public Class ConnectorControl
         If esInformacionCompleta() Then
 
             Dim conn As New clsConector
+            Try
 
             ' Connection type codes are one-based (SQL Server 1, MySQL 2, Access 3). With no
             ' selection, SelectedIndex -1 sends 0.
@@ -79,8 +80,10 @@ Public Class ConnectorControl
                 MessageBoxes.Show("Hubo un error al probar la conexión" & vbNewLine & conn.mensajeDeError, "Error de conexion", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Guardar = False
             End If
+            Finally
             conn.Dispose()
             GC.Collect()
+            End Try
         Else
             Guardar = False
         End If
@@ -151,9 +154,9 @@ Public Class ConnectorControl
     End Function
 
     Private Sub ddEmpresa_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbxEmpresa.SelectedIndexChanged
-        ' estaLlenando blocks reloads raised while colocar_empresas fills the list, but only when
-        ' cbxTipo is not 0.
-        If (cbxEmpresa.SelectedIndex > -1 And Not estaLlenando) Or cbxTipo.SelectedIndex = 0 Then
+        ' estaLlenando blocks reloads raised while colocar_empresas fills the list, and a reload
+        ' needs a selected company.
+        If cbxEmpresa.SelectedIndex > -1 And Not estaLlenando Then
             LlenaDatos()
             btnConfigurar.Enabled = True
         End If
@@ -198,6 +201,8 @@ Public Class ConnectorControl
 
     Private Sub cbxTipo_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cbxTipo.SelectedIndexChanged
         If cbxTipo.SelectedIndex > -1 Then
+            saveButton.Enabled = True
+            btnProbar.Enabled = True
             If cbxTipo.SelectedIndex = 0 Then
                 Dim Ce As New clsEmpresas
                 ' Set around the fill so selection changes raised by colocar_empresas skip
