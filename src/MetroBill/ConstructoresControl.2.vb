@@ -215,7 +215,9 @@ Partial Public Class ConstructoresControl
                     Dim objReporte As New frmReportes
                     pbFactura.Value += 1
                     pbFactura.Text = "Generando vista previa"
-                    fact_pdf._Numero_Decimales = My.Settings.NumDecimales
+                    If My.Settings.NumDecimales <= 6 And My.Settings.NumDecimales >= 0 Then
+                        fact_pdf._Numero_Decimales = My.Settings.NumDecimales
+                    End If
                     ' The XML is written to a fixed tmp.xml in the program folder and read back
                     ' from there. It is deleted only after the preview dialog closes.
                     fact_pdf.guardar_archivo_xml(doc_xml.Xml, Application.StartupPath & "\tmp.xml")
