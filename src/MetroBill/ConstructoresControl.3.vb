@@ -59,6 +59,7 @@ Partial Public Class ConstructoresControl
         Dim cliente As New clsCliente
         Dim dtregimenes As New DataTable
         Dim importeTxt As String
+        Try
         ' Takes the date part from dtpFecha and the time of day from dtpHora, then sends the
         ' result as yyyy-MM-ddTHH:mm:ss.
         Dim fecha As Date = dtpFecha.Value.Date + dtpHora.Value.TimeOfDay
@@ -253,13 +254,14 @@ Partial Public Class ConstructoresControl
             End If
 
         End With
-        ' These objects are disposed only when the function reaches this point without an
-        ' exception.
+        fecha = Nothing
+        Finally
+        ' These objects are disposed whether or not an exception was raised.
         empresa.Dispose()
         cliente.Dispose()
         dtregimenes.Dispose()
-        fecha = Nothing
         GC.Collect()
+        End Try
     End Function
     Private Sub MostrarPago()
         _frmPago.ShowDialog()
@@ -328,7 +330,7 @@ Partial Public Class ConstructoresControl
         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
         'se carga una lista de impuestos locales para seleccionar las deducciones
         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
-        Dim frm As New frmImpuestosLocales(True)
+        Using frm As New frmImpuestosLocales(True)
         If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
             For Each fila As DataRow In frm._ImpLocRet.Rows
                 Me.dgvDeducciones.Rows.Add()
@@ -344,6 +346,7 @@ Partial Public Class ConstructoresControl
                 Me.CalculaDeducciones()
             Next
         End If
+        End Using
 
     End Sub
     Private Sub EliminarOtroGasto()
