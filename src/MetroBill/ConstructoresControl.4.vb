@@ -16,7 +16,7 @@ Partial Public Class ConstructoresControl
 
         Dim f As New clsEvlaFen
 
-        CFDI.Decimales = My.Settings.NumDecimales
+        If My.Settings.NumDecimales <= 6 And My.Settings.NumDecimales >= 0 Then CFDI.Decimales = My.Settings.NumDecimales
 
         ' Generar starts the bar at 1 of 5. Configuring, stamping and success each add one, so a
         ' full run reaches 4.
@@ -425,7 +425,7 @@ Partial Public Class ConstructoresControl
 
         ' A client form is created when none exists, or when the form still shows its placeholder
         ' code while client fields were typed. Validation stops if that fails.
-        If _frmCliente Is Nothing Or (_frmCliente.lblCodigoCliente.Text = "[CODIGO]" And (txtRFCCliente.Text <> "" Or txtNombreCliente.Text <> "" Or txtCorreoCliente.Text <> "")) Then
+        If _frmCliente Is Nothing OrElse (_frmCliente.lblCodigoCliente.Text = "[CODIGO]" And (txtRFCCliente.Text <> "" Or txtNombreCliente.Text <> "" Or txtCorreoCliente.Text <> "")) Then
             If Not agregar_cliente_nuevo() Then
                 Return (False)
             End If
