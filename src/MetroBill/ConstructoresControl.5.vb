@@ -606,7 +606,7 @@ Partial Public Class ConstructoresControl
                 Dim facturas As New clsEvlaFen
 
                 Try
-                    facturas.obtener_numero_factura(cbxEmpresa.SelectedValue.ToString, CInt(cbxSerie.Text))
+                    facturas.obtener_numero_factura(CInt(cbxEmpresa.SelectedValue), cbxSerie.Text, 8)
                     txtFolio.Text = facturas.FacturaOriginal
                 Finally
                     If Not facturas Is Nothing Then
