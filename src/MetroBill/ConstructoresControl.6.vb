@@ -16,13 +16,14 @@ Partial Public Class ConstructoresControl
 
     Private Sub txtTotalOtrosGastos_TextChanged(sender As Object, e As EventArgs) Handles txtTotalOtrosGastos.TextChanged
         If IsNumeric(txtTotalOtrosGastos.Text) Then
-            ' The labels are only turned on here. A zero, negative or non-numeric total leaves
-            ' them as they were.
+            ' The labels are turned on for a positive total and off for a zero or negative one.
+            ' A non-numeric total leaves them as they were.
             If CDbl(txtTotalOtrosGastos.Text) > 0 Then
                 lblOtrosGastos.Visible = True
                 lbOtrosGastos.Visible = True
             Else
-
+                lblOtrosGastos.Visible = False
+                lbOtrosGastos.Visible = False
             End If
         Else
 
@@ -54,7 +55,7 @@ Partial Public Class ConstructoresControl
 
             End If
         Else 'hubo error
-
+            MessageBoxes.Show(Ncliente.mensajeDeError, "Error al cargar el cliente", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
         Ncliente.Dispose()
         GC.Collect()
@@ -72,20 +73,21 @@ Partial Public Class ConstructoresControl
             ' as a client that has been registered.
             _frmCliente.lblCodigoCliente.Text = "[CODIGO]"
             _frmCliente.ShowDialog()
+            Return (_frmCliente.lblCodigoCliente.Text <> "[CODIGO]")
         End If
-        Return (_frmCliente.lblCodigoCliente.Text <> "[CODIGO]")
+        Return False
     End Function
     Private Sub txtRFCCliente_LostFocus(sender As Object, e As EventArgs) Handles txtRFCCliente.LostFocus
-        If txtRFCCliente.Text.Length = 12 Or txtRFCCliente.Text.Length = 13 And Not _estaLlenando Then
+        If (txtRFCCliente.Text.Length = 12 Or txtRFCCliente.Text.Length = 13) And Not _estaLlenando Then
             ' The flag stops a nested LostFocus, for example from the other client box or from a
             ' dialog opened below, from starting a second lookup while this one is filling the
             ' fields.
             _estaLlenando = True
             Try
                 ' Single quotes are doubled so the RFC stays a literal inside the DataTable filter
-                ' expression. If no row matches, indexing (0) throws and the Catch leaves the
-                ' typed fields untouched.
-                Dim ID As String = _clientes.Select("cli_rfc = '" & txtRFCCliente.Text.Replace("'", "''") & "'")(0)("cli_ID").ToString
+                ' expression. If no row matches, the ID stays empty and the new client is offered.
+                Dim filas As DataRow() = _clientes.Select("cli_rfc = '" & txtRFCCliente.Text.Replace("'", "''") & "'")
+                Dim ID As String = If(filas.Length > 0, filas(0)("cli_ID").ToString, "")
                 If ID <> "" Then
                     buscar_cliente_por_ID(ID)
                 Else 'Si esta vacio esque el RFC no existe, pero si esta bien escrito
