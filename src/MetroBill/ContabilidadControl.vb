@@ -61,7 +61,7 @@ Public Class ContabilidadControl
         txtAno.Text = Now.Year.ToString
     End Sub
 
-    Private Sub Generar_XML()
+    Private Function Generar_XML() As Boolean
         Dim comp As New clsFunciones()
         Dim Seguir As Boolean
         Dim Correcto As String = ""
@@ -124,9 +124,9 @@ Public Class ContabilidadControl
                                         End If
                                     End If
                                 Else
-                                    If PrimerError = False Then
+                                    If PrimerError Then
                                         If MessageBoxes.Show("Formato incorrecto de datos de cuenta. Linea número " + index.ToString + "¿Desea seguir mostrando los siguientes mensajes de error?", "Error en archivo de texto", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
-                                            PrimerError = True
+                                            PrimerError = False
                                         End If
                                     End If
                                 End If
@@ -196,7 +196,7 @@ Public Class ContabilidadControl
                         End If
 
                         MessageBoxes.Show("Error en el layout, no se encontraron datos de cabecera." + vbCrLf + "Se usarán los datos introducidos.", "Sin datos de cabecera.", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                        res = conta.Agregar_Balanza(txtRFC.Text.Trim, cbxMes.SelectedValue, txtAno.Text.Trim, tipoEnvio, dtpFechaMod.Value.ToString("yyyy-MM-dd"))
+                        res = conta.Agregar_Balanza(txtRFC.Text.Trim, cbxMes.SelectedValue, txtAno.Text.Trim, tipoEnvio, fechaMod)
                     End If
                     If res._mensajeInterno = "" Then
                         For index As Int32 = 1 To plantillaLayout.Length - 1
@@ -214,7 +214,7 @@ Public Class ContabilidadControl
                                     End If
                                 Else
                                     If PrimerError Then
-                                        If MessageBoxes.Show("Formato incorrecto de datos de cuenta. Linea número " + index.ToString + " ¿Desea seguir mostrando los siguientes mensajes de error?", "Error en archivo de texto", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+                                        If MessageBoxes.Show("Formato incorrecto de datos de cuenta. Linea número " + index.ToString + " ¿Desea seguir mostrando los siguientes mensajes de error?", "Error en archivo de texto", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                                             PrimerError = False
                                         End If
                                     End If
@@ -292,6 +292,7 @@ Public Class ContabilidadControl
                     If res._mensajeInterno = "" Then
                         'aqui se agrega toda la plantilla---------------------------
                         For index As Int32 = 1 To plantillaLayout.Length - 1
+                            res = New Contabilidad.RespuestaInterna
                             Dim lineasdOut As String() = plantillaLayout(index).Split("|")
                             ProgresoStatus.Actualizar(index / plantillaLayout.Length * 100, "")
                             Try
@@ -339,8 +340,8 @@ Public Class ContabilidadControl
                                     End If
                                 End If
                             End Try
-                            ' This check runs after the Select, so a line that made no call
-                            ' re-tests the res left by the previous line.
+                            ' This check runs after the Select. res is reset for each line, so a
+                            ' line that made no call shows nothing here.
                             If res._mensajeInterno <> "" And PrimerError Then
                                 If MessageBoxes.Show(res._mensajeInterno + vbCrLf + "¿Desea seguir mostrando estos mensajes de error?", "Error en la plantilla layout", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                                     PrimerError = False
@@ -395,7 +396,8 @@ Public Class ContabilidadControl
                             Dim Niv As Integer = 1
                             Dim tipoNatur As Integer = 1
                             Dim contador As Integer = 0
-                            conta.Agregar_Catalogo(txtRFC.Text, cbxMes.SelectedValue, txtAno.Text)
+                            res = conta.Agregar_Catalogo(txtRFC.Text, cbxMes.SelectedValue, txtAno.Text)
+                            If res._mensajeInterno = "" Then
                             For Each row2 As DataRow In dtExcel.Rows
                                 Try
                                     ' contador starts at 0, so with 4 rows the bar shows 0, 25, 50
@@ -443,6 +445,11 @@ Public Class ContabilidadControl
                                 contador += 1
 
                             Next
+                            Else
+                                Seguir = False
+                                Correcto = comp.insertaLineasSimples(res._mensajeInterno, 50)
+                                ToastNotification.Show(Me, "Error al agregar encabezado: " + vbCrLf + Correcto, My.Resources.Cancelar32, 5000, DevComponents.DotNetBar.eToastGlowColor.Red, DevComponents.DotNetBar.eToastPosition.MiddleCenter)
+                            End If
                         End If
                         If rdbBalanza.Checked = True Then
                             Dim cod As String = ""
@@ -634,8 +641,7 @@ Public Class ContabilidadControl
                             End If
                         End If
                     Else
-                        ' Clearing Seguir skips generation, but the sealing block after the try
-                        ' still runs.
+                        ' Clearing Seguir skips generation and the sealing block after the try.
                         Seguir = False
                         ToastNotification.Show(Me, "Plantilla sin datos." + vbCrLf + "No se encontrarón filas en la plantilla.", My.Resources.advertencia32, 5000, DevComponents.DotNetBar.eToastGlowColor.Orange, DevComponents.DotNetBar.eToastPosition.MiddleCenter)
                     End If
@@ -646,8 +652,9 @@ Public Class ContabilidadControl
                 End If
             End If
         Catch ex As Exception
-            ' Any exception from reading or parsing lands here. Execution then continues to the
-            ' sealing and generation steps below, so the progress form is still closed afterwards.
+            ' Any exception from reading or parsing lands here. Execution then continues below with
+            ' sealing and generation skipped, so the progress form is still closed afterwards.
+            Seguir = False
             MessageBoxes.Show(ex.Message, "Error interno al generar XML", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
@@ -655,7 +662,7 @@ Public Class ContabilidadControl
         ' This sealing step runs after the try block for both Excel and text sources. It picks the
         ' method from whichever document type is checked, and it is skipped without any message
         ' when the company data reports an error.
-        If chbSellar.Checked Then
+        If chbSellar.Checked And Seguir Then
             Using emp As New clsEmpresas
                 emp.obtener_datos(cbxEmpresa.SelectedValue)
                 If emp.mensajeDeError Is Nothing Then
@@ -678,8 +685,8 @@ Public Class ContabilidadControl
             End Using
         End If
 
-        ' Seguir is cleared only when the Excel source yields no sheet or no rows. Text layouts
-        ' always reach this generation step, even after an exception was caught above.
+        ' Seguir is cleared when the Excel source yields no sheet, no rows or a rejected header,
+        ' or when an exception was caught above.
         If Seguir Then
             If rdbCatalogo.Checked = True Then
                 res = conta.GenerarXmlCatalogos()
@@ -708,23 +715,26 @@ Public Class ContabilidadControl
         End If
         ' The XML is written as UTF-8 without a byte order mark, and only when the last result
         ' carries XML text.
-        If res._xml <> "" Then
+        If Seguir AndAlso res._xml <> "" Then
             File.WriteAllText(rutaEscritura, res._xml, New System.Text.UTF8Encoding(False))
         End If
-        If File.Exists(rutaEscritura) Then
+        If Seguir AndAlso res._xml <> "" AndAlso File.Exists(rutaEscritura) Then
             MessageBoxes.Show("XML generado correctamente.", "Generación con éxito", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Generar_XML = True
         Else
             MessageBoxes.Show("No se pudo generar el XML.", "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End If
-    End Sub
+    End Function
 
     ''' <summary>
-    ''' XML generation runs only when InformacionCompleta accepts the inputs.
+    ''' XML generation runs only when InformacionCompleta accepts the inputs. True only when the XML
+    ''' was written.
     ''' </summary>
     Public Function Generar() As Boolean
         If InformacionCompleta() Then
-            Generar_XML()
+            Return Generar_XML()
         End If
+        Return False
     End Function
 
     ''' <summary>
@@ -883,7 +893,7 @@ Public Class ContabilidadControl
         Try
             ' ACE treats the first sheet row as column headers by default, so row2(0) is the first
             ' data row's first column.
-            Dim CNstring As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source='" & strRutaExcel & "';" &
+            Dim CNstring As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=""" & strRutaExcel & """;" &
                 "Extended Properties=Excel 12.0;"
             Using cn As New OleDb.OleDbConnection(CNstring)
                 cn.Open()
@@ -925,7 +935,7 @@ Public Class ContabilidadControl
         cbxTipoSolicitud.Enabled = rdbPoliza.Checked
         txtNumOrden.Enabled = rdbPoliza.Checked
         txtNumTramite.Enabled = rdbPoliza.Checked
-        If txtDestino.Text <> "" Then
+        If txtDestino.Text <> "" And rdbPoliza.Checked Then
             ' The directory is kept and only the file name is rebuilt with the PL code.
             txtDestino.Text = Path.GetDirectoryName(txtDestino.Text) & "\" & txtRFC.Text & txtAno.Text & cbxMes.SelectedValue.ToString & "PL.xml"
         End If
@@ -1013,7 +1023,7 @@ Public Class ContabilidadControl
         ' The pattern is anchored: 3 or 4 letters (Ñ and & allowed), 6 digits, then 3 characters
         ' with the last being a digit or A. For example, XAXX010101000 has 13 characters and a
         ' 3-letter RFC has 12.
-        Dim Reg As New System.Text.RegularExpressions.Regex("^[A-ZÑ&]{3,4}[0-9]{2}[0-1][0-9][0-3][0-9][A-Z,0-9][A-Z,0-9][0-9A]$")
+        Dim Reg As New System.Text.RegularExpressions.Regex("^[A-ZÑ&]{3,4}[0-9]{2}[0-1][0-9][0-3][0-9][A-Z0-9][A-Z0-9][0-9A]$")
         If Reg.IsMatch(txtRFC.Text) Then
             txtRFC.BackColor = Color.LightGreen
         Else
