@@ -78,8 +78,8 @@ Public Class CorteControl
         Me.cbxEmpresa_SelectedItemChanged(sender, e)
 
         Me.dtpDesde.Value = Date.Today
-        ' The upper bound is compared with <= against a bare yyyy-MM-dd string. Starting it a day
-        ' ahead keeps today's entries that carry a time of day inside the range.
+        ' In range mode the query takes entries before the day after the chosen end date. Starting
+        ' it a day ahead keeps today's entries that carry a time of day inside the range.
         Me.dtpHasta.Value = Date.Today.AddDays(1)
         Me.rbDiaDeHoy.Checked = True
 
@@ -101,7 +101,7 @@ Public Class CorteControl
         filtro_empresa = " AND cfdi_empresaID = " & idEmpresa
         Dim conBD As New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, My.Settings.TipoConexion)
         Dim corte_desde As String = dtpDesde.Value.ToString("yyyy-MM-dd")
-        Dim corte_hasta As String = dtpHasta.Value.ToString("yyyy-MM-dd")
+        Dim corte_hasta As String = dtpHasta.Value.AddDays(1).ToString("yyyy-MM-dd")
         Dim timbrado = Date.Now.Year.ToString("0000") & "-" & Date.Now.Month.ToString("00") & "-" & Date.Now.Day.ToString("00")
 
         Dim ds As New dsCorte()
@@ -112,11 +112,12 @@ Public Class CorteControl
         If rbtSerie.Checked Then filtro_empresa = filtro_empresa & " AND cfdi_serie LIKE '%" & cbxSerie.Text.Replace("'", "''") & "%'"
         consulta_resumen = ""
         If rbDiaDeHoy.Checked Then
-            ' corte_desde and corte_hasta were already read from the pickers, so in today mode the
-            ' query keeps whatever range the pickers held before. These two lines only change the
-            ' dates written into FECHAINICIO and FECHAFIN further down.
+            ' In today mode the pickers are reset to today, and the query range is read again from
+            ' them so it matches FECHAINICIO and FECHAFIN further down.
             dtpDesde.Value = Date.Now
             dtpHasta.Value = Date.Now.AddDays(1)
+            corte_desde = dtpDesde.Value.ToString("yyyy-MM-dd")
+            corte_hasta = dtpHasta.Value.ToString("yyyy-MM-dd")
         End If
 
         If (corte_hotel) Then
@@ -149,7 +150,7 @@ Public Class CorteControl
                                          "NOT(ISNULL(cfdi_uuid)) " & _
                                          " AND cfdi_formadepago = 'Pago en una sola exhibición'" & _
                                          " AND NOT ISNULL(cfdi_ID)" & _
-                                         " AND (cfdi_fecha >= " & "'" & corte_desde & "' AND cfdi_fecha <= " & "'" & corte_hasta & "') " & _
+                                         " AND (cfdi_fecha >= " & "'" & corte_desde & "' AND cfdi_fecha < " & "'" & corte_hasta & "') " & _
                                          filtro_empresa & _
                                          " AND cfdi_formadepago NOT LIKE ('Parcialidad %')" & _
                                          " AND cfdi_estatus = -1" & _
@@ -192,7 +193,7 @@ Public Class CorteControl
                                "WHERE " & _
                                     "(Not (ISNULL(cfdi_uuid))) AND " & _
                                     "NOT ISNULL(cfdi_ID)AND " & _
-                                    "(cfdi_fecha >= " & "'" & corte_desde & "' AND cfdi_fecha <= " & "'" & corte_hasta & "') " & _
+                                    "(cfdi_fecha >= " & "'" & corte_desde & "' AND cfdi_fecha < " & "'" & corte_hasta & "') " & _
                                     filtro_empresa & _
                                     " AND cfdi_formadepago NOT LIKE 'Parcialidad %' " & _
                                " GROUP BY cfdi_serie, " & _
@@ -228,8 +229,9 @@ Public Class CorteControl
                                "WHERE " & _
                                     "(Not (ISNULL(cfdi_uuid)))  AND " & _
                                     "cfdi_estatus = 0 AND" & _
-                                    " (cfdi_fecha >= " & "'" & corte_desde & "' AND cfdi_fecha <= " & "'" & corte_hasta & "') " & _
+                                    " (cfdi_fecha >= " & "'" & corte_desde & "' AND cfdi_fecha < " & "'" & corte_hasta & "') " & _
                                     filtro_empresa & _
+                                    " AND cfdi_formadepago NOT LIKE 'Parcialidad %' " & _
                                " GROUP BY cfdi_serie, " & _
                                          "cfdi_folio, " & _
                                          "cfdi_empresaID, " & _
