@@ -41,6 +41,11 @@ Public Class DeduccionesControl
     ''' </summary>
     Public _estaLlenando As Boolean = False
 
+    ''' <summary>
+    ''' Company whose rows the grid is showing after the last filter that completed.
+    ''' </summary>
+    Private _empresaFiltrada As Object = Nothing
+
 #Region "Sobrecarga de constructores"
     Public Sub New()
 
@@ -177,6 +182,9 @@ Public Class DeduccionesControl
         If conector.mensaje_de_error <> "" Then
             MessageBoxes.Show("Hubo un error al realizar la consulta" & vbNewLine & "Contacte a soporte técnico" & vbNewLine + conector.mensaje_de_error, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
+        If cbxEmpresa.SelectedValue IsNot Nothing Then
+            filtrarDeduccionesEmpresa(cbxEmpresa.SelectedValue.ToString)
+        End If
         conector.Dispose()
 
         GC.Collect()
@@ -253,9 +261,17 @@ Public Class DeduccionesControl
     Public Sub filtrarDeduccionesEmpresa(ByVal empresaID As String)
         If _estaLlenando = False And cbxEmpresa.SelectedValue Is Nothing = False Then
             Try
-                ' The grid throws if the row holding the current cell is hidden, so the current
-                ' cell is cleared before any row's visibility changes.
-                dgvDeducciones.CurrentCell = Nothing
+                ' The grid cannot hide the row at its binding position (the current row), so the
+                ' current cell moves first to the company's first row, or to the new row if none.
+                Dim destino As DataGridViewRow = dgvDeducciones.Rows(dgvDeducciones.NewRowIndex)
+                For Each row As DataGridViewRow In dgvDeducciones.Rows
+                    If Not row.IsNewRow AndAlso row.Cells("red_empresaID").FormattedValue.ToString = empresaID Then
+                        destino = row
+                        Exit For
+                    End If
+                Next
+                destino.Visible = True
+                dgvDeducciones.CurrentCell = destino.Cells("red_clave")
                 For Each row As DataGridViewRow In dgvDeducciones.Rows
                     ' Rows with no company yet (typed in but not saved) are left visible under
                     ' every company.
@@ -267,8 +283,15 @@ Public Class DeduccionesControl
                         End If
                     End If
                 Next
+                _empresaFiltrada = cbxEmpresa.SelectedValue
             Catch ex As Exception
-
+                ' The rows shown still belong to the previous company, so the combo goes back to it.
+                If _empresaFiltrada IsNot Nothing Then
+                    _estaLlenando = True
+                    cbxEmpresa.SelectedValue = _empresaFiltrada
+                    _estaLlenando = False
+                End If
+                ToastNotification.Show(Me, "No se pudo cambiar de empresa." & vbNewLine & "Corrija el registro actual antes de continuar.", My.Resources.advertencia32, 5000, eToastGlowColor.Red, eToastPosition.TopRight)
             End Try
         End If
     End Sub
