@@ -51,6 +51,7 @@ Public Class DepartamentosControl
                 clase.actualiza_departamentos(DirectCast(dgvDepartamentos.DataSource, DataTable))
             Catch ex As Exception
                 MessageBoxes.Show("Ocurrió un error guardar" + vbNewLine & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                clase.Dispose()
                 Exit Function
             End Try
 
@@ -59,6 +60,7 @@ Public Class DepartamentosControl
             ' be checked before reporting success.
             If clase.mensajeDeError <> "" Then
                 MessageBoxes.Show("Ocurrió un error guardar" + vbNewLine & clase.mensajeDeError, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                clase.Dispose()
             Else
                 MessageBoxes.Show("Información guardada con éxito", "Éxito", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Guardar = True
