@@ -87,6 +87,7 @@ Partial Public Class EmpleadoNuevoControl
 
             Else
                 MessageBoxes.Show("Ocurrió un error al obtener los datos del empleado" & datosEmpleado.mensajeDeError, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                saveButton.Enabled = False
             End If
         Else
             MessageBoxes.Show("Ocurrió un error al obtener los datos del empleado" & vbNewLine & DatosDelCliente.mensajeDeError, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -296,11 +297,16 @@ Partial Public Class EmpleadoNuevoControl
             Dim EmpresaCliente As New clsCliente 'Creamos el objeto Cliente
             Dim ObjMetodoPago As New clsMetodoPago 'Creamos el objeto Método de pago.
             _estaLlenando = True
-            Dim EmpresaDatos As New clsEmpresas
-            Using (EmpresaDatos)
-                EmpresaDatos.colocar_empresas(cbxEmpresa)
-            End Using
-            _estaLlenando = False
+            Try
+                Dim EmpresaDatos As New clsEmpresas
+                Using (EmpresaDatos)
+                    EmpresaDatos.colocar_empresas(cbxEmpresa)
+                End Using
+            Catch ex As Exception
+                MessageBoxes.Show("No se pudo cargar correctamente la información de un elemento del formulario." & vbNewLine & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Finally
+                _estaLlenando = False
+            End Try
             ' The first catalog query or fill that throws skips every later one. Those combos stay
             ' empty, and one message is shown.
             Try
