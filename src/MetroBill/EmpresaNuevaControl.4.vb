@@ -127,7 +127,7 @@ Partial Public Class EmpresaNuevaControl
                     ' succeeds it fills the account user and password fields before they are saved
                     ' below.
                     If My.MySettings.Default.TipoDesarrollo >= 4 Then
-                        ConsultarCredencialesRFC()
+                        mensajeVal = ConsultarCredencialesRFC()
                     End If
 
 
@@ -159,15 +159,18 @@ Partial Public Class EmpresaNuevaControl
                         End If
 
                     Catch ex As Exception
-                        ' The error is only shown. Saving then continues with the csd paths.
+                        ' The error is shown and saving does not go on.
                         MessageBoxes.Show("Error interno al copiar sus archivos de certificado." & vbCrLf & ex.Message, "Error interno", MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                        mensajeVal = ex.Message
                     End Try
 
-                    ' Both paths are always rewritten to the csd folder, even if the copy above
+                    ' Both paths are rewritten to the csd folder only when nothing above
                     ' failed. For example, D:\firma\aaa.cer becomes StartupPath\csd\aaa.cer, and
                     ' that path is what gets stored.
-                    Me.txtArchivoCertificado.Text = Application.StartupPath & "\csd\" & Path.GetFileName(Me.txtArchivoCertificado.Text)
-                    Me.txtArchivoLlavePrivada.Text = Application.StartupPath & "\csd\" & Path.GetFileName(Me.txtArchivoLlavePrivada.Text)
+                    If mensajeVal = "" Then
+                        Me.txtArchivoCertificado.Text = Application.StartupPath & "\csd\" & Path.GetFileName(Me.txtArchivoCertificado.Text)
+                        Me.txtArchivoLlavePrivada.Text = Application.StartupPath & "\csd\" & Path.GetFileName(Me.txtArchivoLlavePrivada.Text)
+                    End If
 
                     If mensajeVal = "" Then
                         ' Regimes are attached before the insert or update so they are saved with
@@ -243,13 +246,17 @@ Partial Public Class EmpresaNuevaControl
 
                     End If
 
-                    ' Disposal only happens on the valid-fields path.
+                    ' Disposal on the valid-fields path; the other paths dispose below.
                     comprobante.Dispose()
                     empresa.Dispose()
 
                     GC.Collect()
+                Else
+                    comprobante.Dispose()
+                    empresa.Dispose()
                 End If
             Else
+                comprobante.Dispose()
                 Call MessageBoxes.Show("Archivo llave no válido ó password incorrecto", "Error en llave privada", MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Information)
             End If
         Else
