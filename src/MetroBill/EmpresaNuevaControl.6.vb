@@ -365,8 +365,8 @@ Partial Public Class EmpresaNuevaControl
             DevComponents.DotNetBar.ToastNotification.Show(Me, "Estado de sucursal vacío" & vbNewLine & _
                             "Es necesario definir un estado para la sucursal.", My.Resources.Resources.advertencia32, 4000, DevComponents.DotNetBar.eToastGlowColor.Red, DevComponents.DotNetBar.eToastPosition.BottomCenter)
             stcSucursales.SelectedTab = stiDireccionSuc
-            txtCPSuc.Select()
-            txtCPSuc.Focus()
+            cbxEstadoSuc.Select()
+            cbxEstadoSuc.Focus()
             Return False
         End If
         If cbxMunicipioSuc.Text = "" Then
@@ -401,6 +401,7 @@ Partial Public Class EmpresaNuevaControl
         Else
             MessageBoxes.Show(result.mensajeDeError, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
+        result.Dispose()
     End Sub
     Private Sub actualizarSucursal()
         Dim result As New clsSucursales
@@ -417,9 +418,13 @@ Partial Public Class EmpresaNuevaControl
         Else
             MessageBoxes.Show(result.mensajeDeError, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
+        result.Dispose()
     End Sub
+    Private _sucursalEliminada As Boolean
     Private Sub eliminaSucursal()
+        _sucursalEliminada = False
         If MessageBoxes.Show("¿Está seguro que desea eliminar esta sucursal?", "Aviso del sistema", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+            _sucursalEliminada = True
             Dim result As New clsSucursales
             ' SelectedValue must not be Nothing here, or ToString throws.
             result.eliminar_sucursal(Me.cbxSucursales.SelectedValue.ToString)
@@ -428,6 +433,7 @@ Partial Public Class EmpresaNuevaControl
             Else
                 MessageBoxes.Show(result.mensajeDeError, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
+            result.Dispose()
         End If
     End Sub
     Private Sub btnGuardarSuc_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnGuardarSuc.Click
@@ -455,6 +461,7 @@ Partial Public Class EmpresaNuevaControl
 
     Private Sub btnEliminarSuc_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEliminarSuc.Click
         eliminaSucursal()
+        If Not _sucursalEliminada Then Exit Sub
         habilitaCamposSucursales(False, True)
         Using cls As New clsSucursales
             cls.colocar_sucursales(cbxSucursales, txtSucursal.Text)
