@@ -262,11 +262,14 @@ Partial Public Class EmpresaNuevaControl
                 ' is the last one.
                 cadenaRegreso &= "|&"
                 'Regímenes fiscales:
+                Dim hayRegimen As Boolean = False
                 For Each fila As DataGridViewRow In dgvRegimen.Rows
                     If Not fila.IsNewRow Then
                         cadenaRegreso &= "|" & fila.Cells("idRegimen").Value.ToString & "|" & fila.Cells("REGIMEN").Value.ToString
+                        hayRegimen = True
                     End If
                 Next
+                If Not hayRegimen Then cadenaRegreso &= "|"
                 cadenaRegreso &= "|&"
                 For Each fila As DataGridViewRow In dgvSeries.Rows
                     If Not fila.IsNewRow Then
@@ -434,9 +437,9 @@ Partial Public Class EmpresaNuevaControl
             Else
                 nivelImagen = 1
             End If
-            ' Each entry of lista is taken as a LabelX by the loop.
-            For Each label As LabelX In lista
-                cambiarImagenLabel(label, nivelImagen)
+            ' Entries of lista that are a LabelX get the icon; any other control is skipped.
+            For Each ctr As Control In lista
+                If TypeOf ctr Is LabelX Then cambiarImagenLabel(CType(ctr, LabelX), nivelImagen)
             Next
             MessageBoxes.Show(crearCadenaEmpresa("1.0"))
         End If
