@@ -48,7 +48,7 @@ Partial Public Class FacturaControl
             _estaLlenando = False
         Catch ex As Exception
             MessageBoxes.Show("Ocurrio un error al colocar los datos del producto" + vbNewLine + ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            _estaLlenando = True
+            _estaLlenando = False
         End Try
     End Sub
 
