@@ -325,7 +325,7 @@ Partial Public Class FacturaControl
                         Dim emp As New clsEmpresas
                         emp.obtener_datos(My.Settings.EmpresaID)
 
-                        Dim prop As Double = 1.0
+                        Dim prop As Double = 0
                         If _incluyePropina Then
                             prop = CDbl(txtPropinas.Text)
                         End If
@@ -394,6 +394,8 @@ Partial Public Class FacturaControl
                                 frmInstr.ShowDialog()
                             Catch ex As Exception
                                 frmInstr.ShowDialog()
+                            Finally
+                                frmInstr.Dispose()
                             End Try
                             frmInstr = Nothing
 
