@@ -42,7 +42,7 @@ Partial Public Class FacturaControl
     ''' <returns>True si toda la información está completa, o False si hay algún dato faltante.</returns>
     ''' <remarks>El mensaje se muestra al usuario por medio de un Message Box estándar cuando mostrarMensajes es True.</remarks>
     Public Function esInformacionCompleta(ByVal mostrarMensajes As Boolean) As Boolean
-        Dim Empresas As New clsEmpresas
+        Dim Empresas As clsEmpresas = Nothing
 
         If _frmCliente Is Nothing Then
             _frmCliente = New frmClienteNuevo
@@ -69,27 +69,27 @@ Partial Public Class FacturaControl
             ' articles are numbered from 1 in the message.
             For i As Integer = 0 To Me.dgvProductos.RowCount - If(Me.dgvProductos.AllowUserToAddRows, 2, 1)
                 unFila = Me.dgvProductos.Rows(i)
-                If unFila.Cells("ColDescripcion").Value Is "" Or unFila.Cells("ColDescripcion").Value Is Nothing Then
+                If Convert.ToString(unFila.Cells("ColDescripcion").Value).Trim = "" Then
                     'Si la descripción está vacía o nula, mandar mensaje de error.
                     MensajeError(mostrarMensajes, "La descripción es obligatoria" & vbCrLf &
                                                   "El artículo #" & CStr(i + 1) & " no tiene descripción", "Información faltante", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Return False
-                ElseIf unFila.Cells("ColCantidad").FormattedValue Is "" Or unFila.Cells("ColCantidad").FormattedValue Is Nothing Then
+                ElseIf "".Equals(unFila.Cells("ColCantidad").FormattedValue) Or unFila.Cells("ColCantidad").FormattedValue Is Nothing Then
                     'Si la cantidad está vacía o nula, mandar mensaje de error.
                     MensajeError(mostrarMensajes, "La cantidad es obligatoria" & vbCrLf &
                                                   "El artículo #" & CStr(i + 1) & " no tiene cantidad", "Información faltante", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Return False
-                ElseIf unFila.Cells("ColPrecio").FormattedValue Is "" Or unFila.Cells("ColPrecio").FormattedValue Is Nothing Then
+                ElseIf "".Equals(unFila.Cells("ColPrecio").FormattedValue) Or unFila.Cells("ColPrecio").FormattedValue Is Nothing Then
                     'Si el precio está vacío o nulo, mandar mensaje de error.
                     MensajeError(mostrarMensajes, "El precio es obligatorio" & vbCrLf &
                                                   "El artículo #" & CStr(i + 1) & " no tiene precio", "Información faltante", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Return False
-                ElseIf unFila.Cells("ColTasaIVA").FormattedValue Is "" Or unFila.Cells("ColTasaIVA").FormattedValue Is Nothing Then
+                ElseIf "".Equals(unFila.Cells("ColTasaIVA").FormattedValue) Or unFila.Cells("ColTasaIVA").FormattedValue Is Nothing Then
                     'Si la tasa de IVA está vacía o nula, mandar mensaje de error.
                     MensajeError(mostrarMensajes, "La tasa de IVA es obligatorio" & vbCrLf &
                                                   "El artículo #" & CStr(i + 1) & " no tiene tasa de IVA", "Información faltante", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Return False
-                ElseIf unFila.Cells("ColUnidad").FormattedValue.ToString.Trim Is "" Then
+                ElseIf "".Equals(unFila.Cells("ColUnidad").FormattedValue.ToString.Trim) Then
 
                     'Si la unidad de medida está vacía, mandar mensaje de error.
                     MensajeError(mostrarMensajes, "La unidad de medida es obligatoria" & vbCrLf &
@@ -207,10 +207,18 @@ Partial Public Class FacturaControl
             Return False
         End If
 
-        If Not Empresas.mensajeDeError = "" Then
-            MensajeError(mostrarMensajes, Empresas.mensajeDeError, "Campos faltantes", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            Return False
-        End If
+        Empresas = New clsEmpresas
+        Try
+            If Not cbxEmpresa.SelectedValue Is Nothing Then
+                Empresas.cumple_condiciones(cbxEmpresa.SelectedValue.ToString(), False)
+            End If
+            If Not Empresas.mensajeDeError = "" Then
+                MensajeError(mostrarMensajes, Empresas.mensajeDeError, "Campos faltantes", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Return False
+            End If
+        Finally
+            Empresas.Dispose()
+        End Try
 
 
         Return True
@@ -288,7 +296,9 @@ Partial Public Class FacturaControl
         classFunciones.colocar_impresoras(cbxImpresora)
 
         ' The series list depends on the selected company, so companies are loaded first.
-        classEmpresa.colocar_series(cbxEmpresa.SelectedValue.ToString, cbxSerie, 1)
+        If Not cbxEmpresa.SelectedValue Is Nothing Then
+            classEmpresa.colocar_series(cbxEmpresa.SelectedValue.ToString, cbxSerie, 1)
+        End If
 
         ' Without configured series the series combo becomes free text and the folio editable,
         ' starting at "1".
@@ -323,8 +333,13 @@ Partial Public Class FacturaControl
                     saveButton.Enabled = False
                 End If
             End If
-        Catch
-            MessageBoxes.Show("No se ha encontrado ninguna empresa registrada.", "Error al cargar la empresa", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Catch ex As Exception
+            If cbxEmpresa.SelectedValue Is Nothing Then
+                MessageBoxes.Show("No se ha encontrado ninguna empresa registrada.", "Error al cargar la empresa", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Else
+                MessageBoxes.Show(ex.Message, "Error al cargar la empresa", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                saveButton.Enabled = False
+            End If
 
         End Try
 
@@ -454,7 +469,7 @@ Partial Public Class FacturaControl
     ''' Sirve para cargar los datos que tenemos en db. Configuracion del sistema. 
     ''' </summary>
     Private Sub cargarConfiguracion()
-        ' Any failure while reading a setting skips the remaining reads without a message; the
+        ' Any failure while reading a setting skips the remaining reads and shows a warning; the
         ' rate labels and default cell values below are still set with whatever was read.
         Try
             _tasaIVA = clsConfiguracion.LeerVariable("TASA_IVA")
@@ -514,7 +529,7 @@ Partial Public Class FacturaControl
             End If
 
         Catch ex As Exception
-
+            MessageBoxes.Show("No se pudo leer la configuración del sistema." & vbCrLf & ex.Message, "Error de configuración", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
 
 
