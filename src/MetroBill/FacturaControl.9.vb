@@ -56,6 +56,7 @@ Partial Public Class FacturaControl
 					where &= " OR loc_ID=" & id.ToString()
 				End If
 			Next
+			If where = "" Then Exit Sub
 			Using base As New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, My.Settings.TipoConexion)
 				where = "SELECT * FROM cat_imp_locales WHERE " & where
 				Dim tabla As DataTable = base.consultar_tabla(where)
@@ -125,13 +126,13 @@ Partial Public Class FacturaControl
 
 	''' <summary>
 	''' An empty folio is restored from Tag when Tag is set. Otherwise the next number for the
-	''' selected company and series is fetched. CInt requires the series text to be numeric.
+	''' selected company and series is fetched.
 	''' </summary>
 	Private Sub txtFolio_Validated(sender As Object, e As System.EventArgs) Handles txtFolio.Validated
 		If txtFolio.Text.Trim = "" Then
 			If txtFolio.Tag Is Nothing Then
 				Using base As New clsEvlaFen
-					base.obtener_numero_factura(cbxEmpresa.SelectedValue.ToString, CInt(cbxSerie.Text))
+					base.obtener_numero_factura(CInt(cbxEmpresa.SelectedValue), cbxSerie.Text, CInt(cbxTipoDeComprobante.SelectedValue))
 					txtFolio.Text = base.FacturaOriginal
 				End Using
 			Else
@@ -236,13 +237,13 @@ Partial Public Class FacturaControl
 		End If
 		' The dialog is reused, so its label is reset to "[CODIGO]" before each showing. A value
 		' other than the placeholder means the dialog assigned a client code.
-		Return _frmCliente.lblCodigoCliente.Text <> "[CODIGO]"
+		Return _frmCliente IsNot Nothing AndAlso _frmCliente.lblCodigoCliente.Text <> "[CODIGO]"
 	End Function
 
 	Private Sub txtRFCCliente_LostFocus(sender As Object, e As System.EventArgs) Handles txtRFCCliente.LostFocus
 		' _estaLlenando stops this lookup from starting again while a lookup is already running.
 		' An RFC has 12 characters for companies and 13 for individuals.
-		If txtRFCCliente.Text.Length = 12 Or txtRFCCliente.Text.Length = 13 And Not _estaLlenando Then
+		If (txtRFCCliente.Text.Length = 12 Or txtRFCCliente.Text.Length = 13) And Not _estaLlenando Then
 			_estaLlenando = True
 			Try
 				' Single quotes are doubled because the RFC is placed inside a quoted
@@ -256,7 +257,7 @@ Partial Public Class FacturaControl
 					Call agregar_cliente_nuevo()
 				End If
 			Catch ex As Exception
-
+				MessageBoxes.Show(ex.Message, "Error al buscar el cliente", MessageBoxButtons.OK, MessageBoxIcon.Error)
 			End Try
 			_estaLlenando = False
 		End If
