@@ -41,7 +41,7 @@ Partial Public Class FacturaControl33
             _estaLlenando = False
         Catch ex As Exception
             Call MessageBoxes.Show("Ocurrio un error al colocar los datos del producto" & vbCrLf & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            _estaLlenando = True
+            _estaLlenando = False
         End Try
     End Sub
 
@@ -210,7 +210,7 @@ Partial Public Class FacturaControl33
 
 
         Catch ex As Exception
-
+            Call MessageBoxes.Show("Ocurrio un error al cargar las series del comprobante" & vbCrLf & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
         dgvProductos.Columns("ColCodigo").HeaderText = "Código"
