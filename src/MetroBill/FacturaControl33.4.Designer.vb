@@ -22,7 +22,7 @@ Partial Class FacturaControl33
         Dim tc = _frmPago.txtTipoCambio.Text
         Dim dFechaHora As DateTime = Me.dtpFecha.Value.Date + Me.dtpHora.Value.TimeOfDay
 
-        Dim propina As Double = 1
+        Dim propina As Double = 0
 
         If _incluyePropina = True Then
             propina = txtPropinas.Text
@@ -129,6 +129,9 @@ Partial Class FacturaControl33
 
         If Not obj_Xml.MensajeError = "" Then
             retVal = obj_Xml.MensajeError
+            obj_Empresa.Dispose()
+            obj_Cliente.Dispose()
+            tblRegimenes.Dispose()
             Return retVal
         End If
 
@@ -294,7 +297,7 @@ Partial Class FacturaControl33
             Next
 
             obj_Xml.agregarTotalAmount(CDbl(txtSubtotalNeto.Text))
-            obj_Xml.agregarTotalAllowanceCharge("ALLOWANCE", "AJ", CDbl(txtSubtotalNeto.Text))
+            obj_Xml.agregarTotalAllowanceCharge("ALLOWANCE", "AJ", Double.Parse(txtDescuento.Text.Replace(_sim, "")))
         End If
 
 
@@ -310,7 +313,11 @@ Partial Class FacturaControl33
                                               Arreglo(3), Arreglo(4), Arreglo(5), Arreglo(6),
                                               Arreglo(7), Arreglo(8), Arreglo(9), CDbl(Arreglo(10)),
                                               Arreglo(11), Arreglo(12), Arreglo(13))
-            Catch
+            Catch ex As Exception
+                obj_Empresa.Dispose()
+                obj_Cliente.Dispose()
+                tblRegimenes.Dispose()
+                Return ex.Message
             End Try
 
         End If

@@ -34,9 +34,9 @@ Partial Public Class FacturaControl33
             pbFactura.Value += 1
             pbFactura.Text = "Configurando"
         End If
-        Configurar_CFDI(Obj_Xml, clsCteDigital)
+        Dim errorConfiguracion As String = Configurar_CFDI(Obj_Xml, clsCteDigital)
 
-        If Obj_Xml.MensajeError = "" Then ' validamos que no existan mensajes de error al generar la factura
+        If errorConfiguracion = "" Then ' validamos que no existan mensajes de error al generar la factura
             If timbrar Then
                 pbFactura.Value += 1
                 pbFactura.Text = "Timbrando"
@@ -90,7 +90,7 @@ Partial Public Class FacturaControl33
             End If
 
         Else ' se regresó un mensaje de error al generar el CFDI
-            MessageBoxes.Show("Ocurrió un error al generar el comprobante." & vbNewLine & Obj_Xml.MensajeError, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBoxes.Show("Ocurrió un error al generar el comprobante." & vbNewLine & errorConfiguracion, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             generar_mas_cfdi = False
         End If
 
@@ -339,9 +339,9 @@ Partial Public Class FacturaControl33
 
                     pbFactura.Value = 2
                     pbFactura.Text = "Configurando"
-                    Configurar_CFDI(Obj_Xml, clsCteDigital)
+                    Dim errorConfiguracion As String = Configurar_CFDI(Obj_Xml, clsCteDigital)
 
-                    If Obj_Xml.MensajeError = "" Then ' validamos que no existan mensajes de error al generar la factura
+                    If errorConfiguracion = "" Then ' validamos que no existan mensajes de error al generar la factura
                         'agregamos la información del comprobante a la factura
                         If My.Settings.NumDecimales <= 6 And My.Settings.NumDecimales >= 0 Then
                             Obj_Xml.Decimales = My.Settings.NumDecimales
@@ -443,7 +443,7 @@ Partial Public Class FacturaControl33
                         End If
 
                     Else
-                        MessageBoxes.Show(Obj_Xml.MensajeError, "Vista previa no disponible", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        MessageBoxes.Show(errorConfiguracion, "Vista previa no disponible", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
                 Else
                     MessageBoxes.Show("No ha ingresado productos", "Sin productos", MessageBoxButtons.OK, MessageBoxIcon.Error)
