@@ -357,7 +357,7 @@ Partial Public Class FacturaControl33
                         clsEmpr.obtener_datos(My.Settings.EmpresaID)
 
                         'Obtenemos la propina que se dejó'
-                        Dim varPropina As Double = 1
+                        Dim varPropina As Double = 0
                         If _incluyePropina Then varPropina = txtPropinas.Text
 
 
@@ -434,6 +434,7 @@ Partial Public Class FacturaControl33
                             Catch ex As Exception
                                 frmRep.ShowDialog()
                             End Try
+                            frmRep.Dispose()
                             frmRep = Nothing
                             File.Delete(Application.StartupPath & "\tmp.xml")
 
