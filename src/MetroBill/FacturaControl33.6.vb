@@ -64,19 +64,19 @@ Partial Public Class FacturaControl33
             Dim IVA As Integer = 0
             With dgvProductos.Rows(i)
                 'Entrar si alguna de las columnas principales para la fila está sin completar informacion
-                If .Cells("ColDescripcion").Value Is "" Or .Cells("ColDescripcion").Value Is Nothing Then
+                If "".Equals(.Cells("ColDescripcion").Value) Or .Cells("ColDescripcion").Value Is Nothing Then
                     MensajeError(mostrarMensajes, "La descripción es obligatoria" & vbNewLine & "El artículo #" & i + 1 & " no tiene descripción", "Información faltante", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Return False
-                ElseIf (.Cells("ColCantidad").FormattedValue Is "") Or .Cells("ColCantidad").FormattedValue Is Nothing Then
+                ElseIf ("".Equals(.Cells("ColCantidad").FormattedValue)) Or .Cells("ColCantidad").FormattedValue Is Nothing Then
                     MensajeError(mostrarMensajes, "La cantidad es obligatoria" & vbNewLine & "El artículo #" & i + 1 & " no tiene cantidad", "Información faltante", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Return False
-                ElseIf (.Cells("ColPrecio").FormattedValue Is "") Or .Cells("ColPrecio").FormattedValue Is Nothing Then
+                ElseIf ("".Equals(.Cells("ColPrecio").FormattedValue)) Or .Cells("ColPrecio").FormattedValue Is Nothing Then
                     MensajeError(mostrarMensajes, "El precio es obligatorio" & vbNewLine & "El artículo #" & i + 1 & " no tiene precio", "Información faltante", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Return False
-                ElseIf (.Cells("ColTasaIVA").FormattedValue Is "") Or .Cells("ColTasaIVA").FormattedValue Is Nothing Then
+                ElseIf ("".Equals(.Cells("ColTasaIVA").FormattedValue)) Or .Cells("ColTasaIVA").FormattedValue Is Nothing Then
                     MensajeError(mostrarMensajes, "La tasa de IVA es obligatorio" & vbNewLine & "El artículo #" & i + 1 & " no tiene tasa de IVA", "Información faltante", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Return False
-                ElseIf .Cells("ColUnidad").FormattedValue.ToString.Trim Is "" Then
+                ElseIf "".Equals(.Cells("ColUnidad").FormattedValue.ToString.Trim) Then
                     MensajeError(mostrarMensajes, "La unidad de medida es obligatoria" & vbNewLine & "El artículo #" & i + 1 & " no tiene unidad de medida", "Información faltante", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     Return False
                 End If
@@ -270,7 +270,9 @@ Partial Public Class FacturaControl33
         Funciones.colocar_impresoras(Me.cbxImpresora)
 
         'Cargar las series de facturación, órdenes de servicio y nota de crédito.
-        Empresas.colocar_series(Me.cbxEmpresa.SelectedValue.ToString(), Me.cbxSerie, 1)
+        If Not Me.cbxEmpresa.SelectedValue Is Nothing Then
+            Empresas.colocar_series(Me.cbxEmpresa.SelectedValue.ToString(), Me.cbxSerie, 1)
+        End If
         'Si no encontró ninguna serie
         'Sacar folio de factura
         If cbxSerie.Items.Count = 0 Then
