@@ -140,7 +140,7 @@ Partial Public Class FacturaControl33
     Private Sub calcular_impuestos_locales()
         For Each row As DataGridViewRow In dgvImpuestosLocales.Rows
             If Not row.IsNewRow Then
-                If Not IsDBNull(row.Cells("loc_tasa")) Then
+                If Not IsDBNull(row.Cells("loc_tasa").Value) AndAlso Not IsNothing(row.Cells("loc_tasa").Value) AndAlso row.Cells("loc_tasa").Value.ToString <> "" Then
                     calcular_impuesto_local(row.Index)
                 End If
             End If
@@ -168,7 +168,7 @@ Partial Public Class FacturaControl33
     Private Sub calcular_impuesto_local(ByVal fila As Integer)
 
         If Not dgvImpuestosLocales.Rows(fila).IsNewRow Then
-            If Not IsDBNull(dgvImpuestosLocales.Rows(fila).Cells("loc_tasa")) Then
+            If Not IsDBNull(dgvImpuestosLocales.Rows(fila).Cells("loc_tasa").Value) AndAlso Not IsNothing(dgvImpuestosLocales.Rows(fila).Cells("loc_tasa").Value) AndAlso dgvImpuestosLocales.Rows(fila).Cells("loc_tasa").Value.ToString <> "" Then
                 ' ISH is computed per product line. The lines are recalculated first so
                 ' colImporteISH is current, then their amounts are summed.
                 If dgvImpuestosLocales.Rows(fila).Cells("loc_nombre").FormattedValue.ToString = "ISH" Then
@@ -578,6 +578,7 @@ Partial Public Class FacturaControl33
         If formComplementos.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             _Complementos = formComplementos._CollectionForm
         End If
+        formComplementos.Dispose()
     End Sub
 
     Private Sub chbaAutoEmail_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chbEnviarCorreo.CheckedChanged
@@ -606,6 +607,7 @@ Partial Public Class FacturaControl33
 
         End If
 
+        formADO.Dispose()
     End Sub
 
 End Class
