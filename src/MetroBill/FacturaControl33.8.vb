@@ -115,7 +115,7 @@ Partial Public Class FacturaControl33
         If txtFolio.Text.Trim = "" Then
             If txtFolio.Tag Is Nothing Then
                 Using cdv = New clsEvlaFen()
-                    cdv.obtener_numero_factura(cbxEmpresa.SelectedValue.ToString, cbxSerie.Text)
+                    cdv.obtener_numero_factura(CInt(cbxEmpresa.SelectedValue), cbxSerie.Text, Me.cbxTipoDeComprobante.SelectedValue)
                     txtFolio.Text = cdv.FacturaOriginal
                 End Using
             Else
@@ -215,7 +215,7 @@ Partial Public Class FacturaControl33
     End Function
     Private Sub txtRFCCliente_LostFocus(sender As Object, e As System.EventArgs) Handles txtRFCCliente.LostFocus
         ' 12 and 13 characters are the lengths of a company RFC and a person RFC.
-        If txtRFCCliente.Text.Length = 12 Or txtRFCCliente.Text.Length = 13 And Not _estaLlenando Then
+        If (txtRFCCliente.Text.Length = 12 Or txtRFCCliente.Text.Length = 13) And Not _estaLlenando Then
             _estaLlenando = True
             Try
                 ' Single quotes are doubled because the value is placed inside a DataTable.Select
@@ -232,6 +232,7 @@ Partial Public Class FacturaControl33
                     agregar_cliente_nuevo()
                 End If
             Catch ex As Exception
+                MessageBoxes.Show(ex.Message, "Error al buscar el cliente", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
             _estaLlenando = False
         End If
