@@ -96,7 +96,7 @@ Partial Public Class FacturaEntradaControl
                     EliminarRenglon()
                 End If
                 If e.ColumnIndex = .Cells("DESCUENTO").ColumnIndex Then
-                    If .Cells("DESCUENTO").FormattedValue Is "" Then
+                    If "".Equals(.Cells("DESCUENTO").FormattedValue) Then
                         ' A blank cell gets a default: discount 0, quantity 1, price 1, VAT 16,
                         ' IEPS 0. Writing the default raises this event again for the same cell,
                         ' and that pass recalculates the line.
@@ -250,10 +250,12 @@ Partial Public Class FacturaEntradaControl
         Dim dialogoBusqueda As New frmProductoBusqueda()
         If dialogoBusqueda.ShowDialog() = DialogResult.OK Then
             Dim indice As Integer
+            Dim agregado As Boolean = False
             ' Rows.Add inserts above the placeholder, so the added line sits at RowCount - 2.
             If dgvProductos.CurrentRow.IsNewRow Then
                 dgvProductos.Rows.Add()
                 indice = dgvProductos.RowCount - 2
+                agregado = True
             Else
                 indice = dgvProductos.CurrentRow.Index
             End If
@@ -279,9 +281,11 @@ Partial Public Class FacturaEntradaControl
                 Catch ex As Exception
                     _estaModificando = False
                     dgvProductos.EndEdit()
-                    ' On any failure the row just above the placeholder is removed. That is the
-                    ' row added above when the placeholder was current.
-                    dgvProductos.Rows.RemoveAt(dgvProductos.RowCount - 2)
+                    ' On any failure the row added above when the placeholder was current is
+                    ' removed.
+                    If agregado Then
+                        dgvProductos.Rows.RemoveAt(indice)
+                    End If
                     MessageBoxes.Show("Ocurrió un error al agregar el renglón" & vbCrLf & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End With
