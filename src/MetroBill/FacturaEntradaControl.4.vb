@@ -83,13 +83,17 @@ Partial Public Class FacturaEntradaControl
             ' becomes 42). Apostrophes in the series are doubled to keep the SQL literal intact.
             ' If the query throws, the exception is swallowed and txtFolio keeps its text.
             folioactual = conector.ejecutar_escalar("SELECT MAX(folio) FROM FACTPROV WHERE sucursal = '" & CStr(cbxEmpresa.SelectedIndex) & "' AND serie = '" & txtSerie.Text.Replace("'", "''") & "'")
-            If Not folioactual Is Nothing Or folioactual <> "" Then
+            If Not folioactual Is Nothing AndAlso folioactual <> "" Then
                 folionuevo = CInt(folioactual) + 1
                 txtFolio.Text = folionuevo.ToString
+            Else
+                txtFolio.Text = "1"
             End If
         Catch ex As Exception
 
         End Try
+
+        conector.Dispose()
 
     End Sub
 
@@ -135,7 +139,7 @@ Partial Public Class FacturaEntradaControl
                     If fila.Cells("CANTIDAD").ColumnIndex = e.ColumnIndex And CDbl(e.FormattedValue.ToString()) <= 0 Then
                         e.Cancel = True
                     End If
-                    If fila.Cells("DESCUENTO").ColumnIndex = e.ColumnIndex And CDbl(e.FormattedValue) > 0 Then
+                    If fila.Cells("DESCUENTO").ColumnIndex = e.ColumnIndex And CDbl(e.FormattedValue) > 0 AndAlso IsNumeric(fila.Cells("CANTIDAD").FormattedValue) AndAlso IsNumeric(fila.Cells("VALOR").FormattedValue) Then
                         If CDbl(e.FormattedValue) >= CDbl(fila.Cells("CANTIDAD").FormattedValue) * CDbl(fila.Cells("VALOR").FormattedValue) Then
                             e.Cancel = True
                         End If
