@@ -55,6 +55,7 @@ Partial Public Class ImportacionBDControl
                                           _totalOriginal_OF_FOLIO, _totalImportados_OF_FOLIO)
         ' This blocks until the report window is closed.
         visorResultados.ShowDialog()
+        visorResultados.Dispose()
     End Sub
 
     ''' <summary>
