@@ -63,15 +63,15 @@ Partial Public Class ImportacionBDControl
                     cadena &= "tpp_descripcion = '" & dtBaseAnterior.Rows(i).Item("Descripcion").ToString().Replace("'", "''") & "', "
                     ' A null rate in the source is stored as 0.
                     If Not IsDBNull(dtBaseAnterior.Rows(i).Item("tasaIVA")) Then
-                        ' The rate goes into the SQL through ToString, which uses the current
-                        ' culture. The statement is only valid where the decimal separator is a
-                        ' period.
-                        cadena &= "tpp_tasaiva = " & dtBaseAnterior.Rows(i).Item("tasaIVA").ToString() & ", "
+                        ' The rate goes into the SQL through Convert.ToString with the invariant
+                        ' culture, so the decimal separator is always a period whatever the
+                        ' current culture.
+                        cadena &= "tpp_tasaiva = " & Convert.ToString(dtBaseAnterior.Rows(i).Item("tasaIVA"), System.Globalization.CultureInfo.InvariantCulture) & ", "
                     Else
                         cadena &= "tpp_tasaiva = 0, "
                     End If
                     If Not IsDBNull(dtBaseAnterior.Rows(i).Item("tasaIEPS")) Then
-                        cadena &= "tpp_tasaieps = " & dtBaseAnterior.Rows(i).Item("tasaIEPS").ToString() & ", "
+                        cadena &= "tpp_tasaieps = " & Convert.ToString(dtBaseAnterior.Rows(i).Item("tasaIEPS"), System.Globalization.CultureInfo.InvariantCulture) & ", "
                     Else
                         cadena &= "tpp_tasaieps = 0, "
                     End If
@@ -80,8 +80,8 @@ Partial Public Class ImportacionBDControl
                     cadena &= "WHERE tpp_ID = " & dtBaseAnterior.Rows(i).Item("IdTipo").ToString() & ";"
 
                     ' An error reported only through mensaje_de_error shows a message box and
-                    ' execution carries on, so the record is still logged with the success icon
-                    ' and counted as imported.
+                    ' the record is then sent to the Catch, so it is logged as an error and not
+                    ' counted as imported.
                     conNueva.ejecuta_sentencia(cadena)
                     If conNueva.mensaje_de_error <> "" Then
                         MessageBoxes.Show(conNueva.mensaje_de_error)
@@ -93,12 +93,12 @@ Partial Public Class ImportacionBDControl
                     query &= dtBaseAnterior.Rows(i).Item("IdTipo").ToString() & ", "
                     query &= "'" & dtBaseAnterior.Rows(i).Item("Descripcion").ToString().Replace("'", "''") & "', "
                     If Not IsDBNull(dtBaseAnterior.Rows(i).Item("tasaIVA")) Then
-                        query &= dtBaseAnterior.Rows(i).Item("tasaIVA").ToString() & ", "
+                        query &= Convert.ToString(dtBaseAnterior.Rows(i).Item("tasaIVA"), System.Globalization.CultureInfo.InvariantCulture) & ", "
                     Else
                         query &= "0, "
                     End If
                     If Not IsDBNull(dtBaseAnterior.Rows(i).Item("tasaIEPS")) Then
-                        query &= dtBaseAnterior.Rows(i).Item("tasaIEPS").ToString() & ", "
+                        query &= Convert.ToString(dtBaseAnterior.Rows(i).Item("tasaIEPS"), System.Globalization.CultureInfo.InvariantCulture) & ", "
                     Else
                         query &= "0, "
                     End If
@@ -109,6 +109,7 @@ Partial Public Class ImportacionBDControl
                         MessageBoxes.Show(conNueva.mensaje_de_error)
                     End If
                 End If
+                If conNueva.mensaje_de_error <> "" Then Throw New Exception(conNueva.mensaje_de_error)
 
                 LabelX12Operacion.Text = "Operación " & (i + 1) & " de " & t.ToString
                 ProgressBarX1.Value += 1
@@ -173,7 +174,7 @@ Partial Public Class ImportacionBDControl
                     ' tpc_descripcion, so (0) throws, the Catch logs the record as an error and
                     ' nothing is written. ItemArray(0) assumes the first column of
                     ' cat_tipocomprobante is its ID.
-                    cadena &= "clas_tipocomprobanteID = " & dtTipoComp.Select("tpc_descripcion='" & dtBaseAnterior.Rows(i).Item("tipoDeComprobante").ToString() & "'")(0).ItemArray(0).ToString() & ", "
+                    cadena &= "clas_tipocomprobanteID = " & dtTipoComp.Select("tpc_descripcion='" & dtBaseAnterior.Rows(i).Item("tipoDeComprobante").ToString().Replace("'", "''") & "'")(0).ItemArray(0).ToString() & ", "
                     cadena &= "clas_mensaje = '" & dtBaseAnterior.Rows(i).Item("Mensaje").ToString().Replace("'", "''") & "', "
                     ' The template is set to empty on every update, replacing whatever value the
                     ' row already had.
@@ -189,7 +190,7 @@ Partial Public Class ImportacionBDControl
                     Dim query As String = "INSERT INTO cat_clasificacion VALUES ("
                     query &= dtBaseAnterior.Rows(i).Item("idTipoComprobante").ToString() & ", "
                     query &= "'" & dtBaseAnterior.Rows(i).Item("descripcionComprobante").ToString().Replace("'", "''") & "', "
-                    query &= dtTipoComp.Select("tpc_descripcion='" & dtBaseAnterior.Rows(i).Item("tipoDeComprobante").ToString() & "'")(0).ItemArray(0).ToString() & ", "
+                    query &= dtTipoComp.Select("tpc_descripcion='" & dtBaseAnterior.Rows(i).Item("tipoDeComprobante").ToString().Replace("'", "''") & "'")(0).ItemArray(0).ToString() & ", "
                     query &= "'" & dtBaseAnterior.Rows(i).Item("Mensaje").ToString().Replace("'", "''") & "', "
                     query &= "''); "
                     conNueva.ejecuta_sentencia(query)
@@ -197,6 +198,7 @@ Partial Public Class ImportacionBDControl
                         MessageBoxes.Show(conNueva.mensaje_de_error)
                     End If
                 End If
+                If conNueva.mensaje_de_error <> "" Then Throw New Exception(conNueva.mensaje_de_error)
                 LabelX12Operacion.Text = "Operación " & (i + 1) & " de " & t.ToString
                 ProgressBarX1.Value += 1
                 log.Rows(log.Rows.Count - 1).Cells(2).Value = "Importando Tipo de comprobante: " & dtBaseAnterior.Rows(i).Item("descripcionComprobante").ToString()
@@ -272,6 +274,7 @@ Partial Public Class ImportacionBDControl
                         MessageBoxes.Show(conNueva.mensaje_de_error)
                     End If
                 End If
+                If conNueva.mensaje_de_error <> "" Then Throw New Exception(conNueva.mensaje_de_error)
                 LabelX12Operacion.Text = "Operación " & (i + 1) & " de " & t.ToString
                 ProgressBarX1.Value += 1
                 log.Rows(log.Rows.Count - 1).Cells(2).Value = "Importando Régimen fiscal: " & dtBaseAnterior.Rows(i).Item("REG_DESCRIPCION").ToString()
