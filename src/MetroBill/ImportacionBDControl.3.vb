@@ -100,10 +100,10 @@ Partial Public Class ImportacionBDControl
                     sentencia &= "WHERE emp_ID = " & enteroSQL(datosOriginales.Rows(i)("sucursal")) & ";"
 
                     consultaImportados.ejecuta_sentencia(sentencia)
-                    ' A failure reported through mensaje_de_error shows a message box but does not
-                    ' leave the Try. The row is then still logged with status 0 and counted as
+                    ' A failure reported through mensaje_de_error shows a message box and then
+                    ' leaves the Try, so the row is logged with status 1 and not counted as
                     ' imported.
-                    If Not consultaImportados.mensaje_de_error = "" Then MessageBoxes.Show(consultaImportados.mensaje_de_error)
+                    If Not consultaImportados.mensaje_de_error = "" Then MessageBoxes.Show(consultaImportados.mensaje_de_error) : Throw New Exception(consultaImportados.mensaje_de_error)
                 Else
                     Dim sentencia As String = "INSERT INTO cat_empresas (emp_ID, emp_nombre, emp_curp, emp_nombrecomercial, emp_telefono, emp_sitioweb, emp_correo, emp_eslogan, emp_calle, emp_noexterior, emp_nointerior, emp_colonia, emp_localidad, emp_referencia, emp_municipio, emp_estado, emp_pais, emp_codigopostal, emp_archivocertificado, emp_archivollave, emp_clavellave, emp_carpetaxml, emp_carpetapdf, emp_archivologo, emp_leyendapagare) VALUES ("
 
@@ -134,7 +134,7 @@ Partial Public Class ImportacionBDControl
                     sentencia &= "'" & datosOriginales.Rows(i)("Pagare").ToString.Replace("'", "''") & "'); "
 
                     consultaImportados.ejecuta_sentencia(sentencia)
-                    If Not consultaImportados.mensaje_de_error = "" Then MessageBoxes.Show(consultaImportados.mensaje_de_error)
+                    If Not consultaImportados.mensaje_de_error = "" Then MessageBoxes.Show(consultaImportados.mensaje_de_error) : Throw New Exception(consultaImportados.mensaje_de_error)
                 End If
 
                 LabelX12Operacion.Text = "Operación " & (i + 1) & " de " & progressMaximo.ToString()
@@ -234,9 +234,9 @@ Partial Public Class ImportacionBDControl
 
                 consultaImportados.ejecuta_sentencia(sentencia)
 
-                ' As with companies, a reported error here still ends up as a success row and
-                ' increments _totalImportados_OF_SERIE.
-                If Not consultaImportados.mensaje_de_error = "" Then MessageBoxes.Show(consultaImportados.mensaje_de_error)
+                ' As with companies, a reported error here ends up as an error row and does not
+                ' increment _totalImportados_OF_SERIE.
+                If Not consultaImportados.mensaje_de_error = "" Then MessageBoxes.Show(consultaImportados.mensaje_de_error) : Throw New Exception(consultaImportados.mensaje_de_error)
 
                 LabelX12Operacion.Text = "Operación " & (i + 1) & " de " & progressMaximo.ToString()
 
