@@ -64,10 +64,11 @@ Partial Public Class ImportacionBDControl
                     smtptexto &= "smtp_ssl = " & CInt(dt.Rows(h).Item("ssl")) & " "
                     smtptexto &= "WHERE smtp_empresaID = " & dt.Rows(h).Item("sucursal").ToString & ";"
                     bd.ejecuta_sentencia(smtptexto)
-                    ' A non-empty error message only shows a message box. The row is still logged
-                    ' as imported and counted below.
+                    ' A non-empty error message shows a message box and sends the row to the
+                    ' Catch, where it is logged as an error and not counted.
                     If bd.mensaje_de_error <> "" Then
                         MessageBoxes.Show(bd.mensaje_de_error)
+                        Throw New Exception(bd.mensaje_de_error)
                     End If
                 Else
                     ' There is no column list, so the value order must match the cat_smtp column
@@ -86,6 +87,7 @@ Partial Public Class ImportacionBDControl
                     bd.ejecuta_sentencia(smtpInsert)
                     If bd.mensaje_de_error <> "" Then
                         MessageBoxes.Show(bd.mensaje_de_error)
+                        Throw New Exception(bd.mensaje_de_error)
                     End If
                 End If
 
@@ -150,6 +152,7 @@ Partial Public Class ImportacionBDControl
                 bd.ejecuta_sentencia(sentencia)
                 If bd.mensaje_de_error <> "" Then
                     MessageBoxes.Show(bd.mensaje_de_error)
+                    Throw New Exception(bd.mensaje_de_error)
                 End If
                 Me.LabelX12Operacion.Text = "Operación " & (h + 1) & " de " & total.ToString
                 Me.ProgressBarX1.Value += 1
@@ -212,6 +215,7 @@ Partial Public Class ImportacionBDControl
                     bd.ejecuta_sentencia(sentenciaUpdate)
                     If bd.mensaje_de_error <> "" Then
                         MessageBoxes.Show(bd.mensaje_de_error)
+                        Throw New Exception(bd.mensaje_de_error)
                     End If
                 Else
                     ' The value order must match the cat_perfiles columns: ID, descripcion,
@@ -224,6 +228,7 @@ Partial Public Class ImportacionBDControl
                     bd.ejecuta_sentencia(sentenciaInsert)
                     If bd.mensaje_de_error <> "" Then
                         MessageBoxes.Show(bd.mensaje_de_error)
+                        Throw New Exception(bd.mensaje_de_error)
                     End If
                 End If
                 Me.LabelX12Operacion.Text = "Operación " & (h + 1) & " de " & total.ToString
