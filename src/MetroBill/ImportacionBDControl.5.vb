@@ -84,10 +84,10 @@ Partial Public Class ImportacionBDControl
                     sentencia &= "WHERE usr_ID = " & CLng(dtbUsuariosVIejo.Rows(I).Item("idUsuario").ToString()).ToString() & ";"
 
                     conexionBDNuevo.ejecuta_sentencia(sentencia)
-                    ' A failure reported only through mensaje_de_error shows a message but does
-                    ' not throw, so the user is still counted below.
+                    ' A failure reported only through mensaje_de_error is raised here, so the
+                    ' user goes to the Catch and is not counted below.
                     If Not conexionBDNuevo.mensaje_de_error = "" Then
-                        MessageBoxes.Show(conexionBDNuevo.mensaje_de_error)
+                        Throw New Exception(conexionBDNuevo.mensaje_de_error)
                     End If
 
 
@@ -107,7 +107,7 @@ Partial Public Class ImportacionBDControl
                     sentenciaInsercion &= "" & CInt(dtbUsuariosVIejo.Rows(I).Item("estatus")).ToString & ");"
                     conexionBDNuevo.ejecuta_sentencia(sentenciaInsercion)
                     If Not conexionBDNuevo.mensaje_de_error = "" Then
-                        MessageBoxes.Show(conexionBDNuevo.mensaje_de_error)
+                        Throw New Exception(conexionBDNuevo.mensaje_de_error)
                     End If
 
                 End If
@@ -135,6 +135,9 @@ Partial Public Class ImportacionBDControl
             End Try
 
         Next
+
+        conexionBDNuevo.Dispose()
+        conexionBDViejo.Dispose()
 
     End Sub
 
@@ -166,10 +169,11 @@ Partial Public Class ImportacionBDControl
         Me.ProgressBarX1.Maximum = dtbFoliosVIejo.Rows.Count
 
         _totalOriginal_OF_FOLIO = dtbFoliosVIejo.Rows.Count
-        ' The Try wraps the whole loop, so one exception stops every remaining invoice. Invoices
+        ' Each invoice has its own Try, so one exception skips only that invoice. Invoices
         ' already committed stay.
         Try
             For i As Integer = 0 To dtbFoliosVIejo.Rows.Count - 1
+                Try
                 With dtbFoliosVIejo.Rows(i)
 
                     Dim condicionPagoID As Integer = ObtenercondicionPago(.Item("condicionesDePago").ToString())
@@ -209,10 +213,9 @@ Partial Public Class ImportacionBDControl
                             importeIEPS = dtbFoliosDetalleViejo.Rows(j)("importeIEPS")
                         End If
 
-                        ' CInt rounds to the nearest integer, halves to even: a quantity of 2.5 is
-                        ' stored as 2 and 3.5 as 4. The IVA and IEPS rates are rounded the same
-                        ' way.
-                        sentencia = "INSERT INTO top_conceptos (det_cfdiID,det_productoID,det_cantidad,det_valorunitario,det_importe,det_descuento,det_tasaiva,det_importeiva,det_tasaieps,det_importeieps,det_tasaivaret,det_importeivaret)VALUES (@ID," & productoID & "," & CInt(dtbFoliosDetalleViejo.Rows(j)("cantidad")).ToString() & "," & CStr(CDbl(dtbFoliosDetalleViejo.Rows(j)("valorUnitario"))) & "," & CStr(CDbl(dtbFoliosDetalleViejo.Rows(j)("importe"))) & "," & CStr(CDbl(dtbFoliosDetalleViejo.Rows(j)("descuento"))) & "," & CInt(dtbFoliosDetalleViejo.Rows(j)("tasaIVA")).ToString() & "," & CStr(CDbl(dtbFoliosDetalleViejo.Rows(j)("importeIVA"))) & "," & CInt(dtbFoliosDetalleViejo.Rows(j)("tasaIEPS")).ToString() & "," & importeIEPS & ",0,0);"
+                        ' The quantity and the IVA and IEPS rates are written as doubles, so a
+                        ' fractional part is kept.
+                        sentencia = "INSERT INTO top_conceptos (det_cfdiID,det_productoID,det_cantidad,det_valorunitario,det_importe,det_descuento,det_tasaiva,det_importeiva,det_tasaieps,det_importeieps,det_tasaivaret,det_importeivaret)VALUES (@ID," & productoID & "," & CStr(CDbl(dtbFoliosDetalleViejo.Rows(j)("cantidad"))) & "," & CStr(CDbl(dtbFoliosDetalleViejo.Rows(j)("valorUnitario"))) & "," & CStr(CDbl(dtbFoliosDetalleViejo.Rows(j)("importe"))) & "," & CStr(CDbl(dtbFoliosDetalleViejo.Rows(j)("descuento"))) & "," & CStr(CDbl(dtbFoliosDetalleViejo.Rows(j)("tasaIVA"))) & "," & CStr(CDbl(dtbFoliosDetalleViejo.Rows(j)("importeIVA"))) & "," & CStr(CDbl(dtbFoliosDetalleViejo.Rows(j)("tasaIEPS"))) & "," & importeIEPS & ",0,0);"
                         instrucciones.Add(sentencia)
                     Next
 
@@ -258,6 +261,9 @@ Partial Public Class ImportacionBDControl
                     End If
 
                 End With
+                Catch ex As Exception
+                    MessageBoxes.Show(ex.Message)
+                End Try
 
                 ' Clearing here keeps each transaction to one invoice. Without it, every later
                 ' call would resend the earlier invoices.
@@ -345,7 +351,7 @@ Partial Public Class ImportacionBDControl
 
         For I As Integer = 0 To _dtbcondicionesPago.Rows.Count - 1
             If _dtbcondicionesPago.Rows(I).Item("condicionesDePago").ToString = "" Then
-                sentencia = "INSERT INTO cat_condicionespago(cond_codigo,cond_descripcion) Values('" & I & "',' '); "
+                sentencia = "INSERT INTO cat_condicionespago(cond_codigo,cond_descripcion) Values('" & (I + 1) & "',' '); "
                 conexionBDNuevo.ejecuta_sentencia(sentencia)
                 _strMensajeDeError = conexionBDNuevo.mensaje_de_error
             Else
@@ -380,6 +386,7 @@ Partial Public Class ImportacionBDControl
 
         CargarTablasTemporales()
         conexionBDNuevo.Dispose()
+        conexionBDViejo.Dispose()
 
         GC.Collect()
 
