@@ -55,9 +55,12 @@ Partial Public Class ImportacionBDControl
                         Else
                             _DecProdprecio = _dtbtablaProductosViejo(i).Item("P1_L1")
                         End If
-                        ' P1_TIPO has no null default. A failed conversion here jumps to the Catch
-                        ' and ends the loop, leaving the remaining rows unimported.
-                        _IntProdTipo = _dtbtablaProductosViejo(i).Item("P1_TIPO")
+                        ' A null P1_TIPO uses type ID 1, like the other null defaults above.
+                        If IsDBNull(_dtbtablaProductosViejo(i).Item("P1_TIPO")) Then
+                            _IntProdTipo = 1
+                        Else
+                            _IntProdTipo = _dtbtablaProductosViejo(i).Item("P1_TIPO")
+                        End If
                         ' A null unit uses unit ID 1. Otherwise the old unit value is mapped
                         ' through ObtenerUnidadID.
                         If IsDBNull(_dtbtablaProductosViejo(i).Item("P1_UM")) Then
