@@ -75,10 +75,10 @@ Partial Public Class ImportacionBDControl
                 Else
                     _Inttipopersona = 2
                 End If
-                ' Only word characters, dots, @ and hyphens survive, so apostrophes are removed;
+                ' Only word characters, dots, @, ampersands and hyphens survive, so apostrophes are removed;
                 ' that is why the RFC goes into the INSERT without the quote doubling used for the
                 ' other text fields.
-                _Strrfc = System.Text.RegularExpressions.Regex.Replace(_Strrfc, "[^\w\.@-]", "")
+                _Strrfc = System.Text.RegularExpressions.Regex.Replace(_Strrfc, "[^\w\.@&-]", "")
                 ' Referencia and fax are always empty and the vendor is fixed at 1. Every text
                 ' value except the RFC has its single quotes doubled.
                 instruccionV3 = "INSERT INTO cat_clientes(cli_codigo,cli_tipopersonaID,cli_razonsocial,cli_referencia,cli_calle,cli_noExt,cli_noInt,cli_municipio,cli_estado,cli_colonia,cli_localidad,cli_CP,cli_correo,cli_telefono,cli_fax,cli_pais,cli_rfc,cli_metodopagoID, cli_numeropago, cli_vendedorID)VALUES('" & _Strcodigocliente & "'," & _Inttipopersona & ",'" & Replace(_Strrazon, "'", "''") & "','" & Replace(_Strreferencia, "'", "''") & "','" & Replace(_Strcalle, "'", "''") & "','" & Replace(_StrnoExt, "'", "''") & "','" & Replace(_StrnoInt, "'", "''") & "','" & Replace(_Strmunicipio, "'", "''") & "','" & Replace(_Strestado, "'", "''") & "','" & Replace(_Strcolonia, "'", "''") & "','" & Replace(_Strlocalida, "'", "''") & "','" & Replace(_Strcp, "'", "''") & "','" & Replace(_Strcorreo, "'", "''") & "','" & Replace(_Strtelefono, "'", "''") & "','" & Replace(_Strfax, "'", "''") & "','" & Replace(_Strpais, "'", "''") & "','" & _Strrfc & "'," & contIDcliente & ", '" & Replace(_StrNumCtaPago, "'", "''") & "',1)"
@@ -180,7 +180,7 @@ CType(My.Settings.TipoConexion, clsConectorBD.clsConectorBD.tipo_de_conexion))
                         ' The price is converted implicitly, so a null or non-numeric value
                         ' throws. The Catch at 249 then ends all remaining products, though the
                         ' catalog is still reloaded afterwards.
-                        _DecProdprecio = _dtbtablaProductosViejo(iprod)("precio")
+                        _DecProdprecio = _dtbtablaProductosViejo.Rows(iprod).Item("precio")
 
                         ' Every imported product gets type 1. Cost and profit are set to zero at
                         ' 198 and 199.
