@@ -49,7 +49,7 @@ Partial Public Class ImportacionBDControl
                     log.Rows(log.Rows.Count - 1).Cells(4).Value = DateTime.Now.Date + " " + DateTime.Now.Hour.ToString("00") + ":" + DateTime.Now.Minute.ToString("00") + ":" + DateTime.Now.Second.ToString("00") + ":" + DateTime.Now.Millisecond.ToString("000")
                 Else
                     log.Rows.Add()
-                    log.Rows(log.Rows.Count - 1).Cells(2).Value = "Error al Importacion de Empresa" + _strMensajeDeError
+                    log.Rows(log.Rows.Count - 1).Cells(2).Value = "Error al Importacion de Empresa" + conexionWeb.mensaje_de_error
                     log.Rows(log.Rows.Count - 1).Cells(0).Value = listaImagenes.Images(1)
                     log.Rows(log.Rows.Count - 1).Cells(3).Value = 1
                     log.Rows(log.Rows.Count - 1).Cells(4).Value = DateTime.Now.Date + " " + DateTime.Now.Hour.ToString("00") + ":" + DateTime.Now.Minute.ToString("00") + ":" + DateTime.Now.Second.ToString("00") + ":" + DateTime.Now.Millisecond.ToString("000")
@@ -132,7 +132,7 @@ Partial Public Class ImportacionBDControl
                         log.Rows(log.Rows.Count - 1).Cells(4).Value = DateTime.Now.Date + " " + DateTime.Now.Hour.ToString("00") + ":" + DateTime.Now.Minute.ToString("00") + ":" + DateTime.Now.Second.ToString("00") + ":" + DateTime.Now.Millisecond.ToString("000")
                     Else
                         log.Rows.Add()
-                        log.Rows(log.Rows.Count - 1).Cells(2).Value = "Error al Importacion de Empresa" + _strMensajeDeError
+                        log.Rows(log.Rows.Count - 1).Cells(2).Value = "Error al Importacion de Empresa" + conexionWeb.mensaje_de_error
                         log.Rows(log.Rows.Count - 1).Cells(0).Value = listaImagenes.Images(1)
                         log.Rows(log.Rows.Count - 1).Cells(3).Value = 1
                         log.Rows(log.Rows.Count - 1).Cells(4).Value = DateTime.Now.Date + " " + DateTime.Now.Hour.ToString("00") + ":" + DateTime.Now.Minute.ToString("00") + ":" + DateTime.Now.Second.ToString("00") + ":" + DateTime.Now.Millisecond.ToString("000")
@@ -193,6 +193,8 @@ Partial Public Class ImportacionBDControl
 
         Next
 
+        localConexion.Dispose()
+        conexionWeb.Dispose()
     End Sub
     ''' <summary>
     ''' Obtine el ID de la ForPag de la fuente, en relacion a la ForPag de la BDWeb
@@ -317,7 +319,7 @@ Partial Public Class ImportacionBDControl
         codigoCliente = codigoCliente.Trim
 
         Try
-            Dim resultado() As DataRow = _dtbCliente.Select("cli_codigo='" & codigoCliente & "'")
+            Dim resultado() As DataRow = _dtbCliente.Select("cli_codigo='" & codigoCliente.Replace("'", "''") & "'")
 
             If resultado.Length > 0 Then
                 ' The first column of the matched row is taken as the ID, so the table's column
@@ -325,7 +327,7 @@ Partial Public Class ImportacionBDControl
                 id = resultado(0).ItemArray(0)
             Else
 
-                resultado = _dtbCliente.Select("cli_razonsocial like '%" & codigoCliente & "%'")
+                resultado = _dtbCliente.Select("cli_razonsocial like '%" & codigoCliente.Replace("'", "''") & "%'")
 
                 If resultado.Length = 0 Then
                     resultado = _dtbCliente.Select("cli_razonsocial='CLIENTE GENERAL'")
@@ -360,7 +362,7 @@ Partial Public Class ImportacionBDControl
         Try
             ' Both description and code must match after trimming, otherwise 'PRODUCTO GENÉRICO'
             ' is used. If that row is missing too, the function returns 0.
-            Dim resultado() As DataRow = _dtbProductos.Select("prod_descripcion='" & descripcion & "' AND prod_codigo='" & codigo & "'")
+            Dim resultado() As DataRow = _dtbProductos.Select("prod_descripcion='" & descripcion.Replace("'", "''") & "' AND prod_codigo='" & codigo.Replace("'", "''") & "'")
             If resultado.Length > 0 Then
                 id = resultado(0).ItemArray(0)
             Else
