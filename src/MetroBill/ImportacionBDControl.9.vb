@@ -146,6 +146,7 @@ Partial Public Class ImportacionBDControl
         ' This must run before any Obtener method, because the lookups read only these tables and
         ' never query the database.
         Dim Conector As New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, My.Settings.TipoConexion)
+        Try
 
         _dtbEmpresa = Conector.consultar_tabla("Select * From cat_empresas")
         _dtbmoneda = Conector.consultar_tabla("Select * From cat_monedas")
@@ -161,8 +162,10 @@ Partial Public Class ImportacionBDControl
         _dtbBancos = Conector.consultar_tabla("Select * From cat_bancos")
 
 
-        ' This line is reached only when every query above returns without throwing.
+        Finally
+        ' This line runs whether or not the queries above throw.
         Conector.Dispose()
+        End Try
         GC.Collect()
     End Sub
 
