@@ -146,11 +146,12 @@ Partial Public Class ImportacionBDControl
             botonVerResultados.Visible = True
 
             mostrarResultados()
+            Return True
         Else
             MessageBoxes.Show("La ruta de la base de datos a importar es incorrecta")
         End If
 
-        Return Nothing
+        Return False
     End Function
 
     ''' <summary>
