@@ -42,6 +42,7 @@ Public Class ImportacionXmlsControl
     ''' </summary>
     Private _idEmpresa As Integer = 1
     Private _cadenaConexion As String
+    Private _catalogosCargados As Boolean = False
     Private regimenes As New List(Of String)
 
     Public Property Commands() As MetroBillCommands
@@ -115,16 +116,23 @@ Public Class ImportacionXmlsControl
 
     ''' <summary>
     ''' Processes every XML file in RutaDeCarpeta, then creates the series and tax regimes that the
-    ''' imported invoices refer to. The folder check reads the textbox, but the files are listed
-    ''' from RutaDeCarpeta, which only the folder dialog sets.
+    ''' imported invoices refer to. RutaDeCarpeta is taken from the textbox, which the folder
+    ''' dialog also fills.
     ''' </summary>
     Public Sub ImportarXmls()
+        If Not _catalogosCargados Then
+            MessageBox.Show("No se pudieron cargar los catálogos de la base de datos. " & _MensajeDeError, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
 
         '---------------------------------------
         'Validamos que se haya especificado la carpeta
         '---------------------------------------
 
         If Not String.IsNullOrEmpty(Me.txtCarpetaXML.Text) Then
+            Me.RutaDeCarpeta = Me.txtCarpetaXML.Text
+            _contado_Total = 0
+            _contador_Malo = 0
             '---------------------------------------
             'Indicamos cuantos archivos se van a procesar
             '---------------------------------------
@@ -137,7 +145,7 @@ Public Class ImportacionXmlsControl
                 '--------------------------------
                 'Validamos que solo se procesen los archivos XML
                 '--------------------------------
-                If Path.GetExtension(archivo) = ".xml" OrElse Path.GetExtension(archivo) = ".XML" Then
+                If String.Equals(Path.GetExtension(archivo), ".xml", StringComparison.OrdinalIgnoreCase) Then
                     '--------------------------------
                     'Cargamos el archivo XML para ser procesado
                     '--------------------------------
@@ -165,8 +173,8 @@ Public Class ImportacionXmlsControl
                         Me.pgbProgreso.Value = Me.Contador
                     End If
                 Else
-                    ' Only extensions spelled exactly ".xml" or ".XML" are imported. Every other
-                    ' file in the folder, including ".Xml", raises one warning box. The progress
+                    ' Only files with the .xml extension, in any letter case, are imported. Every
+                    ' other file in the folder raises one warning box. The progress
                     ' maximum counts every file in the folder, not just the XML ones.
                     MessageBox.Show("Por Favor introdusca un archivo XML valido", "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 End If
@@ -241,8 +249,8 @@ Public Class ImportacionXmlsControl
         'Se reinician los valores al terminar
         '--------------------------------
         Me.pgbProgreso.Maximum = 0
-        ' Only the progress bar and _Contador_Correcto are reset. _contado_Total and
-        ' _contador_Malo keep growing across runs of this control.
+        ' Only the progress bar and _Contador_Correcto are reset here. _contado_Total and
+        ' _contador_Malo keep this run's totals until the next import starts.
         Me.pgbProgreso.Value = 0
         _Contador_Correcto = 0
 
@@ -470,8 +478,8 @@ Public Class ImportacionXmlsControl
                 cmd = Nothing
                 CnxBD.Close()
             Catch ex As Exception
-                ' If the header insert fails, idcfd keeps its earlier value. The line loop below
-                ' still runs.
+                ' If the header insert fails, idcfd stays 0 and the line loop below stores no
+                ' lines.
                 _contador_Malo += 1
                 _MensajeDeError = ex.Message
                 CnxBD.Close()
@@ -481,6 +489,7 @@ Public Class ImportacionXmlsControl
             'Insertamos el detalle del documento
             '--------------------------------
             For i As Integer = 0 To xml.Tables("Concepto").Rows.Count - 1
+                If idcfd = 0 Then Exit For
 
                 ' cantidad, valorUnitario and importe are converted implicitly from the XML text.
                 ' A missing or non-numeric value throws out of the import.
@@ -495,8 +504,9 @@ Public Class ImportacionXmlsControl
                 Dim productoID As Decimal = ObteneridProducto(descripcion)
 
 
-                ' Retencion and Traslado are the document-wide tables, not per-line ones, so every
-                ' line gets the same tax values. When several rows share a tax, the last row wins.
+                ' Retencion and Traslado are the document-wide tables, not per-line ones. Every
+                ' line gets the same retention values, while transferred tax amounts are split by
+                ' each line's share of the subtotal. When several rows share a tax, the last row wins.
                 If Not xml.Tables("Retencion") Is Nothing Then
                     Dim tabla As DataTable = xml.Tables("Retencion")
                     For j As Integer = 0 To tabla.Rows.Count - 1
@@ -518,10 +528,10 @@ Public Class ImportacionXmlsControl
                     For j As Integer = 0 To tabla.Rows.Count - 1
                         If tabla.Rows(j)("impuesto").ToString = "IVA" Then
                             IVAX = tabla.Rows(j)("tasa")
-                            IvaD = tabla.Rows(j)("importe")
+                            IvaD = If(subTotal <> 0, Convert.ToDecimal(tabla.Rows(j)("importe")) * importe / Convert.ToDecimal(subTotal), 0D)
                         ElseIf tabla.Rows(j)("impuesto").ToString = "IEPS" Then
                             IepsX = tabla.Rows(j)("tasa")
-                            IepsD = tabla.Rows(j)("importe")
+                            IepsD = If(subTotal <> 0, Convert.ToDecimal(tabla.Rows(j)("importe")) * importe / Convert.ToDecimal(subTotal), 0D)
                         End If
                     Next
                 End If
@@ -653,6 +663,7 @@ Public Class ImportacionXmlsControl
 
                 End If
             End If
+            conector.Dispose()
             Return idMetodo
 
         Catch ex As Exception
@@ -743,14 +754,14 @@ Public Class ImportacionXmlsControl
             Return idclasificacion
         End If
 
-        If ArchivoXML.IndexOf("tipoDeComprobante=""egreso""") <> -1 Then
-            'devoluciones y bonificaciones
-            idclasificacion = CLAS_FACTURA_TERCEROS
+        If ArchivoXML.IndexOf("tipoDeComprobante=""egreso""") <> -1 And ArchivoXML.IndexOf("<nomina:Nomina") <> -1 Then
+            idclasificacion = 7
             Return idclasificacion
         End If
 
-        If ArchivoXML.IndexOf("tipoDeComprobante=""egreso""") <> -1 And ArchivoXML.IndexOf("<nomina:Nomina") <> -1 Then
-            idclasificacion = 7
+        If ArchivoXML.IndexOf("tipoDeComprobante=""egreso""") <> -1 Then
+            'devoluciones y bonificaciones
+            idclasificacion = CLAS_FACTURA_TERCEROS
             Return idclasificacion
         End If
 
@@ -849,8 +860,8 @@ Public Class ImportacionXmlsControl
     ''' <returns></returns>
     ''' <remarks></remarks>
     Private Function InsertarProducto(ByVal Concepto As DataTable) As Integer
-        ' Creates a product from the first row of the Concepto table, whichever line is being
-        ' imported. It returns 0 on failure, and ObteneridProducto then uses PRODUCTO GENÉRICO.
+        ' Creates a product from the first row of the Concepto table it is given. It returns 0
+        ' on failure, and ObteneridProducto then uses PRODUCTO GENÉRICO.
         Try
             Dim idProducto As Integer = 0
             Dim dt As DataTable
@@ -875,7 +886,7 @@ Public Class ImportacionXmlsControl
                 tipoid = 1
                 costo = Convert.ToDouble(Concepto.Rows(0)("valorUnitario"))
                 precio = Convert.ToDouble(Concepto.Rows(0)("importe"))
-                ' The cost is the first line's unit value and the price is the first line's
+                ' The cost is the given line's unit value and the price is the given line's
                 ' amount. The numbers are concatenated into the SQL, so their text form depends on
                 ' the current culture.
                 sentencia = "INSERT INTO cat_productos(prod_codigo,prod_descripcion,prod_costo,prod_utilidad,prod_precio,prod_tipoID,prod_proveedorID,prod_unidadID)VALUES('" + codigo.Replace("'", "''") + "','" + descripcion.Replace("'", "''") + "'," & costo & ",1," & precio & "," & tipoid & ",1," & unidadId & ")"
@@ -885,7 +896,7 @@ Public Class ImportacionXmlsControl
                     _dtProducto = conector.consultar_tabla("SELECT * FROM cat_productos")
                     ' The new id is found by description in the reloaded cache. The first product
                     ' with that description wins.
-                    filasEncontradas = _dtProducto.Select("prod_descripcion='" & descripcion & "'")
+                    filasEncontradas = _dtProducto.Select("prod_descripcion='" & descripcion.Replace("'", "''") & "'")
                     idProducto = Convert.ToInt32(filasEncontradas(0).ItemArray(0))
                 Else
                     MessageBox.Show("No se puede insertar el producto a la tabla, el error: " + conector.mensaje_de_error, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -894,6 +905,7 @@ Public Class ImportacionXmlsControl
                 filasEncontradas = dt.Select("prod_codigo='" + codigo + "'")
                 idProducto = Convert.ToInt32(filasEncontradas(0).ItemArray(0))
             End If
+            conector.Dispose()
 
             Return idProducto
 
@@ -921,7 +933,14 @@ Public Class ImportacionXmlsControl
             Else
 
                 If m_Xml.Tables("Concepto").Columns.Contains("noIdentificacion") Then
-                    idproducto = InsertarProducto(m_Xml.Tables("Concepto"))
+                    Dim conceptoLinea As DataTable = m_Xml.Tables("Concepto").Clone()
+                    For Each fila As DataRow In m_Xml.Tables("Concepto").Rows
+                        If fila("descripcion").ToString.Replace("'", "") = descripcion Then
+                            conceptoLinea.ImportRow(fila)
+                            Exit For
+                        End If
+                    Next
+                    idproducto = InsertarProducto(conceptoLinea)
                     If idproducto = 0 Then
                         ' PRODUCTO GENÉRICO is inserted by cargaDatos when it is missing. If it
                         ' still isn't found, the id stays 0 and the error message is set.
@@ -1156,8 +1175,8 @@ Public Class ImportacionXmlsControl
     End Function
 
     ''' <summary>
-    ''' Loads the catalogue caches used by the lookup functions. If it fails, the error only lands
-    ''' in _MensajeDeError, which the next Importar clears.
+    ''' Loads the catalogue caches used by the lookup functions. If it fails, the error lands in
+    ''' _MensajeDeError and ImportarXmls will not run until a load succeeds.
     ''' </summary>
     Public Sub cargaDatos()
         Try
@@ -1177,9 +1196,14 @@ Public Class ImportacionXmlsControl
                 conector.ejecuta_sentencia("INSERT INTO cat_productos(prod_codigo,prod_descripcion,prod_costo,prod_utilidad,prod_precio,prod_tipoID,prod_proveedorID,prod_unidadID)VALUES('00001','PRODUCTO GENÉRICO',1,1,1,1,1,1)")
                 _dtProducto = conector.consultar_tabla("Select * From cat_productos")
             End If
+            ' A query that fails gives an empty table and no exception, so the connector's error
+            ' decides whether the catalogues count as loaded.
+            _MensajeDeError = conector.mensaje_de_error
             conector.Dispose()
+            _catalogosCargados = (_MensajeDeError = "")
 
         Catch ex As Exception
+            _catalogosCargados = False
             _MensajeDeError = ex.Message
         End Try
 
@@ -1223,8 +1247,8 @@ Public Class ImportacionXmlsControl
     End Sub
 
     ''' <summary>
-    ''' RutaDeCarpeta is set only here. Text typed directly into txtCarpetaXML is not used for
-    ''' listing files.
+    ''' Fills RutaDeCarpeta and txtCarpetaXML. ImportarXmls takes RutaDeCarpeta from the textbox,
+    ''' so a typed path is used as well.
     ''' </summary>
     Private Sub buttonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBuscarCarpeta.Click
         Me.folderBrowserDialog1.Description = "Selecione la carpeta de sus XML"
