@@ -70,6 +70,7 @@ Partial Public Class IncapacidadesControl
                 ctlIncapacidades.actualizaIncapacidades(dgvIncapacidades.DataSource)
             Catch ex As Exception
                 MessageBoxes.Show("Ocurrió un error guardar" & vbNewLine & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                bd.Dispose()
                 Exit Function
             End Try
 
@@ -77,6 +78,7 @@ Partial Public Class IncapacidadesControl
             ' the function returns False.
             If ctlIncapacidades.mensajeDeError <> "" Then
                 MessageBoxes.Show("Ocurrió un error guardar" & vbNewLine & ctlIncapacidades.mensajeDeError, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                bd.Dispose()
             Else
                 MessageBoxes.Show("Información guardada con éxito", "Éxito", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Guardar = True
@@ -91,8 +93,8 @@ Partial Public Class IncapacidadesControl
         Dim bd As New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, My.Settings.TipoConexion)
         Dim ctlIncapacidades As New clsIncapacidades
         dgvIncapacidades.DataSource = ctlIncapacidades.obtenerIncapacidades
-        If bd.mensaje_de_error <> "" Then
-            MessageBoxes.Show("Hubo un error al realizar la consulta" & vbNewLine & "Contacte a soporte técnico" & vbNewLine & bd.mensaje_de_error, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        If ctlIncapacidades.mensajeDeError <> "" Then
+            MessageBoxes.Show("Hubo un error al realizar la consulta" & vbNewLine & "Contacte a soporte técnico" & vbNewLine & ctlIncapacidades.mensajeDeError, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
         bd.Dispose()
         GC.Collect()
