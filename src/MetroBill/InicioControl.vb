@@ -35,20 +35,20 @@ Partial Public Class InicioControl
         arrDescripcion(0) = "En esta sección encontrarás todas las operaciones para la facturación y administración de tus folios, asi como reportes y registro de elementos."
         arrDescripcion(1) = "En esta sección encontrarás las configuraciones necesarias para personalizar tu evlafen."
         arrDescripcion(2) = "En esta sección encontrarás todas las operaciones para poder facturar tu nómina en CFDI y además administrar todos los catálogos que se utilizan."
-        arrDescripcion(3) = "En esta sección encontrarás todas las operaciones para poder generar tu contabilidad electrónica."
-        arrDescripcion(4) = "En esta sección podrá ingresar, validar y gestionar la facturación hecha a su empresa."
-        arrDescripcion(5) = "En esta sección encontrarás pequeñas utilerías que facilitarán el uso de la aplicación y/o que brindan mayor seguridad a la misma."
+        arrDescripcion(5) = "En esta sección encontrarás todas las operaciones para poder generar tu contabilidad electrónica."
+        arrDescripcion(6) = "En esta sección podrá ingresar, validar y gestionar la facturación hecha a su empresa."
+        arrDescripcion(3) = "En esta sección encontrarás pequeñas utilerías que facilitarán el uso de la aplicación y/o que brindan mayor seguridad a la misma."
         ' NombreProducto is read once here; changing the setting later does not refresh this text.
-        arrDescripcion(6) = "En esta sección encontrarás la ayuda necesaria para configurar " & My.Settings.NombreProducto & " con tu información."
+        arrDescripcion(4) = "En esta sección encontrarás la ayuda necesaria para configurar " & My.Settings.NombreProducto & " con tu información."
 
         'Ponemos los títulos de cada categoria
         arrTitulos(0) = "Acciones"
         arrTitulos(1) = "Configuración"
         arrTitulos(2) = "Nómina"
-        arrTitulos(3) = "Contabilidad"
-        arrTitulos(4) = "Validaciones"
-        arrTitulos(5) = "Utilerías"
-        arrTitulos(6) = "Tutorial"
+        arrTitulos(5) = "Contabilidad"
+        arrTitulos(6) = "Validaciones"
+        arrTitulos(3) = "Utilerías"
+        arrTitulos(4) = "Tutorial"
 
         ' All five pages share one Command instance, so runCommand_Executed receives every page's
         ' request and tells them apart by the sender's CommandParameter.
@@ -292,6 +292,10 @@ Partial Public Class InicioControl
             Me.pagNomina.TileRegimenEmp.Command = Nothing
             Me.pagNomina.TileEmployee.Command = Nothing
             Me.pagNomina.TileOtrospagos.Command = Nothing
+            Me.pagNomina.TilePercepciones.Command = Nothing
+            Me.pagNomina.TileIncapacidades.Command = Nothing
+            Me.pagNomina.TileTipoJornadas.Command = Nothing
+            Me.pagNomina.TilePeriodicidad.Command = Nothing
 
             Me.pagUtilerias.TileChangeUser.Command = Nothing
             Me.pagUtilerias.TileProfiles.Command = Nothing
@@ -300,6 +304,9 @@ Partial Public Class InicioControl
             Me.pagUtilerias.TileScript.Command = Nothing
             Me.pagUtilerias.TileContabilidad.Command = Nothing
             Me.pagUtilerias.TileSales.Command = Nothing
+            Me.pagUtilerias.TileImportBD.Command = Nothing
+            Me.pagUtilerias.TileImportacionXmls.Command = Nothing
+            Me.pagUtilerias.TilePrinter.Command = Nothing
 
             Me.pagInicio.TileInicialSettings.Command = Nothing
             Me.pagInicio.TileManual.Command = Nothing
