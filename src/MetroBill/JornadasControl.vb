@@ -53,12 +53,14 @@ Public Class JornadasControl
             Catch ex As Exception
                 MessageBoxes.Show("Ocurrió un error guardar" & vbCrLf & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 ' Leaving here returns False, the same as a cancelled confirmation.
+                clsRegimen.Dispose()
                 Exit Function
             End Try
             ' clsJornadas reports errors through mensajeDeError as well as by throwing, so both
             ' need checking.
             If clsRegimen.mensajeDeError <> "" Then
                 MessageBoxes.Show("Ocurrió un error guardar" & vbCrLf & clsRegimen.mensajeDeError, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                clsRegimen.Dispose()
                 Exit Function
             Else
                 MessageBoxes.Show("Información guardada con éxito", "Éxito", MessageBoxButtons.OK, MessageBoxIcon.Information)
