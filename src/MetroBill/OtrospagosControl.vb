@@ -4,6 +4,8 @@ Namespace MetroBill
 Public Class OtrospagosControl
     Public _estaLlenando As Boolean = False
     Public Generar As Boolean = False
+    ' Company whose rows the grid is showing after the last filter that completed.
+    Private _empresaFiltrada As Object = Nothing
     Private _Commands As MetroBillCommands
 
     Public Property Commands() As MetroBillCommands
@@ -63,6 +65,7 @@ Public Class OtrospagosControl
                 clase.actualiza_Otrospagos(dgvOtrospagos.DataSource)
             Catch ex As Exception
                 MessageBoxes.Show("Ocurrió un error guardar" + vbNewLine + ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                clase.Dispose()
                 Exit Function
             End Try
 
@@ -75,6 +78,7 @@ Public Class OtrospagosControl
                 Guardar = True
                 GC.Collect()
             End If
+            clase.Dispose()
 
         End If
 
@@ -97,6 +101,7 @@ Public Class OtrospagosControl
             _estaLlenando = True
             clase_empresa.colocar_empresas(cbxEmpresa)
             _estaLlenando = False
+            If cbxEmpresa.SelectedIndex > -1 Then filtrarOtrospagosEmpresa(cbxEmpresa.SelectedValue.ToString)
         End Using
 
 
@@ -188,9 +193,17 @@ Public Class OtrospagosControl
         If Not _estaLlenando And Not (cbxEmpresa.SelectedValue Is Nothing) Then
 
             Try
-                ' Clearing the current cell first is needed because the grid will not hide the row
-                ' that holds the current cell.
-                dgvOtrospagos.CurrentCell = Nothing
+                ' The grid cannot hide the row at its binding position (the current row), so the
+                ' current cell moves first to the company's first row, or to the new row if none.
+                Dim destino As DataGridViewRow = dgvOtrospagos.Rows(dgvOtrospagos.NewRowIndex)
+                For Each row As DataGridViewRow In dgvOtrospagos.Rows
+                    If Not row.IsNewRow AndAlso row.Cells("reo_empresaID").FormattedValue.ToString = empresaID Then
+                        destino = row
+                        Exit For
+                    End If
+                Next
+                destino.Visible = True
+                dgvOtrospagos.CurrentCell = destino.Cells("reo_clave")
 
                 For Each row As DataGridViewRow In dgvOtrospagos.Rows
                     ' Rows with no company ID yet, such as newly added ones, keep whatever
@@ -203,9 +216,16 @@ Public Class OtrospagosControl
                         End If
                     End If
                 Next
+                _empresaFiltrada = cbxEmpresa.SelectedValue
 
             Catch ex As Exception
-
+                ' The rows shown still belong to the previous company, so the combo goes back to it.
+                If _empresaFiltrada IsNot Nothing Then
+                    _estaLlenando = True
+                    cbxEmpresa.SelectedValue = _empresaFiltrada
+                    _estaLlenando = False
+                End If
+                ToastNotification.Show(Me, "No se pudo cambiar de empresa." + vbNewLine + "Corrija el registro actual antes de continuar.", My.Resources.Resources.advertencia32, 5000, eToastGlowColor.Red, eToastPosition.BottomCenter)
             End Try
 
         End If
