@@ -8,6 +8,8 @@ Public Class PercepcionesControl
     ''' </summary>
     Public _estaLlenando As Boolean = False
     Public Generar As Boolean = False
+    ' Company whose rows the grid is showing after the last filter that completed.
+    Private _empresaFiltrada As Object = Nothing
     Private _Commands As MetroBillCommands
     Public Property Commands() As MetroBillCommands
         Get
@@ -58,6 +60,7 @@ Public Class PercepcionesControl
                 percepcion.actualiza_percepciones(DirectCast(dgvPercepciones.DataSource, DataTable))
             Catch ex As Exception
                 MessageBoxes.Show("Ocurrió un error guardar" & vbCrLf & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                percepcion.Dispose()
                 Exit Function
             End Try
             ' Failures reported through mensajeDeError rather than an exception also leave the
@@ -69,6 +72,7 @@ Public Class PercepcionesControl
                 Guardar = True
                 GC.Collect()
             End If
+            percepcion.Dispose()
         End If
 
     End Function
@@ -99,6 +103,9 @@ Public Class PercepcionesControl
             oEmpresa.colocar_empresas(cbxEmpresa)
 
             _estaLlenando = False
+            If cbxEmpresa.SelectedValue IsNot Nothing Then
+                filtrarPercepcionesEmpresa(cbxEmpresa.SelectedValue.ToString)
+            End If
         Finally
             If (oEmpresa IsNot Nothing) Then
                 oEmpresa.Dispose()
@@ -194,9 +201,17 @@ Public Class PercepcionesControl
             Try
 
 
-                ' The grid cannot hide the row holding the current cell, so the current cell is
-                ' cleared before any row is hidden.
-                dgvPercepciones.CurrentCell = Nothing
+                ' The grid cannot hide the row at its binding position (the current row), so the
+                ' current cell moves first to the company's first row, or to the new row if none.
+                Dim destino As DataGridViewRow = dgvPercepciones.Rows(dgvPercepciones.NewRowIndex)
+                For Each row As DataGridViewRow In dgvPercepciones.Rows
+                    If Not row.IsNewRow AndAlso row.Cells("rep_empresaID").FormattedValue.ToString = empresaID Then
+                        destino = row
+                        Exit For
+                    End If
+                Next
+                destino.Visible = True
+                dgvPercepciones.CurrentCell = destino.Cells("rep_clave")
                 For Each renglon As DataGridViewRow In dgvPercepciones.Rows
                     ' Rows with no company id, such as rows added since the last load, keep their
                     ' visibility and show under every company.
@@ -209,8 +224,15 @@ Public Class PercepcionesControl
                     End If
 
                 Next
+                _empresaFiltrada = cbxEmpresa.SelectedValue
             Catch ex As Exception
-
+                ' The rows shown still belong to the previous company, so the combo goes back to it.
+                If _empresaFiltrada IsNot Nothing Then
+                    _estaLlenando = True
+                    cbxEmpresa.SelectedValue = _empresaFiltrada
+                    _estaLlenando = False
+                End If
+                ToastNotification.Show(Me, "No se pudo cambiar de empresa." & vbCrLf & "Corrija el registro actual antes de continuar.", My.Resources.advertencia32, 5000, eToastGlowColor.Orange, eToastPosition.BottomCenter)
             End Try
         End If
     End Sub
