@@ -52,12 +52,14 @@ Public Class PeriodicidadControl
             Catch ex As Exception
                 MessageBoxes.Show("Ocurrió un error guardar" & vbNewLine & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 ' Skips the success message, so the function returns False.
+                jornada.Dispose()
                 GoTo Salir
             End Try
             ' clsJornadas reports failures through mensajeDeError rather than throwing; an empty
             ' string means success.
             If Not jornada.mensajeDeError = "" Then
                 MessageBoxes.Show("Ocurrió un error guardar" & vbNewLine & jornada.mensajeDeError, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                jornada.Dispose()
             Else
                 MessageBoxes.Show("Información guardada con éxito", "Éxito", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Guardar = True
