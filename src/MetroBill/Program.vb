@@ -134,9 +134,15 @@ Friend NotInheritable Class Program
         Dim conector As New clsConector
         ' leer_cadena is expected as "type&connection string". Without an "&", tipo(1) throws, and
         ' a non-numeric type makes CInt throw.
-        Dim tipo() As String = conector.leer_cadena.Split("&"c)
-        My.Settings.TipoConexion = CInt(tipo(0))
-        My.Settings.CadenaConexion = tipo(1)
+        Dim tipo() As String
+        Try
+            tipo = conector.leer_cadena.Split("&"c)
+            My.Settings.TipoConexion = CInt(tipo(0))
+            My.Settings.CadenaConexion = tipo(1)
+        Catch ex As Exception
+            conector.Dispose()
+            Return "error"
+        End Try
 
         ' Only the type part is returned. The connection string itself goes to
         ' My.Settings.CadenaConexion.
