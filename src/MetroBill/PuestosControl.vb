@@ -51,6 +51,7 @@ Public Class PuestosControl
                 objRegimen.actualizar_puestos(CType(dgvPuestos.DataSource, DataTable))
             Catch ex As Exception
                 MessageBoxes.Show("Ocurrió un error al guardar" & vbCrLf & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                objRegimen.Dispose()
                 Exit Function
             End Try
 
@@ -58,6 +59,7 @@ Public Class PuestosControl
             ' empty means success.
             If Not objRegimen.mensajeDeError = "" Then
                 MessageBoxes.Show("Ocurrió un error al guardar" & vbCrLf & objRegimen.mensajeDeError, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                objRegimen.Dispose()
 
             Else
                 MessageBoxes.Show("Información guardada con éxito", "Éxito", MessageBoxButtons.OK, MessageBoxIcon.Information)
