@@ -46,10 +46,12 @@ Partial Public Class RegimenEmpleadosControl
                 clsRegimen.actualizar_regimen_empleado(dgvRegimenEmpleado.DataSource)
             Catch ex As Exception
                 MessageBoxes.Show("Ocurrió un error al guardar" & vbNewLine & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                clsRegimen.Dispose()
                 Exit Function
             End Try
             If clsRegimen.mensajeDeError <> "" Then
                 MessageBoxes.Show("Ocurrió un error al guardar" & vbNewLine & clsRegimen.mensajeDeError, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                clsRegimen.Dispose()
             Else
                 MessageBoxes.Show("Información guardada con éxito", "Éxito", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Guardar = True
