@@ -45,6 +45,7 @@ Public Class RegimenesControl
                 lRegimen.actualiza_regimenes(dgvRegimen.DataSource)
             Catch ex As Exception
                 MessageBoxes.Show("Ocurrió un error al guardar" + vbNewLine + ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                conexion_a_BD.Dispose()
                 Exit Function
             End Try
 
@@ -52,6 +53,7 @@ Public Class RegimenesControl
             ' result stays False.
             If lRegimen.mensajeDeError <> "" Then
                 MessageBoxes.Show("Ocurrió un error al guardar" + vbNewLine + lRegimen.mensajeDeError, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                conexion_a_BD.Dispose()
             Else
                 MessageBoxes.Show("Información guardada con éxito", "Éxito", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ' True only after confirmation and a save without error. Cancelling the prompt
@@ -67,9 +69,10 @@ Public Class RegimenesControl
 
     Private Sub frmCatalogoRegimen_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim conexion_a_BD As New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, My.Settings.TipoConexion)
-        ' Key and description are joined, so key K and description D show as "K-D". That joined
-        ' text is what the user edits and what is saved.
-        dgvRegimen.DataSource = conexion_a_BD.consultar_tabla("SELECT reg_ID, reg_clave + '-' + reg_descripcion as reg_descripcion FROM cat_RegimenFiscal ORDER BY reg_ID ")
+        ' The whole row is loaded, as actualiza_regimenes needs, so the text the user edits and
+        ' saves is the stored description alone. Only the designed columns are shown.
+        dgvRegimen.AutoGenerateColumns = False
+        dgvRegimen.DataSource = conexion_a_BD.consultar_tabla("SELECT * FROM cat_RegimenFiscal ORDER BY reg_ID ")
         If conexion_a_BD.mensaje_de_error <> "" Then
             MessageBoxes.Show("Hubo un error al realizar la consulta" & vbNewLine & "Contacte a soporte técnico" & vbNewLine & conexion_a_BD.mensaje_de_error, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
