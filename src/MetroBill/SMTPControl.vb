@@ -124,24 +124,24 @@ Public Class SMTPControl
                 Dim infoSMTP As New clsSMTP
                 Dim cuerpoCorreo As New clsCorreo
                 ' Field order is fixed: test address, subject, body, host, port, account,
-                ' password, SSL ("True"/"False"). The string is split back on "|", so a "|" typed
-                ' in any field adds an extra piece and shifts every later field.
-                Dim mensajeFrom As String = _
-                    txtCorreo.Text & "|" & _
-                    txtAsunto.Text & "|" & _
-                    txtCuerpo.Text & "|" & _
-                    txtHostSMTP.Text & "|" & _
-                    txtPuertoSMTP.Text & "|" & _
-                    _cuentaCorreo & "|" & _
-                    txtContrasena.Text & "|" & _
-                    chbSeguridadSSL.Checked
+                ' password, SSL ("True"/"False"). Each field is passed as its own array element,
+                ' so any character typed in a field stays within that field.
+                Dim mensajeFrom As String() = New String() { _
+                    txtCorreo.Text, _
+                    txtAsunto.Text, _
+                    txtCuerpo.Text, _
+                    txtHostSMTP.Text, _
+                    txtPuertoSMTP.Text, _
+                    _cuentaCorreo, _
+                    txtContrasena.Text, _
+                    chbSeguridadSSL.Checked.ToString}
                 ' Only the exact text "exito" counts as success. Any other value is shown to the
                 ' user as the failure reason.
                 Dim resultado As String
                 mensajeError(0) = ""
 
                 'Se hara la prueba comprobando las configuraciones nuevas.
-                resultado = cuerpoCorreo.EnviarFactura(mensajeFrom.Split("|"c), txtCorreo.Text.Split(","c).ToList(), mensajeError, False, False)
+                resultado = cuerpoCorreo.EnviarFactura(mensajeFrom, txtCorreo.Text.Split(","c).ToList(), mensajeError, False, False)
 
                 'Si no tuvo problemas en enviar el correo de prueba, entonces se procede a guardar la nueva configuración
                 If resultado = "exito" Then
@@ -196,10 +196,11 @@ Public Class SMTPControl
                             txtPuertoSMTP.Text = .puerto.ToString
                             chbSeguridadSSL.Checked = .SSL
                         Catch ex As Exception
-                            MessageBoxes.Show(op.mensajeDeError, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            MessageBoxes.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End Try
                     End With
                 End If
+                op.Dispose()
             End If
         End If
     End Sub
@@ -229,7 +230,7 @@ Public Class SMTPControl
     ''' </summary>
     Private Function DatosValidos() As Boolean
 
-        Dim validaciones As New clsCorreo
+        Using validaciones As New clsCorreo
 
         ' Validar que la dirección de prueba no esté vacía
         If txtCorreo.Text = "" Then
@@ -295,6 +296,7 @@ Public Class SMTPControl
         End If
 
         Return True
+        End Using
 
     End Function
 
