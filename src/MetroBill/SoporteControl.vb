@@ -88,6 +88,7 @@ Public Class SoporteControl
                 "RFC: [RFC]" & vbCrLf & _
                 "Razón Social: [RAZON]" & vbCrLf & _
                 "Tipo Usuario: [TIPOUSUARIO]" & vbCrLf & _
+                "Complementos: [ADDONS]" & vbCrLf & _
                 "Solicitante: [NOMBRE]" & vbCrLf & _
                 "E-mail solicitante: [CORREO]" & vbCrLf & _
                 "Teléfono solicitante: [TELEFONO]" & vbCrLf & vbCrLf & _
@@ -131,6 +132,7 @@ Public Class SoporteControl
                 .Replace("[NOMBRE]", txtNombre.Text) _
                 .Replace("[CORREO]", txtCorreo.Text) _
                 .Replace("[TELEFONO]", txtTelefono.Text) _
+                .Replace("[ADDONS]", "") _
                 .Replace("[CUERPO]", txtCuerpo.Text)
 
 
