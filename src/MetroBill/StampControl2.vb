@@ -190,10 +190,11 @@ Public Class StampControl2
     End Sub
     Private Function esInformacionValida() As Boolean
         Dim fecha As Date
-        ' The validity text must hold at least 10 characters before anything else is checked, so a
-        ' certificate has to have been read first. A shorter text throws here rather than showing
-        ' a message.
-        fecha = CDate(txtValidoHasta.Text.Substring(0, 10))
+        ' The end date is parsed here only when the validity text holds at least 10 characters, so
+        ' the certificate checks below still run before a certificate has been read.
+        If txtValidoHasta.Text.Length >= 10 Then
+            fecha = CDate(txtValidoHasta.Text.Substring(0, 10))
+        End If
         If txtArchivoCertificado.Text = "" Then
             MessageBoxes.Show("No ha seleccionado el archivo del certificado", "Sin certificado", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return False
@@ -204,6 +205,7 @@ Public Class StampControl2
         End If
         If txtCertificado.Text = "" Then
             MessageBoxes.Show("El certificado se encuentra vacío", "Certificado vacío", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Return False
         End If
         If txtLlavePrivada.Text = "" Then
             MessageBoxes.Show("No ha seleccionado el archivo de la llave privada", "Sin llave privada", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -211,6 +213,7 @@ Public Class StampControl2
         End If
         If Not File.Exists(txtLlavePrivada.Text) Then
             MessageBoxes.Show("El archivo de llave privada no existe", "Archivo inválido", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Return False
         End If
         If txtArchivoXML.Text = "" Then
             MessageBoxes.Show("No ha seleccionado el archivo XML", "Sin archivo XML", MessageBoxButtons.OK, MessageBoxIcon.Warning)
