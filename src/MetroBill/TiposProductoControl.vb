@@ -100,7 +100,7 @@ Public Class TiposProductoControl
            e.ColumnIndex = dgvTipoProductos.CurrentRow.Cells("tpp_tasaivaret").ColumnIndex Then
             ' Rate cells may be left empty, but anything else must be numeric and below 100. For
             ' example, "16" and "16.5" pass, while "100" and "abc" keep the focus in the cell.
-            If Not IsNumeric(e.FormattedValue) And e.FormattedValue IsNot "" Then
+            If Not IsNumeric(e.FormattedValue) And CStr(e.FormattedValue) <> "" Then
                 e.Cancel = True
             ElseIf IsNumeric(e.FormattedValue) AndAlso Convert.ToDecimal(e.FormattedValue) >= 100 Then
                 e.Cancel = True
@@ -126,15 +126,15 @@ Public Class TiposProductoControl
         ' A new row appearing means the row above it was just committed; blank rates there are
         ' stored as 0. RowIndex 0 has no row above it.
         If Not _estaLlenando And e.RowIndex <> 0 Then
-            If IsDBNull(dgvTipoProductos.Rows(e.RowIndex - 1).Cells("tpp_tasaiva").FormattedValue) Then
+            If IsDBNull(dgvTipoProductos.Rows(e.RowIndex - 1).Cells("tpp_tasaiva").Value) Then
                 dgvTipoProductos.Rows(e.RowIndex - 1).Cells("tpp_tasaiva").Value = 0
             End If
 
-            If IsDBNull(dgvTipoProductos.Rows(e.RowIndex - 1).Cells("tpp_tasaieps").FormattedValue) Then
+            If IsDBNull(dgvTipoProductos.Rows(e.RowIndex - 1).Cells("tpp_tasaieps").Value) Then
                 dgvTipoProductos.Rows(e.RowIndex - 1).Cells("tpp_tasaieps").Value = 0
             End If
 
-            If IsDBNull(dgvTipoProductos.Rows(e.RowIndex - 1).Cells("tpp_tasaivaret").FormattedValue) Then
+            If IsDBNull(dgvTipoProductos.Rows(e.RowIndex - 1).Cells("tpp_tasaivaret").Value) Then
                 dgvTipoProductos.Rows(e.RowIndex - 1).Cells("tpp_tasaivaret").Value = 0
             End If
         End If
