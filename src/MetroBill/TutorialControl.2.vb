@@ -89,6 +89,7 @@ Partial Public Class TutorialControl
             MessageBoxes.Show("Debe aceptar los términos de licencia para poder terminar", "Se requiere confirmación", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             ' Takes the user back to the licence page so they can tick the box and finish again.
             Me.pageTerminos.Show()
+            Wizard1.SelectedPage = Me.pageTerminos
             Return
         End If
 
