@@ -368,7 +368,7 @@ Partial Public Class TutorialControl
 
     Private Sub Wizard1_WizardPageChanging(ByVal sender As System.Object, ByVal e As DevComponents.DotNetBar.WizardCancelPageChangeEventArgs) Handles Wizard1.WizardPageChanging
         Dim hayLicencia As Boolean
-        If e.OldPage Is pageTerminos _
+        If (e.OldPage Is pageTerminos AndAlso e.PageChangeSource = DevComponents.DotNetBar.eWizardPageChangeSource.NextButton) _
         Or (e.OldPage Is pageBienvenida AndAlso e.PageChangeSource = DevComponents.DotNetBar.eWizardPageChangeSource.NextButton) Then
             ' A licence counts as present when Licencia.lic exists in the application folder or
             ' TipoDesarrollo is 4 or more. The same test is repeated for each route below, and
@@ -454,7 +454,7 @@ Partial Public Class TutorialControl
         If chbTerminos.Checked = True Then
             pageTerminos.NextButtonEnabled = DevComponents.DotNetBar.eWizardButtonState.Auto
         Else
-            pageTerminos.NextButtonEnabled = DevComponents.DotNetBar.eWizardButtonState.True
+            pageTerminos.NextButtonEnabled = DevComponents.DotNetBar.eWizardButtonState.False
         End If
     End Sub
 
@@ -512,6 +512,7 @@ Partial Public Class TutorialControl
                 End If
             End If
         End If
+        objBD.Dispose()
     End Sub
 
     ''' <summary>
