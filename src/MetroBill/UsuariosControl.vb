@@ -104,17 +104,17 @@ Public Class UsuariosControl
 
   Private Sub dgvUsuarios_RowValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgvUsuarios.RowValidating
     With Me.dgvUsuarios
-      If .Rows(e.RowIndex).Cells("usr_perfilID").FormattedValue Is "" And .CurrentRow.IsNewRow = False Then
+      If "".Equals(.Rows(e.RowIndex).Cells("usr_perfilID").FormattedValue) And .CurrentRow.IsNewRow = False Then
         MessageBoxes.Show("Favor de seleccionar el tipo de usuario", "Seleccione el tipo", MessageBoxButtons.OK, MessageBoxIcon.Information)
         e.Cancel = True
       End If
 
-      If .Rows(e.RowIndex).Cells("usr_clave").FormattedValue Is "" And .CurrentRow.IsNewRow = False Then
+      If "".Equals(.Rows(e.RowIndex).Cells("usr_clave").FormattedValue) And .CurrentRow.IsNewRow = False Then
         MessageBoxes.Show("Favor de ingresar una contraseña", "Ingrese contraseña", MessageBoxButtons.OK, MessageBoxIcon.Information)
         e.Cancel = True
       End If
 
-      If .Rows(e.RowIndex).Cells("usr_usuario").FormattedValue Is "" And .CurrentRow.IsNewRow = False Then
+      If "".Equals(.Rows(e.RowIndex).Cells("usr_usuario").FormattedValue) And .CurrentRow.IsNewRow = False Then
         MessageBoxes.Show("Favor de ingresar un nombre de usuario", "Ingrese nombre usuario", MessageBoxButtons.OK, MessageBoxIcon.Information)
         e.Cancel = True
       End If
