@@ -41,15 +41,15 @@ Partial Public Class frmPrincipal
                 ' whole sheet.
                 Dim _Consulta = "SELECT * FROM [CLIENTES$]"
                 Dim _TablaDatosClientes As New DataTable
+                Dim _Conexion As OleDb.OleDbConnection = Nothing
+                Dim _Comando As OleDb.OleDbCommand = Nothing
                 Try
-                    Dim _Conexion As OleDb.OleDbConnection
-                    Dim _Comando As OleDb.OleDbCommand
                     Dim _Lectura As OleDb.OleDbDataReader
 
                     ' With no HDR setting the ACE provider reads the first row as headers. Those
                     ' header names must match the column names indexed below; a missing one throws
                     ' inside the row loop, so every row fails and is listed in the results.
-                    Dim _CadenaConexion = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source='" & _Dialogo.FileName & "';Extended Properties=Excel 12.0;"
+                    Dim _CadenaConexion = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=""" & _Dialogo.FileName & """;Extended Properties=Excel 12.0;"
 
                     _Conexion = New OleDb.OleDbConnection(_CadenaConexion)
                     _Comando = New OleDb.OleDbCommand(_Consulta, _Conexion)
@@ -65,6 +65,8 @@ Partial Public Class frmPrincipal
 
 
                 Catch ex As Exception
+                    If _Comando IsNot Nothing Then _Comando.Dispose()
+                    If _Conexion IsNot Nothing Then _Conexion.Close()
                     MessageBoxes.Show("Archivo de excel desconocido." & vbNewLine & " Necesita cargar una plantilla de excel con el formato correcto.", "Archivo de excel no válido", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     _FRMProgreso.Cerrar()
                     Return
@@ -357,9 +359,11 @@ Partial Public Class frmPrincipal
                         _BD.ejecutar_escalar(_CopiarClientes)
                         If _BD.mensaje_de_error <> "" Then
                             MessageBoxes.Show(_BD.mensaje_de_error, "Error en la insercción de datos del cliente", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                            Return False
                         End If
 
-                        Return True
+                        ' Copied only when the link now exists: the selected company may hold none to copy.
+                        Return _BD.ejecutar_escalar(_ExisteCliente) <> ""
                     Else 'En este caso ya existe el cliente con la misma razón social en la empresa destino
                         ' The copy is refused when the link already exists, so the customer is not
                         ' duplicated in the destination company.
@@ -568,6 +572,8 @@ Partial Public Class frmPrincipal
                     MessageBoxes.Show("Se ha bloqueado el proveedor con éxito", "Éxito", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ElseIf borraproveedor.mensajeDeError = "proveedor desbloqueado" Then
                     MessageBoxes.Show("Se ha desbloqueado el proveedor con éxito", "Éxito", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Else
+                    MessageBoxes.Show(borraproveedor.mensajeDeError, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
 
                 borraproveedor.Dispose()
