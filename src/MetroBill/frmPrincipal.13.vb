@@ -182,6 +182,9 @@ Partial Public Class frmPrincipal
                 ' Only rows marked active with a stored XML are emailed; others get a message and
                 ' are skipped.
                 If CBool(fila.Cells("ESTATUS").Value) And CBool(fila.Cells("XML").Value) Then
+                    ' A new object per row, so an earlier row's error is not read again.
+                    cfd.Dispose()
+                    cfd = New clsEvlaFen
                     cfd.enviar_comprobante(cbxEmpresa.SelectedValue, My.Settings.RFCEmisor, fila.Cells("SERIE").Value.ToString, fila.Cells("FOLIO").Value.ToString, fila.Cells("FECHA").Value.ToString, txtCorreo.Text, fila.Cells("CODCLI").Value.ToString)
                     If cfd.MensajeDeError = "" Then
                         enviados += 1
@@ -261,18 +264,25 @@ Partial Public Class frmPrincipal
             Dim _printer As New Printing.PrintDocument
             For Each fila As DataGridViewRow In dgvComprobantes.SelectedRows
                 If Not IsDBNull(fila.Cells("UUID").Value) And CBool(fila.Cells("ESTATUS").Value) And CBool(fila.Cells("XML").Value) Then
+                    ' A new object per row, so an earlier row's error is not read again.
+                    cfd.Dispose()
+                    cfd = New clsEvlaFen
                     cfd.imprimir(cbxEmpresa.SelectedValue, fila.Cells("SERIE").Value.ToString, fila.Cells("FOLIO").Value.ToString, cbxImpresora.Text, rbtTicket.Checked)
-                End If
-                If cfd.MensajeDeError = "" Then
-                    printed += 1
-                Else
-                    MessageBoxes.Show(cfd.MensajeDeError, "Error al imprimir", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    If cfd.MensajeDeError = "" Then
+                        printed += 1
+                    Else
+                        MessageBoxes.Show(cfd.MensajeDeError, "Error al imprimir", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    End If
                 End If
             Next
             '  progress
             progressForm.Cerrar()
-            If printed > 0 And cfd.MensajeDeError = "" Then MessageBoxes.Show("Se imprimieron " + printed.ToString + " factura(s)", "Impresión terminada", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            If printed > 0 Then MessageBoxes.Show("Se imprimieron " + printed.ToString + " factura(s)", "Impresión terminada", MessageBoxButtons.OK, MessageBoxIcon.Information)
             printed = 0
+
+            cfd.Dispose()
+            _printer.Dispose()
+            dlg.Dispose()
 
             GC.Collect()
         End If
