@@ -62,7 +62,8 @@ Partial Public Class frmPrincipal
                                            eToastGlowColor.Green,
                                            eToastPosition.MiddleCenter)
                 Else
-
+                    MessageBoxes.Show(clase.mensajeDeError, "Error",
+                                      MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
                 ' Reloading replaces whatever was set on the row above with the stored state.
                 Me.buscarProductos()
@@ -177,9 +178,9 @@ Partial Public Class frmPrincipal
                         "VALUES(@CODIGO,@DESCRIPCION,@TIPO_PRODUCTO,@UNIDAD_MEDIDA,@CODIGO_DE_BARRAS,@COSTO,@UTILIDAD,@PRECIO,@CUENTA_PREDIAL, @ARCHIVO_IMAGEN)"
 
                         Dim conect As String
-                        conect = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source='" & ruta & "';Extended Properties=Excel 12.0;"
+                        conect = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=""" & ruta & """;Extended Properties=Excel 12.0;"
 
-                        Dim conection As New System.Data.OleDb.OleDbConnection(conect)
+                        Using conection As New System.Data.OleDb.OleDbConnection(conect)
 
                         For indice As Integer = 0 To dtDatos.Rows.Count - 1
                             If conection.State = ConnectionState.Closed Then : conection.Open() : End If
@@ -210,6 +211,7 @@ Partial Public Class frmPrincipal
                         Next
 
                         conection.Close()
+                        End Using
 
                     Catch ex As Exception
                         MessageBoxes.Show("Error al exportar el producto." & _
@@ -286,17 +288,19 @@ Partial Public Class frmPrincipal
                 Dim fila As DataRow
                 Try
                     Dim condos As String
-                    condos = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source='" & dialogo.FileName & "';Extended Properties=Excel 12.0;"
+                    condos = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=""" & dialogo.FileName & """;Extended Properties=Excel 12.0;"
 
-                    Dim conection As New System.Data.OleDb.OleDbConnection(condos)
+                    Using conection As New System.Data.OleDb.OleDbConnection(condos)
 
                     com = New OleDb.OleDbCommand(consulta, conection)
                     conection.Open()
-                    Dim dataReader As OleDbDataReader = com.ExecuteReader()
+                    Using dataReader As OleDbDataReader = com.ExecuteReader()
 
                     dtDatos.Load(dataReader)
+                    End Using
                     com.Dispose()
                     conection.Close()
+                    End Using
 
                 Catch exc As Exception
                     MessageBoxes.Show("Archivo de excel desconocido." & vbCrLf & _
@@ -498,9 +502,9 @@ Partial Public Class frmPrincipal
 
         If dgvEmpleados.RowCount > 0 Then
             ' Tag holds the permission for each button. Blocking also needs the company filter, so
-            ' it is only enabled when chbEmpresaEmp is checked.
+            ' it is only enabled when chbEmpresaEmp is checked with a company selected.
             bbEmpleadoEditar.Enabled = CBool(bbEmpleadoEditar.Tag) And Verificacion
-            bbEmpleadoBloquear.Enabled = CBool(bbEmpleadoBloquear.Tag) And Verificacion And chbEmpresaEmp.Checked
+            bbEmpleadoBloquear.Enabled = CBool(bbEmpleadoBloquear.Tag) And Verificacion And chbEmpresaEmp.Checked And cbxEmpresaEmp.SelectedValue IsNot Nothing
         Else
             bbEmpleadoEditar.Enabled = False
             bbEmpleadoBloquear.Enabled = False
@@ -531,7 +535,7 @@ Partial Public Class frmPrincipal
             Next
             ' Runs if the ID was not found and row 0 is still selected. It falls back to the old
             ' row index, but only when that index is above 0 and still exists in the new result.
-            If dgvEmpleados.Rows(0).Selected And Fila > 0 And Fila < dgvEmpleados.Rows.Count Then
+            If dgvEmpleados.Rows(0).Selected And dgvEmpleados.Rows(0).Cells("CLIENTEID").Value.ToString <> IDCliente And Fila > 0 And Fila < dgvEmpleados.Rows.Count Then
                 dgvEmpleados.Rows(Fila).Selected = True
                 dgvEmpleados.FirstDisplayedScrollingRowIndex = Fila - marcas
             End If
