@@ -48,6 +48,8 @@ Partial Public Class frmPrincipal
                     If Empleado.mensajeDeError = "Empleado desbloqueado" Then
                         ToastNotification.Show(Me, "Empleado desbloqueado" & _
                                            vbCrLf & "Se ha desbloqueado el empleado con éxito", My.Resources.Aceptar32, 3000, eToastGlowColor.Green, eToastPosition.MiddleCenter)
+                    Else
+                        MessageBoxes.Show(Empleado.mensajeDeError, "Error al bloquear/desbloquear el empleado", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     End If
                 End If
                 Empleado.Dispose()
@@ -134,8 +136,10 @@ Partial Public Class frmPrincipal
                         conector.ejecutar_escalar(Query)
                         If conector.mensaje_de_error <> "" Then
                             MessageBoxes.Show(conector.mensaje_de_error, "Error en la insercción de datos del Empleado", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                            Return False
                         End If
-                        Return True
+                        ' Copied only when the link now exists: the source company may hold none to copy.
+                        Return conector.ejecutar_escalar(Qselect) <> ""
                     Else
                         MessageBoxes.Show("Ya existe el empleado: " & EmpresaEncontrada & " para la empresa seleccionada." & vbCrLf, "No se puede copiar este Empleado porque crearía duplicidad.", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     End If
