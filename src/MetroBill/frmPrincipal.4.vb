@@ -39,7 +39,11 @@ Partial Public Class frmPrincipal
 
         ' 96 DPI is the 100% setting, so any other scaling triggers the prompt. Answering No
         ' leaves the window state unchanged.
-        If Me.CreateGraphics().DpiX <> 96 Then
+        Dim dpiX As Single
+        Using g As System.Drawing.Graphics = Me.CreateGraphics()
+            dpiX = g.DpiX
+        End Using
+        If dpiX <> 96 Then
             If MessageBoxes.Show("Advertencia: Su PC tiene el tamaño de fuentes aumentado, esto puede provocar que algunos elementos no sean mostrados correctamente." & vbCrLf &
                                       " Se aumentará el tamaño del programa para compensarlo ¿Desea continuar?", "Tamaño de Fuentes de PC aumentando", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                 Me.WindowState = FormWindowState.Maximized
