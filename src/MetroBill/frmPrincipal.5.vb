@@ -61,7 +61,7 @@ Partial Public Class frmPrincipal
         Dim themes As MetroColorGeneratorParameters() = MetroColorGeneratorParameters.GetAllPredefinedThemes
 
         For Each theme As MetroColorGeneratorParameters In themes
-            If (theme.ThemeName.Replace(" ", "") = themeName) Then
+            If (theme.ThemeName.Replace(" ", "") = themeName OrElse theme.ThemeName = themeName) Then
                 selectedTheme = theme
                 Exit For
             End If
@@ -180,10 +180,8 @@ Partial Public Class frmPrincipal
                 Me.bbClienteEditar.Tag = False
             End If
             If permisos.Contains("CliBloqueo") Or permisos.Contains("Clientes") Then
-                ' Enabled takes the Tag left by an earlier call, read before Tag is set to True
-                ' below. If Tag is still unset, CType gives False and the button stays disabled
-                ' until this method runs again.
-                Me.bbClienteBloquear.Enabled = todosPermisos And CType(Me.bbClienteBloquear.Tag, Boolean)
+                ' Enabled and Tag are both set to True, as for the other client rights.
+                Me.bbClienteBloquear.Enabled = True
                 Me.bbClienteBloquear.Tag = True
             Else
                 Me.bbClienteBloquear.Enabled = False
@@ -404,8 +402,8 @@ Partial Public Class frmPrincipal
         StyleManager.MetroColorGeneratorParameters = selectedTheme
         arregla_colores_controles()
 
-        ' The name is saved as ThemeName, spaces included. cargarTemaGuardado compares it with
-        ' spaces removed from the predefined names.
+        ' The name is saved as ThemeName, spaces included. cargarTemaGuardado matches it against
+        ' the predefined names with or without spaces.
         guardarTema(selectedTheme.ThemeName)
 
     End Sub
@@ -507,8 +505,10 @@ Partial Public Class frmPrincipal
 
             RedimensionarControlActual()
 
-            If Me.CreateGraphics.DpiX <> 96 Then
-            End If
+            Using g As System.Drawing.Graphics = Me.CreateGraphics
+                If g.DpiX <> 96 Then
+                End If
+            End Using
             ShowModalPanel(_InvoiceControl)
             If Not _StartControl.Visible Then
                 _StartControl.SlideOutButtonVisible = False
@@ -526,11 +526,11 @@ Partial Public Class frmPrincipal
                                                    MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes
             If resp_objecrar Then
                 Try
-                    ' Any exception from opening the company editor is discarded, and the invoice
-                    ' panel is not opened.
+                    ' Any exception from opening the company editor is logged and shown, and the
+                    ' invoice panel is not opened.
                     editarEmpresaButton_Click(Nothing, Nothing)
                 Catch ex As Exception
-
+                    MessageBoxes.Show("Error al abrir la edición de la empresa." & vbNewLine & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
             End If
@@ -618,8 +618,10 @@ Partial Public Class frmPrincipal
             _controlActual = "_InvoiceControl33"
             RedimensionarControlActual()
 
-            If Me.CreateGraphics.DpiX <> 96 Then
-            End If
+            Using g As System.Drawing.Graphics = Me.CreateGraphics
+                If g.DpiX <> 96 Then
+                End If
+            End Using
             ShowModalPanel(_InvoiceControl33)
 
             If Not _StartControl.Visible Then
@@ -638,7 +640,7 @@ Partial Public Class frmPrincipal
                 Try
                     editarEmpresaButton_Click(Nothing, Nothing)
                 Catch ex As Exception
-
+                    MessageBoxes.Show("Error al abrir la edición de la empresa." & vbNewLine & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
             End If
