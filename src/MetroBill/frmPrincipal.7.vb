@@ -106,7 +106,11 @@ Partial Public Class frmPrincipal
         ' divided by 96. For example, 120 DPI gives a factor of 1.25, so a 400-pixel-wide area
         ' becomes 500. This is done before ShowModalPanel so the panel is already sized when it
         ' slides in.
-        If Not Me.CreateGraphics.DpiX = 96 Then
+        Dim vDpiX As Single
+        Using vGraficos As System.Drawing.Graphics = Me.CreateGraphics
+            vDpiX = vGraficos.DpiX
+        End Using
+        If Not vDpiX = 96 Then
             _GeneraNomina.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
             _GeneraNomina.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
             _GeneraNomina.AutoSize = True
