@@ -441,10 +441,12 @@ Partial Public Class frmPrincipal
         ' This must run before _withAnterior and _heightAnterior are overwritten below, because
         ' genericResize compares the new form size with the previous one. Any exception from
         ' resizing is swallowed so the status-bar labels still get positioned.
-        Try
-            RedimensionarControlActual()
-        Catch
-        End Try
+        If Me.Width <> _withAnterior Or Me.Height <> _heightAnterior Then
+            Try
+                RedimensionarControlActual()
+            Catch
+            End Try
+        End If
         lblFolios1.BackColor = DevComponents.DotNetBar.StyleManager.MetroColorGeneratorParameters.BaseColor
         lblFolios1.ForeColor = Color.White
         ' Placed 5 px left of the progress bar. The status bar's top is added to the bar's Y so
@@ -561,6 +563,8 @@ Partial Public Class frmPrincipal
                 genericResize(_ImportBDControl)
             Case "_ImpuestosLocalesControl"
                 genericResize(_ImpuestosLocalesControl)
+            Case "_ContabilidadControl"
+                genericResize(_ContabilidadControl)
             Case "_LicenseControl"
                 genericResize(_LicenseControl)
             Case "_LoginControl"
@@ -636,6 +640,7 @@ Partial Public Class frmPrincipal
         Dim Configuracion As New frmConfiguracion
         ' Blocks the main window until settings are closed.
         Configuracion.ShowDialog()
+        Configuracion.Dispose()
     End Sub
 
     Private Sub metroShell1_HelpButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles metroShell1.HelpButtonClick
