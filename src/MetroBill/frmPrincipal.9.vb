@@ -86,9 +86,9 @@ Partial Public Class frmPrincipal
         If dgvClientes.RowCount > 0 Then
             bbClienteEditar.Enabled = CBool(bbClienteEditar.Tag) And esActivo
             ' The button Tags hold Boolean permission flags. Blocking also needs the company
-            ' filter checked, since EmpresaID is set from it. An empty result disables both
-            ' buttons.
-            bbClienteBloquear.Enabled = CBool(bbClienteBloquear.Tag) And esActivo And chbEmpresaCli.Checked
+            ' filter checked with a company selected, since EmpresaID is set from it. An empty
+            ' result disables both buttons.
+            bbClienteBloquear.Enabled = CBool(bbClienteBloquear.Tag) And esActivo And chbEmpresaCli.Checked And cbxEmpresaCli.SelectedValue IsNot Nothing
         Else
             bbClienteEditar.Enabled = False
             bbClienteBloquear.Enabled = False
@@ -111,10 +111,10 @@ Partial Public Class frmPrincipal
                     Exit For
                 End If
             Next
-            ' If row 0 is still selected, the previous customer was not found in the new data, so
-            ' the same row index is selected instead when it still exists. indexFila - numFila
-            ' gives back the previous first visible row.
-            If dgvClientes.Rows(0).Selected = True And indexFila > 0 And indexFila < dgvClientes.Rows.Count Then
+            ' If row 0 is still selected and does not hold the previous customer, that customer was
+            ' not found in the new data, so the same row index is selected instead when it still
+            ' exists. indexFila - numFila gives back the previous first visible row.
+            If dgvClientes.Rows(0).Selected = True And dgvClientes.Rows(0).Cells("cli_ID").Value.ToString <> proID And indexFila > 0 And indexFila < dgvClientes.Rows.Count Then
                 dgvClientes.Rows(indexFila).Selected = True
                 dgvClientes.FirstDisplayedScrollingRowIndex = indexFila - numFila
             End If
@@ -305,15 +305,15 @@ Partial Public Class frmPrincipal
                                 "VALUES(@CODIGO, @TIPO_PERSONA, @RAZON_SOCIAL, @RFC, @FOLIO_RFC, @CURP, @FOLIO_CURP, @CORREO, @TELEFONO, @FAX, @CONTACTO, @VENDEDOR, @CONDICION_PAGO, @CALLE, @NOEXT, @NOINT, @COLONIA, @LOCALIDAD, @REFERENCIA, @MUNICIPIO, @ESTADO, @PAIS, @CP, @METODO_PAGO, @NUMERO_PAGO)"
                             ' Rows are written through the ACE OLE DB provider into the copied
                             ' workbook.
-                            Dim cadena_conexion As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source='" & rutaExportacionFinal & "';Extended Properties=Excel 12.0;"
-                            Dim cnx_OLEDB As New System.Data.OleDb.OleDbConnection(cadena_conexion)
+                            Dim cadena_conexion As String = "Provider=Microsoft.ACE.OLEDB.12.0;Data Source=""" & rutaExportacionFinal & """;Extended Properties=Excel 12.0;"
+                            Using cnx_OLEDB As New System.Data.OleDb.OleDbConnection(cadena_conexion)
 
                             For i As Integer = 0 To dt.Rows.Count - 1
                                 If cnx_OLEDB.State = ConnectionState.Closed Then
                                     cnx_OLEDB.Open()
                                 End If
 
-                                Dim comando_OLEDB As New System.Data.OleDb.OleDbCommand(insertarReg, cnx_OLEDB)
+                                Using comando_OLEDB As New System.Data.OleDb.OleDbCommand(insertarReg, cnx_OLEDB)
 
                                 ' ToString turns null values into empty text, and every cell is
                                 ' written as text.
@@ -344,6 +344,7 @@ Partial Public Class frmPrincipal
                                 comando_OLEDB.Parameters.AddWithValue("@NUMERO_PAGO", dt.Rows(i)(24).ToString)
                                 comando_OLEDB.ExecuteNonQuery()
                                 comando_OLEDB.Dispose()
+                                End Using
                                 ' The connection is closed after indexes 255, 510, 765 and so on,
                                 ' and the next iteration reopens it. For 600 rows that means two
                                 ' closes inside the loop and a final close after it.
@@ -352,6 +353,7 @@ Partial Public Class frmPrincipal
                                 End If
                             Next
                             cnx_OLEDB.Close()
+                            End Using
 
                         Catch ex As Exception
                             MessageBoxes.Show("Error al exportar el producto." & vbNewLine & ex.Message, "Error al exporta producto", MessageBoxButtons.OK, MessageBoxIcon.Warning)
