@@ -92,7 +92,7 @@ Partial Public Class NominaControl
 
     Private Sub txtNumEmpleado_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtNumEmpleado.TextChanged
 
-        If Not Regex.IsMatch(txtNumEmpleado.Text, "^[0-9]{1,15}") Then
+        If Not Regex.IsMatch(txtNumEmpleado.Text, "^[0-9]{1,15}$") Then
             txtNumEmpleado.BackColor = Color.LightSalmon
 
         Else
@@ -109,7 +109,7 @@ Partial Public Class NominaControl
 
         ' The Tags hold the numbers and Text only the display. CDbl of a Tag that was never set
         ' gives 0, so a missing subtotal counts as zero.
-        lblTotalPercepciones.Tag = CDbl(lblHorasExtra.Tag) + CDbl(lblPerSueldos.Tag)
+        lblTotalPercepciones.Tag = CDbl(lblHorasExtra.Tag) + CDbl(lblPerSueldos.Tag) + CDbl(lblPerJubilacion.Tag)
         lblTotalPercepciones.Text = CDbl(lblTotalPercepciones.Tag).ToString("C")
     End Sub
 
@@ -151,10 +151,14 @@ Partial Public Class NominaControl
         ' III" gives 3, and text with none of them gives 0.
         If riesgo_puesto.ToUpper.Contains(" III") Then
             id = 3
+        ElseIf riesgo_puesto.ToUpper.Contains(" IV") Then
+            id = 4
         ElseIf riesgo_puesto.ToUpper.Contains(" II") Then
             id = 2
         ElseIf riesgo_puesto.ToUpper.Contains(" I") Then
             id = 1
+        ElseIf riesgo_puesto.ToUpper.Contains(" V") Then
+            id = 5
         End If
 
         Return id
@@ -244,7 +248,7 @@ Partial Public Class NominaControl
     ''' </summary>
     Private Sub EliminarRenglonIndice(dgv As DataGridView, indice As Integer)
         If dgv.RowCount > 1 Then
-            If Not dgv.CurrentRow.IsNewRow Then
+            If Not dgv.Rows(indice).IsNewRow Then
                 dgv.Rows.RemoveAt(indice)
             End If
         End If
@@ -489,12 +493,11 @@ Partial Public Class NominaControl
     Private Sub txtFolio_Validated(sender As Object, e As EventArgs) Handles txtFolio.Validated
 
         ' A blank folio is refilled from the stored Tag if there is one, otherwise from the next
-        ' number for the company and series. The series text must be numeric and a company must be
-        ' selected.
+        ' number for the company and series. A company must be selected.
         If txtFolio.Text.Trim() = "" Then
             If txtFolio.Tag Is Nothing Then
                 Using notaC As New clsEvlaFen
-                    notaC.obtener_numero_factura(cbxEmpresa.SelectedValue.ToString(), CInt(cbxSerie.Text))
+                    notaC.obtener_numero_factura(CInt(cbxEmpresa.SelectedValue), cbxSerie.Text, clsEmpresas.Operaciones.NOMINA_WEB)
                     txtFolio.Text = notaC.FacturaOriginal
                 End Using
             Else
@@ -519,7 +522,7 @@ Partial Public Class NominaControl
 
     Private Sub txtNumSeguridadSocial_Validated(sender As System.Object, e As System.EventArgs) Handles txtNumSeguridadSocial.TextChanged
         If txtNumSeguridadSocial.Text <> "" Then
-            If Not Regex.IsMatch(txtNumSeguridadSocial.Text, "^[0-9]{11}") Then
+            If Not Regex.IsMatch(txtNumSeguridadSocial.Text, "^[0-9]{11}$") Then
                 txtNumSeguridadSocial.BackColor = _colError
             Else
                 txtNumSeguridadSocial.BackColor = Color.LightGreen
@@ -530,7 +533,7 @@ Partial Public Class NominaControl
     End Sub
 
     Private Sub txtSalarioBase_Validated(sender As System.Object, e As System.EventArgs) Handles txtSalarioBase.Validated
-        If Regex.IsMatch(txtSalarioBase.Text, "[0-9]{1,18}(.[0-9]{1,2})?") Then
+        If IsNumeric(txtSalarioBase.Text) Then
 
         Else
             txtSalarioBase.Text = ""
@@ -538,7 +541,7 @@ Partial Public Class NominaControl
     End Sub
 
     Private Sub txtSalarioDiario_Validated(sender As Object, e As EventArgs) Handles txtSalarioDiario.Validated
-        If Regex.IsMatch(txtSalarioDiario.Text, "[0-9]{1,18}(.[0-9]{1,2})?") Then
+        If IsNumeric(txtSalarioDiario.Text) Then
 
         Else
             txtSalarioDiario.Text = ""
