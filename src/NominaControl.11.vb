@@ -121,10 +121,9 @@ Partial Public Class NominaControl
 
                     dias = resta.Days
 
-                    ' Adding one and rounding to the nearest week: 6 days gives 7/7 = 1 week, 9
-                    ' days gives 1.43, so 1, and 10 days gives 1.57, so 2. An exact half cannot
-                    ' occur because 7 is odd.
-                    Dim semanas As Integer = CInt((dias + 1) / 7)
+                    ' Only completed weeks are counted: 6 days gives 0 weeks, 9 days gives 1 and
+                    ' 10 days gives 1.
+                    Dim semanas As Integer = dias \ 7
 
                     Me.lblAntiguedad.Text = "P" + semanas.ToString + "W"
 
