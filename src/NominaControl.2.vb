@@ -159,7 +159,7 @@ Partial Public Class NominaControl
 
 
         Catch ex As Exception
-
+            MessageBoxes.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
         ' Requires at least one item in cbxAntiguedad.
@@ -170,6 +170,7 @@ Partial Public Class NominaControl
         objComprobante.Dispose()
         objUnidadMedida.Dispose()
         objFunc.Dispose()
+        objEmpleados.Dispose()
 
         ColocarObligatorios()
 
@@ -275,7 +276,7 @@ Partial Public Class NominaControl
                 End Using
                 GC.Collect()
             Catch ex As Exception
-
+                MessageBoxes.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
         End If 'en caso de que no haya ningun registro en el combobox
