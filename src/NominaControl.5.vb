@@ -19,13 +19,18 @@ Partial Public Class NominaControl
                         ' not re-enter this handler. The code checks that follow read the code
                         ' column as it stands after the lookup.
                         Dim DTF As DataTable = DirectCast(conceptoPercepcion.DataSource, DataTable)
-                        ' The key text goes into the filter unquoted, so it must be a literal the
-                        ' DataTable expression syntax accepts, such as a number.
-                        Dim Resultados() As DataRow = DTF.Select("rep_clave = " & dgv.Item(e.ColumnIndex, e.RowIndex).Value.ToString)
+                        ' The key text goes into the filter unquoted. Text the DataTable expression
+                        ' syntax does not accept, such as a non-number, finds no row.
+                        Dim Resultados() As DataRow = {}
+                        Try
+                            Resultados = DTF.Select("rep_clave = " & dgv.Item(e.ColumnIndex, e.RowIndex).Value.ToString)
+                        Catch ex As DataException
+                        End Try
                         If Resultados.Count > 0 Then
                             ' Only the first match is used. With no match the concept cell keeps
                             ' its previous value.
                             dgv("conceptoPercepcion", e.RowIndex).Value = Resultados(0)("rep_clave").ToString
+                            dgv("codigoPercepcion", e.RowIndex).Value = Resultados(0)("rep_codigo").ToString
                         End If
                         _estaLlenando = False
                         If dgv.Item(dgv.Columns("codigoPercepcion").Index, e.RowIndex).FormattedValue.ToString = "023" Then
@@ -90,9 +95,14 @@ Partial Public Class NominaControl
                         '    ////////////////////////PASOS 1, 2 Y 3//////////////
                         _estaLlenando = True
                         Dim DTF As DataTable = DirectCast(conceptoDeduccion.DataSource, DataTable)
-                        Dim Resultados() As DataRow = DTF.Select("red_clave = " & dgv.Item(e.ColumnIndex, e.RowIndex).Value.ToString)
+                        Dim Resultados() As DataRow = {}
+                        Try
+                            Resultados = DTF.Select("red_clave = " & dgv.Item(e.ColumnIndex, e.RowIndex).Value.ToString)
+                        Catch ex As DataException
+                        End Try
                         If Resultados.Count > 0 Then
                             dgv("conceptoDeduccion", e.RowIndex).Value = Resultados(0)("red_clave").ToString
+                            dgv("codigoDeduccion", e.RowIndex).Value = Resultados(0)("red_codigo").ToString
                         End If
                         _estaLlenando = False
                         ' A 1 from perception 014 blocks this, so only one side creates the
@@ -134,7 +144,11 @@ Partial Public Class NominaControl
                         '////////////////////////PASOS 1, 2 Y 3//////////////
                         _estaLlenando = True
                         Dim DTF As DataTable = DirectCast(conceptoOtrosPagos.DataSource, DataTable)
-                        Dim Resultados() As DataRow = DTF.Select("otp_codigo = " & dgv.Item(e.ColumnIndex, e.RowIndex).Value.ToString)
+                        Dim Resultados() As DataRow = {}
+                        Try
+                            Resultados = DTF.Select("otp_codigo = " & dgv.Item(e.ColumnIndex, e.RowIndex).Value.ToString)
+                        Catch ex As DataException
+                        End Try
                         If Resultados.Count > 0 Then
                             dgv("conceptoOtrosPagos", e.RowIndex).Value = Resultados(0)("otp_codigo").ToString
                         End If
@@ -263,20 +277,19 @@ Partial Public Class NominaControl
         ' The Tag keeps the sum of perception rows coded 019. The Text set below shows the
         ' overtime grid total, and the two can differ.
         lblSumaHorasExtra.Tag = sumaHorasExtrasClaves
-        ' This loop has no Try, so a blank or non-numeric deduction amount stops the whole
-        ' recalculation.
+        ' This loop has no Try; a blank or non-numeric deduction amount counts as zero.
         For index As Integer = 0 To dgvDeducciones.RowCount - 2
             Dim row As DataGridViewRow = dgvDeducciones.Rows(index)
             If Not row.IsNewRow Then
-                sumaDeduccion += CDbl(row.Cells("importeDed").EditedFormattedValue)
+                sumaDeduccion += ValorCelda(row.Cells("importeDed"))
 
                 If dgvDeducciones.Rows(index).Cells("codigoDeduccion").FormattedValue.ToString = "006" Then
-                    sumaIncapacidades += CDbl(row.Cells("importeDed").EditedFormattedValue)
+                    sumaIncapacidades += ValorCelda(row.Cells("importeDed"))
                 End If
 
                 ' This uses Contains, not equality, so any code text containing 002 counts as tax.
                 If row.Cells("codigoDeduccion").FormattedValue.ToString.Contains("002") Then
-                    sumaImpuestos += CDbl(row.Cells("importeDed").EditedFormattedValue)
+                    sumaImpuestos += ValorCelda(row.Cells("importeDed"))
                 End If
             End If
             row = Nothing
@@ -287,12 +300,12 @@ Partial Public Class NominaControl
         Dim sumaHorasExtras As Double = 0
         ' This loop visits every row, including any new-row placeholder, and has no Try.
         For Each row As DataGridViewRow In dgvHorasExtra.Rows
-            sumaHorasExtras += CDbl(row.Cells("importeHoras").EditedFormattedValue)
+            sumaHorasExtras += ValorCelda(row.Cells("importeHoras"))
         Next
 
         Dim sumaDescuentosIncapacidades As Double = 0
         For Each row As DataGridViewRow In dgvIncapacidades.Rows
-            sumaDescuentosIncapacidades += CDbl(row.Cells("descuentoIncapacidad").EditedFormattedValue)
+            sumaDescuentosIncapacidades += ValorCelda(row.Cells("descuentoIncapacidad"))
         Next
 
         lblSumaDeducciones.Text = FormatCurrency(sumaDeduccion, My.Settings.NumDecimales)
@@ -322,5 +335,10 @@ Partial Public Class NominaControl
         lblTotal.Text = FormatCurrency(sumaPercepcionGravada + sumaOtrosPagos - CDbl(lblTotalDeducciones.Text), My.Settings.NumDecimales)
         GC.Collect()
     End Sub
+
+    Private Function ValorCelda(celda As DataGridViewCell) As Double
+        If IsNumeric(celda.EditedFormattedValue) Then Return CDbl(celda.EditedFormattedValue)
+        Return 0
+    End Function
 
 End Class
