@@ -42,9 +42,17 @@ Partial Public Class NominaControl
                                 mensajes += m
                             Next
                             MessageBoxes.Show(mensajes, "Error al configurar el CFDI", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            reporte.Dispose()
+                            pbFactura.Value = 0
+                            pbFactura.Text = ""
+                            pbFactura.Refresh()
                             Exit Sub
                         Else
                             MessageBoxes.Show(cfdi.MensajeError, "Error al configurar el CFDI", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            reporte.Dispose()
+                            pbFactura.Value = 0
+                            pbFactura.Text = ""
+                            pbFactura.Refresh()
                             Exit Sub
                         End If
                     Else
