@@ -242,7 +242,7 @@ Partial Public Class NominaControl
                 'Verificar si la percepcion no es de subsidio aplicado
                 If Not (GridPercepciones.Cells("codigoPercepcion").FormattedValue.ToString = "017") Then
                     obj_Xml.agregarNominaPercepcionesPercepcion12(GridPercepciones.Cells("codigoPercepcion").FormattedValue.ToString, GridPercepciones.Cells("clavePercepcion").FormattedValue.ToString, ConceptoPercepcion, CDbl(GridPercepciones.Cells("importeGravadoPer").FormattedValue).ToString, CDbl(GridPercepciones.Cells("importeExentoPer").FormattedValue).ToString)
-                    If GridPercepciones.Cells("codigoPercepcion").FormattedValue.ToString <> "023" Then
+                    If GridPercepciones.Cells("codigoPercepcion").FormattedValue.ToString = "023" Then
                         obj_Xml.agregarNominaPercepcionesSeparacionIndemnizacion12(CDbl(_frmSeparacion.txtTotalPagado.Text).ToString("0.00"), _frmSeparacion.txtAnyosServicio.Text, CDbl(_frmSeparacion.txtUltimoSueldoMensual.Text).ToString("0.00"), CDbl(_frmSeparacion.txtIngresoAcumulable.Text).ToString("0.00"), CDbl(_frmSeparacion.txtIngresoNoAumulable.Text).ToString("0.00"))
                     End If
                 Else
@@ -301,7 +301,7 @@ Partial Public Class NominaControl
                 End If
 
                 ' Concepts longer than 100 characters are cut just before their first "(".
-                If ConceptoDeduccion.Length > 100 Then
+                If ConceptoDeduccion.Length > 100 AndAlso ConceptoDeduccion.Contains("(") Then
                     ConceptoDeduccion = ConceptoDeduccion.Substring(0, ConceptoDeduccion.IndexOf("("))
                 End If
 
