@@ -55,7 +55,11 @@ Public Class Page1
     End Sub
     Private Sub Page1_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' Captions shrink only when the screen is not at 96 DPI, the design scale.
-        If Me.CreateGraphics().DpiX <> 96 Then
+        Dim dpiX As Single
+        Using g As Graphics = Me.CreateGraphics()
+            dpiX = g.DpiX
+        End Using
+        If dpiX <> 96 Then
             Try
                 For Each item As Metro.MetroTileItem In (ItemContainer1.SubItems)
                     ' Captions start with <font size="+4">, so the two characters after the first
