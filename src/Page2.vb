@@ -44,10 +44,14 @@ Public Class Page2
     End Sub
 
     Private Sub Page2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        If Not (Me.CreateGraphics().DpiX = 96) Then
-            ' A tile without a size value throws, and the Catch then skips every remaining tile.
-            Try
-                For Each Item As DevComponents.DotNetBar.Metro.MetroTileItem In ItemContainer1.SubItems
+        Dim DpiX As Single
+        Using G As System.Drawing.Graphics = Me.CreateGraphics()
+            DpiX = G.DpiX
+        End Using
+        If Not (DpiX = 96) Then
+            ' A tile without a size value throws, and the Catch then skips only that tile.
+            For Each Item As DevComponents.DotNetBar.Metro.MetroTileItem In ItemContainer1.SubItems
+                Try
                     ' Reads the two characters after the first =" in the markup. For <font
                     ' size="+4"> that is "+4", CInt gives 4, and the new value is "+2"; a result
                     ' of 0 or less gets no plus sign.
@@ -58,12 +62,11 @@ Public Class Page2
                     Else
                         Op = (OpInt - 2).ToString
                     End If
-                    ' Replace swaps every occurrence of those two characters in the text, not only
-                    ' the size value.
-                    Item.Text = Item.Text.Replace(Item.Text.Substring(Item.Text.IndexOf("=" & Chr(34)) + 2, 2), Op.ToString)
-                Next
-            Catch
-            End Try
+                    ' Only the two characters of the size value are swapped.
+                    Item.Text = Item.Text.Remove(Item.Text.IndexOf("=" & Chr(34)) + 2, 2).Insert(Item.Text.IndexOf("=" & Chr(34)) + 2, Op.ToString)
+                Catch
+                End Try
+            Next
         End If
     End Sub
 
