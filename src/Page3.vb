@@ -47,7 +47,11 @@ Partial Public Class Page3
     Private Sub Page3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Text shrinks only when the screen is not at the 96 DPI the page was designed for; an
         ' error leaves the remaining tiles as they were.
-        If Not CreateGraphics.DpiX = 96 Then
+        Dim dpiX As Single
+        Using g As Graphics = CreateGraphics()
+            dpiX = g.DpiX
+        End Using
+        If Not dpiX = 96 Then
             Try
                 ItemPanel1.Size = New Size(ItemContainer1.Size.Width - 100, ItemContainer1.Size.Height)
                 Dim fTIem As String
