@@ -49,7 +49,11 @@ Public Class Page4
     Private Sub Page4_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Text is shrunk only when the screen is not at 96 DPI, the scale the layout was designed
         ' at.
-        If Me.CreateGraphics().DpiX <> 96 Then
+        Dim dpiX As Single
+        Using g As System.Drawing.Graphics = Me.CreateGraphics()
+            dpiX = g.DpiX
+        End Using
+        If dpiX <> 96 Then
             Try
                 ' The Try wraps the whole loop, so one tile that fails to parse stops the rest.
                 For Each Tile As DevComponents.DotNetBar.Metro.MetroTileItem In ItemContainer1.SubItems
