@@ -46,7 +46,11 @@ Public Class Page5
 
     Private Sub Page5_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Only runs when the horizontal DPI differs from the 96 DPI the control was designed at.
-        If Me.CreateGraphics().DpiX <> 96.0F Then
+        Dim dpiX As Single
+        Using g As System.Drawing.Graphics = Me.CreateGraphics()
+            dpiX = g.DpiX
+        End Using
+        If dpiX <> 96.0F Then
             ' A caption without that pattern or with a non-numeric size throws here, and the
             ' remaining tiles are left unchanged.
             Try
