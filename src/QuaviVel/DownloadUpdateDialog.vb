@@ -55,7 +55,7 @@ Class DownloadUpdateDialog
     End Sub
 
     Private Sub DownloadUpdateDialogLoad(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        If AutoUpdater.arrUrlLibrerias.Count <> 0 Then
+        If AutoUpdater.arrUrlLibrerias IsNot Nothing AndAlso AutoUpdater.arrUrlLibrerias.Count <> 0 Then
         End If
 
         DownloadExe()
@@ -95,7 +95,8 @@ Class DownloadUpdateDialog
             AddHandler webClient.DownloadProgressChanged, AddressOf OnDownloadProgressChanged
             webClient.DownloadFileAsync(New System.Uri(_downloadURL), _tempPath)
         Catch ex As WebException
-
+            MessageBoxes.Show("Error: " & ex.Message, "Error al descargar archivo", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Close()
         End Try
     End Sub
 
@@ -123,6 +124,11 @@ Class DownloadUpdateDialog
     End Sub
 
     Private Sub OnDownloadComplete(ByVal sender As Object, ByVal e As AsyncCompletedEventArgs)
+        If e.Cancelled OrElse e.Error IsNot Nothing Then
+            MessageBoxes.Show("Error: " & If(e.Error IsNot Nothing, e.Error.Message, "Descarga cancelada"), "Error al descargar archivo", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Close()
+            Return
+        End If
         Ourself.Rename()
         morirAmi()
 
@@ -177,7 +183,7 @@ Class DownloadUpdateDialog
                                NoCacheNoStore)
         req.Method = "HEAD"
         req.AllowAutoRedirect = False
-        Dim res As HttpWebResponse = CType(req.GetResponse(), HttpWebResponse)
+        Using res As HttpWebResponse = CType(req.GetResponse(), HttpWebResponse)
 
         If res.StatusCode.Equals(HttpStatusCode.Found) OrElse
         res.StatusCode.Equals(HttpStatusCode.MovedPermanently) Then
@@ -185,6 +191,7 @@ Class DownloadUpdateDialog
             'possibly for any number of reasons
             If Not res.Headers("Location") Is Nothing Then
                 Dim redirUrl As String = res.Headers("Location")
+                res.Close()
                 fileName = GetFileName(redirUrl)
                 Return fileName
             End If
@@ -214,6 +221,7 @@ Class DownloadUpdateDialog
                 End If
             End If
         End If
+        End Using
 
         'No good talking to the server any longer...
         'Now, let's pull apart the URL and see what we can get from there.
