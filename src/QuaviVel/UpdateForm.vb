@@ -93,6 +93,8 @@ Namespace QuaviVel
 					Me.Close()
 					downloadDialog.ShowDialog()
 				Catch ex As System.Reflection.TargetInvocationException
+				Finally
+					downloadDialog.Dispose()
 				End Try
 			End If
 
