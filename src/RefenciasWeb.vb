@@ -22,8 +22,9 @@ Public Class RefenciasWeb
         Try
 
             Using wclCliente As New WebClient
-                Dim srdEntrada As New StreamReader(wclCliente.OpenRead(strUrl))
-                strTexto = srdEntrada.ReadToEnd()
+                Using srdEntrada As New StreamReader(wclCliente.OpenRead(strUrl))
+                    strTexto = srdEntrada.ReadToEnd()
+                End Using
 
                 Dim result As New clsLicenciaRV
                 result.dispose()
