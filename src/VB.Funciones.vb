@@ -337,7 +337,7 @@ Public Class clsFunciones
 
     Public Function validar_rfc(ByVal rfc As String) As Boolean
 
-        Dim patron As String = "^[A-ZÑ&]{3,4}[0-9]{2}[0-1][0-9][0-3][0-9][A-Z,0-9][A-Z,0-9][0-9A]$"
+        Dim patron As String = "^[A-ZÑ&]{3,4}[0-9]{2}[0-1][0-9][0-3][0-9][A-Z0-9][A-Z0-9][0-9A]$"
         Dim exp As New Regex(patron)
 
         If exp.IsMatch(rfc) Then
@@ -381,7 +381,7 @@ Public Class clsFunciones
     Private Function Base64(ByVal strTexto As String) As String
         Dim i As Integer, strLinea As String, iTotalLineas As Integer, SalidaBase64 As String
         strTexto = Replace(strTexto, vbCr, "")
-        iTotalLineas = strTexto.Length / 64 - 1
+        iTotalLineas = (strTexto.Length - 1) \ 64
         SalidaBase64 = ""
 
         For i = 0 To iTotalLineas
@@ -460,7 +460,7 @@ Public Class clsFunciones
         Dim lineaNueva As String = ""
         Dim origen As Integer = 0
 
-        For x As Integer = 0 To CInt(cadena.Length / caracteres) - 2
+        For x As Integer = 0 To (cadena.Length - 1) \ caracteres - 1
             cadenaNueva &= cadena.Substring(origen, caracteres)
             cadenaNueva &= vbCrLf
             origen += caracteres
@@ -503,7 +503,7 @@ Public Class clsFunctions
     Public Function RetornaTablaExcel(ByVal strNombre As String, ByVal strPath As String) As DataTable
         dtTabla = New DataTable
         Dim intTipo As Integer = 0
-        Dim strExt As String = strPath.Substring(strPath.Length - 3, 3)
+        Dim strExt As String = strPath.Substring(strPath.Length - 3, 3).ToLower()
         If strExt = "xls" Then
             'Es un archivo E
             intTipo = 1
@@ -513,11 +513,14 @@ Public Class clsFunctions
 
         ConectarExcel(strPath, intTipo)
         cnConexion.Open()
-        daAdaptador = New System.Data.OleDb.OleDbDataAdapter _
-       ("Select * From [" & strNombre & "]", cnConexion)
+        Try
+            daAdaptador = New System.Data.OleDb.OleDbDataAdapter _
+           ("Select * From [" & strNombre & "]", cnConexion)
 
-        daAdaptador.Fill(dtTabla)
-        cnConexion.Close()
+            daAdaptador.Fill(dtTabla)
+        Finally
+            cnConexion.Close()
+        End Try
 
         Return dtTabla
 
@@ -525,7 +528,7 @@ Public Class clsFunctions
     Public Function RetornaTablaExcel(ByVal strPath As String) As DataTable
         dtTabla = New DataTable
         Dim intTipo As Integer = 0
-        Dim strExt As String = strPath.Substring(strPath.Length - 3, 3)
+        Dim strExt As String = strPath.Substring(strPath.Length - 3, 3).ToLower()
         If strExt = "xls" Then
             'Es un archivo E
             intTipo = 1
@@ -608,9 +611,9 @@ Module StringExtensions
     <System.Runtime.CompilerServices.ExtensionAttribute()> _
     Public Function LimpiarBD(ByVal cadena As String) As String
         If (Not String.IsNullOrEmpty(cadena)) Then
-            Dim sb As New System.Text.StringBuilder(cadena)
             cadena = Regex.Replace(cadena, "[\x00-\x08\x0e-\x1f]", "")
-            cadena = sb.Replace("'", "''").Replace("\s", " ").ToString()
+            Dim sb As New System.Text.StringBuilder(cadena)
+            cadena = Regex.Replace(sb.Replace("'", "''").ToString(), "[^\S\r\n]", " ")
 
         End If
         Return cadena
