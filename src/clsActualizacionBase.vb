@@ -29,15 +29,15 @@ Public Class clsActualizacionBase
         ' Respaldar reports its own failures and returns False, and that result is not checked
         ' here. This message therefore appears only for errors in scanning or creating the folder.
         Try
-            ' Any .rsp file in the folder counts, manual backups included. Only the month number
-            ' is compared, not the year, so a file created in the same month of an earlier year
-            ' also suppresses this month's backup. A file copied into the folder carries the time
+            ' Any .rsp file in the folder counts, manual backups included. Both the month and the
+            ' year are compared, so only a file created in the current month suppresses this
+            ' month's backup. A file copied into the folder carries the time
             ' of the copy as its creation time.
             If Directory.Exists(rutaRespaldo) Then
                 'Buscamos el archivo en la carpeta de respaldos
                 For Each respaldo As FileInfo In New DirectoryInfo(rutaRespaldo).GetFiles("*.rsp")
                     'Verificamos si el mes en que fue creado existe
-                    If respaldo.CreationTime.Month = mesActual Then existeDelMes = True
+                    If respaldo.CreationTime.Month = mesActual AndAlso respaldo.CreationTime.Year = Now.Year Then existeDelMes = True
                 Next
             Else
                 'Si la carpeta no exite la creamos
@@ -134,7 +134,7 @@ Public Class clsActualizacionBase
                             ' True when the installed database is no larger than the one in the
                             ' backup, so only a smaller backup asks before overwriting. Size is
                             ' the only measure of recency used.
-                            Dim archivoBDrespaldo_menor As Boolean = archivoBD.Length <= e.UncompressedSize
+                            Dim archivoBDrespaldo_menor As Boolean = Not archivoBD.Exists OrElse archivoBD.Length <= e.UncompressedSize
                             If Not archivoBDrespaldo_menor Then
                                 'Si el archivo es menor, advertimos de datos perdidos si se sobre-escribe el actual.
                                 'Si el archivo a cargar es igual o más grande se sobrescribe sin mensaje de advertencia
@@ -163,7 +163,7 @@ Public Class clsActualizacionBase
                         End If
 
                         'Extraemos el archivo sobrescribiendo el actual
-                        e.Extract(Ionic.Zip.ExtractExistingFileAction.OverwriteSilently)
+                        e.Extract(Application.StartupPath(), Ionic.Zip.ExtractExistingFileAction.OverwriteSilently)
                         ' The licence file on disk has just changed, so the installed licence is
                         ' loaded again here.
                         If e.FileName = "Licencia.lic" Then
@@ -223,7 +223,7 @@ Public Class clsActualizacionBase
     Public Function ActualizarBaseDeDatos(ByVal versionPrograma As String, ByVal forzarActualizacion As Boolean) As String
         'Revision de estructura de base de datos --------------------------------------------
         Dim respuesta As String
-        Dim conector As New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, My.Settings.TipoConexion)
+        Using conector As New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, My.Settings.TipoConexion)
         ' conf_version is kept as text, and every comparison below treats it as text.
         Dim versionBase As String = conector.ejecutar_escalar("SELECT conf_version FROM configuracion")
         Dim versionesDisponibles As New List(Of String)
@@ -814,6 +814,8 @@ Public Class clsActualizacionBase
                     For Each empresaRow As DataRow In dtFilasEmpresas.Rows
                         'Obtenemos la clave del certificado
                         claveKey = empresaRow.Item("clave").ToString
+                        base64Cer = ""
+                        base64Key = ""
                         'Buscamos y obtenemos los archivos
                         If System.IO.File.Exists(empresaRow.Item("cert").ToString) Then
                             base64Cer = Convert.ToBase64String(System.IO.File.ReadAllBytes(empresaRow.Item("cert").ToString))
@@ -840,11 +842,12 @@ Public Class clsActualizacionBase
                 'Agregamos los campos met_clave text(2) y met_sat yesno
                 If Not conector.existe_campo_oleDB("met_clave", "cat_metodopago") Then
                     conector.ejecutar_escalar("ALTER TABLE cat_metodopago ADD COLUMN met_clave text(2)")
+                    If conector.mensaje_de_error <> "" Then error_txt.Add(conector.mensaje_de_error)
                 End If
                 If Not conector.existe_campo_oleDB("met_sat", "cat_metodopago") Then
                     conector.ejecutar_escalar("ALTER TABLE cat_metodopago ADD COLUMN met_sat yesno")
+                    If conector.mensaje_de_error <> "" Then error_txt.Add(conector.mensaje_de_error)
                 End If
-                If conector.mensaje_de_error <> "" Then error_txt.Add(conector.mensaje_de_error)
                 'Revisamos la tabla de métodos de pago y si no existe creamos
                 If conector.ejecutar_escalar("SELECT COUNT(met_ID) FROM cat_metodopago WHERE met_sat = true") = "0" Then
                     conector.ejecutar_escalar("INSERT INTO cat_metodopago(met_estatus, met_clave, met_sat, met_descripcion,met_numoblig) VALUES(True, '01', True, 'Efectivo',false);")
@@ -859,7 +862,7 @@ Public Class clsActualizacionBase
                     conector.ejecutar_escalar("INSERT INTO cat_metodopago(met_estatus, met_clave, met_sat, met_descripcion,met_numoblig) VALUES(True, '99', True, 'Otros',false);")
                     conector.ejecutar_escalar("INSERT INTO cat_metodopago(met_estatus, met_clave, met_sat, met_descripcion,met_numoblig) VALUES(True, 'NA', True, 'NA',false);")
                     'Actualizamos los clientes con valor NULO en la forma de pago a efectivo
-                    conector.ejecutar_escalar("UPDATE cat_clientes c, cat_metodopago m SET c.cli_metodopagoID = m.met_ID WHERE c.cli_metodopagoID < m.met_ID AND m.met_descripcion = 'Efectivo' AND m.met_sat = true")
+                    conector.ejecutar_escalar("UPDATE cat_clientes c, cat_metodopago m SET c.cli_metodopagoID = m.met_ID WHERE c.cli_metodopagoID IS NULL AND m.met_descripcion = 'Efectivo' AND m.met_sat = true")
                     If conector.mensaje_de_error <> "" Then error_txt.Add(conector.mensaje_de_error)
                 Else
                     'Control de versiones BETA
@@ -1319,8 +1322,9 @@ Public Class clsActualizacionBase
                 VersionesActualizadas &= "Correcciones de versión " & versionActualizada & "." & vbNewLine
             Next
             ' Success is judged by the connector's error after the version update, not by
-            ' error_txt. The result is the last recorded label, or "" when that update failed.
-            If conector.mensaje_de_error = "" Then
+            ' error_txt. The result is the last recorded label, or "" when that update failed or
+            ' no step succeeded.
+            If conector.mensaje_de_error = "" AndAlso versionesDisponibles.Count > 0 Then
                 respuesta = versionesDisponibles(versionesDisponibles.Count - 1).ToString
             Else
                 respuesta = ""
@@ -1328,6 +1332,7 @@ Public Class clsActualizacionBase
         Else
             'No se necesitan actualizaciones
         End If
+        End Using
 
         ' Also "" when the database reports a newer version than versionPrograma and no force was
         ' requested.
