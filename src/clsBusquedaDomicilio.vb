@@ -56,8 +56,8 @@ Public Class clsBusquedaDomicilio
     End Sub
 
     ''' <summary>
-    ''' strMensajeDeError is not cleared first, so after a swallowed service exception the previous
-    ''' message and location values remain.
+    ''' strMensajeDeError is not cleared first. A service exception sets it, but the previous
+    ''' location values remain.
     ''' </summary>
     Public Sub obtener_ubicacion(ByVal codigo_postal As String)
 
@@ -71,8 +71,7 @@ Public Class clsBusquedaDomicilio
             If Not dtbCp Is Nothing Then
                 If Not dtbCp Is Nothing Then
                     ' With no rows drwCp is Nothing. The Item call below then throws and is
-                    ' caught, but strPais is already "México" and the other fields keep their
-                    ' previous values.
+                    ' caught, and the location fields are cleared.
                     drwCp = If(dtbCp.Rows.Count = 0 Or dtbCp Is Nothing, Nothing, dtbCp.Rows(0))
                 Else
                     drwCp = Nothing
@@ -86,6 +85,10 @@ Public Class clsBusquedaDomicilio
                         strMunicipio = drwCp.Item("D_mnpio").ToString
 
                     Catch ex As Exception
+                        strPais = ""
+                        strEstado = ""
+                        strLocalidad = ""
+                        strMunicipio = ""
                         strMensajeDeError = ex.Message
                     End Try
                 Else
@@ -97,6 +100,7 @@ Public Class clsBusquedaDomicilio
 
 
         Catch ex As Exception
+            strMensajeDeError = ex.Message
         End Try
         GC.Collect()
     End Sub
@@ -122,7 +126,7 @@ Public Class clsBusquedaDomicilio
             End If
             strMensajeDeError = _datos.mensajeError
         Catch ex As Exception
-
+            strMensajeDeError = ex.Message
         End Try
         item = Nothing
         GC.Collect()
@@ -184,9 +188,12 @@ Public Class clsBusquedaDomicilio
             If combo.Items.Count > 0 Then
                 combo.SelectedIndex = 0
             End If
+            If strCampoActual <> "" AndAlso combo.FindStringExact(strCampoActual) >= 0 Then
+                combo.Text = strCampoActual
+            End If
             strMensajeDeError = _datos.mensajeError
         Catch ex As Exception
-
+            strMensajeDeError = ex.Message
         End Try
         GC.Collect()
     End Sub
