@@ -440,6 +440,8 @@ Public Class clsCliente
             _strMensajeDeError = "El RFC no puede estar vacío"
             strIDCliente = ""
         End If
+        objBaseDeDatos.Dispose()
+        objCorreo.Dispose()
         Return strIDCliente
     End Function
 
@@ -669,6 +671,7 @@ Public Class clsCliente
         ' message, and the fields keep their previous values.
         If objDatos.RowState = DataRowState.Detached Then
             _strMensajeDeError = "No existe el cliente con este código"
+            objBaseDeDatos.Dispose()
             Return
         End If
         If objBaseDeDatos.mensaje_de_error = "" Then
@@ -788,8 +791,8 @@ Public Class clsCliente
 
         If objBaseDeDatos.mensaje_de_error = "" Then
             Try
-                ' This lookup does not set _intID, so ID keeps whatever an earlier lookup left in
-                ' it.
+                ' This lookup also sets _intID, so ID matches the client found by RFC.
+                _intID = CInt(objDatos.Item("cli_ID").ToString)
                 _strCodigo = objDatos.Item("cli_codigo").ToString
                 _intPersona = CInt(objDatos.Item("cli_tipopersonaID").ToString)
                 _strRazonSocial = objDatos.Item("cli_razonsocial").ToString
@@ -1113,7 +1116,7 @@ Public Class clsCliente
 
             ' Validar RFC
 
-            patronVerificacion = "^[A-ZÑ&]{3,4}[0-9]{2}[0-1][0-9][0-3][0-9][A-Z,0-9]" + "[A-Z,0-9][0-9A]$"
+            patronVerificacion = "^[A-ZÑ&]{3,4}[0-9]{2}[0-1][0-9][0-3][0-9][A-Z0-9]" + "[A-Z0-9][0-9A]$"
             expresionRegular = New Regex(patronVerificacion)
 
             resultadoVerificacion = expresionRegular.IsMatch(strRfc)
@@ -1137,9 +1140,9 @@ Public Class clsCliente
 
             ' Validar CURP
 
-            patronVerificacion = "^[A-ZÑ&][A,E,I,O,U,X][A-ZÑ&]{2}[0-9]{2}[0-1][0-9]" + _
-            "[0-3][0-9][M,H][A-Z]{2}[B,C,D,F,G,H,J,K,L,M,N,Ñ,P,Q,R,S,T,V,W,X,Y,Z]{3}" + _
-            "[0-9,A-Z][0-9]$"
+            patronVerificacion = "^[A-ZÑ&][AEIOUX][A-ZÑ&]{2}[0-9]{2}[0-1][0-9]" + _
+            "[0-3][0-9][MH][A-Z]{2}[BCDFGHJKLMNÑPQRSTVWXYZ]{3}" + _
+            "[0-9A-Z][0-9]$"
             expresionRegular = New Regex(patronVerificacion)
 
             resultadoVerificacion = expresionRegular.IsMatch(strCurp)
