@@ -16,7 +16,7 @@ Public Class clsCondicionesPago
     End Property
 
     ''' <summary>
-    ''' Leaves mensajeDeError unchanged, so it still holds the message from the previous call.
+    ''' Sets mensajeDeError to the connector's message from this query.
     ''' </summary>
     Public Sub colocar_condiciones_pago(ByVal dataGridView_condiciones_pago As DataGridView)
         Dim periodicidades As New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, My.Settings.TipoConexion)
@@ -24,6 +24,7 @@ Public Class clsCondicionesPago
         ' Ordered by cond_ID so the grid shows terms by identifier; obtener_condiciones_pago
         ' returns rows in no guaranteed order.
         tabla_de_periodicidades = periodicidades.consultar_tabla("SELECT * FROM cat_condicionespago ORDER BY cond_ID")
+        Me._strMensajeDeError = periodicidades.mensaje_de_error
         dataGridView_condiciones_pago.DataSource = tabla_de_periodicidades
         periodicidades.Dispose()
         periodicidades = Nothing
