@@ -97,7 +97,7 @@ Public Class clsConector
             resultado As String,
             cadena_de_conexion As String
 
-        resultado = conector_BD.ejecutar_escalar("SELECT COUNT(*) FROM OF_CONECTOR WHERE sucursal = '" & Replace(sucursal_conector, "'", "''") & "' AND idTipo = " & CInt(tipo_conexion))
+        resultado = conector_BD.ejecutar_escalar("SELECT COUNT(*) FROM OF_CONECTOR WHERE sucursal = '" & Replace(sucursal_conector, "'", "''") & "'")
 
         strMensajeDeError = ""
 
@@ -150,6 +150,7 @@ Public Class clsConector
             renglon_dato As DataRow
 
         renglon_dato = conector_BD.obtener_renglon("SELECT * FROM OF_CONECTOR WHERE sucursal = '" & Replace(sucursal_conector, "'", "''") & "'")
+        strMensajeDeError = ""
 
         Try
             strSucursal = renglon_dato.Item("sucursal").ToString
@@ -264,6 +265,8 @@ Public Class clsConector
                                     My.Settings.NombreProducto = "JalriTor Electrónica"
                             End Select
                             resultado = Campo
+                            dtConexion.Dispose()
+                            Conexion.Dispose()
                             Exit For
                         Else
                             MessageBoxes.Show("Error con la cadena de conexion: " & Linea(1) & vbCrLf & Conexion.mensaje_de_error, "Error al cargar la conexion", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -301,6 +304,11 @@ Public Class clsConector
 
         strSucursal = "ZZ"
 
+        If resultados(0) = "error" Then
+            strMensajeDeError = resultados(1)
+            Return
+        End If
+
         intTipoDeConexion = resultados(0)
         strCadenaConexion = resultados(1)
 
@@ -336,10 +344,12 @@ Public Class clsConector
 
         Try
             objWriter.WriteLine(linea)
-            objWriter.Close()
         Catch ex As Exception
             strMensajeDeError = ex.Message
+        Finally
+            objWriter.Close()
         End Try
+        conector_BD.Dispose()
 
         linea = Nothing
         objWriter = Nothing
