@@ -140,7 +140,7 @@ Public Class clsConsultasWeb
     End Function
     Public Sub consultar_folios_DORRILIA(ByVal rfc As String, ByVal WS_timbrado As String)
         Dim res_consulta As ServiceDORRILIA.datos_cliente_struct
-        Dim ws As ServiceDORRILIA.Service1
+        Dim ws As ServiceDORRILIA.Service1 = Nothing
 
         Try
             ws = New ServiceDORRILIA.Service1
@@ -162,6 +162,8 @@ Public Class clsConsultasWeb
             clsConfiguracion._MensajeError = "Error en la consulta de folios : " & ex.Message
 
             Exit Sub
+        Finally
+            If ws IsNot Nothing Then ws.Dispose()
         End Try
 
     End Sub
