@@ -76,6 +76,7 @@ Public Class clsCorreo : Implements IDisposable
     ''' </summary>
     Public Sub agregarACorreosRecientes(ByVal correo As String)
         Try
+            correo = correo.Trim
             'Si la colección está vacía, la inicializamos
             If My.Settings.CurrentMails Is Nothing Then
                 My.Settings.CurrentMails = New Specialized.StringCollection
@@ -109,7 +110,7 @@ Public Class clsCorreo : Implements IDisposable
         Dim bolRegreso As Boolean = False
         ' In VB, Nothing compares equal to "", so a null address takes the empty branch.
         If sMail <> "" Then
-            If System.Text.RegularExpressions.Regex.IsMatch(sMail, "[a-z0-9!#$%&'*+/=?^_`{|}~-]+(?:\.[a-z0-9!#$%&'*+/=?^_`{|}~-]+)*@(?:[a-z0-9](?:[a-z0-9-]*[a-z0-9])?\.)+[a-z0-9](?:[a-z0-9-]*[a-z0-9])?") Then
+            If System.Text.RegularExpressions.Regex.IsMatch(sMail.Trim, "^[a-z0-9!#$%&'*+/=?^_`{|}~-]+(?:\.[a-z0-9!#$%&'*+/=?^_`{|}~-]+)*@(?:[a-z0-9](?:[a-z0-9-]*[a-z0-9])?\.)+[a-z0-9](?:[a-z0-9-]*[a-z0-9])?$", System.Text.RegularExpressions.RegexOptions.IgnoreCase) Then
                 Me.agregarACorreosRecientes(sMail)
                 bolRegreso = True
                 Me._mensajeDeError = ""
@@ -245,6 +246,7 @@ Public Class clsCorreo : Implements IDisposable
                 Return "exito"
             Catch ex As Exception
                 ' Callers tell success apart by comparing the result with "exito".
+                Mensaje.Dispose()
                 Return ex.Message
             End Try
 
@@ -424,7 +426,7 @@ Public Class clsCorreo : Implements IDisposable
                         Dim adjunto As Attachment
                         adjunto = New Attachment(Me._archivosAdjuntos(i).ToString())
                         _correo.Attachments.Add(adjunto)
-                        _correo.Attachments.Item(i - 1).ContentId = System.IO.Path.GetFileNameWithoutExtension(Me._archivosAdjuntos(i).ToString()).Replace(" ", "_") 'agregamos nombre como id para poder linkear la imagen en la factura
+                        adjunto.ContentId = System.IO.Path.GetFileNameWithoutExtension(Me._archivosAdjuntos(i).ToString()).Replace(" ", "_") 'agregamos nombre como id para poder linkear la imagen en la factura
                     End If
                 End If
             Next
@@ -459,6 +461,8 @@ Public Class clsCorreo : Implements IDisposable
             If Not ex.InnerException Is Nothing Then
                 Me._mensajeDeError = Me._mensajeDeError & "-->" & ex.InnerException.Message
             End If
+        Finally
+            _correo.Dispose()
         End Try
 
     End Sub

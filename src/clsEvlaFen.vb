@@ -900,7 +900,7 @@ Public Class clsEvlaFen : Implements IDisposable
                         clsCorreoSMTP.agregar_archivo_adjunto(rutalogo)
                     End If
 
-                    clsCorreoSMTP.enviarCorreoSimple(cuerpoCorreo, correo_electronico.Split(";").ToList(), clsSmtp.asunto, clsSmtp.correoDesde, clsSmtp.cuenta, clsSmtp.clave, clsSmtp.host, clsSmtp.puerto, clsSmtp.SSL, True, False)
+                    clsCorreoSMTP.enviarCorreoSimple(cuerpoCorreo, correo_electronico.Split(";"c, ","c).ToList(), clsSmtp.asunto, clsSmtp.correoDesde, clsSmtp.cuenta, clsSmtp.clave, clsSmtp.host, clsSmtp.puerto, clsSmtp.SSL, True, False)
 
                     If clsCorreoSMTP.MensajeDeError <> "" Then
                         _strMensajeDeError = clsCorreoSMTP.MensajeDeError
