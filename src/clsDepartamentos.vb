@@ -19,6 +19,7 @@ Public Class clsDepartamentos
         ' Returns every department row; no status filter is applied here.
         obj_Tabla_Departamento = Conector.consultar_tabla("SELECT * FROM cat_departamentos")
         _strMensajeDeError = Conector.mensaje_de_error
+        Conector.Dispose()
         Return obj_Tabla_Departamento
     End Function
 
