@@ -128,7 +128,7 @@ Public Class clsEntradas : Implements IDisposable
                         _strMensajeDeError = "Error al insertar en catálogos: " + objConector.mensaje_de_error
                     End If
                     'Insertamos la registro en la tabla
-                    _dtbCondicionesDePago.Rows.Add(nuevoID.ToString, "", descripcion.Replace("'", "''"), "0", "True")
+                    _dtbCondicionesDePago.Rows.Add(nuevoID.ToString, "", descripcion, "0", "True")
                     lngID = nuevoID
                     'Cerramos la conexión
                     objConector.Dispose()
@@ -170,7 +170,7 @@ Public Class clsEntradas : Implements IDisposable
                         _strMensajeDeError = "Error al insertar en catálogos: " + objConector.mensaje_de_error
                     End If
                     'Insertamos la registro en la tabla
-                    _dtbMetodosDePago.Rows.Add(nuevoID.ToString, descripcion.Replace("'", "''"), "False", "True")
+                    _dtbMetodosDePago.Rows.Add(nuevoID.ToString, descripcion, "False", "True")
                     lngID = nuevoID
                     'Cerramos la conexión
                     objConector.Dispose()
@@ -212,7 +212,7 @@ Public Class clsEntradas : Implements IDisposable
                         _strMensajeDeError = "Error al insertar en catálogos: " + objConector.mensaje_de_error
                     End If
                     'Insertamos la registro en la tabla
-                    _dtbMonedas.Rows.Add(nuevoID.ToString, descripcion.Replace("'", "''"), "1", "True")
+                    _dtbMonedas.Rows.Add(nuevoID.ToString, descripcion, "1", "True")
                     lngID = nuevoID
                     'Cerramos la conexión
                     objConector.Dispose()
@@ -413,7 +413,7 @@ Public Class clsEntradas : Implements IDisposable
                 If data.Tables("Comprobante").Columns.Contains("folio") Then v_Folio = rowComprobante.Item("folio").ToString
                 If data.Tables("Comprobante").Columns.Contains("fecha") Then v_Fecha = rowComprobante.Item("fecha").ToString
                 If data.Tables("Comprobante").Columns.Contains("formaDePago") Then v_FormaPago = rowComprobante.Item("formaDePago").ToString
-                If data.Tables("Comprobante").Columns.Contains("condicionDePago") Then v_CondicionesPago = rowComprobante.Item("condicionDePago").ToString
+                If data.Tables("Comprobante").Columns.Contains("condicionesDePago") Then v_CondicionesPago = rowComprobante.Item("condicionesDePago").ToString
                 If data.Tables("Comprobante").Columns.Contains("metodoDePago") Then v_MetodoPago = rowComprobante.Item("metodoDePago").ToString
                 If data.Tables("Comprobante").Columns.Contains("tipoDeComprobante") Then v_TipoDeComprobante = rowComprobante.Item("tipoDeComprobante").ToString
                 If data.Tables("Comprobante").Columns.Contains("subtotal") Then v_Subtotal = rowComprobante.Item("subtotal").ToString
@@ -446,7 +446,7 @@ Public Class clsEntradas : Implements IDisposable
                 End If
                 provID = obtenerProveedorID(data.Tables("emisor")(0)("rfc").ToString, data.Tables("emisor")(0)("nombre").ToString, data.Tables("DomicilioFiscal"))
                 'Guardar el encabezado
-                agrega_encabezado(CDbl(v_Version), empresaID, v_Serie, v_Folio, v_Fecha, provID, My.Settings.UsuarioID, v_FormaPago, condicionID, metodoID, tipoComprobanteID,
+                agrega_encabezado(CDbl(v_Version), empresaID, v_Serie, v_Folio, v_Fecha, provID, usuarioID, v_FormaPago, condicionID, metodoID, tipoComprobanteID,
                                    clsEntradas.clasificacion_comprobante.factura, 1, CType(v_Subtotal, Double), CType(v_Descuento, Double), "", CType(v_Total, Double),
                                    True, "", CType(v_TipoCambio, Double), monedaID, v_uuid)
                 rowComprobante = Nothing
@@ -472,11 +472,11 @@ Public Class clsEntradas : Implements IDisposable
                 Next
 
                 'Guardar los inpuestos locales
-                If data.Tables.Contains("TrasladadosLocales") Then
+                If data.Tables.Contains("TrasladosLocales") Then
                     Dim row As DataRow
                     Dim yy As Integer
-                    For yy = 0 To data.Tables("TrasladadosLocales").Rows.Count - 1
-                        row = data.Tables.Item("TrasladadosLocales").Rows(yy)
+                    For yy = 0 To data.Tables("TrasladosLocales").Rows.Count - 1
+                        row = data.Tables.Item("TrasladosLocales").Rows(yy)
                         agregar_impuestoLocal(0, CType(row.Item("TasadeTraslado"), Double), CType(row.Item("Importe"), Double))
                         row = Nothing
                     Next yy
@@ -486,7 +486,7 @@ Public Class clsEntradas : Implements IDisposable
                     Dim yy As Integer
                     For yy = 0 To data.Tables("RetencionesLocales").Rows.Count - 1
                         row = data.Tables.Item("RetencionesLocales").Rows(yy)
-                        agregar_impuestoLocal(0, CType(row.Item("TasadeTraslado"), Double), CType(row.Item("Importe"), Double))
+                        agregar_impuestoLocal(0, CType(row.Item("TasadeRetencion"), Double), CType(row.Item("Importe"), Double))
                         row = Nothing
                     Next yy
                 End If
@@ -524,7 +524,7 @@ Public Class clsEntradas : Implements IDisposable
                         _strMensajeDeError = "Error al insertar en catálogos: " + objConector.mensaje_de_error
                     End If
                     'Insertamos la registro en la tabla
-                    _dtbUnidades.Rows.Add(nuevoID.ToString, descripcion.Replace("'", "''"), "True")
+                    _dtbUnidades.Rows.Add(nuevoID.ToString, descripcion, "True")
                     'Cerramos la conexión
                     objConector.Dispose()
                     lngID = nuevoID
@@ -632,8 +632,10 @@ Public Class clsEntradas : Implements IDisposable
             strResultado = objConector.ejecutar_escalar("SELECT ent_ID FROM top_entradas WHERE ent_uuid = '" + Replace(uuid, "'", "''") + "'")
         Else
             'Buscamos por serie, folio, rfc, fecha del emisor
-            strResultado = objConector.ejecutar_escalar("SELECT ent_ID FROM top_entradas, cat_proveedores  WHERE pro_serie = '" + Replace(SerieOpc, "'", "''") + "' AND pro_folio = '" + Replace(FolioOpc, "'", "''") +
-                                                        "' AND pro_proveedorID = prv_ID AND pro_proveedorID='" + Replace(RFCEmisorOpc, "'", "''") + "' AND pro_fecha= '" + Replace(FechaEmisionOpc, "'", "''") + "'")
+            Dim objProveedor As New clsProveedor
+            Dim intProveedor As Integer = objProveedor.obtenerProveedorID(RFCEmisorOpc)
+            strResultado = objConector.ejecutar_escalar("SELECT ent_ID FROM top_entradas WHERE ent_serie = '" + Replace(SerieOpc, "'", "''") + "' AND ent_folio = '" + Replace(FolioOpc, "'", "''") +
+                                                        "' AND ent_proveedorID = " + intProveedor.ToString + " AND ent_fecha = '" + Replace(FechaEmisionOpc, "'", "''") + "'")
         End If
         ObtenerProvisionBD = strResultado
         objConector.Dispose()
