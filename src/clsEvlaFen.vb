@@ -738,6 +738,7 @@ Public Class clsEvlaFen : Implements IDisposable
         Dim conBD As New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, My.Settings.TipoConexion)
         Dim estatus_comprobante As String
         estatus_comprobante = conBD.ejecutar_escalar("SELECT cfdi_estatus FROM top_cfd WHERE cfdi_empresaID = " & empresaID & " AND cfdi_serie = '" & Replace(serie, "'", "''") & "' AND cfdi_folio = '" & Replace(folio, "'", "''") & "'")
+        conBD.Dispose()
         Return estatus_comprobante = "False"
     End Function
 
@@ -747,6 +748,7 @@ Public Class clsEvlaFen : Implements IDisposable
         Dim sentencia As String
         sentencia = "SELECT cfdi_observacion FROM top_cfd WHERE cfdi_empresaID = " & empresaID & " AND cfdi_serie = '" & Replace(serie, "'", "''") & "' AND cfdi_folio = '" & Replace(folio, "'", "''") & "'"
         observacion = conBD.ejecutar_escalar(sentencia)
+        conBD.Dispose()
         Return observacion
     End Function
 
@@ -829,7 +831,9 @@ Public Class clsEvlaFen : Implements IDisposable
             If IO.File.Exists(carpetaPDF & ".pdf") Then
                 IO.File.Delete(carpetaPDF & ".pdf")
             End If
-            exportar_pdf(sucursal_comprobante, serie, folio, carpetaPDF & ".pdf", True)
+            If exportar_pdf(sucursal_comprobante, serie, folio, carpetaPDF & ".pdf", True) = False AndAlso _strMensajeDeError = "" Then
+                _strMensajeDeError = "Error al exportar PDF. " & clsConfiguracion._MensajeError
+            End If
             If _strMensajeDeError = "" Then
                 If (Not IO.File.Exists(carpetaXML & ".xml")) Then
                     classGeneraPDF.guardar_archivo_xml(obtener_xml_comprobante(sucursal_comprobante, serie, folio), carpetaXML & ".xml")
@@ -1035,7 +1039,10 @@ Public Class clsEvlaFen : Implements IDisposable
                 clsTimbre.Dispose()
                 GC.Collect()
             Else
-                _strMensajeDeError = "Error al crear la solicitud de cancelación: " & vbNewLine & clsTimbre.MensajeDeError & vbNewLine & "Detalle: " & clsTimbre.MensajeDeAdvertencia
+                _strMensajeDeError = "Error al crear la solicitud de cancelación: " & vbNewLine & objCancelacion.MensajeDeError
+                conBD.Dispose()
+                clsEmpresa.Dispose()
+                clsTimbre.Dispose()
             End If
         Catch ex As Exception
             _strMensajeDeError = ex.Message
@@ -1483,7 +1490,7 @@ Public Class clsEvlaFen : Implements IDisposable
             ' The RFC is searched from the OID.2.5.4.45= entry of the subject. When the subject
             ' lacks it, the start index is -1, Match throws, and the Catch below reports an
             ' invalid certificate.
-            Dim r As New Regex("[A-ZÑ&]{3,4}[0-9]{2}[0-1][0-9][0-3][0-9][A-Z,0-9][A-Z,0-9][0-9A]")
+            Dim r As New Regex("[A-ZÑ&]{3,4}[0-9]{2}[0-1][0-9][0-3][0-9][A-Z0-9][A-Z0-9][0-9A]")
             Dim m As Match = r.Match(x509.Subject, x509.Subject.IndexOf("OID.2.5.4.45="))
             drIngreso("RFC") = m.Value.ToString
 
@@ -1641,6 +1648,8 @@ Public Class clsEvlaFen : Implements IDisposable
                         End If
                         Dim strObservacionPDF As String = obtener_observacion(sucursal, serie, folio)
                         exportar_pdf = exportarPDFSW(claseEmpresa, estatus_comprobante, strXML, rutaPDF, strObservacionPDF)
+                        classGeneraPDF.Dispose()
+                        claseEmpresa.Dispose()
                         Exit Function
                     Else
 
@@ -1756,8 +1765,10 @@ Public Class clsEvlaFen : Implements IDisposable
                     IO.File.Delete(Application.StartupPath & "\temp.pdf")
                     Dim strObservacionPDF As String = obtener_observacion(sucursal, serie, folio)
                     'Para exportar e imprimir no hay opción de duplicando, el TRUE únicamente importa en la exportación del PDF y No tiene efecto en la impresión
-                    exportarPDFSW(claseEmpresa, False, strXML, "temp.pdf", strObservacionPDF)
+                    exportarPDFSW(claseEmpresa, False, strXML, Application.StartupPath & "\temp.pdf", strObservacionPDF)
                     imprimir = PrintPDFFile(Application.StartupPath & "\temp.pdf")
+                    classGeneraPDF.Dispose()
+                    claseEmpresa.Dispose()
                     Exit Function
                 Else
                     classGeneraPDF.guardar_archivo_xml(strXML, rutaXML)
@@ -1786,6 +1797,8 @@ Public Class clsEvlaFen : Implements IDisposable
                             End If
                             If _strMensajeDeError <> "" Then
                                 MessageBoxes.Show(_strMensajeDeError, "Error al imprimir el ticket", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            ElseIf classGeneraPDF._MensajeError = "" Then
+                                imprimir = True
                             End If
                         Else
                             classGeneraPDF.Imprimiendo_genera_PDF(prodSettings, pageSettings, rutaXML, reporte, obtener_estatus_comprobante(sucursal, serie, folio))
@@ -2244,6 +2257,7 @@ Public Class clsEvlaFen : Implements IDisposable
                 obtener_gastos(objGeneraPDF, dtbComprobanteFiscal.Rows(0).Item("cfdi_ID").ToString)
         End Select
         clsEmpresa.Dispose()
+        conBD.Dispose()
         GC.Collect()
         Return strRutaRPT
     End Function
@@ -2320,7 +2334,7 @@ Public Class clsEvlaFen : Implements IDisposable
                                 If drConceptos.Item("det_tasaivaret").ToString <> "" Then
                                     drows = objGeneraPDF._Archivo_dataset.Tables("Impuestos").Select("importeImpuesto = " & CDbl(drConceptos.Item("det_importeivaret")).ToString("F6") & " and tipo = 2 ")
                                     If drows.Length = 1 Then
-                                        objGeneraPDF._Archivo_dataset.Tables("Impuestos").Select("importeImpuesto = " & CDbl(drConceptos.Item("det_importeivaret")).ToString("F6") & "")(0).Item("tasa") = drConceptos.Item("det_tasaivaret").ToString
+                                        drows(0).Item("tasa") = drConceptos.Item("det_tasaivaret").ToString
                                     End If
                                 End If
                             End If
@@ -2719,8 +2733,12 @@ Public Class clsEvlaFen : Implements IDisposable
                                 ' Encoding.UTF8.GetBytes emits no byte-order mark, so the stamped
                                 ' file replaces the unstamped one as UTF-8 without BOM.
                                 IO.File.WriteAllBytes(CarpetaXML & "\" & NombreXML, System.Text.Encoding.UTF8.GetBytes(XML))
-                                _strMensajeDeError = ""
+                                If _strMensajeDeError <> "" Then
+                                    _strMensajeDeError = "El comprobante se timbró pero no se guardó en la base de datos. " & _strMensajeDeError
+                                End If
                             End If
+                        ElseIf buscar_valor_XML_en_Cadena(CfdiRecuperado, "UUID", "") = "Valor no encontrado" Then
+                            _strMensajeDeError = "Error al consultar comprobantes previamente timbrados. " & CfdiRecuperado
                         Else
                             If MessageBoxes.Show("Se ha recuperado un comprobante con serie """ & serie & """ y folio """ & folio & """ previamente timbrado." & _
                                                  vbNewLine & "No es posible generar otro con mismo serie y folio. ¿Desea guardar este comprobante recuperado?", _
@@ -2728,7 +2746,7 @@ Public Class clsEvlaFen : Implements IDisposable
                                 ' Accepting the recovered CFDI stores its XML, UUID, date, total,
                                 ' client, payment method and concepts in place of the local data.
                                 actualiza_datos_cfdi_recuperado(sucursal_empresa, serie, folio, CfdiRecuperado, buscar_valor_XML_en_Cadena(CfdiRecuperado, "UUID", ""))
-                                objXML.escribirXML(XML, CarpetaXML, NombreXML)
+                                objXML.escribirXML(CfdiRecuperado, CarpetaXML, NombreXML)
                             Else
                                 ' Declining leaves the local row unstamped and reports the clash.
                                 _strMensajeDeError = "Serie y folio previamente procesados. Cambie de serie o folio."
@@ -2811,7 +2829,7 @@ Public Class clsEvlaFen : Implements IDisposable
         Dim resumen As New resumenXML
         resumen.total = buscar_valor_XML_en_Cadena(cadenaXML, "total", "")
 
-        If resumen.total = "" Then
+        If resumen.total = "" Or resumen.total = "Valor no encontrado" Then
             _strMensajeDeError = "Este archivo no es un CFDI."
             Return resumen
         End If
