@@ -96,10 +96,10 @@ Public Class clsExcel
 
         Dim ver As Integer = 0
 
-        ' Only the last three characters are checked, and the match is case-sensitive. ".xls"
+        ' Only the last three characters are checked, and the match ignores case. ".xls"
         ' gives 1 and ".xlsx" ends in "lsx", giving 2. Any other ending leaves 0, so no new
         ' connection is built. Paths shorter than three characters throw here.
-        Dim extn As String = strPath.Substring(strPath.Length - 3, 3)
+        Dim extn As String = strPath.Substring(strPath.Length - 3, 3).ToLowerInvariant()
 
         If extn = "xls" Then
             ver = 1
@@ -108,10 +108,13 @@ Public Class clsExcel
         End If
         ConectarExcel(strPath, ver)
         cnConexion.Open()
-        ' The name is wrapped in brackets so sheet names with spaces still parse.
-        daAdapter = New OleDb.OleDbDataAdapter("Select * From [" & strSheetName & "]", cnConexion)
-        daAdapter.Fill(dtTabla)
-        cnConexion.Close()
+        Try
+            ' The name is wrapped in brackets so sheet names with spaces still parse.
+            daAdapter = New OleDb.OleDbDataAdapter("Select * From [" & strSheetName & "]", cnConexion)
+            daAdapter.Fill(dtTabla)
+        Finally
+            cnConexion.Close()
+        End Try
 
         Return dtTabla
 
@@ -123,7 +126,7 @@ Public Class clsExcel
         'version de excel 0:ninguna 1:2003 2:2007
         Dim ver As Integer = 0
 
-        Dim extn As String = strPath.Substring(strPath.Length - 3, 3)
+        Dim extn As String = strPath.Substring(strPath.Length - 3, 3).ToLowerInvariant()
 
         If extn = "xls" Then
             ver = 1
@@ -133,13 +136,16 @@ Public Class clsExcel
 
         ConectarExcel(strPath, ver)
         cnConexion.Open()
-        Dim table As System.Data.DataTable = cnConexion.GetSchema("Tables")
-        ' Reads whichever table the provider lists first. If the schema holds no rows, Rows(0)
-        ' throws.
-        Dim TableName As String = table.Rows(0)("TABLE_NAME").ToString()
-        daAdapter = New OleDb.OleDbDataAdapter("Select * From [" & TableName & "]", cnConexion)
-        daAdapter.Fill(dtTabla)
-        cnConexion.Close()
+        Try
+            Dim table As System.Data.DataTable = cnConexion.GetSchema("Tables")
+            ' Reads whichever table the provider lists first. If the schema holds no rows, Rows(0)
+            ' throws.
+            Dim TableName As String = table.Rows(0)("TABLE_NAME").ToString()
+            daAdapter = New OleDb.OleDbDataAdapter("Select * From [" & TableName & "]", cnConexion)
+            daAdapter.Fill(dtTabla)
+        Finally
+            cnConexion.Close()
+        End Try
 
         Return dtTabla
 
@@ -157,8 +163,7 @@ Public Class clsExcel
                     cnConexion = New OleDb.OleDbConnection(strCadenadeConexion)
             End Select
         Catch ex As Exception
-            cnConexion.Close()
-            Exit Sub
+            Throw
         End Try
     End Sub
     Private Sub releaseObject(ByVal obj As Object)
