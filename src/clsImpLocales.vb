@@ -19,8 +19,9 @@ Public Class clsImpLocales
         Dim mConector As New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, My.Settings.TipoConexion)
 
         ' Ordered by loc_ID so the grid lists rows in a stable order. The connector's error text
-        ' is not copied here, so mensajeDeError keeps the value from an earlier call.
+        ' is copied here so callers can check mensajeDeError after the call.
         dataGridView_unidades_medida.DataSource = mConector.consultar_tabla("SELECT * FROM cat_imp_locales ORDER BY loc_ID")
+        _strMensajeDeError = mConector.mensaje_de_error
 
         mConector.Dispose()
         GC.Collect()
