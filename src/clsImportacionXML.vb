@@ -37,6 +37,7 @@ Public Class clsImportacionXML
     Public Sub New(ByVal xml As String, ByVal EmpresaID As Integer)
         cargaDatos()
         LeerXML.ReadXml(xml)
+        RutaDeXML = xml
         _idEmpresa = EmpresaID
     End Sub
 
@@ -96,6 +97,7 @@ Public Class clsImportacionXML
             End If
         End If
 
+        conector.Dispose()
         Return id_metodo
 
     End Function
@@ -138,11 +140,11 @@ Public Class clsImportacionXML
             id = 4
         ElseIf value.IndexOf("cfdi:CuentaPredial") <> -1 Then
             id = 6
+        ElseIf value.IndexOf("tipoDeComprobante=""egreso""") <> -1 And value.IndexOf("<nomina:Nomina") <> -1 Then
+            id = 7
         ElseIf value.IndexOf("tipoDeComprobante=""egreso""") <> -1 Then
             'notas de credito
             id = 2
-        ElseIf value.IndexOf("tipoDeComprobante=""egreso""") <> -1 And value.IndexOf("<nomina:Nomina") <> -1 Then
-            id = 7
         ElseIf value.IndexOf("tipoDeComprobante=""traslado""") <> -1 Then
             id = 5
         Else
@@ -246,6 +248,7 @@ Public Class clsImportacionXML
             ProductoID = Lista(0).ItemArray(0)
         End If
 
+        conector.Dispose()
         Return ProductoID
 
     End Function
@@ -259,7 +262,7 @@ Public Class clsImportacionXML
                 dtProductoID = dtrow(0).ItemArray(0)
             Else
                 If Propiedad_XML.Tables("Concepto").Columns.Contains("noIdentificacion") Then
-                    dtProductoID = InsertarProducto(Propiedad_XML.Tables("Concepto"))
+                    dtProductoID = InsertarProducto(New DataView(Propiedad_XML.Tables("Concepto"), "descripcion='" & EscaparTexto(descripcion) & "'", "", DataViewRowState.CurrentRows).ToTable())
                     If dtProductoID = Nothing Then
                         dtrow = _dtProducto.Select("prod_descripcion='PRODUCTO GENÉRICO'")
                         dtProductoID = dtrow(0).ItemArray(0)
@@ -328,7 +331,7 @@ Public Class clsImportacionXML
         Dim renglon As DataRow
         Dim sql As String = "SELECT MAX(cli_codigo) AS Codigo From cat_clientes;"
         renglon = conector.obtener_renglon(sql)
-        realcodigo = renglon("Codigo")
+        If Not IsDBNull(renglon("Codigo")) Then realcodigo = renglon("Codigo")
 
         Dim cliente As String = "INSERT INTO cat_clientes(cli_codigo,cli_tipopersonaID,cli_razonsocial,cli_rfc,cli_calle,cli_colonia,cli_municipio,cli_estado,cli_pais,cli_CP,cli_metodopagoID,cli_correo)VALUES('" _
             & (realcodigo + 1).ToString("00000") & "',1,'" & EscaparTexto(nombre_receptor) & "','" & EscaparTexto(rfc_receptor) & "','" & EscaparTexto(calle) & "','" & EscaparTexto(colonia) & "','" & EscaparTexto(municipio) _
@@ -341,6 +344,8 @@ Public Class clsImportacionXML
             UltimoID = renglon("ID")
             _dtclientes.Clear()
             _dtclientes = conector.consultar_tabla("SELECT * FROM cat_clientes")
+        Else
+            _strMensajeDeError = "No se puede insertar el cliente a la tabla, el error: " & conector.mensaje_de_error
         End If
         conector.Dispose()
 
@@ -365,6 +370,7 @@ Public Class clsImportacionXML
         _dtProducto = conectorx.consultar_tabla("Select * From cat_productos")
         If _dtProducto.Select("prod_descripcion='PRODUCTO GENÉRICO'").Length = 0 Then
             conectorx.ejecuta_sentencia("INSERT INTO cat_productos(prod_codigo,prod_descripcion,prod_costo,prod_utilidad,prod_precio,prod_tipoID,prod_proveedorID,prod_unidadID)VALUES('00001','PRODUCTO GENÉRICO',1,1,1,1,1,1)")
+            _dtProducto = conectorx.consultar_tabla("Select * From cat_productos")
         End If
         conectorx.Dispose()
 
@@ -489,10 +495,10 @@ Public Class clsImportacionXML
                     For k As Integer = 0 To traslados.Rows.Count - 1
                         If traslados(k)("impuesto").ToString = "IVA" Then
                             tasaIva = traslados(k)("tasa")
-                            iva = traslados(k)("importe")
+                            iva = If(subtotal <> 0, CDbl(traslados(k)("importe")) * importe / subtotal, 0)
                         ElseIf traslados(k)("impuesto").ToString = "IEPS" Then
                             tasaIeps = traslados(k)("tasa")
-                            ieps = traslados(k)("importe")
+                            ieps = If(subtotal <> 0, CDbl(traslados(k)("importe")) * importe / subtotal, 0)
                         End If
                     Next
                 End If
@@ -503,8 +509,10 @@ Public Class clsImportacionXML
                 consultamysql.Add(sql)
             Next
 
-            conector.ejecuta_transaccion_id(consultamysql)
-            If conector.mensaje_de_error <> "" Then
+            If ClienteId <> 0 Then conector.ejecuta_transaccion_id(consultamysql)
+            If ClienteId = 0 Then
+                _contador_Malo += 1
+            ElseIf conector.mensaje_de_error <> "" Then
                 _strMensajeDeError = conector.mensaje_de_error
                 _contador_Malo += 1
             Else
