@@ -12,6 +12,7 @@ Public Class clsIncapacidades
 
         obtenerIncapacidades = dato.consultar_tabla("SELECT * FROM cat_incapacidades")
         _strMensajeDeError = dato.mensaje_de_error
+        dato.Dispose()
 
     End Function
 
