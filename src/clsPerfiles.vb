@@ -18,6 +18,7 @@ Public Class clsPerfiles
 
         perfiles = mConector.consultar_tabla("SELECT * FROM cat_perfiles")
         _strMensajeDeError = mConector.mensaje_de_error
+        mConector.Dispose()
         Return perfiles
     End Function
 
@@ -25,8 +26,8 @@ Public Class clsPerfiles
         Dim mConector As New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, My.Settings.TipoConexion)
         Dim maximo_id As String
 
-        ' Any exception is discarded. The rest of the save is skipped and mensajeDeError keeps its
-        ' earlier value.
+        ' On any exception the rest of the save is skipped and mensajeDeError receives the exception
+        ' message.
         Try
             maximo_id = ""
             ' New rows take IDs after the current maximum. With MAX(per_ID) = 7, two new rows get
@@ -52,7 +53,7 @@ Public Class clsPerfiles
             mConector.acutalizar_tabla(perfiles, "cat_perfiles")
             _strMensajeDeError = mConector.mensaje_de_error
         Catch ex As Exception
-
+            _strMensajeDeError = ex.Message
         End Try
 
         mConector.Dispose()
