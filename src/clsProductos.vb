@@ -168,6 +168,7 @@ Public Class clsProductos
         ' Returns the new or updated prod_ID on success, "0" when validation fails, and "" when
         ' the free-edition limit is reached.
         Dim prod_id As String = "0"
+        _strMensajeDeError = ""
         ' Only the description and the type are checked here, and the price is checked next. For a
         ' new product the code may be empty, because one is generated below.
         If descripcion.Trim <> "" And tipo >= 0 Then
@@ -201,16 +202,15 @@ Public Class clsProductos
                                                     "prod_costo, prod_utilidad, prod_precio, prod_codigobarras, " &
                                                     "prod_codigoproveedor, prod_bloqueado) " &
                                                     "VALUES ('" & codigo.LimpiarBD() & "','" & descripcion.LimpiarBD() & "'," & tipo.ToString &
-                                                    "," & unidad.ToString & ",'" & rutaImagen.LimpiarBD() & "'," & costo.ToString & "," &
-                                                    margen.ToString & "," & precio.ToString & ",'" & codigo_barra.LimpiarBD() & "','" & codigo_proveedor.LimpiarBD() &
+                                                    "," & unidad.ToString & ",'" & rutaImagen.LimpiarBD() & "'," & costo.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," &
+                                                    margen.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & precio.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'" & codigo_barra.LimpiarBD() & "','" & codigo_proveedor.LimpiarBD() &
                                                     "', 0);")
                         ' SELECT @@IDENTITY follows the INSERT in the same list passed to
                         ' ejecuta_transaccion_id, and con.id then carries the new prod_ID.
                         lst_instrucciones_sql.Add("SELECT @@IDENTITY")
-                        ' _strMensajeDeError is not cleared when guardarDatos starts. Here it
-                        ' holds the result of generarCodigoProducto when a code was generated, or
-                        ' else whatever an earlier call on this instance left, and any text blocks
-                        ' the insert.
+                        ' _strMensajeDeError is cleared when guardarDatos starts. Here it holds
+                        ' the result of generarCodigoProducto when a code was generated, and any
+                        ' text blocks the insert.
                         If _strMensajeDeError = "" Then
                             con.ejecuta_transaccion_id(lst_instrucciones_sql)
                             prod_id = con.id.ToString
@@ -222,8 +222,8 @@ Public Class clsProductos
                     ' product's code. prod_bloqueado is left untouched.
                     comando_sql = "UPDATE cat_productos SET prod_descripcion = '" & Replace(descripcion, "'", "''") & "'," &
                                         " prod_tipoID = " & tipo & ", prod_unidadID = " & unidad & "," &
-                                        " prod_rutaimagen = '" & Replace(rutaImagen, "'", "''") & "', prod_costo=" & costo &
-                                        ", prod_utilidad=" & margen & ", prod_precio =" & precio &
+                                        " prod_rutaimagen = '" & Replace(rutaImagen, "'", "''") & "', prod_costo=" & costo.ToString(System.Globalization.CultureInfo.InvariantCulture) &
+                                        ", prod_utilidad=" & margen.ToString(System.Globalization.CultureInfo.InvariantCulture) & ", prod_precio =" & precio.ToString(System.Globalization.CultureInfo.InvariantCulture) &
                                         ", prod_codigobarras='" & Replace(codigo_barra, "'", "''") & "', prod_codigoproveedor='" & Replace(codigo_proveedor, "'", "''") & "'" &
                                         " WHERE prod_codigo='" & Replace(codigo, "'", "''") & "';"
                     con.ejecutar_escalar(comando_sql)
@@ -252,7 +252,7 @@ fin:
     ''' unblocked status. An empty code is replaced by the next sequential one.
     ''' </summary>
     Public Function insertarProductoProveedor(codigo As String, codigoProveedor As String, descripcion As String, unidad As Integer, costo As Double, precio As Double, margen As Double) As String
-        Dim prod_id As String = "1"
+        Dim prod_id As String = "0"
         If descripcion.Trim <> "" Then
             Dim con As New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, My.Settings.TipoConexion)
             Dim lst_instrucciones_sql As New ArrayList
@@ -264,8 +264,8 @@ fin:
                                         "prod_costo, prod_utilidad, prod_precio, prod_codigobarras, " &
                                         "prod_bloqueado) " &
                                         "VALUES ('" & codigo.LimpiarBD() & "','" & codigoProveedor.LimpiarBD() & "','" & descripcion.LimpiarBD() & "',1," & unidad.ToString &
-                                        ",''," & costo.ToString & "," &
-                                        margen.ToString & "," & precio.ToString & ",'', 0);")
+                                        ",''," & costo.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," &
+                                        margen.ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & precio.ToString(System.Globalization.CultureInfo.InvariantCulture) & ",'', 0);")
 
             lst_instrucciones_sql.Add("SELECT @@IDENTITY")
 
@@ -317,6 +317,7 @@ fin:
                 _strMensajeDeError = "El producto no existe"
             End If
         End With
+        con.Dispose()
     End Sub
 
     Public Sub colocar_tipo_producto(ByRef combo_tipo_producto As ComboBoxEx)
@@ -483,6 +484,7 @@ fin:
     Public Function obtener_id_obra() As String
         Dim conectorBD As New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, My.Settings.TipoConexion)
         Dim nID As String = conectorBD.ejecutar_escalar("Select prod_ID from cat_productos where prod_codigo='OBRA000'")
+        conectorBD.Dispose()
         Return nID
     End Function
 #Region "Dispose Objects"
