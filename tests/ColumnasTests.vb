@@ -109,4 +109,37 @@ Public Class ColumnasTests
             Ejecutar("DELETE FROM cat_unidadmedida WHERE um_ID = 9002")
         End Try
     End Sub
+
+    ' In "Crear nuevo CFDI 3.3" a local tax row whose rate is still empty, then a product typed: the
+    ' new subtotal recalculates the local taxes and the row without a rate is skipped (its empty rate
+    ' was converted to a number, threw, and the totals stayed at $0.00).
+    <Fact>
+    Public Sub Impuesto_local_sin_tasa_no_detiene_el_renglon_tecleado()
+        Preparar()
+        Dim codigo As String = "ISL" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Ejecutar("INSERT IGNORE INTO cat_tipoproductos (tpp_ID, tpp_descripcion, tpp_tasaiva, tpp_tasaieps, tpp_tasaivaret) VALUES (9003, 'Tipo de columnas', 16, 0, 0)")
+        Ejecutar("INSERT INTO cat_productos (prod_codigo, prod_descripcion, prod_tipoID, prod_unidadID, prod_precio, prod_costo, prod_utilidad, prod_codigobarras, prod_rutaimagen, prod_bloqueado, prod_modulo) VALUES (@p0, @p0, 9003, 1, 100, 0, 0, '', '', 0, 1)", codigo)
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
+        Try
+            Using d As New Dialogos
+                Dim panel As New MetroBill.FacturaControl33
+                Using PantallasTests.Mostrar(panel)
+                    Dim locales As DataGridView = CType(PantallasTests.Campo(panel, "dgvImpuestosLocales"), DataGridView)
+                    Dim local As DataGridViewRow = locales.Rows(locales.Rows.Add())
+                    local.Cells("loc_ID").Value = "1"
+                    local.Cells("loc_nombre").Value = "5 al Millar"
+                    Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvProductos"), DataGridView)
+                    Teclear(grid, grid.NewRowIndex, codigo)
+                    Assert.Equal(codigo, CStr(grid.Rows(0).Cells("ColDescripcion").Value))
+                    Assert.Equal("$116.00", PantallasTests.Campo(panel, "txtTotal").Text)
+                    Assert.True(d.Errores.Count = 0, d.Todo)
+                End Using
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+            Ejecutar("DELETE FROM cat_productos WHERE prod_codigo = @p0", codigo)
+            Ejecutar("DELETE FROM cat_tipoproductos WHERE tpp_ID = 9003")
+        End Try
+    End Sub
 End Class
