@@ -1,7 +1,7 @@
 Imports Xunit
 
 ' The payment dialog (frmCFDPago) as the invoice panel opens it, and the Carta Porte panel's new
-' recipient and payment button.
+' recipient and payment button, and the cut report (Corte) over a range.
 Public Class PagosTests
 
     ''' <summary>The payment dialog's currency: the seed's Peso, when the database lacks it (True then).</summary>
@@ -103,10 +103,15 @@ Public Class PagosTests
                 Using PantallasTests.Mostrar(panel)
                     CType(PantallasTests.Campo(panel, "btnPago"), Button).PerformClick()
                     Assert.Equal(1, pagos)
-                    ' The sender, found by its RFC when the field is left.
+                    ' A sender's RFC not in the catalogue offers to register it (answered No) when the
+                    ' field is left; a known one is found by its RFC.
                     Dim remitente As Control = PantallasTests.Campo(panel, "txtRFCRemitente")
+                    Dim salir As Reflection.MethodInfo = GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                    remitente.Text = BaseDatosTests.RfcNuevo("NUE")
+                    salir.Invoke(remitente, {EventArgs.Empty})
+                    Assert.True(d.Vistos.Any(Function(v) v.StartsWith("RFC no registrado")), d.Todo)
                     remitente.Text = rfc
-                    GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(remitente, {EventArgs.Empty})
+                    salir.Invoke(remitente, {EventArgs.Empty})
                     Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvConceptos"), DataGridView)
                     grid.Rows.Add()
                     grid.Rows(0).Cells("ColConcepto").Value = "FLETE"
@@ -132,6 +137,48 @@ Public Class PagosTests
             Ejecutar("DELETE FROM cat_destinatarios WHERE dest_rfc = @p0", destino)
             BaseDatosTests.BorrarCliente(rfc)
             If sinPeso Then Ejecutar("DELETE FROM cat_monedas WHERE mon_ID = 1")
+        End Try
+    End Sub
+    ''' <summary>
+    ''' The cut over a chosen range lists the stamped invoice of the range's last day, the day the
+    ''' report says it ends.
+    ''' </summary>
+    <Fact>
+    Public Sub Corte_por_rango_lista_las_facturas_de_su_ultimo_dia()
+        Preparar()
+        Dim rfc As String = BaseDatosTests.RfcNuevo("COR")
+        Dim ultimo As Date = Date.Today.AddDays(-1)
+        Dim filas As New List(Of String)
+        Dim respuesta As Func(Of Form, Boolean) =
+            Function(f)
+                If Not TypeOf f Is frmReportes Then Return False
+                For Each fila As DataRow In CType(f, frmReportes).dtsDatos.Tables("TOP_CFD").Rows
+                    filas.Add(fila("SERIE").ToString & fila("FOLIO").ToString)
+                Next
+                f.Close()
+                Return True
+            End Function
+        Try
+            Dim cliente As New clsCliente With {.EmpresaID = "1"}
+            cliente.insertar_cliente("", 2, "CLIENTE DEL CORTE", rfc, "", "", "", "", "", "", "", 1, 1, 1, "Principal", "10", "", "Centro", "", "", "Monterrey", "Nuevo León", "México", "64000", "", False)
+            Ejecutar("INSERT INTO top_cfd (cfdi_serie, cfdi_folio, cfdi_empresaID, cfdi_fecha, cfdi_total, cfdi_subtotal, cfdi_descuento, cfdi_uuid, cfdi_estatus, cfdi_formadepago, cfdi_tipocomprobanteID, cfdi_clasificacionID, cfdi_metodopagoID, cfdi_clienteID) " &
+                     "SELECT 'CORT', '1', 1, @p0, 116, 100, 0, 'UUID-CORTE', -1, 'Pago en una sola exhibición', 1, 1, 1, cli_ID FROM cat_clientes WHERE cli_rfc = @p1", ultimo.ToString("yyyy-MM-dd") & "T10:00:00", rfc)
+            Ejecutar("INSERT INTO top_conceptos (det_cfdiID, det_importeIVA) SELECT cfdi_ID, 16 FROM top_cfd WHERE cfdi_serie = 'CORT'")
+            Using d As New Dialogos With {.Respuesta = respuesta}
+                Dim panel As New MetroBill.CorteControl
+                Using PantallasTests.Mostrar(panel)
+                    CType(PantallasTests.Campo(panel, "rbRangoEspecificado"), RadioButton).Checked = True
+                    CType(PantallasTests.Campo(panel, "dtpDesde"), DateTimePicker).Value = ultimo.AddDays(-2)
+                    CType(PantallasTests.Campo(panel, "dtpHasta"), DateTimePicker).Value = ultimo
+                    CType(PantallasTests.Campo(panel, "btnImprimir"), Button).PerformClick()
+                End Using
+                Assert.True(filas.Contains("CORT1"), String.Join(",", filas) & " " & d.Todo)
+                Assert.True(d.Errores.Count = 0, d.Todo)
+            End Using
+        Finally
+            Ejecutar("DELETE FROM top_conceptos WHERE det_cfdiID IN (SELECT cfdi_ID FROM top_cfd WHERE cfdi_serie = 'CORT')")
+            Ejecutar("DELETE FROM top_cfd WHERE cfdi_serie = 'CORT'")
+            BaseDatosTests.BorrarCliente(rfc)
         End Try
     End Sub
 End Class
