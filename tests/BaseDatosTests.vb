@@ -165,4 +165,21 @@ Public Class BaseDatosTests
             BorrarCliente(rfc)
         End Try
     End Sub
+
+    ' A start whose program version equals the stored one (1.3.1.1) runs that step again, which
+    ' fails on the tables it already has: no step is recorded and the version stays.
+    <Fact>
+    Public Sub Actualizacion_con_la_base_al_dia_no_falla()
+        Dim bd As clsConectorBD.clsConectorBD = Conector()
+        Dim version As String = bd.ejecutar_escalar("SELECT conf_version FROM configuracion")
+        Try
+            Ejecutar("UPDATE configuracion SET conf_version = '1.3.1.1'")
+            Using actualizacion As New clsActualizacionBase
+                Assert.Equal("", actualizacion.ActualizarBaseDeDatos("1.3.1.1", False))
+            End Using
+            Assert.Equal("1.3.1.1", bd.ejecutar_escalar("SELECT conf_version FROM configuracion"))
+        Finally
+            Ejecutar("UPDATE configuracion SET conf_version = @p0", version)
+        End Try
+    End Sub
 End Class
