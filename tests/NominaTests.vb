@@ -79,6 +79,28 @@ Public Class NominaTests
         End Try
     End Sub
 
+    ' A deduction typed by its clave (002) whose amount the user leaves blank does not stop the
+    ' totals: the perception's amount typed next is counted.
+    <Fact>
+    Public Sub Deduccion_sin_importe_no_detiene_los_totales()
+        Preparar()
+        Using d As New Dialogos
+            Dim panel As New NominaControl
+            Using PantallasTests.Mostrar(panel)
+                Dim deducciones As DataGridView = CType(PantallasTests.Campo(panel, "dgvDeducciones"), DataGridView)
+                Dim renglon As Integer = deducciones.NewRowIndex
+                Teclear(deducciones, renglon, "claveDeduccion", "002", "importeDed")
+                Teclear(deducciones, renglon, "importeDed", "", "claveDeduccion")
+                Dim percepciones As DataGridView = CType(PantallasTests.Campo(panel, "dgvPercepciones"), DataGridView)
+                Dim fila As Integer = percepciones.NewRowIndex
+                Teclear(percepciones, fila, "clavePercepcion", "001", "importeGravadoPer")
+                Teclear(percepciones, fila, "importeGravadoPer", "1000", "clavePercepcion")
+                Assert.True(d.Errores.Count = 0, d.Todo)
+                Assert.Equal(FormatCurrency(1000, 2), PantallasTests.Campo(panel, "lblSumaPercepciones").Text)
+            End Using
+        End Using
+    End Sub
+
     ' A concept picked from the Concepto list of a new receipt's entry row (Premios por puntualidad)
     ' keeps its SAT code 010.
     <Fact>
