@@ -3,8 +3,9 @@ Imports Xunit
 
 ' The program's grids as Mono runs them: the main window's client search that keeps the row
 ' selected across searches, a concept's unit in the CFDI, a row added to or deleted from a payroll
-' catalogue, a catalogue sorted by its header, the invoice list's payment ticks and toolbar, and the
-' concept chosen in a payroll receipt's first row.
+' catalogue, another company's row kept by a catalogue's save, a catalogue sorted by its header,
+' the invoice list's payment ticks and toolbar, and the concept chosen in a payroll receipt's first
+' row.
 Public Class RejillasTests
     ' CLIENTES (the free edition holds two clients): the name of one typed (one row, selected), the
     ' name filter unticked (two rows, the selection kept in the second), then the other's RFC typed
@@ -462,6 +463,28 @@ Public Class RejillasTests
             Assert.Equal(antes, Conector().ejecutar_escalar(demas))
         Finally
             Ejecutar("DELETE FROM cat_departamentos WHERE dep_descripcion LIKE @p0", "%" & marca)
+        End Try
+    End Sub
+
+    ' Catálogo percepciones with a second company's perception: Guardar under the first company
+    ' leaves that perception with its own company.
+    <Fact>
+    Public Sub Percepcion_de_otra_empresa_se_guarda_con_su_empresa()
+        Preparar()
+        Const otra As Integer = 9126
+        Try
+            Ejecutar("INSERT INTO cat_empresas (emp_ID, emp_nombre) VALUES (@p0, 'OTRA EMPRESA')", otra)
+            Ejecutar("INSERT INTO rel_empresa_percepciones (rep_empresaID, rep_codigo, rep_clave, rep_descripcion, rep_estatus) VALUES (@p0, '001', '900', 'SUELDO DE OTRA', TRUE)", otra)
+            Using d As New Dialogos
+                Dim panel As New MetroBill.PercepcionesControl
+                Using PantallasTests.Mostrar(panel)
+                    Assert.True(panel.Guardar(), d.Todo)
+                End Using
+            End Using
+            Assert.Equal(CStr(otra), Conector().ejecutar_escalar("SELECT rep_empresaID FROM rel_empresa_percepciones WHERE rep_descripcion = 'SUELDO DE OTRA'"))
+        Finally
+            Ejecutar("DELETE FROM rel_empresa_percepciones WHERE rep_descripcion = 'SUELDO DE OTRA'")
+            Ejecutar("DELETE FROM cat_empresas WHERE emp_ID = @p0", otra)
         End Try
     End Sub
 
