@@ -466,24 +466,34 @@ Public Class RejillasTests
         End Try
     End Sub
 
-    ' Catálogo percepciones with a second company's perception: Guardar under the first company
-    ' leaves that perception with its own company.
+    ' Catálogo percepciones with a second company's perception: the user picks that company, which
+    ' shows only its perception, and Guardar leaves every perception with its own company.
     <Fact>
-    Public Sub Percepcion_de_otra_empresa_se_guarda_con_su_empresa()
+    Public Sub Percepciones_de_otra_empresa_se_guardan_con_su_empresa()
         Preparar()
         Const otra As Integer = 9126
+        Dim primera As String = Conector().ejecutar_escalar("SELECT MIN(emp_ID) FROM cat_empresas")
+        Dim suyas As String = Conector().ejecutar_escalar("SELECT COUNT(*) FROM rel_empresa_percepciones WHERE rep_empresaID = " & primera)
         Try
             Ejecutar("INSERT INTO cat_empresas (emp_ID, emp_nombre) VALUES (@p0, 'OTRA EMPRESA')", otra)
             Ejecutar("INSERT INTO rel_empresa_percepciones (rep_empresaID, rep_codigo, rep_clave, rep_descripcion, rep_estatus) VALUES (@p0, '001', '900', 'SUELDO DE OTRA', TRUE)", otra)
             Using d As New Dialogos
                 Dim panel As New MetroBill.PercepcionesControl
                 Using PantallasTests.Mostrar(panel)
+                    Dim empresa As ComboBox = CType(PantallasTests.Campo(panel, "cbxEmpresa"), ComboBox)
+                    empresa.SelectedValue = otra
+                    Application.DoEvents()
+                    Assert.Equal(CStr(otra), CStr(empresa.SelectedValue))
+                    Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvPercepciones"), DataGridView)
+                    Assert.Equal(2, grid.Rows.GetRowCount(DataGridViewElementStates.Visible))
                     Assert.True(panel.Guardar(), d.Todo)
                 End Using
             End Using
             Assert.Equal(CStr(otra), Conector().ejecutar_escalar("SELECT rep_empresaID FROM rel_empresa_percepciones WHERE rep_descripcion = 'SUELDO DE OTRA'"))
+            Assert.Equal(suyas, Conector().ejecutar_escalar("SELECT COUNT(*) FROM rel_empresa_percepciones WHERE rep_empresaID = " & primera))
         Finally
             Ejecutar("DELETE FROM rel_empresa_percepciones WHERE rep_descripcion = 'SUELDO DE OTRA'")
+            Ejecutar("UPDATE rel_empresa_percepciones SET rep_empresaID = @p0 WHERE rep_empresaID = @p1", primera, otra)
             Ejecutar("DELETE FROM cat_empresas WHERE emp_ID = @p0", otra)
         End Try
     End Sub
