@@ -81,6 +81,42 @@ Public Class ManejadoresTests
         End Try
     End Sub
 
+    ' The client selected in the list stays the one selected when a new search brings it up first.
+    <Fact>
+    Public Sub Cliente_seleccionado_sigue_seleccionado_al_buscar_de_nuevo()
+        Preparar()
+        Dim rfc As String = BaseDatosTests.RfcNuevo("SEL")
+        Try
+            Using d As New Dialogos
+                Using ventana As New MetroBill.frmPrincipal
+                    Abrir(ventana, d)
+                    CType(Miembro(ventana, "tabClientes"), DevComponents.DotNetBar.Metro.MetroTabItem).Select()
+                    Application.DoEvents()
+                    For Each n As String In {"1", "2", "3"}
+                        Ejecutar("INSERT INTO cat_clientes (cli_rfc, cli_razonsocial, cli_codigo, cli_correo, cli_tipopersonaID) VALUES (@p0, @p0, @p0, '', 2)", rfc & n)
+                        Ejecutar("INSERT INTO rel_cli_emp (rce_empresaID, rce_clienteID, rce_tipoclienteID, rce_bloqueado) SELECT @p0, cli_ID, 1, 0 FROM cat_clientes WHERE cli_rfc = @p1",
+                                 CType(Miembro(ventana, "cbxEmpresaCli"), ComboBox).SelectedValue, rfc & n)
+                    Next
+                    CType(Miembro(ventana, "txtRFCCliente"), Control).Text = rfc
+                    CType(Miembro(ventana, "chbRFCCliente"), CheckBox).Checked = True
+                    Pulsar(Miembro(ventana, "bbClienteBuscar"))
+                    Dim grid As DataGridView = CType(Miembro(ventana, "dgvClientes"), DataGridView)
+                    grid.CurrentCell = grid.Rows(1).Cells("RFC")
+                    Assert.Equal(rfc & "2", grid.SelectedRows(0).Cells("RFC").Value.ToString)
+                    ' The first client leaves the list: the selected one is now the first row.
+                    Ejecutar("DELETE FROM rel_cli_emp WHERE rce_clienteID IN (SELECT cli_ID FROM cat_clientes WHERE cli_rfc = @p0)", rfc & "1")
+                    Pulsar(Miembro(ventana, "bbClienteBuscar"))
+                    Assert.True(1 = grid.SelectedRows.Count, d.Todo)
+                    Assert.Equal(rfc & "2", grid.SelectedRows(0).Cells("RFC").Value.ToString)
+                End Using
+            End Using
+        Finally
+            For Each n As String In {"1", "2", "3"}
+                BaseDatosTests.BorrarCliente(rfc & n)
+            Next
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Proveedor_se_bloquea_y_desbloquea_desde_su_pestana()
         Preparar()
