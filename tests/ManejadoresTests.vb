@@ -290,3 +290,18 @@ Public Class FacturaTests
         End Using
     End Sub
 End Class
+
+' The start page (InicioControl): a category button shows its own page's title.
+Public Class InicioTests
+    <Fact>
+    Public Sub Boton_de_categoria_muestra_el_titulo_de_su_pagina()
+        Preparar()
+        Dim panel As New MetroBill.InicioControl
+        Using PantallasTests.Mostrar(panel)
+            CType(PantallasTests.Campo(panel, "btnUtilerias"), Button).PerformClick()
+            Assert.Equal("Utilerías", PantallasTests.Campo(panel, "pageTitleLabel").Text)
+            CType(PantallasTests.Campo(panel, "btnInicio"), Button).PerformClick()
+            Assert.Equal("Tutorial", PantallasTests.Campo(panel, "pageTitleLabel").Text)
+        End Using
+    End Sub
+End Class
