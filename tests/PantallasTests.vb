@@ -207,6 +207,30 @@ Public Class PantallasTests
         End Try
     End Sub
 
+    ' The regimes catalogue (Configuración, "Regimenes fiscales"): text added to a regime's
+    ' description as the grid shows it is saved as that description.
+    <Fact>
+    Public Sub Regimen_editado_en_RegimenesControl_guarda_la_descripcion_que_muestra()
+        Preparar()
+        Dim original As String = CStr(Conector().ejecutar_escalar("SELECT reg_descripcion FROM cat_regimenfiscal WHERE reg_ID = 4"))
+        Try
+            Using d As New Dialogos
+                Dim regimenes As New MetroBill.RegimenesControl
+                Using Mostrar(regimenes)
+                    Dim grid As DataGridView = CType(Campo(regimenes, "dgvRegimen"), DataGridView)
+                    Dim fila As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CInt(r.Cells("ID").Value) = 4)
+                    fila.Cells("DESCRIPCION").Value = fila.Cells("DESCRIPCION").Value.ToString() & " de inmuebles"
+                    grid.EndEdit()
+                    grid.CurrentCell = grid.Rows(0).Cells("DESCRIPCION")
+                    Assert.True(regimenes.Guardar(), d.Todo)
+                End Using
+            End Using
+            Assert.Equal(original & " de inmuebles", Conector().ejecutar_escalar("SELECT reg_descripcion FROM cat_regimenfiscal WHERE reg_ID = 4"))
+        Finally
+            Ejecutar("UPDATE cat_regimenfiscal SET reg_descripcion = @p0 WHERE reg_ID = 4", original)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Factura_de_entrada_se_captura_en_FacturaEntradaControl()
         Preparar()
