@@ -124,4 +124,23 @@ Public Class AsistenteTests
             End Using
         End Using
     End Sub
+
+    ' The terms page: Next stays off while the terms are not accepted, and Back goes back to the
+    ' welcome page.
+    <Fact>
+    Public Sub Asistente_no_sigue_sin_aceptar_los_terminos_y_regresa_a_la_bienvenida()
+        Preparar()
+        Using d As New Dialogos
+            Dim asistente As New MetroBill.TutorialControl
+            Using PantallasTests.Mostrar(asistente)
+                Dim wizard As Object = Campo(asistente, "Wizard1")
+                Dim boton As Func(Of String, Button) = Function(texto) CType(wizard, Control).Controls.Cast(Of Control)().SelectMany(Function(c) c.Controls.Cast(Of Control)()).OfType(Of Button)().Single(Function(b) b.Text = texto)
+                CType(Campo(asistente, "chbTerminos"), CheckBox).Checked = False
+                Pagina(asistente, "pageTerminos")
+                Assert.False(boton("Siguiente >").Enabled)
+                boton("< Regresar").PerformClick()
+                Assert.Same(Campo(asistente, "pageBienvenida"), wizard.SelectedPage)
+            End Using
+        End Using
+    End Sub
 End Class
