@@ -29,8 +29,8 @@ Public Class AccessSqlTests
     Public Sub Rutas_de_la_empresa_se_guardan_con_sus_diagonales()
         Preparar()
         Dim carpeta As String = IO.Path.Combine(IO.Path.GetTempPath(), "accesssql")
-        IO.Directory.CreateDirectory(IO.Path.Combine(carpeta, "csd"))
-        Dim cer As String = carpeta & "\csd\csd.cer", key As String = carpeta & "\csd\csd.key"
+        IO.Directory.CreateDirectory(IO.Path.Combine(carpeta, "sellos"))
+        Dim cer As String = carpeta & "\sellos\csd.cer", key As String = carpeta & "\sellos\csd.key"
         IO.File.WriteAllBytes(cer, {1, 2, 3})
         IO.File.WriteAllBytes(key, {4, 5, 6})
         Try
@@ -188,6 +188,22 @@ Public Class AccessSqlTests
             Assert.Equal("VENTAS", Conector().ejecutar_escalar("SELECT rce_descripcion FROM rel_cli_emp INNER JOIN cat_clientes ON cli_ID = rce_clienteID WHERE cli_rfc = '" & nombre & "' AND rce_empresaID = " & Otra))
         Finally
             Borrar(nombre)
+        End Try
+    End Sub
+
+    ' 7. A company's connection saved again with another connection type.
+    <Fact>
+    Public Sub Conexion_de_la_empresa_cambia_de_tipo()
+        Preparar()
+        Try
+            Dim conexion As New clsConector
+            conexion.guardar_datos(CStr(Empresa), clsConectorBD.clsConectorBD.tipo_de_conexion.mySQL, "metrobill", "metrobill", "127.0.0.1", "metrobill", "", False)
+            Assert.Equal("", "" & conexion.mensajeDeError)
+            conexion.guardar_datos(CStr(Empresa), clsConectorBD.clsConectorBD.tipo_de_conexion.SQL_Server, "sa", "clave", "SERVIDOR\SQLEXPRESS", "MetroBill", "", False)
+            Assert.Equal("", "" & conexion.mensajeDeError)
+            Assert.Equal("1", Conector().ejecutar_escalar("SELECT idTipo FROM of_conector WHERE sucursal = '" & Empresa & "'"))
+        Finally
+            Ejecutar("DELETE FROM of_conector WHERE sucursal = @p0", CStr(Empresa))
         End Try
     End Sub
 End Class
