@@ -100,12 +100,12 @@ Partial Public Class CartaPorteControl
         'valida articulos de la grilla 
         For i As Integer = 0 To (dgvConceptos.RowCount - 2)
             With dgvConceptos.Rows(i)
-                If .Cells("ColConcepto").Value Is "" Or .Cells("ColConcepto").Value Is Nothing Then
+                If "".Equals(.Cells("ColConcepto").Value) Or .Cells("ColConcepto").Value Is Nothing Then
                     MessageBoxes.Show("El concepto es obligatorio" & vbNewLine & _
                                     "El concepto #" & i + 1 & " no tiene descripción", "Información faltante", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Return False
                 End If
-                If .Cells("ColImporte").FormattedValue Is "" Or .Cells("ColImporte").FormattedValue Is Nothing Then
+                If "".Equals(.Cells("ColImporte").FormattedValue) Or .Cells("ColImporte").FormattedValue Is Nothing Then
                     MessageBoxes.Show("EL importe es obligatorio" & vbNewLine & _
                                     "El artículo #" & i + 1 & " no tiene importe", "Información faltante", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Return False
@@ -120,7 +120,7 @@ Partial Public Class CartaPorteControl
         'Validación de cliente
         'En caso de no existir selecciona otro cliente de la lista
 
-        If _frmCliente Is Nothing Or _frmCliente.lblCodigoCliente.Text = "[CODIGO]" And (Not (txtRFCRemitente.Text = "") Or Not (txtNombreRemitente.Text = "") Or Not (txtTelefonoRemitente.Text = "")) Then
+        If _frmCliente Is Nothing OrElse _frmCliente.lblCodigoCliente.Text = "[CODIGO]" And (Not (txtRFCRemitente.Text = "") Or Not (txtNombreRemitente.Text = "") Or Not (txtTelefonoRemitente.Text = "")) Then
             ' y por lo cual ya no cuenta con ID por lo tanto existe el cliente nuevo
             If Not agregar_cliente_nuevo() Then
                 Return False
@@ -425,7 +425,7 @@ Partial Public Class CartaPorteControl
             ' otra, entonces le aumentemos uno)
             If txtFolio.Tag Is Nothing Then
                 Using comprobante As New clsEvlaFen
-                    comprobante.obtener_numero_factura(cbxEmpresa.SelectedValue.ToString, CInt(cbxSerie.Text))
+                    comprobante.obtener_numero_factura(CInt(cbxEmpresa.SelectedValue), cbxSerie.Text, 5)
                     txtFolio.Text = comprobante.FacturaOriginal
                 End Using
             Else
