@@ -26,9 +26,9 @@ Partial Public Class FacturaControl
         Dim Clase As clsEmpresas
         Dim _clsCliente As clsCliente
         Dim _tipoCambio As String
-        ' Stays 1 unless tips are included, and this value goes into the bracketed prefix of the
+        ' Stays 0 unless tips are included, and this value goes into the bracketed prefix of the
         ' observations.
-        Dim _propina As Double = 1
+        Dim _propina As Double = 0
         Dim _obeservaciones As String
         Dim _dt As New DataTable
         Dim fecha As DateTime
@@ -54,7 +54,7 @@ Partial Public Class FacturaControl
         End If
         _obeservaciones = txtObservacion.Text
         If txtOrdComp.Visible = True Then
-            ' Prefix format is "[provider|order|tip]", e.g. "[123|OC-9|1]" followed by the typed
+            ' Prefix format is "[provider|order|tip]", e.g. "[123|OC-9|0]" followed by the typed
             ' observations.
             _obeservaciones = "[" & txtNoProv.Text & "|" & txtOrdComp.Text & "|" & _propina.ToString & "]" & _obeservaciones
         End If
@@ -295,22 +295,24 @@ Partial Public Class FacturaControl
                         obj_Xml.agregarLineItemTotalLineAmount(CDbl(.Cells("ColImporte").FormattedValue), CDbl(.Cells("ColImporte").FormattedValue))
                     End With
                 Next
-                ' Both the total amount and the allowance total use the net subtotal.
+                ' The total amount uses the net subtotal, the allowance total the discount.
                 obj_Xml.agregarTotalAmount(CDbl(txtSubtotalNeto.Text))
-                obj_Xml.agregarTotalAllowanceCharge("ALLOWANCE", "AJ", CDbl(txtSubtotalNeto.Text))
+                obj_Xml.agregarTotalAllowanceCharge("ALLOWANCE", "AJ", Double.Parse(txtDescuento.Text.Replace(_sim, "")))
 
             End If
 
             If Complemento.ContainsKey("VehiculosUsados") Then
-                ' Any failure here, including fewer than 14 fields, leaves this complement out and
-                ' lets the invoice continue.
+                ' Any failure here, including fewer than 14 fields, stops the invoice with its error.
                 Try
                     Dim _classVehiculos As New frmVehiculosUsados
                     _classVehiculos = CType(Complemento("VehiculosUsados"), frmVehiculosUsados)
                     Dim _Vehiculos As String() = _classVehiculos._cadenaOriginal.Split("|")
                     obj_Xml.agregarVehiculoUsados(_Vehiculos(0), _Vehiculos(1), _Vehiculos(2), _Vehiculos(3), _Vehiculos(4), _Vehiculos(5), _Vehiculos(6), _Vehiculos(7), _Vehiculos(8), _Vehiculos(9), _Vehiculos(10), _Vehiculos(11), _Vehiculos(12), _Vehiculos(13))
-                Catch
-
+                Catch ex As Exception
+                    Clase.Dispose()
+                    _clsCliente.Dispose()
+                    _dt.Dispose()
+                    Return ex.Message
                 End Try
 
             End If

@@ -25,10 +25,10 @@ Partial Public Class FacturaControl
             pbFactura.Value += 1
             pbFactura.Text = "Configurando"
         End If
-        Configurar_CFDI(generadorXML, obj_Cfdi)
+        Dim errorConfiguracion As String = Configurar_CFDI(generadorXML, obj_Cfdi)
         Dim rp As Boolean = 0
 
-        If generadorXML.MensajeError = "" Then
+        If errorConfiguracion = "" Then
             If timbrar Then
                 pbFactura.Value += 1
                 pbFactura.Text = "Timbrando"
@@ -73,7 +73,7 @@ Partial Public Class FacturaControl
                 rp = False
             End If
         Else
-            MessageBoxes.Show("Ocurrió un error al generar el comprobante." & vbNewLine & generadorXML.MensajeError, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBoxes.Show("Ocurrió un error al generar el comprobante." & vbNewLine & errorConfiguracion, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             rp = False
         End If
 
@@ -308,8 +308,8 @@ Partial Public Class FacturaControl
                     Dim obj_Cfdi As New clsEvlaFen
                     pbFactura.Value = 2
                     pbFactura.Text = "Configurando"
-                    Configurar_CFDI(generadorXML, obj_Cfdi)
-                    If generadorXML.MensajeError = "" Then
+                    Dim errorConfiguracion As String = Configurar_CFDI(generadorXML, obj_Cfdi)
+                    If errorConfiguracion = "" Then
 
 
                         If My.Settings.NumDecimales <= 6 And My.Settings.NumDecimales >= 0 Then
@@ -405,7 +405,7 @@ Partial Public Class FacturaControl
                             MessageBoxes.Show(generadorXML.MensajeError, "Vista previa no disponible", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         End If
                     Else
-                        MessageBoxes.Show(generadorXML.MensajeError, "Vista previa no disponible", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        MessageBoxes.Show(errorConfiguracion, "Vista previa no disponible", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
                 Else
                     MessageBoxes.Show("No ha ingresado productos", "Sin productos", MessageBoxButtons.OK, MessageBoxIcon.Error)
