@@ -142,7 +142,7 @@ Partial Public Class FacturaControl
 
         For Each row As DataGridViewRow In dgvImpuestosLocales.Rows
             If Not row.IsNewRow Then
-                todo_bien = Not IsDBNull(row.Cells("loc_tasa"))
+                todo_bien = Not IsDBNull(row.Cells("loc_tasa").Value) AndAlso Not IsNothing(row.Cells("loc_tasa").Value) AndAlso row.Cells("loc_tasa").Value.ToString <> ""
                 If todo_bien Then
                     calcular_impuesto_local(row.Index)
                 End If
@@ -170,7 +170,7 @@ Partial Public Class FacturaControl
 
     Private Sub calcular_impuesto_local(fila As Int32)
         If Not dgvImpuestosLocales.Rows(fila).IsNewRow Then
-            If Not IsDBNull(dgvImpuestosLocales.Rows(fila).Cells("loc_tasa")) Then
+            If Not IsDBNull(dgvImpuestosLocales.Rows(fila).Cells("loc_tasa").Value) AndAlso Not IsNothing(dgvImpuestosLocales.Rows(fila).Cells("loc_tasa").Value) AndAlso dgvImpuestosLocales.Rows(fila).Cells("loc_tasa").Value.ToString <> "" Then
                 ' For the row named exactly ISH, the amount is the sum of colImporteISH over all
                 ' lines. The lines are recalculated first so that sum is current.
                 If dgvImpuestosLocales.Rows(fila).Cells("loc_nombre").FormattedValue.ToString = "ISH" Then
@@ -543,6 +543,7 @@ Partial Public Class FacturaControl
                 cambiar_tipo_comprobante(cbxTipoDeComprobante.Text)
             End If
         End If
+        form.Dispose()
     End Sub
 
     Private Sub chbaAutoEmail_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chbEnviarCorreo.CheckedChanged
@@ -568,6 +569,7 @@ Partial Public Class FacturaControl
             ' dialog opens.
             _Addendas = False
         End If
+        frmAddenda.Dispose()
     End Sub
 
 
