@@ -221,7 +221,11 @@ Partial Public Class frmPrincipal
         ' 144 / 96 = 1.5, so a 400-pixel-wide layout becomes 600 pixels. GrowAndShrink lets the
         ' panel take the size of its scaled contents instead of keeping its designed size. At
         ' exactly 96 DPI the designer settings are left untouched.
-        If Not CreateGraphics.DpiX = 96 Then
+        Dim dpiX As Single
+        Using g As System.Drawing.Graphics = Me.CreateGraphics()
+            dpiX = g.DpiX
+        End Using
+        If Not dpiX = 96 Then
             _cartaPorte.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
             _cartaPorte.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
             _cartaPorte.AutoSize = True
@@ -302,7 +306,11 @@ Partial Public Class frmPrincipal
         ' Same DPI handling as the shipping letter panel. The layout is taken as 96 DPI and scaled
         ' by DpiX / 96 on other screens, so 120 DPI gives 1.25. The panel is then sized to its
         ' contents.
-        If Not CreateGraphics.DpiX = 96 Then
+        Dim dpiX As Single
+        Using g As System.Drawing.Graphics = Me.CreateGraphics()
+            dpiX = g.DpiX
+        End Using
+        If Not dpiX = 96 Then
             _ConstructoresControl.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
             _ConstructoresControl.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
             _ConstructoresControl.AutoSize = True
