@@ -239,7 +239,11 @@ Partial Public Class frmPrincipal
         lblRegresar.ForeColor = Color.White
 
         ' At any scaling other than 96 DPI, the label gets a fixed 10 pt bold font.
-        If Me.CreateGraphics().DpiX <> 96 Then
+        Dim dpiX As Single
+        Using g As System.Drawing.Graphics = Me.CreateGraphics()
+            dpiX = g.DpiX
+        End Using
+        If dpiX <> 96 Then
             Dim _FuenteGr As Font = New Font(lblRegresar.Font.FontFamily, 10, FontStyle.Bold)
             lblRegresar.Font = _FuenteGr
         End If
