@@ -406,7 +406,7 @@ Class clsManifiesto
     ''' </summary>
     Public Function validar_RFC(ByVal rfc As String) As Boolean
         If Not rfc = "" Then
-            Dim patron As String = "^[A-ZÑ&]{3,4}[0-9]{2}[0-1][0-9][0-3][0-9][A-Z,0-9][A-Z,0-9][0-9A]$"
+            Dim patron As String = "^[A-ZÑ&]{3,4}[0-9]{2}[0-1][0-9][0-3][0-9][A-Z0-9][A-Z0-9][0-9A]$"
             Dim re As New System.Text.RegularExpressions.Regex(patron)
             If re.IsMatch(rfc) Then
                 Return True
