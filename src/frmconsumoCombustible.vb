@@ -69,7 +69,7 @@ Public Class frmconsumoCombustible
         ' Matches 3 or 4 letters (Ñ and & allowed), six digits shaped as YYMMDD, then three
         ' characters, the last a digit or A. That is 12 or 13 characters. The box forces upper
         ' case, so lower-case typing still matches.
-        Dim Pattern As String = "^[A-ZÑ&]{3,4}[0-9]{2}[0-1][0-9][0-3][0-9][A-Z,0-9][A-Z,0-9][0-9A]$"
+        Dim Pattern As String = "^[A-ZÑ&]{3,4}[0-9]{2}[0-1][0-9][0-3][0-9][A-Z0-9][A-Z0-9][0-9A]$"
         Dim validar As Regex = New Regex(Pattern)
         ' rfcCorrecto only changes here, on Leave. Hacer_valididaciones relies on it instead of
         ' re-checking the text.
