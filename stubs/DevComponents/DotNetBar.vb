@@ -1718,7 +1718,18 @@ Namespace DevComponents.DotNetBar
         Public Property AntiAlias As Boolean
         Public Property PageTitle As String
         Public Property PageDescription As String
+        Private _NextButtonEnabled As eWizardButtonState
+        ''' <summary>A change shows at once on the wizard's Next button while this page is shown.</summary>
         Public Property NextButtonEnabled As eWizardButtonState
+            Get
+                Return _NextButtonEnabled
+            End Get
+            Set(ByVal value As eWizardButtonState)
+                _NextButtonEnabled = value
+                Dim w As Wizard = If(Parent Is Nothing, Nothing, TryCast(Parent.Parent, Wizard))
+                If w IsNot Nothing AndAlso w.SelectedPage Is Me Then w.SelectedPage = Me
+            End Set
+        End Property
         Public Property NextButtonVisible As eWizardButtonState
         Public Property BackButtonEnabled As eWizardButtonState
         Public Property BackButtonVisible As eWizardButtonState
