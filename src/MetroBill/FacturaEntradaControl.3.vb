@@ -125,7 +125,7 @@ Partial Public Class FacturaEntradaControl
 
                 ' An empty COSTO is set to 0 so the multiplication below does not fail on
                 ' conversion.
-                If rowIesimo.Cells("Costo").Value Is Nothing Or rowIesimo.Cells("Costo").Value Is "" Then
+                If rowIesimo.Cells("Costo").Value Is Nothing Or "".Equals(rowIesimo.Cells("Costo").Value) Then
                     rowIesimo.Cells("Costo").Value = 0
                 End If
                 rowIesimo.Cells("IMPORTE").Value = CDbl(rowIesimo.Cells("CANTIDAD").FormattedValue) * CDbl(rowIesimo.Cells("VALOR").FormattedValue)
@@ -536,35 +536,35 @@ Partial Public Class FacturaEntradaControl
 
             Dim drArticuloActual As DataGridViewRow = dgvProductos.Rows(x)
 
-            If (drArticuloActual.Cells("DESCRIPCION").Value Is "" Or drArticuloActual.Cells("DESCRIPCION").Value Is Nothing) Then
+            If ("".Equals(drArticuloActual.Cells("DESCRIPCION").Value) Or drArticuloActual.Cells("DESCRIPCION").Value Is Nothing) Then
                 MessageBoxes.Show("La descripción es obligatoria" & ControlChars.NewLine &
                                 "El artículo #" & (x + 1) & " no tiene descripción", "Información faltante",
                                 MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Return False
             End If
 
-            If (drArticuloActual.Cells("CANTIDAD").FormattedValue Is "" Or drArticuloActual.Cells("CANTIDAD").FormattedValue Is Nothing) Then
+            If ("".Equals(drArticuloActual.Cells("CANTIDAD").FormattedValue) Or drArticuloActual.Cells("CANTIDAD").FormattedValue Is Nothing) Then
                 MessageBoxes.Show("La cantidad es obligatoria" & ControlChars.NewLine &
                                 "El artículo #" & (x + 1) & " no tiene cantidad", "Información faltante",
                                 MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Return False
             End If
 
-            If (drArticuloActual.Cells("VALOR").FormattedValue Is "" Or drArticuloActual.Cells("VALOR").FormattedValue Is Nothing) Then
+            If ("".Equals(drArticuloActual.Cells("VALOR").FormattedValue) Or drArticuloActual.Cells("VALOR").FormattedValue Is Nothing) Then
                 MessageBoxes.Show("El precio es obligatorio" & ControlChars.NewLine &
                                 "El artículo #" & (x + 1) & " no tiene precio", "Información faltante",
                                 MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Return False
             End If
 
-            If (drArticuloActual.Cells("TASA").FormattedValue Is "" Or drArticuloActual.Cells("TASA").FormattedValue Is Nothing) Then
+            If ("".Equals(drArticuloActual.Cells("TASA").FormattedValue) Or drArticuloActual.Cells("TASA").FormattedValue Is Nothing) Then
                 MessageBoxes.Show("La tasa de IVA es obligatorio" & ControlChars.NewLine &
                                 "El artículo #" & (x + 1) & " no tiene tasa de IVA", "Información faltante",
                                 MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Return False
             End If
 
-            If (drArticuloActual.Cells("UNIDAD").FormattedValue.ToString.Trim Is "") Then
+            If ("".Equals(drArticuloActual.Cells("UNIDAD").FormattedValue.ToString.Trim)) Then
                 MessageBoxes.Show("La unidad de medida es obligatoria" & ControlChars.NewLine &
                                 "El artículo #" & (x + 1) & " no tiene unidad de medida", "Información faltante",
                                 MessageBoxButtons.OK, MessageBoxIcon.Warning)
