@@ -64,7 +64,7 @@ Public Class PricesControl
         If dgvPrecios.RowCount > 0 Then
             Dim drActual As DataGridViewRow = dgvPrecios.CurrentRow
             If e.ColumnIndex = drActual.Cells("MARGEN").ColumnIndex Or e.ColumnIndex = drActual.Cells("DESCUENTO").ColumnIndex Then
-                If e.FormattedValue Is "" Then
+                If "".Equals(e.FormattedValue) Then
                     e.Cancel = True : Exit Sub
                 End If
 
@@ -79,7 +79,7 @@ Public Class PricesControl
 
             End If
             If e.ColumnIndex = drActual.Cells("PRECIOLISTA").ColumnIndex Or e.ColumnIndex = drActual.Cells("PRECIO").ColumnIndex Or e.ColumnIndex = drActual.Cells("COSTO").ColumnIndex Then
-                If e.FormattedValue Is "" Then
+                If "".Equals(e.FormattedValue) Then
                     e.Cancel = True
                 End If
 
@@ -106,10 +106,10 @@ Public Class PricesControl
 
                 ' Empty cells become 0 so that the CDbl conversions below do not fail on blank
                 ' text.
-                If drActual.Cells("PRECIOLISTA").FormattedValue Is "" Then drActual.Cells("PRECIOLISTA").Value = 0
-                If drActual.Cells("DESCUENTO").FormattedValue Is "" Then drActual.Cells("DESCUENTO").Value = 0
-                If drActual.Cells("COSTO").FormattedValue Is "" Then drActual.Cells("COSTO").Value = 0
-                If drActual.Cells("MARGEN").FormattedValue Is "" Then drActual.Cells("MARGEN").Value = 0
+                If "".Equals(drActual.Cells("PRECIOLISTA").FormattedValue) Then drActual.Cells("PRECIOLISTA").Value = 0
+                If "".Equals(drActual.Cells("DESCUENTO").FormattedValue) Then drActual.Cells("DESCUENTO").Value = 0
+                If "".Equals(drActual.Cells("COSTO").FormattedValue) Then drActual.Cells("COSTO").Value = 0
+                If "".Equals(drActual.Cells("MARGEN").FormattedValue) Then drActual.Cells("MARGEN").Value = 0
                 ' Cost is the list price less the discount percentage, and price marks cost up so
                 ' the margin is a share of the price. For example, list 200 with discount 10 gives
                 ' cost 180, and margin 25 gives price 180 / 0.75 = 240.
