@@ -112,25 +112,25 @@ Partial Public Class NominaControl
             With dgvPercepciones.Rows(cont)
                 ' Concept, amounts and key are checked in this order per row, so only the first
                 ' empty cell of the first incomplete row is reported.
-                If .Cells("conceptoPercepcion").Value Is "" Or .Cells("conceptoPercepcion").Value Is Nothing Then
+                If "".Equals(.Cells("conceptoPercepcion").Value) Or .Cells("conceptoPercepcion").Value Is Nothing Then
                     MessageBoxes.Show("El concepto de la percepcion es obligatoria.", "Información faltante", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     SuperTabControl1.SelectedTab = stiPercepciones
                     dgvPercepciones.Rows(cont).Selected = True
                     Return False
                 End If
-                If .Cells("importeGravadoPer").FormattedValue Is "" Or .Cells("importeGravadoPer").FormattedValue Is Nothing Then
+                If "".Equals(.Cells("importeGravadoPer").FormattedValue) Or .Cells("importeGravadoPer").FormattedValue Is Nothing Then
                     SuperTabControl1.SelectedTab = stiPercepciones
                     dgvPercepciones.Rows(cont).Selected = True
                     MessageBoxes.Show("El importe gravado en las percepciones es obligatoria.", "Información faltante", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Return False
                 End If
-                If .Cells("importeExentoPer").FormattedValue Is "" Or .Cells("importeExentoPer").FormattedValue Is Nothing Then
+                If "".Equals(.Cells("importeExentoPer").FormattedValue) Or .Cells("importeExentoPer").FormattedValue Is Nothing Then
                     SuperTabControl1.SelectedTab = stiPercepciones
                     dgvPercepciones.Rows(cont).Selected = True
                     MessageBoxes.Show("El importe exento en las percepciones es obligatoria.", "Información faltante", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Return False
                 End If
-                If .Cells("clavePercepcion").FormattedValue Is "" Or .Cells("clavePercepcion").FormattedValue Is Nothing Then
+                If "".Equals(.Cells("clavePercepcion").FormattedValue) Or .Cells("clavePercepcion").FormattedValue Is Nothing Then
                     SuperTabControl1.SelectedTab = stiPercepciones
                     dgvPercepciones.Rows(cont).Selected = True
                     MessageBoxes.Show("La clave de percepcion es obligatoria.", "Información faltante", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -151,19 +151,19 @@ Partial Public Class NominaControl
             ' Rows flagged as the grid's new row are skipped even inside the shortened loop.
             If Not dgvDeducciones.Rows(cont).IsNewRow Then
                 With dgvDeducciones.Rows(cont)
-                    If .Cells("conceptoDeduccion").FormattedValue Is "" Or .Cells("conceptoDeduccion").FormattedValue Is Nothing Then
+                    If "".Equals(.Cells("conceptoDeduccion").FormattedValue) Or .Cells("conceptoDeduccion").FormattedValue Is Nothing Then
                         MessageBoxes.Show("El concepto de la Deduccion es obligatoria.", "Información faltante", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         SuperTabControl1.SelectedTab = stiDeducciones
                         dgvDeducciones.Rows(cont).Selected = True
                         Return False
                     End If
-                    If .Cells("importeDed").FormattedValue Is "" Or .Cells("importeDed").FormattedValue Is Nothing Then
+                    If "".Equals(.Cells("importeDed").FormattedValue) Or .Cells("importeDed").FormattedValue Is Nothing Then
                         SuperTabControl1.SelectedTab = stiDeducciones
                         dgvDeducciones.Rows(cont).Selected = True
                         MessageBoxes.Show("El importe gravado en las Deducciones es obligatoria.", "Información faltante", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         Return False
                     End If
-                    If .Cells("claveDeduccion").FormattedValue Is "" Or .Cells("claveDeduccion").FormattedValue Is Nothing Then
+                    If "".Equals(.Cells("claveDeduccion").FormattedValue) Or .Cells("claveDeduccion").FormattedValue Is Nothing Then
                         SuperTabControl1.SelectedTab = stiDeducciones
                         dgvDeducciones.Rows(cont).Selected = True
                         MessageBoxes.Show("La clave de Deduccion es obligatoria.", "Información faltante", MessageBoxButtons.OK, MessageBoxIcon.Warning)
