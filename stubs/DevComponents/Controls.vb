@@ -290,7 +290,7 @@ Namespace DevComponents.DotNetBar.Controls
             Dim datos As DataView = Vista()
             Return If(datos Is Nothing, Nothing, datos.Table)
         End Function
-        ''' <summary>Commits the list's items in edit to the table; after the new item's, Mono's view raises ItemAdded once more (a grid row too many), so the grid reads its rows again. A new item with no value is cancelled, as .NET cancels a new row left untouched, its row left first (Mono would move on into the new row).</summary>
+        ''' <summary>Commits the list's items in edit to the table; after the new item's, Mono's view raises ItemAdded once more (a grid row too many), so the grid reads its rows again, the rows hidden before (a catalogue's other companies) staying hidden, as .NET keeps them. A new item with no value is cancelled, as .NET cancels a new row left untouched, its row left first (Mono would move on into the new row).</summary>
         Private Sub Confirmar()
             For Each item As DataRowView In Vista().Cast(Of DataRowView)().Where(Function(v) v.IsNew OrElse v.IsEdit).ToList()
                 Dim nuevo As Boolean = item.IsNew
@@ -300,7 +300,12 @@ Namespace DevComponents.DotNetBar.Controls
                     Continue For
                 End If
                 item.EndEdit()
-                If nuevo Then CType(BindingContext(DataSource, DataMember), CurrencyManager).Refresh()
+                If Not nuevo Then Continue For
+                Dim ocultas As List(Of DataRow) = Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.Visible AndAlso r.DataBoundItem IsNot Nothing).Select(Function(r) CType(r.DataBoundItem, DataRowView).Row).ToList()
+                CType(BindingContext(DataSource, DataMember), CurrencyManager).Refresh()
+                For Each r As DataGridViewRow In Rows
+                    If r.DataBoundItem IsNot Nothing AndAlso ocultas.Contains(CType(r.DataBoundItem, DataRowView).Row) Then r.Visible = False
+                Next
             Next
         End Sub
         ' Removing a row of a bound grid: .NET removes its item from the bound list (a table's row is
