@@ -498,6 +498,44 @@ Public Class RejillasTests
         End Try
     End Sub
 
+    ' Catálogo deducciones under a second company: a deduction typed into the new row (its clave, then
+    ' its description and SAT deduction), then Guardar. The first company's deductions, hidden, keep
+    ' their company.
+    <Fact>
+    Public Sub Deduccion_tecleada_en_otra_empresa_deja_las_de_la_primera()
+        Preparar()
+        Const otra As Integer = 9127
+        Dim primera As String = Conector().ejecutar_escalar("SELECT MIN(emp_ID) FROM cat_empresas")
+        Dim suyas As String = Conector().ejecutar_escalar("SELECT COUNT(*) FROM rel_empresa_deducciones WHERE red_empresaID = " & primera)
+        Try
+            Ejecutar("INSERT INTO cat_empresas (emp_ID, emp_nombre) VALUES (@p0, 'OTRA EMPRESA')", otra)
+            Using d As New Dialogos
+                Dim panel As New MetroBill.DeduccionesControl
+                Using PantallasTests.Mostrar(panel)
+                    CType(PantallasTests.Campo(panel, "cbxEmpresa"), ComboBox).SelectedValue = otra
+                    Application.DoEvents()
+                    Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvDeducciones"), DataGridView)
+                    grid.Focus()
+                    grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("red_clave")
+                    grid.BeginEdit(True)
+                    grid.EditingControl.Text = "901"
+                    grid.NotifyCurrentCellDirty(True)
+                    grid.CurrentCell = grid.CurrentRow.Cells("red_descripcion")
+                    grid.CurrentCell.Value = "DEDUCCION DE OTRA"
+                    grid.CurrentRow.Cells("red_codigo").Value = "001"
+                    PantallasTests.Campo(panel, "saveButton").Select()
+                    Assert.True(panel.Guardar(), d.Todo)
+                End Using
+            End Using
+            Assert.Equal(CStr(otra), Conector().ejecutar_escalar("SELECT red_empresaID FROM rel_empresa_deducciones WHERE red_descripcion = 'DEDUCCION DE OTRA'"))
+            Assert.Equal(suyas, Conector().ejecutar_escalar("SELECT COUNT(*) FROM rel_empresa_deducciones WHERE red_empresaID = " & primera))
+        Finally
+            Ejecutar("DELETE FROM rel_empresa_deducciones WHERE red_descripcion = 'DEDUCCION DE OTRA'")
+            Ejecutar("UPDATE rel_empresa_deducciones SET red_empresaID = @p0 WHERE red_empresaID = @p1", primera, otra)
+            Ejecutar("DELETE FROM cat_empresas WHERE emp_ID = @p0", otra)
+        End Try
+    End Sub
+
     ' Catálogo régimen empleados: its "Régimen" header clicked twice, then "Estatus". The rows sort by
     ' the regime's name, ascending, then descending (the designer binds the column to REG_DESCRIPCION,
     ' the query gives reg_descripcion); Estatus, bound to REG_ESTATUS, which the query lacks, sorts
