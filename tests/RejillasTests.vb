@@ -3,8 +3,9 @@ Imports Xunit
 
 ' The program's grids as Mono runs them: the main window's client search that keeps the row
 ' selected across searches, a concept's unit in the CFDI, a row added to or deleted from a payroll
-' catalogue, a catalogue sorted by its header, the invoice list's payment ticks and toolbar, and the
-' concept chosen in a payroll receipt's first row.
+' catalogue, another company's row kept by a catalogue's save, a catalogue sorted by its header,
+' the invoice list's payment ticks and toolbar, and the concept chosen in a payroll receipt's first
+' row.
 Public Class RejillasTests
     ' CLIENTES (the free edition holds two clients): the name of one typed (one row, selected), the
     ' name filter unticked (two rows, the selection kept in the second), then the other's RFC typed
@@ -462,6 +463,76 @@ Public Class RejillasTests
             Assert.Equal(antes, Conector().ejecutar_escalar(demas))
         Finally
             Ejecutar("DELETE FROM cat_departamentos WHERE dep_descripcion LIKE @p0", "%" & marca)
+        End Try
+    End Sub
+
+    ' Catálogo percepciones with a second company's perception: the user picks that company, which
+    ' shows only its perception, and Guardar leaves every perception with its own company.
+    <Fact>
+    Public Sub Percepciones_de_otra_empresa_se_guardan_con_su_empresa()
+        Preparar()
+        Const otra As Integer = 9126
+        Dim primera As String = Conector().ejecutar_escalar("SELECT MIN(emp_ID) FROM cat_empresas")
+        Dim suyas As String = Conector().ejecutar_escalar("SELECT COUNT(*) FROM rel_empresa_percepciones WHERE rep_empresaID = " & primera)
+        Try
+            Ejecutar("INSERT INTO cat_empresas (emp_ID, emp_nombre) VALUES (@p0, 'OTRA EMPRESA')", otra)
+            Ejecutar("INSERT INTO rel_empresa_percepciones (rep_empresaID, rep_codigo, rep_clave, rep_descripcion, rep_estatus) VALUES (@p0, '001', '900', 'SUELDO DE OTRA', TRUE)", otra)
+            Using d As New Dialogos
+                Dim panel As New MetroBill.PercepcionesControl
+                Using PantallasTests.Mostrar(panel)
+                    Dim empresa As ComboBox = CType(PantallasTests.Campo(panel, "cbxEmpresa"), ComboBox)
+                    empresa.SelectedValue = otra
+                    Application.DoEvents()
+                    Assert.Equal(CStr(otra), CStr(empresa.SelectedValue))
+                    Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvPercepciones"), DataGridView)
+                    Assert.Equal(2, grid.Rows.GetRowCount(DataGridViewElementStates.Visible))
+                    Assert.True(panel.Guardar(), d.Todo)
+                End Using
+            End Using
+            Assert.Equal(CStr(otra), Conector().ejecutar_escalar("SELECT rep_empresaID FROM rel_empresa_percepciones WHERE rep_descripcion = 'SUELDO DE OTRA'"))
+            Assert.Equal(suyas, Conector().ejecutar_escalar("SELECT COUNT(*) FROM rel_empresa_percepciones WHERE rep_empresaID = " & primera))
+        Finally
+            Ejecutar("DELETE FROM rel_empresa_percepciones WHERE rep_descripcion = 'SUELDO DE OTRA'")
+            Ejecutar("UPDATE rel_empresa_percepciones SET rep_empresaID = @p0 WHERE rep_empresaID = @p1", primera, otra)
+            Ejecutar("DELETE FROM cat_empresas WHERE emp_ID = @p0", otra)
+        End Try
+    End Sub
+
+    ' Catálogo deducciones under a second company: a deduction typed into the new row (its clave, then
+    ' its description and SAT deduction), then Guardar. The first company's deductions, hidden, keep
+    ' their company.
+    <Fact>
+    Public Sub Deduccion_tecleada_en_otra_empresa_deja_las_de_la_primera()
+        Preparar()
+        Const otra As Integer = 9127
+        Dim primera As String = Conector().ejecutar_escalar("SELECT MIN(emp_ID) FROM cat_empresas")
+        Dim suyas As String = Conector().ejecutar_escalar("SELECT COUNT(*) FROM rel_empresa_deducciones WHERE red_empresaID = " & primera)
+        Try
+            Ejecutar("INSERT INTO cat_empresas (emp_ID, emp_nombre) VALUES (@p0, 'OTRA EMPRESA')", otra)
+            Using d As New Dialogos
+                Dim panel As New MetroBill.DeduccionesControl
+                Using PantallasTests.Mostrar(panel)
+                    CType(PantallasTests.Campo(panel, "cbxEmpresa"), ComboBox).SelectedValue = otra
+                    Application.DoEvents()
+                    Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvDeducciones"), DataGridView)
+                    grid.Focus()
+                    grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("red_clave")
+                    grid.BeginEdit(True)
+                    grid.EditingControl.Text = "901"
+                    grid.NotifyCurrentCellDirty(True)
+                    grid.CurrentCell = grid.CurrentRow.Cells("red_descripcion")
+                    grid.CurrentCell.Value = "DEDUCCION DE OTRA"
+                    grid.CurrentRow.Cells("red_codigo").Value = "001"
+                    PantallasTests.Campo(panel, "saveButton").Select()
+                    Assert.True(panel.Guardar(), d.Todo)
+                End Using
+            End Using
+            Assert.Equal(CStr(otra), Conector().ejecutar_escalar("SELECT red_empresaID FROM rel_empresa_deducciones WHERE red_descripcion = 'DEDUCCION DE OTRA'"))
+            Assert.Equal(suyas, Conector().ejecutar_escalar("SELECT COUNT(*) FROM rel_empresa_deducciones WHERE red_empresaID = " & primera))
+        Finally
+            Ejecutar("DELETE FROM rel_empresa_deducciones WHERE red_descripcion = 'DEDUCCION DE OTRA'")
+            Ejecutar("UPDATE rel_empresa_deducciones SET red_empresaID = @p0 WHERE red_empresaID = @p1", primera, otra)
+            Ejecutar("DELETE FROM cat_empresas WHERE emp_ID = @p0", otra)
         End Try
     End Sub
 
