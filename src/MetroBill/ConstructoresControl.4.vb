@@ -16,8 +16,6 @@ Partial Public Class ConstructoresControl
 
         Dim f As New clsEvlaFen
 
-        If My.Settings.NumDecimales <= 6 And My.Settings.NumDecimales >= 0 Then CFDI.Decimales = My.Settings.NumDecimales
-
         ' Generar starts the bar at 1 of 5. Configuring, stamping and success each add one, so a
         ' full run reaches 4.
         If timbrar Then pbFactura.Value += 1 : pbFactura.Text = "Configurando" 'Actualiza la barra de estado

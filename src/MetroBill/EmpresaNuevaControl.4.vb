@@ -164,15 +164,13 @@ Partial Public Class EmpresaNuevaControl
                         mensajeVal = ex.Message
                     End Try
 
-                    ' Both paths are rewritten to the csd folder only when nothing above
-                    ' failed. For example, D:\firma\aaa.cer becomes StartupPath\csd\aaa.cer, and
-                    ' that path is what gets stored.
                     If mensajeVal = "" Then
+                        ' Both paths are rewritten to the csd folder only when nothing above
+                        ' failed. For example, D:\firma\aaa.cer becomes StartupPath\csd\aaa.cer, and
+                        ' that path is what gets stored.
                         Me.txtArchivoCertificado.Text = Application.StartupPath & "\csd\" & Path.GetFileName(Me.txtArchivoCertificado.Text)
                         Me.txtArchivoLlavePrivada.Text = Application.StartupPath & "\csd\" & Path.GetFileName(Me.txtArchivoLlavePrivada.Text)
-                    End If
 
-                    If mensajeVal = "" Then
                         ' Regimes are attached before the insert or update so they are saved with
                         ' the company.
                         For i As Integer = 0 To dgvRegimen.RowCount - 1

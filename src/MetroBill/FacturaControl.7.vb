@@ -42,7 +42,6 @@ Partial Public Class FacturaControl
     ''' <returns>True si toda la información está completa, o False si hay algún dato faltante.</returns>
     ''' <remarks>El mensaje se muestra al usuario por medio de un Message Box estándar cuando mostrarMensajes es True.</remarks>
     Public Function esInformacionCompleta(ByVal mostrarMensajes As Boolean) As Boolean
-        Dim Empresas As clsEmpresas = Nothing
 
         If _frmCliente Is Nothing Then
             _frmCliente = New frmClienteNuevo
@@ -207,7 +206,7 @@ Partial Public Class FacturaControl
             Return False
         End If
 
-        Empresas = New clsEmpresas
+        Dim Empresas As New clsEmpresas
         Try
             If Not cbxEmpresa.SelectedValue Is Nothing Then
                 Empresas.cumple_condiciones(cbxEmpresa.SelectedValue.ToString(), False)

@@ -191,7 +191,6 @@ Class DownloadUpdateDialog
             'possibly for any number of reasons
             If Not res.Headers("Location") Is Nothing Then
                 Dim redirUrl As String = res.Headers("Location")
-                res.Close()
                 fileName = GetFileName(redirUrl)
                 Return fileName
             End If
