@@ -91,7 +91,8 @@ Public Class AccessSqlTests
         End Try
     End Sub
 
-    ' 3. The cut report (IIF): a credit note counts negative, an invoice positive.
+    ' 3. The cut report (IIF): a credit note counts negative, an invoice positive; today's cut, and a
+    ' cut over a range that ends today (its last day's invoices included).
     <Fact>
     Public Sub Corte_resta_las_notas_de_credito()
         Preparar()
@@ -110,16 +111,24 @@ Public Class AccessSqlTests
                                   f.Close()
                                   Return True
                               End Function
-                Dim corte As New MetroBill.CorteControl
-                Using PantallasTests.Mostrar(corte)
-                    CType(Miembro(corte, "cbxEmpresa"), ComboBox).SelectedValue = 1
-                    CType(Miembro(corte, "rbtSerie"), CheckBox).Checked = True
-                    CType(Miembro(corte, "cbxSerie"), ComboBox).Text = "ASQCORTE"
-                    CType(Miembro(corte, "btnImprimir"), Button).PerformClick()
-                End Using
-                Assert.True(datos IsNot Nothing, d.Todo)
-                Assert.DoesNotContain("Error al recuperar", d.Todo)
-                Assert.Equal({-116.0, 116.0}, datos.Tables("TOP_CFD").Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("TOTAL"))).OrderBy(Function(t) t))
+                For Each rango As Boolean In {False, True}
+                    datos = Nothing
+                    Dim corte As New MetroBill.CorteControl
+                    Using PantallasTests.Mostrar(corte)
+                        CType(Miembro(corte, "cbxEmpresa"), ComboBox).SelectedValue = 1
+                        CType(Miembro(corte, "rbtSerie"), CheckBox).Checked = True
+                        CType(Miembro(corte, "cbxSerie"), ComboBox).Text = "ASQCORTE"
+                        If rango Then
+                            CType(Miembro(corte, "rbRangoEspecificado"), RadioButton).Checked = True
+                            CType(Miembro(corte, "dtpDesde"), DateTimePicker).Value = Date.Today.AddDays(-2)
+                            CType(Miembro(corte, "dtpHasta"), DateTimePicker).Value = Date.Today
+                        End If
+                        CType(Miembro(corte, "btnImprimir"), Button).PerformClick()
+                    End Using
+                    Assert.True(datos IsNot Nothing, d.Todo)
+                    Assert.DoesNotContain("Error al recuperar", d.Todo)
+                    Assert.Equal({-116.0, 116.0}, datos.Tables("TOP_CFD").Rows.Cast(Of DataRow).Select(Function(r) CDbl(r("TOTAL"))).OrderBy(Function(t) t))
+                Next
             End Using
         Finally
             Borrar("ASQ010101CRT")

@@ -139,46 +139,4 @@ Public Class PagosTests
             If sinPeso Then Ejecutar("DELETE FROM cat_monedas WHERE mon_ID = 1")
         End Try
     End Sub
-    ''' <summary>
-    ''' The cut over a chosen range lists the stamped invoice of the range's last day, the day the
-    ''' report says it ends.
-    ''' </summary>
-    <Fact>
-    Public Sub Corte_por_rango_lista_las_facturas_de_su_ultimo_dia()
-        Preparar()
-        Dim rfc As String = BaseDatosTests.RfcNuevo("COR")
-        Dim ultimo As Date = Date.Today.AddDays(-1)
-        Dim filas As New List(Of String)
-        Dim respuesta As Func(Of Form, Boolean) =
-            Function(f)
-                If Not TypeOf f Is frmReportes Then Return False
-                For Each fila As DataRow In CType(f, frmReportes).dtsDatos.Tables("TOP_CFD").Rows
-                    filas.Add(fila("SERIE").ToString & fila("FOLIO").ToString)
-                Next
-                f.Close()
-                Return True
-            End Function
-        Try
-            Dim cliente As New clsCliente With {.EmpresaID = "1"}
-            cliente.insertar_cliente("", 2, "CLIENTE DEL CORTE", rfc, "", "", "", "", "", "", "", 1, 1, 1, "Principal", "10", "", "Centro", "", "", "Monterrey", "Nuevo León", "México", "64000", "", False)
-            Ejecutar("INSERT INTO top_cfd (cfdi_serie, cfdi_folio, cfdi_empresaID, cfdi_fecha, cfdi_total, cfdi_subtotal, cfdi_descuento, cfdi_uuid, cfdi_estatus, cfdi_formadepago, cfdi_tipocomprobanteID, cfdi_clasificacionID, cfdi_metodopagoID, cfdi_clienteID) " &
-                     "SELECT 'CORT', '1', 1, @p0, 116, 100, 0, 'UUID-CORTE', -1, 'Pago en una sola exhibición', 1, 1, 1, cli_ID FROM cat_clientes WHERE cli_rfc = @p1", ultimo.ToString("yyyy-MM-dd") & "T10:00:00", rfc)
-            Ejecutar("INSERT INTO top_conceptos (det_cfdiID, det_importeIVA) SELECT cfdi_ID, 16 FROM top_cfd WHERE cfdi_serie = 'CORT'")
-            Using d As New Dialogos With {.Respuesta = respuesta}
-                Dim panel As New MetroBill.CorteControl
-                Using PantallasTests.Mostrar(panel)
-                    CType(PantallasTests.Campo(panel, "rbRangoEspecificado"), RadioButton).Checked = True
-                    CType(PantallasTests.Campo(panel, "dtpDesde"), DateTimePicker).Value = ultimo.AddDays(-2)
-                    CType(PantallasTests.Campo(panel, "dtpHasta"), DateTimePicker).Value = ultimo
-                    CType(PantallasTests.Campo(panel, "btnImprimir"), Button).PerformClick()
-                End Using
-                Assert.True(filas.Contains("CORT1"), String.Join(",", filas) & " " & d.Todo)
-                Assert.True(d.Errores.Count = 0, d.Todo)
-            End Using
-        Finally
-            Ejecutar("DELETE FROM top_conceptos WHERE det_cfdiID IN (SELECT cfdi_ID FROM top_cfd WHERE cfdi_serie = 'CORT')")
-            Ejecutar("DELETE FROM top_cfd WHERE cfdi_serie = 'CORT'")
-            BaseDatosTests.BorrarCliente(rfc)
-        End Try
-    End Sub
 End Class

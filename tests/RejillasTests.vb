@@ -470,32 +470,12 @@ Public Class RejillasTests
     ' shows only its perception, and Guardar leaves every perception with its own company.
     <Fact>
     Public Sub Percepciones_de_otra_empresa_se_guardan_con_su_empresa()
-        Preparar()
-        Const otra As Integer = 9126
-        Dim primera As String = Conector().ejecutar_escalar("SELECT MIN(emp_ID) FROM cat_empresas")
-        Dim suyas As String = Conector().ejecutar_escalar("SELECT COUNT(*) FROM rel_empresa_percepciones WHERE rep_empresaID = " & primera)
-        Try
-            Ejecutar("INSERT INTO cat_empresas (emp_ID, emp_nombre) VALUES (@p0, 'OTRA EMPRESA')", otra)
-            Ejecutar("INSERT INTO rel_empresa_percepciones (rep_empresaID, rep_codigo, rep_clave, rep_descripcion, rep_estatus) VALUES (@p0, '001', '900', 'SUELDO DE OTRA', TRUE)", otra)
-            Using d As New Dialogos
-                Dim panel As New MetroBill.PercepcionesControl
-                Using PantallasTests.Mostrar(panel)
-                    Dim empresa As ComboBox = CType(PantallasTests.Campo(panel, "cbxEmpresa"), ComboBox)
-                    empresa.SelectedValue = otra
-                    Application.DoEvents()
-                    Assert.Equal(CStr(otra), CStr(empresa.SelectedValue))
-                    Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvPercepciones"), DataGridView)
-                    Assert.Equal(2, grid.Rows.GetRowCount(DataGridViewElementStates.Visible))
-                    Assert.True(panel.Guardar(), d.Todo)
-                End Using
-            End Using
-            Assert.Equal(CStr(otra), Conector().ejecutar_escalar("SELECT rep_empresaID FROM rel_empresa_percepciones WHERE rep_descripcion = 'SUELDO DE OTRA'"))
-            Assert.Equal(suyas, Conector().ejecutar_escalar("SELECT COUNT(*) FROM rel_empresa_percepciones WHERE rep_empresaID = " & primera))
-        Finally
-            Ejecutar("DELETE FROM rel_empresa_percepciones WHERE rep_descripcion = 'SUELDO DE OTRA'")
-            Ejecutar("UPDATE rel_empresa_percepciones SET rep_empresaID = @p0 WHERE rep_empresaID = @p1", primera, otra)
-            Ejecutar("DELETE FROM cat_empresas WHERE emp_ID = @p0", otra)
-        End Try
+        EnOtraEmpresa(9126, "percepciones", "rep", Function() New MetroBill.PercepcionesControl, "dgvPercepciones", "SUELDO DE OTRA",
+                      Sub(empresa, grid)
+                          Assert.Equal("9126", CStr(empresa.SelectedValue))
+                          Assert.Equal(2, grid.Rows.GetRowCount(DataGridViewElementStates.Visible))
+                      End Sub,
+                      "INSERT INTO rel_empresa_percepciones (rep_empresaID, rep_codigo, rep_clave, rep_descripcion, rep_estatus) VALUES (@p0, '001', '900', 'SUELDO DE OTRA', TRUE)")
     End Sub
 
     ' Catálogo deducciones under a second company: a deduction typed into the new row (its clave, then
@@ -503,35 +483,47 @@ Public Class RejillasTests
     ' their company.
     <Fact>
     Public Sub Deduccion_tecleada_en_otra_empresa_deja_las_de_la_primera()
+        EnOtraEmpresa(9127, "deducciones", "red", Function() New MetroBill.DeduccionesControl, "dgvDeducciones", "DEDUCCION DE OTRA",
+                      Sub(empresa, grid)
+                          grid.Focus()
+                          grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("red_clave")
+                          grid.BeginEdit(True)
+                          grid.EditingControl.Text = "901"
+                          grid.NotifyCurrentCellDirty(True)
+                          grid.CurrentCell = grid.CurrentRow.Cells("red_descripcion")
+                          grid.CurrentCell.Value = "DEDUCCION DE OTRA"
+                          grid.CurrentRow.Cells("red_codigo").Value = "001"
+                      End Sub)
+    End Sub
+
+    ' A payroll catalogue (rel_empresa_<tabla>, columns <p>_...) with a second company chosen in its
+    ' combo: the test's step on the grid, then Guardar. The row described ends with the second company,
+    ' and the first company keeps all its rows.
+    Private Sub EnOtraEmpresa(ByVal otra As Integer, ByVal tabla As String, ByVal p As String, ByVal pantalla As Func(Of Object), ByVal rejilla As String,
+                              ByVal descripcion As String, ByVal paso As Action(Of ComboBox, DataGridView), Optional ByVal alta As String = Nothing)
         Preparar()
-        Const otra As Integer = 9127
         Dim primera As String = Conector().ejecutar_escalar("SELECT MIN(emp_ID) FROM cat_empresas")
-        Dim suyas As String = Conector().ejecutar_escalar("SELECT COUNT(*) FROM rel_empresa_deducciones WHERE red_empresaID = " & primera)
+        Dim cuenta As String = "SELECT COUNT(*) FROM rel_empresa_" & tabla & " WHERE " & p & "_empresaID = " & primera
+        Dim suyas As String = Conector().ejecutar_escalar(cuenta)
         Try
             Ejecutar("INSERT INTO cat_empresas (emp_ID, emp_nombre) VALUES (@p0, 'OTRA EMPRESA')", otra)
+            If alta IsNot Nothing Then Ejecutar(alta, otra)
             Using d As New Dialogos
-                Dim panel As New MetroBill.DeduccionesControl
+                Dim panel As Object = pantalla()
                 Using PantallasTests.Mostrar(panel)
-                    CType(PantallasTests.Campo(panel, "cbxEmpresa"), ComboBox).SelectedValue = otra
+                    Dim empresa As ComboBox = CType(PantallasTests.Campo(panel, "cbxEmpresa"), ComboBox)
+                    empresa.SelectedValue = otra
                     Application.DoEvents()
-                    Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvDeducciones"), DataGridView)
-                    grid.Focus()
-                    grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells("red_clave")
-                    grid.BeginEdit(True)
-                    grid.EditingControl.Text = "901"
-                    grid.NotifyCurrentCellDirty(True)
-                    grid.CurrentCell = grid.CurrentRow.Cells("red_descripcion")
-                    grid.CurrentCell.Value = "DEDUCCION DE OTRA"
-                    grid.CurrentRow.Cells("red_codigo").Value = "001"
+                    paso(empresa, CType(PantallasTests.Campo(panel, rejilla), DataGridView))
                     PantallasTests.Campo(panel, "saveButton").Select()
                     Assert.True(panel.Guardar(), d.Todo)
                 End Using
             End Using
-            Assert.Equal(CStr(otra), Conector().ejecutar_escalar("SELECT red_empresaID FROM rel_empresa_deducciones WHERE red_descripcion = 'DEDUCCION DE OTRA'"))
-            Assert.Equal(suyas, Conector().ejecutar_escalar("SELECT COUNT(*) FROM rel_empresa_deducciones WHERE red_empresaID = " & primera))
+            Assert.Equal(CStr(otra), Conector().ejecutar_escalar("SELECT " & p & "_empresaID FROM rel_empresa_" & tabla & " WHERE " & p & "_descripcion = '" & descripcion & "'"))
+            Assert.Equal(suyas, Conector().ejecutar_escalar(cuenta))
         Finally
-            Ejecutar("DELETE FROM rel_empresa_deducciones WHERE red_descripcion = 'DEDUCCION DE OTRA'")
-            Ejecutar("UPDATE rel_empresa_deducciones SET red_empresaID = @p0 WHERE red_empresaID = @p1", primera, otra)
+            Ejecutar("DELETE FROM rel_empresa_" & tabla & " WHERE " & p & "_descripcion = @p0", descripcion)
+            Ejecutar("UPDATE rel_empresa_" & tabla & " SET " & p & "_empresaID = @p0 WHERE " & p & "_empresaID = @p1", primera, otra)
             Ejecutar("DELETE FROM cat_empresas WHERE emp_ID = @p0", otra)
         End Try
     End Sub
