@@ -328,7 +328,7 @@ Public Class clsProveedor
                                ByVal fax_proveedor As String, ByVal correo_electronico As String, ByVal persona_contacto As String, _
                                ByVal condicion_compra As Integer, ByVal id_proveedor As Integer)
         Dim bd As New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, My.Settings.TipoConexion)
-        strCodigo = generar_codigo()
+        strCodigo = codigo_prov
         Dim strInsertaProveedor, nuevo_codigo As String
         If rfc_proveedor.Trim <> "" Then
 
@@ -387,6 +387,7 @@ Public Class clsProveedor
                 strMunicipio = renglon.Item("prv_municipio").ToString
                 strLocalidad = renglon.Item("prv_localidad").ToString
                 strCodigoPostal = renglon.Item("prv_CP").ToString
+                strCorreo = renglon.Item("prv_correo").ToString
                 strTelefono = renglon.Item("prv_telefono").ToString
                 strFax = renglon.Item("prv_fax").ToString
                 strContacto = renglon.Item("prv_contacto").ToString
@@ -497,9 +498,9 @@ Public Class clsProveedor
         Dim bd As New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, My.Settings.TipoConexion)
         Dim add_cadena As String
         add_cadena = "SELECT prv_codigo AS Codigo, prv_rfc AS RFC, prv_nombre AS Nombre, prv_pais AS Pais, " & _
-                     "prv_contacto AS Correo, prv_referencia AS Referencia, prv_CP AS CP, prv_calle AS Calle, prv_noExt AS NoExt, " & _
+                     "prv_correo AS Correo, prv_referencia AS Referencia, prv_CP AS CP, prv_calle AS Calle, prv_noExt AS NoExt, " & _
                      "prv_noInt AS NoInt, prv_estado AS Estado, prv_municipio AS Municipio, prv_colonia AS Colonia, " & _
-                     "prv_localidad AS Localidad, PR_CONDICION AS Condicion FROM cat_proveedores WHERE PR_BORR = 0 " & _
+                     "prv_localidad AS Localidad, prv_condicionID AS Condicion FROM cat_proveedores WHERE prv_bloqueado = 0 " & _
                      " AND prv_codigo LIKE '%" & Replace(codigo_proveedor, "'", "''") & "%' AND prv_nombre LIKE '%" & Replace(razon_social, "'", "''") & "%' AND prv_rfc LIKE '%" & Replace(rfc_proveedor, "'", "''") & "%'"
         tabla_proveedor = bd.consultar_tabla(add_cadena)
         _strMensajeDeError = bd.mensaje_de_error
@@ -559,9 +560,10 @@ Public Class clsProveedor
                 _strMensajeDeError = bd.mensaje_de_error
             Else
                 bd.ejecuta_sentencia("UPDATE cat_proveedores SET prv_bloqueado = 0 WHERE prv_ID = " & id_prov)
-                ' After an unblock, mensajeDeError holds this text instead of staying empty, so
+                ' After a successful unblock, mensajeDeError holds this text instead of staying empty, so
                 ' callers must not read a non-empty value as a failure here.
-                _strMensajeDeError = "proveedor desbloqueado"
+                _strMensajeDeError = bd.mensaje_de_error
+                If _strMensajeDeError = "" Then _strMensajeDeError = "proveedor desbloqueado"
             End If
         End If
         bd.Dispose()
