@@ -119,6 +119,7 @@ Public Class clsSentencias
         Dim datos As DataRow = BD.obtener_renglon("SELECT * FROM OF_SENTENCIAS WHERE sucursal = '" & Replace(sucursal, "'", "''") & "'")
 
         If BD.mensaje_de_error = "" Then
+            strMensajeDeError = ""
             ' A failure on any column lands in mensajeDeError. Fields read before it keep their
             ' new values, and later ones keep their previous values.
             Try
