@@ -16,6 +16,7 @@ Public Class clsSeries
         Dim bd As New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, My.Settings.TipoConexion)
         series = bd.consultar_tabla("SELECT * FROM cat_series")
         _strMensajeDeError = bd.mensaje_de_error
+        bd.Dispose()
         Return series
     End Function
 
