@@ -341,7 +341,9 @@ Public Class clsSucursales
         strSentencia = "SELECT MAX(suc_ID) FROM cat_sucursales"
         row = bd_aux.obtener_renglon(strSentencia)
 
-        intLastID = CInt(row.Item(0))
+        If bd_aux.mensaje_de_error = "" AndAlso row IsNot Nothing AndAlso Not IsDBNull(row.Item(0)) Then
+            intLastID = CInt(row.Item(0))
+        End If
 
         strSentencia = "SELECT * FROM cat_sucursales WHERE suc_ID = " & intLastID
         row = bd_aux.obtener_renglon(strSentencia)
@@ -386,8 +388,10 @@ Public Class clsSucursales
 
         Dim bd_aux As New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, CType(My.Settings.TipoConexion, clsConectorBD.clsConectorBD.tipo_de_conexion))
 
+        _strMensajeDeError = ""
+
         Dim strSentencia As String
-        strSentencia = "DELETE FROM cat_sucursales WHERE suc_ID = " & intID & ";"
+        strSentencia = "DELETE FROM cat_sucursales WHERE suc_ID = " & CInt(intID) & ";"
         bd_aux.ejecuta_sentencia(strSentencia)
 
 
@@ -398,6 +402,8 @@ Public Class clsSucursales
         Else
             _strMensajeDeError = bd_aux.mensaje_de_error
         End If
+
+        bd_aux.Dispose()
 
     End Sub
 
