@@ -12,6 +12,7 @@ Public Class clsTipoComprobante
 
         tabla = bd_aux.consultar_tabla("SELECT * FROM cat_tipocomprobante")
         _strMensajeDeError = bd_aux.mensaje_de_error
+        bd_aux.Dispose()
 
         Return tabla
     End Function
