@@ -352,10 +352,11 @@ Public Class clsXML
     ''' Devuelve exito en caso de Éxito y el mensaje de la excepcion en caso de error 
     ''' </returns> 
     Public Function GuardarArchivoXML(ByVal NombreDeArchivo As String) As String
+        Dim strArchivo As IO.StreamWriter = Nothing
         Try
             ' ".xml" is always appended. StreamWriter overwrites an existing file and writes UTF-8
             ' without a BOM.
-            Dim strArchivo As New IO.StreamWriter(NombreDeArchivo + ".xml")
+            strArchivo = New IO.StreamWriter(NombreDeArchivo + ".xml")
             ' WriteLine adds a trailing newline after the XML.
             strArchivo.WriteLine(strXML)
 
@@ -368,6 +369,12 @@ Public Class clsXML
             GC.Collect()
         Catch ex As Exception
             GuardarArchivoXML = ex.Message
+            If strArchivo IsNot Nothing Then
+                Try
+                    strArchivo.Dispose()
+                Catch
+                End Try
+            End If
         End Try
     End Function
 
