@@ -61,9 +61,7 @@ Public Class frmAerolineas
             Next
             dblimporteTotal = dblimportecantidades
 
-            If dblimporteTotal <> 0 Then
-                Me.lbxImporte.Text = String.Format("{0:c}", dblimporteTotal)
-            End If
+            Me.lbxImporte.Text = String.Format("{0:c}", dblimporteTotal)
 
         Else
             dblimporteTotal = 0
@@ -100,9 +98,7 @@ Public Class frmAerolineas
         Next
         dblimporteTotal = dblimportecantidades
 
-        If dblimporteTotal <> 0 Then
-            Me.lbxImporte.Text = String.Format("{0:c}", dblimporteTotal)
-        End If
+        Me.lbxImporte.Text = String.Format("{0:c}", dblimporteTotal)
 
     End Sub
 
@@ -128,13 +124,13 @@ Public Class frmAerolineas
     Private Sub txtimporteboleto_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtImporteBoleto.Leave
 
         If Me.txtImporteBoleto.Text <> "" Then
-            dblimporteBoleto = CDbl(Me.txtImporteBoleto.Text)
+            Double.TryParse(Me.txtImporteBoleto.Text, Globalization.NumberStyles.Any, Globalization.CultureInfo.CurrentCulture, dblimporteBoleto)
         Else
             dblimporteBoleto = 0
         End If
 
         If Me.txtImporteBoleto.Text <> "" Then
-            dblimporteBoleto = CDbl(Me.txtImporteBoleto.Text)
+            Double.TryParse(Me.txtImporteBoleto.Text, Globalization.NumberStyles.Any, Globalization.CultureInfo.CurrentCulture, dblimporteBoleto)
         Else
             dblimporteBoleto = 0
         End If
@@ -194,16 +190,18 @@ Public Class frmAerolineas
         If Me.dgvAerolineas.Rows.Count > 1 Then
             ' The last row is the grid's new-row placeholder, so it is skipped.
             For index As Integer = 0 To Me.dgvAerolineas.Rows.Count - 2
-                If Me.dgvAerolineas.Rows(index).Cells("codigo").Value IsNot Nothing Then
+                If Me.dgvAerolineas.Rows(index).Cells("codigo").Value IsNot Nothing AndAlso Me.dgvAerolineas.Rows(index).Cells("importe").Value IsNot Nothing Then
                     If Me.dgvAerolineas.Rows(index).Cells("codigo").Value.ToString() <> "" Then
                         strrenglon = strrenglon + "|" + Me.dgvAerolineas.Rows(index).Cells("codigo").Value.ToString + "|" + Me.dgvAerolineas.Rows(index).Cells("importe").Value.ToString
                         bndlisto = True
                     Else
                         MessageBoxes.Show("Error codigo no puede estar Vacio", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         bndlisto = False
+                        Exit For
                     End If
                 Else
                     bndlisto = False
+                    Exit For
                 End If
             Next
         Else
