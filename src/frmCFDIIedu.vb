@@ -172,7 +172,7 @@ Public Class frmCFDIIedu
             Return False
         ElseIf Me.txtCurp.Text = "" Then
             'valida campo curp del alumno
-            MessageBoxes.Show("El campo " & Me.txtCurp.Tag.ToString & " no puede estar vacío.", "Campo vacío", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            MessageBoxes.Show("El campo CURP no puede estar vacío.", "Campo vacío", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Me.txtCurp.Focus()
             Return False
         ElseIf Me.cbxMes.SelectedItem Is Nothing Then
@@ -235,7 +235,7 @@ Public Class frmCFDIIedu
     End Sub
     Private Sub txtrfcPago_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRFC.Leave
         Dim cliente As New clsCliente
-        ' An empty RFC is allowed and leaves the previous Tag as it was.
+        ' An empty RFC is allowed and clears the previous Tag.
         If Me.txtRFC.Text <> "" Then
             If cliente.validar_RFC(Me.txtRFC.Text) Then
                 BalloonTip1.Remove(Me.txtRFC)
@@ -245,6 +245,9 @@ Public Class frmCFDIIedu
                 BalloonTip1.ShowBalloon(Me.txtRFC)
                 Me.txtRFC.Tag = "Incorrecto"
             End If
+        Else
+            BalloonTip1.Remove(Me.txtRFC)
+            Me.txtRFC.Tag = Nothing
         End If
     End Sub
     Private Sub frmCFDIIedu_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
