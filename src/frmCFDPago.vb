@@ -189,7 +189,10 @@ Public Class frmCFDPago
     Private Sub cargar_montoYFecha_parcialidades(ByVal serie As String, ByVal folio As String)
         Dim conexion_parcialidades As New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, My.Settings.TipoConexion)
         Try
-            Dim tabla_CFD As DataTable = conexion_parcialidades.consultar_tabla("SELECT cfdi_fecha, cfdi_total FROM top_cfd WHERE cfdi_serie = '" & serie.Replace("'", "''") & "' AND cfdi_folio = '" & folio.Replace("'", "''") & "'")
+            Dim where_serie As String = "cfdi_serie = '" & serie.Replace("'", "''") & "'"
+            ' An empty series matches rows stored as '' or NULL.
+            If serie = "" Then where_serie = "(cfdi_serie = '' OR cfdi_serie is null)"
+            Dim tabla_CFD As DataTable = conexion_parcialidades.consultar_tabla("SELECT cfdi_fecha, cfdi_total FROM top_cfd WHERE " & where_serie & " AND cfdi_folio = '" & folio.Replace("'", "''") & "'")
             ' When no row matches, the previous amount and date stay as they were.
             If tabla_CFD.Rows.Count > 0 Then
                 Dim monto As Double = tabla_CFD(0)("cfdi_total").ToString()
@@ -260,7 +263,7 @@ Public Class frmCFDPago
     ''' </summary>
     Private Sub cbxMetodoDePago_SelectedIndexChanged_1(sender As System.Object, e As System.EventArgs) Handles cbxMetodoDePago.SelectedIndexChanged
         Try
-            Dim conexion_escalar As New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, My.Settings.TipoConexion)
+            Using conexion_escalar As New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, My.Settings.TipoConexion)
             Dim met_numoblig As String = conexion_escalar.ejecutar_escalar("SELECT met_numoblig FROM cat_metodopago WHERE met_ID = " & cbxMetodoDePago.SelectedValue.ToString & "")
             If CBool(met_numoblig) Then DevComponents.DotNetBar.ToastNotification.Show(Me, "Para el método de pago " & vbCrLf & cbxMetodoDePago.Text & " " & vbCrLf & " se recomienda especificar" & vbCrLf & "un número de cuenta de pago.", My.Resources.informacion32, 6000, DevComponents.DotNetBar.eToastGlowColor.Green, DevComponents.DotNetBar.eToastPosition.BottomRight)
             ' While the list is hidden, it mirrors only the current method. While it is visible,
@@ -271,6 +274,7 @@ Public Class frmCFDPago
             Else
                 If Not lbxMetodosDePago.Items.Contains(cbxMetodoDePago.Text) Then lbxMetodosDePago.Items.Add(cbxMetodoDePago.Text)
             End If
+            End Using
         Catch
         End Try
 
