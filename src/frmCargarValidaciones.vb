@@ -108,8 +108,11 @@ Public Class frmCargarValidaciones
                 MesCadena = "0" & MesCadena
             End If
 
+            Dim AñoNumerico As Integer = 0
+            Integer.TryParse(txtAño.Text, AñoNumerico)
+
             ' The two-digit month makes a year-month prefix, e.g. 2014 and March give "2014-03%".
-            Filtro &= "AND A.val_fechavalidacion like '" & txtAño.Text & "-" & MesCadena & "%' "
+            Filtro &= "AND A.val_fechavalidacion like '" & AñoNumerico.ToString(CultureInfo.InvariantCulture) & "-" & MesCadena & "%' "
 
 
         End If
