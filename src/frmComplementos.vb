@@ -43,6 +43,7 @@ Public Class frmComplementos
         ' When the complement is already stored, its stored form is reused. The dialog then
         ' reopens with the data entered before instead of a blank one.
         If _Diccionario.ContainsKey("Aerolineas") Then
+            forma.Dispose()
             forma = _Diccionario("Aerolineas")
         End If
         If forma.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -54,11 +55,14 @@ Public Class frmComplementos
                 lbcomplemento.Text += "Complemento de Aerolineas,"
                 limita(True)
             End If
+        ElseIf _Diccionario.ContainsKey("Aerolineas") = False Then
+            forma.Dispose()
         End If
     End Sub
     Private Sub btnCIEDU_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCIEDU.Click
         Dim forma As New frmCFDIIedu
         If _Diccionario.ContainsKey("IEDU") Then
+            forma.Dispose()
             forma = _Diccionario("IEDU")
         End If
         If forma.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -67,11 +71,14 @@ Public Class frmComplementos
                 lbcomplemento.Text += "Complemento IEDU,"
                 limita(True)
             End If
+        ElseIf _Diccionario.ContainsKey("IEDU") = False Then
+            forma.Dispose()
         End If
     End Sub
     Private Sub btnDonatarias_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDonatarias.Click
         Dim forma As New frmCFDIDonatarias
         If _Diccionario.ContainsKey("Donatarias") Then
+            forma.Dispose()
             forma = _Diccionario("Donatarias")
         End If
         If forma.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -80,11 +87,14 @@ Public Class frmComplementos
                 lbcomplemento.Text += "Complemento Donatarias,"
                 limita(True)
             End If
+        ElseIf _Diccionario.ContainsKey("Donatarias") = False Then
+            forma.Dispose()
         End If
     End Sub
     Private Sub btnleyendas_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnleyendas.Click
         Dim forma As New frmleyendas
         If _Diccionario.ContainsKey("Leyendas") Then
+            forma.Dispose()
             forma = _Diccionario("Leyendas")
         End If
         If forma.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -93,11 +103,14 @@ Public Class frmComplementos
                 lbcomplemento.Text += ", Complemento de Leyendas,"
                 limita(True)
             End If
+        ElseIf _Diccionario.ContainsKey("Leyendas") = False Then
+            forma.Dispose()
         End If
     End Sub
     Private Sub btnturista_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnturista.Click
         Dim forma As New frmTurista
         If _Diccionario.ContainsKey("Turista") Then
+            forma.Dispose()
             forma = _Diccionario("Turista")
         End If
         If forma.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -106,11 +119,14 @@ Public Class frmComplementos
                 lbcomplemento.Text += "Complemento de Turista,"
                 limita(True)
             End If
+        ElseIf _Diccionario.ContainsKey("Turista") = False Then
+            forma.Dispose()
         End If
     End Sub
     Private Sub btnVehiculoUsado_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVehiculosUsados.Click
         Dim forma As New frmVehiculosUsados
         If _Diccionario.ContainsKey("VehiculosUsados") Then
+            forma.Dispose()
             forma = _Diccionario("VehiculosUsados")
         End If
         If forma.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -119,12 +135,15 @@ Public Class frmComplementos
                 lbcomplemento.Text += "Vehículos usados,"
                 limita(True)
             End If
+        ElseIf Not _Diccionario.ContainsKey("VehiculosUsados") Then
+            forma.Dispose()
         End If
     End Sub
 
     Private Sub btndivisas_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btndivisas.Click
         Dim forma As New frmdivisas
         If _Diccionario.ContainsKey("Divisas") Then
+            forma.Dispose()
             forma = _Diccionario("Divisas")
         End If
         If forma.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -133,11 +152,14 @@ Public Class frmComplementos
                 lbcomplemento.Text += "Complemento de Divisas,"
                 limita(True)
             End If
+        ElseIf _Diccionario.ContainsKey("Divisas") = False Then
+            forma.Dispose()
         End If
     End Sub
     Private Sub btncombustible_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btncombustible.Click
         Dim forma As New frmconsumoCombustible
         If _Diccionario.ContainsKey("ConsumoCombustible") Then
+            forma.Dispose()
             forma = _Diccionario("ConsumoCombustible")
         End If
         If forma.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -146,11 +168,14 @@ Public Class frmComplementos
                 lbcomplemento.Text += "Complemento de Consumo de Combustible,"
                 limita(True)
             End If
+        ElseIf _Diccionario.ContainsKey("ConsumoCombustible") = False Then
+            forma.Dispose()
         End If
     End Sub
     Private Sub btnfolio_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnfolio.Click
         Dim forma As New frmFolio
         If _Diccionario.ContainsKey("Folio") Then
+            forma.Dispose()
             forma = _Diccionario("Folio")
         End If
         If forma.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -159,11 +184,14 @@ Public Class frmComplementos
                 lbcomplemento.Text += "Complemento de Folio,"
                 limita(True)
             End If
+        ElseIf _Diccionario.ContainsKey("Folio") = False Then
+            forma.Dispose()
         End If
     End Sub
     Private Sub btnterceros_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnterceros.Click
         Dim forma As New frmTerceros
         If _Diccionario.ContainsKey("Terceros") Then
+            forma.Dispose()
             forma = _Diccionario("Terceros")
         End If
         If forma.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -172,6 +200,8 @@ Public Class frmComplementos
                 lbcomplemento.Text += "Complemento de Terceros,"
                 limita(True)
             End If
+        ElseIf _Diccionario.ContainsKey("Terceros") = False Then
+            forma.Dispose()
         End If
     End Sub
     ''' <summary>
@@ -181,6 +211,7 @@ Public Class frmComplementos
     Private Sub btnvales_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnvales.Click
         Dim forma As New frmValesDeDespensa
         If _Diccionario.ContainsKey("Vales") Then
+            forma.Dispose()
             forma = _Diccionario("Vales")
         End If
         If forma.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -189,11 +220,14 @@ Public Class frmComplementos
                 lbcomplemento.Text += "Complemento de Vales de Despensa,"
                 limita(True)
             End If
+        ElseIf _Diccionario.ContainsKey("Vales") = False Then
+            forma.Dispose()
         End If
     End Sub
     Private Sub btnDetallista_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDestallistaLiv.Click
         Dim forma As New frmDetallista
         If _Diccionario.ContainsKey("Detallista") Then
+            forma.Dispose()
             forma = _Diccionario("Detallista")
         End If
         If forma.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -202,6 +236,8 @@ Public Class frmComplementos
                 lbcomplemento.Text += "Complemento Detallista Liverpool,"
                 limita(True)
             End If
+        ElseIf _Diccionario.ContainsKey("Detallista") = False Then
+            forma.Dispose()
         End If
     End Sub
    
@@ -228,10 +264,13 @@ Public Class frmComplementos
 
     ''' <summary>
     ''' This clears the shared dictionary, so the caller loses every complement too. The stored
-    ''' forms are dropped without being disposed, and the buttons keep their Enabled state.
+    ''' forms are disposed before being dropped, and the buttons keep their Enabled state.
     ''' </summary>
     Private Sub btneliminar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btneliminar.Click
         lbcomplemento.Text = ""
+        For Each f As Form In _Diccionario.Values
+            f.Dispose()
+        Next
         _Diccionario.Clear()
     End Sub
     ''' <summary>
