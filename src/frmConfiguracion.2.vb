@@ -54,6 +54,7 @@ Partial Public Class frmConfiguracion
                 End If
             End Using
         Catch ex As Exception
+            MessageBoxes.Show(ex.Message, "Error al reparar la base de datos", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub
@@ -141,7 +142,9 @@ Partial Public Class frmConfiguracion
 
             If rdbCargarRespaldo.Checked Then
                 ' Uses the item currently selected in the list of existing backups.
-                bOk = oActuliza.Cargar_respaldo(lbxRespaldos.SelectedItem.ToString)
+                If lbxRespaldos.SelectedItem IsNot Nothing Then
+                    bOk = oActuliza.Cargar_respaldo(lbxRespaldos.SelectedItem.ToString)
+                End If
             ElseIf txtRutaCargarRespaldo.BackColor = Color.LightGreen Then
                 bOk = oActuliza.Cargar_respaldo(txtRutaCargarRespaldo.Text)
             Else
@@ -152,10 +155,10 @@ Partial Public Class frmConfiguracion
                 ToastNotification.Show(Me, "Restauración exitosa" & vbNewLine & "Se ha cargado el respaldo correctamente a su sistema", My.Resources.Aceptar32, 3000, eToastGlowColor.Green, eToastPosition.BottomCenter)
 
                 ' Waits about 3000 ms while pumping messages with DoEvents, so the 3000 ms success
-                ' toast stays visible before the restart prompt. For example, with TickCount at
-                ' 50000 the loop runs until TickCount passes 53000.
-                Dim oportunidades As Integer = 3000 + Environment.TickCount
-                Do While Not oportunidades < Environment.TickCount
+                ' toast stays visible before the restart prompt. The loop runs until more than
+                ' 3000 ms have elapsed.
+                Dim oportunidades As System.Diagnostics.Stopwatch = System.Diagnostics.Stopwatch.StartNew()
+                Do While oportunidades.ElapsedMilliseconds <= 3000
                     Application.DoEvents()
                 Loop
 
@@ -171,6 +174,7 @@ Partial Public Class frmConfiguracion
                 ToastNotification.Show(Me, "Error al restaurar" & vbNewLine & oActuliza.MensajeDeError, My.Resources.Cancelar32, 5000, eToastGlowColor.Red, eToastPosition.BottomCenter)
             End If
         End If
+        oActuliza.Dispose()
     End Sub
 
 #End Region
