@@ -135,6 +135,7 @@ Partial Public Class frmConfiguracion
     ''' </summary>
     Private Sub TabControlPanel5_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabControlPanel5.Resize
         Dim factor As Double
+        If TabControlPanel5.Width = 0 Then Exit Sub
         If TabControlPanel5.Tag IsNot Nothing Then
             factor = TabControlPanel5.Width / CDbl(TabControlPanel5.Tag)
             Me.GroupPanel5.Size = New Size(CInt(GroupPanel5.Width * factor), GroupPanel5.Height)
@@ -162,7 +163,7 @@ Partial Public Class frmConfiguracion
             Me.cargarRespaldosLBX()
 
         Catch ex As Exception
-
+            MessageBoxes.Show("Error al cargar los respaldos" & vbCrLf & ex.Message, "Error en la lectura de datos", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -235,7 +236,7 @@ Partial Public Class frmConfiguracion
 
     ''' <summary>
     ''' The two Try blocks keep a failure while reading rates from stopping the display and printing
-    ''' options from loading. Inside a block, the first failing key skips every key after it.
+    ''' options from loading. Inside the first block, the first failing key skips every key after it.
     ''' </summary>
     Private Sub cargarConfiguracion()
         Try
@@ -250,18 +251,18 @@ Partial Public Class frmConfiguracion
 
         Try
             txtDigitos.Text = clsConfiguracion.LeerVariable("DECIMALES_TOTAL")
-            ' Stored texts like "True" and "False" are converted to Boolean implicitly, so any
-            ' other text throws and ends this block.
-            chbIVAIncluido.Checked = clsConfiguracion.LeerVariable("INCLUIR_IVA")
-            chbIEPSIncluido.Checked = clsConfiguracion.LeerVariable("INCLUIR_IEPS")
-            chbISHIncluido.Checked = clsConfiguracion.LeerVariable("INCLUIR_ISH")
-            chbMostrarDias.Checked = clsConfiguracion.LeerVariable("MOSTRAR_DIAS")
-            chbMostrarPropinas.Checked = clsConfiguracion.LeerVariable("MOSTRAR_PROPINA")
-            chbMostrarOrdenCompra.Checked = clsConfiguracion.LeerVariable("MOSTRAR_ORDEN_COMPRA")
-            chbTotalesEditablesConst.Checked = clsConfiguracion.LeerVariable("TOTAL_EDIT_CONST")
+            ' Stored texts like "True" and "False" are converted to Boolean, and any other text
+            ' leaves that control as it was.
+            chbIVAIncluido.Checked = leerBooleano("INCLUIR_IVA", chbIVAIncluido.Checked)
+            chbIEPSIncluido.Checked = leerBooleano("INCLUIR_IEPS", chbIEPSIncluido.Checked)
+            chbISHIncluido.Checked = leerBooleano("INCLUIR_ISH", chbISHIncluido.Checked)
+            chbMostrarDias.Checked = leerBooleano("MOSTRAR_DIAS", chbMostrarDias.Checked)
+            chbMostrarPropinas.Checked = leerBooleano("MOSTRAR_PROPINA", chbMostrarPropinas.Checked)
+            chbMostrarOrdenCompra.Checked = leerBooleano("MOSTRAR_ORDEN_COMPRA", chbMostrarOrdenCompra.Checked)
+            chbTotalesEditablesConst.Checked = leerBooleano("TOTAL_EDIT_CONST", chbTotalesEditablesConst.Checked)
 
-            chbAutoImprimir.Checked = clsConfiguracion.LeerVariable("AUTO_IMPRIMIR")
-            rbTicket.Checked = clsConfiguracion.LeerVariable("TICKET")
+            chbAutoImprimir.Checked = leerBooleano("AUTO_IMPRIMIR", chbAutoImprimir.Checked)
+            rbTicket.Checked = leerBooleano("TICKET", rbTicket.Checked)
             Dim impz As String = clsConfiguracion.LeerVariable("IMPRESORA")
             ' The stored name is compared with each trimmed printer name. The "False" written when
             ' no printer is saved matches none, so the selection is left as it was.
@@ -270,14 +271,22 @@ Partial Public Class frmConfiguracion
                     Me.cbxImpresora.SelectedItem = imp
                 End If
             Next
-            chbAutoGenerarPDF.Checked = clsConfiguracion.LeerVariable("AUTO_PDF")
-            chbAutoEnviarCorreo.Checked = clsConfiguracion.LeerVariable("AUTO_MAIL")
-            chbAutenticacion.Checked = clsConfiguracion.LeerVariable("AUTENTICACION")
+            chbAutoGenerarPDF.Checked = leerBooleano("AUTO_PDF", chbAutoGenerarPDF.Checked)
+            chbAutoEnviarCorreo.Checked = leerBooleano("AUTO_MAIL", chbAutoEnviarCorreo.Checked)
+            chbAutenticacion.Checked = leerBooleano("AUTENTICACION", chbAutenticacion.Checked)
             chbTicketViejo.Checked = My.Settings.TicketViejo
         Catch ex As Exception
 
         End Try
     End Sub
+
+    Private Function leerBooleano(ByVal clave As String, ByVal actual As Boolean) As Boolean
+        Try
+            Return CBool(clsConfiguracion.LeerVariable(clave))
+        Catch ex As Exception
+            Return actual
+        End Try
+    End Function
 
     Private Function guardarConfiguracion() As Boolean
         Try
