@@ -65,7 +65,7 @@ Partial Public Class frmConfiguracion
                             If importeNuevo Is Nothing Then
                                 MessageBoxes.Show("Error al corregir comprobante: " & dwfila("cfdi_ID").ToString & vbNewLine & "Importe no válido: " & ISH, "Error al corregir")
                             Else
-                                ISH = "INSERT INTO rel_impuesto_cfdi (ric_impuestoID,ric_cfdID,ric_importe) VALUES (" & dwfila("cfdi_empresaID").ToString & "," & dwfila("cfdi_ID").ToString & "," & importeNuevo & ");"
+                                ISH = "INSERT INTO rel_impuesto_cfdi (ric_impuestoID,ric_cfdID,ric_importe) VALUES (1," & dwfila("cfdi_ID").ToString & "," & importeNuevo & ");"
 
                                 cBD.ejecutar_escalar(ISH)
 
@@ -150,22 +150,22 @@ Partial Public Class frmConfiguracion
                                     End If
                                 Next
                             End If
-                            ' The lists are cumulative, so every matching invoice runs the inserts
-                            ' again for all codes collected so far.
-                            For Each perc As String In percepcionesAgregar
-                                ' The join with cat_empresas has no condition, so one row is
-                                ' inserted per company for each code.
-                                cBD.ejecutar_escalar("INSERT INTO rel_empresa_percepciones (rep_empresaID, rep_codigo, rep_clave, rep_descripcion, rep_estatus) " &
-                                                     " SELECT emp_ID AS rep_empresaID, per_codigo AS rep_codigo , per_codigo AS rep_clave,per_descripcion AS rep_descripcion, true AS rep_estatus " &
-                                                     "FROM cat_empresas, cat_percepciones where per_codigo = '" & perc.Replace("'", "''") & "';")
-                            Next
-                            For Each dedu As String In deduccionesAgregar
-                                cBD.ejecutar_escalar("INSERT INTO rel_empresa_deducciones (red_empresaID, red_codigo, red_clave, red_descripcion, red_estatus) " &
-                                                     " SELECT emp_ID AS red_empresaID, ded_codigo AS red_codigo , ded_codigo AS red_clave,ded_descripcion AS red_descripcion, true AS red_estatus " &
-                                                     "FROM cat_empresas, cat_deducciones where ded_codigo = '" & dedu.Replace("'", "''") & "';")
-                            Next
                         End Using
                     End If
+                Next
+                ' The lists hold the codes from all invoices, so the inserts run once for
+                ' each code after every invoice has been read.
+                For Each perc As String In percepcionesAgregar
+                    ' The join with cat_empresas has no condition, so one row is
+                    ' inserted per company for each code.
+                    cBD.ejecutar_escalar("INSERT INTO rel_empresa_percepciones (rep_empresaID, rep_codigo, rep_clave, rep_descripcion, rep_estatus) " &
+                                         " SELECT emp_ID AS rep_empresaID, per_codigo AS rep_codigo , per_codigo AS rep_clave,per_descripcion AS rep_descripcion, true AS rep_estatus " &
+                                         "FROM cat_empresas, cat_percepciones where per_codigo = '" & perc.Replace("'", "''") & "';")
+                Next
+                For Each dedu As String In deduccionesAgregar
+                    cBD.ejecutar_escalar("INSERT INTO rel_empresa_deducciones (red_empresaID, red_codigo, red_clave, red_descripcion, red_estatus) " &
+                                         " SELECT emp_ID AS red_empresaID, ded_codigo AS red_codigo , ded_codigo AS red_clave,ded_descripcion AS red_descripcion, true AS red_estatus " &
+                                         "FROM cat_empresas, cat_deducciones where ded_codigo = '" & dedu.Replace("'", "''") & "';")
                 Next
             End If
             ' This sits outside the table check, so it also shows when the query failed, with zero
