@@ -4,6 +4,12 @@ Public Class frmDescargaCFDI
 
     Private objDescargaXML As New DescargaMasivaXML.DescargaMasivaXML
 
+    Private ReadOnly imgRecibido As Image = My.Resources.Aceptar
+    Private ReadOnly imgValidando As Image = My.Resources.Advertencia
+    Private ReadOnly imgCancelado As Image = My.Resources.Cancelar
+    Private ReadOnly imgBuscando As Image = My.Resources.time1
+    Private ReadOnly imgDescargado As Image = My.Resources.download
+
     ''' <summary>
     ''' Valida los controles
     ''' </summary>
@@ -30,6 +36,8 @@ Public Class frmDescargaCFDI
 
     Private Sub btnDescargar_Click(sender As System.Object, e As System.EventArgs) Handles btnDescargar.Click
         Dim IDs As DataTable
+
+        If Not esValido() Then Return
 
         ' Both month and year must match, so the same month in different years is rejected.
         If dtpInicial.Value.Month = dtpFinal.Value.Month AndAlso dtpInicial.Value.Year = dtpFinal.Value.Year Then
@@ -94,15 +102,15 @@ Public Class frmDescargaCFDI
 
             Select Case CInt(dgvLog.Rows(e.RowIndex).Cells("colID").Value)
                 Case EventoXML.Recibido
-                    e.Value = New Bitmap(My.Resources.Aceptar)
+                    e.Value = imgRecibido
                 Case EventoXML.Validando
-                    e.Value = New Bitmap(My.Resources.Advertencia)
+                    e.Value = imgValidando
                 Case EventoXML.Cancelado
-                    e.Value = New Bitmap(My.Resources.Cancelar)
+                    e.Value = imgCancelado
                 Case EventoXML.Buscando
-                    e.Value = New Bitmap(My.Resources.time1)
+                    e.Value = imgBuscando
                 Case EventoXML.Descargado
-                    e.Value = New Bitmap(My.Resources.download)
+                    e.Value = imgDescargado
             End Select
 
         End If
