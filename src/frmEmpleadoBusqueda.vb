@@ -116,6 +116,7 @@ Public Class frmEmpleadoBusqueda
             objEmpleados.EmpresaID = EmpresaID
         End If
         dgvBusqueda.DataSource = objEmpleados.busqueda_empleado("", "", txtNombre.Text, "")
+        objEmpleados.Dispose()
     End Sub
     ''' <summary>
     ''' KeyPreview is on, so these shortcuts work whichever control has focus.
@@ -150,7 +151,9 @@ Public Class frmEmpleadoBusqueda
         txtNombre.Focus()
     End Sub
     Private Sub dgvBusqueda_CellMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgvBusqueda.CellMouseClick
-        LlenarDatos(dgvBusqueda.SelectedRows(0).Index)
+        If dgvBusqueda.SelectedRows.Count > 0 Then
+            LlenarDatos(dgvBusqueda.SelectedRows(0).Index)
+        End If
     End Sub
 #End Region
 
