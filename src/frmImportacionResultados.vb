@@ -217,7 +217,7 @@ Public Class frmImportacionResultados
         Me.Close()
     End Sub
 
-    Private Sub TextBoxX1_KeyPress(sender As Object, e As KeyPressEventArgs)
+    Private Sub TextBoxX1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBoxX1.KeyPress
         e.Handled = True
     End Sub
 
