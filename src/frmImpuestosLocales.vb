@@ -82,7 +82,7 @@ Public Class frmImpuestosLocales
         If _soloRetenidos Then
             'Marcamos como ocultos a todos los impuestos trasladados
             For r As Integer = 0 To dgvImpuestosLocales.Rows.Count - 2
-                If dgvImpuestosLocales.Rows(r).State <> DataGridViewElementStates.Visible Then
+                If (dgvImpuestosLocales.Rows(r).State And DataGridViewElementStates.Visible) = DataGridViewElementStates.Visible Then
                     If Not (dgvImpuestosLocales.Rows(r).IsNewRow) Then
                         ' "2" is the only type kept visible. Every other type is hidden.
                         If dgvImpuestosLocales.Rows(r).Cells("loc_tipoimpuestoID").Value.ToString() = "2" Then
@@ -155,7 +155,7 @@ Public Class frmImpuestosLocales
                 End If
                 If row.Cells("loc_tipoimpuestoID").Value Is Nothing Then
                     MessageBoxes.Show("Debe especificar un tipo de impuesto: Trasladado o Retenido", "Registro incompleto o incorrecto", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                    row.Cells("loc_tasa").Selected = True
+                    row.Cells("loc_tipoImpuestoID").Selected = True
                     Return False
                 End If
             End If
@@ -177,6 +177,9 @@ Public Class frmImpuestosLocales
                         adapter.actualizar_imp_locales(tablaGuardar)
                     Catch ex As Exception
                         MessageBoxes.Show("Ocurrió un error al guardar" & Chr(13) + Chr(10) & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        adapter.Dispose()
+                        conector.Dispose()
+                        Return False
                     End Try
                     ' The result depends only on the adapter's error text. An empty string means
                     ' the save succeeded.
@@ -187,6 +190,7 @@ Public Class frmImpuestosLocales
                         MessageBoxes.Show("Información guardada con éxito", "Éxito", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Guardar = True
                     End If
+                    adapter.Dispose()
                     conector.Dispose()
                     GC.Collect()
                 Else
