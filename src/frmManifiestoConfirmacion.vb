@@ -31,8 +31,8 @@ Public Class frmManifiestoConfirmacion
 
     Private Sub frmManifiestoConfirmacion_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If Not EnviarCorreoConfirmacion() Then
-            DialogResult = Windows.Forms.DialogResult.OK
-            clave = _sha1
+            DialogResult = Windows.Forms.DialogResult.Cancel
+            clave = ""
             Close()
         End If
 
