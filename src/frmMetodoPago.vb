@@ -1,4 +1,5 @@
 Imports DevComponents.DotNetBar
+Imports System.Text.RegularExpressions
 
 Public Class frmMetodoPago
 
@@ -13,7 +14,7 @@ Public Class frmMetodoPago
     Private Sub txtNumCtaPago_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtNumCtaPago.Validating
         ' Read-only fields skip both checks. Cancelling keeps focus here until the text is numeric
         ' and at least four characters long.
-        If Not IsNumeric(Me.txtNumCtaPago.Text) And Not Me.txtNumCtaPago.ReadOnly Then
+        If Not Regex.IsMatch(Me.txtNumCtaPago.Text.Trim, "^[0-9]+\z") And Not Me.txtNumCtaPago.ReadOnly Then
             ToastNotification.Show(Me, "Formato inválido." + vbNewLine + "Este campo debe ser numérico.", My.Resources.advertencia32, 5 * 1000, eToastGlowColor.Red, eToastPosition.MiddleCenter)
             e.Cancel = True
         ElseIf Me.txtNumCtaPago.Text.Trim.Length < 4 And Not Me.txtNumCtaPago.ReadOnly Then
