@@ -137,9 +137,9 @@ Public Class frmObservaciones
         ' en el RichTextBox:
         If rtb.SelectionFont IsNot Nothing Then
             cbxFuente.Text = rtb.SelectionFont.Name
-            ' A size of exactly 13 leaves the size box empty instead of showing a number.
+            ' A size of exactly 13 shows its number like any other size.
             If rtb.SelectionFont.Size = 13 Then
-                cbxTamaño.Text = ""
+                cbxTamaño.Text = CInt(Fix(rtb.SelectionFont.Size)).ToString
             Else
                 ' Fix truncates toward zero, so a size of 8.25 shows as "8".
                 cbxTamaño.Text = CInt(Fix(rtb.SelectionFont.Size)).ToString
@@ -176,11 +176,11 @@ Public Class frmObservaciones
 
     Private Sub cbxTamaño_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbxTamaño.SelectedIndexChanged
         If (cbxTamaño.SelectedItem IsNot Nothing) And Not (estaLlenando) Then
-            cbxTamaño.Text = cbxTamaño.SelectedText
+            cbxTamaño.Text = cbxTamaño.SelectedItem.ToString
             Dim fuente As Font
             If rtb.SelectionFont Is Nothing Then
                 ' Integer.Parse relies on every item in the size list being a whole number.
-                fuente = New Font(cbxFuente.SelectedText, Integer.Parse(cbxTamaño.SelectedItem.ToString))
+                fuente = New Font(cbxFuente.Text, Integer.Parse(cbxTamaño.SelectedItem.ToString))
             Else
                 ' This font is built from family and size only, so the selection's styles become
                 ' regular.
