@@ -20,8 +20,8 @@ Public Class frmPagoEnEspecies
     Private Function ValidaPadron(ByVal padron As String) As Boolean
         ' Matches three letters (A-Z, Ñ or &), six digits, two optional and one required letter or
         ' digit, a hyphen, an eight-digit year-month-day starting 18, 19 or 20, a hyphen and three
-        ' digits. There are no anchors, so any text that contains such a run passes.
-        Dim patron As String = "[A-ZÑ&]{3}[0-9]{2}[0-1][0-9][0-3][0-9][A-Z0-9]?[A-Z0-9]?[0-9A-Z]-(18|19|20)\d\d(0[1-9]|1[012])(0[1-9]|[12][0-9]|3[01])-[0-9]{3}"
+        ' digits. The pattern is anchored, so the whole text must be such a run.
+        Dim patron As String = "^[A-ZÑ&]{3}[0-9]{2}[0-1][0-9][0-3][0-9][A-Z0-9]?[A-Z0-9]?[0-9A-Z]-(18|19|20)\d\d(0[1-9]|1[012])(0[1-9]|[12][0-9]|3[01])-[0-9]{3}$"
         Dim regex As Regex = New Regex(patron)
         If regex.IsMatch(padron) Then
             Return True
@@ -30,8 +30,8 @@ Public Class frmPagoEnEspecies
         End If
     End Function
     Private Function ValidaFolio(ByVal folio As String) As Boolean
-        ' Unanchored: "PE-12-34567" passes, and so does longer text that contains it.
-        Dim patron As String = "PE-[0-9]{2}-[0-9]{5}"
+        ' Anchored: "PE-12-34567" passes, but longer text that contains it does not.
+        Dim patron As String = "^PE-[0-9]{2}-[0-9]{5}$"
         Dim regex As Regex = New Regex(patron)
         If regex.IsMatch(folio) Then
             Return True
@@ -40,8 +40,8 @@ Public Class frmPagoEnEspecies
         End If
     End Function
     Private Function Validaanyo(ByVal anio As String) As Boolean
-        ' Any four consecutive digits anywhere in the text satisfy this pattern.
-        Dim patron As String = "[0-9]{4}"
+        ' The whole text must be exactly four digits to satisfy this pattern.
+        Dim patron As String = "^[0-9]{4}$"
 
         Dim regex As Regex = New Regex(patron)
         If regex.IsMatch(txtAnioPieza.Text) Then
