@@ -219,9 +219,9 @@ Public Class frmProductoNuevo
             Me.txtDescripcion.Focus()
             Return False
         ElseIf cbxTipo.SelectedIndex = -1 Then
-            DevComponents.DotNetBar.ToastNotification.Show(Me, "Sin unidad" & vbNewLine & "Debe seleccionar un tipo de unidad.",
+            DevComponents.DotNetBar.ToastNotification.Show(Me, "Sin tipo" & vbNewLine & "Debe seleccionar un tipo de producto.",
                                                     My.Resources.advertencia32, 5000, DevComponents.DotNetBar.eToastGlowColor.Orange, DevComponents.DotNetBar.eToastPosition.BottomCenter)
-            Me.cbxUnidad.Focus()
+            Me.cbxTipo.Focus()
             Return False
         ElseIf Me.txtPrecio.Text = "" Then
             DevComponents.DotNetBar.ToastNotification.Show(Me, "Sin precio" & vbNewLine & "No ha colocado un precio final del producto.",
@@ -296,10 +296,15 @@ Public Class frmProductoNuevo
             If Abrir.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                 ' The image loads before the path is stored. If loading throws, the previous path
                 ' and colour remain.
-                Me.pbImagen.Load(Abrir.FileName)
+                Try
+                    Me.pbImagen.Load(Abrir.FileName)
 
-                Me.txtArchivoImagen.Text = Abrir.FileName
-                Me.txtArchivoImagen.BackColor = Color.LightGreen
+                    Me.txtArchivoImagen.Text = Abrir.FileName
+                    Me.txtArchivoImagen.BackColor = Color.LightGreen
+                Catch ex As Exception
+                    MessageBoxes.Show("No se pudo cargar la imagen" & vbNewLine & ex.Message,
+                                      "Error", System.Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Error)
+                End Try
             End If
         End Using
         GC.Collect()
@@ -336,7 +341,7 @@ Public Class frmProductoNuevo
             If TypeOf c Is DevComponents.DotNetBar.LabelX Then
                 If c.Text.Contains("*") Then
                     c.ForeColor = Color.Crimson
-                    c.Font = New Font(c.Font, FontStyle.Bold)
+                    If Not c.Font.Bold Then c.Font = New Font(c.Font, FontStyle.Bold)
                 End If
             End If
         Next
