@@ -98,6 +98,19 @@ Public Class frmReportes
     Private Sub frmReportes_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Disposing here frees the viewer and its report as soon as the window closes, so this
         ' instance cannot be shown again.
+        If crvVisor IsNot Nothing Then
+            Dim doc As ReportDocument = TryCast(crvVisor.ReportSource, ReportDocument)
+            If doc IsNot Nothing Then
+                crvVisor.ReportSource = Nothing
+                doc.Close()
+                doc.Dispose()
+            End If
+        End If
+        If cr IsNot Nothing Then
+            cr.Close()
+            cr.Dispose()
+            cr = Nothing
+        End If
         Me.Dispose()
         System.GC.Collect()
     End Sub
@@ -108,6 +121,11 @@ Public Class frmReportes
     ''' subreport, before showing the form.
     ''' </summary>
     Private Sub frmReportes_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+
+        If crvVisor Is Nothing Then
+            Me.Close()
+            Exit Sub
+        End If
 
         '----------------------------------
         'Pasamos datos al reporte
