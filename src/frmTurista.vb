@@ -50,9 +50,6 @@ Public Class frmTurista
     Private Function ValidaFecha(ByVal fecha As DateTime) As Boolean
         Dim fechaInicio As DateTime = DateTime.Now.AddDays(-3.0)
         If fecha <= Convert.ToDateTime(DateTime.Now) And fecha >= Convert.ToDateTime(fechaInicio) Then
-            ' On success the picker is reset to the current time, so the date formatted afterwards
-            ' is the moment of acceptance, not the one picked.
-            dtpFecha.Value = Now
             Return True
         Else
             Return False
