@@ -36,7 +36,7 @@ Public Class frmValidadorEnvio
 
         Next
 
-        cbxRFCCliente.DataSource = listaRFCClientes
+        cbxRFCCliente.DataSource = New System.Collections.Generic.List(Of String)(listaRFCClientes)
 
         'Limpiar las variables
         listaRFCClientes.Clear()
@@ -46,10 +46,10 @@ Public Class frmValidadorEnvio
     End Sub
 
     ''' <summary>
-    ''' Runs when the combo is clicked and after rdbAmbos validates, not when the selection changes.
+    ''' Runs when the combo selection changes and when any of the radio buttons changes its checked state.
     ''' Rows of other tax IDs are hidden, and matching rows follow the checked radio button.
     ''' </summary>
-    Private Sub cbxRFCCliente_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxRFCCliente.Click, rdbAmbos.Validated
+    Private Sub cbxRFCCliente_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxRFCCliente.SelectedIndexChanged, rdbValidos.CheckedChanged, rdbInvalidos.CheckedChanged, rdbAmbos.CheckedChanged
 
         ' With no tax ID selected, no row is touched and the earlier visibility stays.
         If cbxRFCCliente.SelectedIndex > -1 Then 'si ya hay un rfc seleccionado
