@@ -227,7 +227,7 @@ Partial Class frmconsumoCombustible
         '
         Me.dtpFecha.ButtonDropDown.Shortcut = DevComponents.DotNetBar.eShortcut.AltDown
         Me.dtpFecha.ButtonDropDown.Visible = True
-        Me.dtpFecha.CustomFormat = "yyyy-MM-ddThh:mm:ss"
+        Me.dtpFecha.CustomFormat = "yyyy-MM-ddTHH:mm:ss"
         Me.dtpFecha.DateTimeSelectorVisibility = DevComponents.Editors.DateTimeAdv.eDateTimeSelectorVisibility.Both
         Me.dtpFecha.Format = DevComponents.Editors.eDateTimePickerFormat.Custom
         Me.dtpFecha.IsPopupCalendarOpen = False
