@@ -429,7 +429,7 @@ Class clsManifiesto
         If Not correoElectronico = "" Then
             lista_correos = correoElectronico.Split(","c)
             For Each correo_actual As String In lista_correos
-                If Not System.Text.RegularExpressions.Regex.IsMatch(correo_actual.Trim, "[a-z0-9!#$%&'*+/=?^_`{|}~-]+(?:\.[a-z0-9!#$%&'*+/=?^_`{|}~-]+)*@(?:[a-z0-9](?:[a-z0-9-]*[a-z0-9])?\.)+[a-z0-9](?:[a-z0-9-]*[a-z0-9])?") Then
+                If Not System.Text.RegularExpressions.Regex.IsMatch(correo_actual.Trim, "[a-z0-9!#$%&'*+/=?^_`{|}~-]+(?:\.[a-z0-9!#$%&'*+/=?^_`{|}~-]+)*@(?:[a-z0-9](?:[a-z0-9-]*[a-z0-9])?\.)+[a-z0-9](?:[a-z0-9-]*[a-z0-9])?", RegexOptions.IgnoreCase) Then
                     correo = correo_actual
                     Exit For
                 End If
