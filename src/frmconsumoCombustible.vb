@@ -94,7 +94,7 @@ Public Class frmconsumoCombustible
         cbxImpuesto.DropDownStyle = ComboBoxStyle.DropDownList
     End Sub
     Private Sub btAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btAceptar.Click
-        ' Uses HH (24-hour), unlike the picker's display format with hh. It is read before
+        ' Uses HH (24-hour), as the picker's display format does. It is read before
         ' validation so the string gets the picker's value at the moment of clicking.
         fecha = dtpFecha.Value.ToString("yyyy-MM-ddTHH:mm:ss")
 
@@ -163,7 +163,6 @@ Public Class frmconsumoCombustible
 
         'Validar Fechas
         If fechaActual <= DateTime.Now And fechaActual >= fecha3Dias Then
-            dtpFecha.Value = Now
             fechaCorrecta = True
         Else
             MessageBoxes.Show("La fecha no puede ser menor a 3 Días habiles o mayor al actual", "Mensaje de Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
