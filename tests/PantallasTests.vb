@@ -328,4 +328,33 @@ Public Class PantallasTests
             Threading.Thread.CurrentThread.CurrentCulture = cultura
         End Try
     End Sub
+
+    ' The fuel-consumption complement (Complementos, Combustible): a date of yesterday afternoon, left in
+    ' the picker, is the date its original string carries.
+    <Fact>
+    Public Sub Consumo_de_combustible_conserva_la_fecha_elegida()
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
+        Try
+            Using d As New Dialogos, forma As New frmconsumoCombustible
+                forma.Show()
+                Application.DoEvents()
+                Dim fecha As Date = Date.Today.AddDays(-1).AddHours(15)
+                forma.ActiveControl = Campo(forma, "dtpFecha")
+                CType(Campo(forma, "dtpFecha"), DateTimePicker).Value = fecha
+                For Each dato As String() In {({"txtRfcReceptor", "XAXX010101000"}), ({"txtNumCuenta", "1234"}), ({"txtClaveEstacion", "E1"}),
+                                              ({"txtCantidad", "10"}), ({"txtNombreCombustible", "Magna"}), ({"txtFolio", "F1"}),
+                                              ({"txtValorUnitario", "20"}), ({"txtIdentificador", "55"}), ({"txtTasa", "16"})}
+                    forma.ActiveControl = Campo(forma, dato(0))
+                    Campo(forma, dato(0)).Text = dato(1)
+                Next
+                forma.ActiveControl = Campo(forma, "btAceptar")
+                CType(Campo(forma, "btAceptar"), Button).PerformClick()
+                Assert.True(forma._cadenaOriginal IsNot Nothing, d.Todo)
+                Assert.Equal(fecha.ToString("yyyy-MM-ddTHH:mm:ss"), forma._cadenaOriginal.Split("|"c)(6))
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+    End Sub
 End Class
