@@ -357,4 +357,20 @@ Public Class PantallasTests
             Threading.Thread.CurrentThread.CurrentCulture = cultura
         End Try
     End Sub
+
+    ' Aerolíneas (a complement of the invoice panels): a charge whose amount was left empty is
+    ' refused with a message and the dialog stays open (reading the empty amount ended the program).
+    <Fact>
+    Public Sub Cargo_de_aerolinea_sin_importe_se_rechaza()
+        Using d As New Dialogos
+            Using dialogo As New frmAerolineas
+                dialogo.Show()
+                Dim grid As DataGridView = CType(Campo(dialogo, "dgvAerolineas"), DataGridView)
+                grid.Rows(grid.Rows.Add()).Cells("codigo").Value = "YQ"
+                CType(Campo(dialogo, "btnAceptar"), Button).PerformClick()
+                Application.DoEvents()
+                Assert.True(dialogo.DialogResult = DialogResult.None AndAlso dialogo._cadenaOriginal Is Nothing AndAlso d.Errores.Count = 0, d.Todo)
+            End Using
+        End Using
+    End Sub
 End Class
