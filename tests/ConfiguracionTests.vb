@@ -52,4 +52,25 @@ Public Class ConfiguracionTests
             clsConfiguracion.valoresPredeterminados()
         End Try
     End Sub
+
+    ' The settings screen's ISH repair stores an invoice's local tax as tax 1, the row it looks up,
+    ' so a second run updates that row instead of adding another.
+    <Fact>
+    Public Sub Reparar_ISH_guarda_el_impuesto_1_una_vez()
+        Preparar()
+        ' In the statement itself: a parameter's quotes would be stored with backslashes.
+        Ejecutar("INSERT INTO top_cfd (cfdi_ID, cfdi_empresaID, cfdi_archivoxml) VALUES (9301, 7, " &
+                 "'<cfdi:Comprobante><implocal:TrasladosLocales ImpLocTrasladado=""ISH"" TasadeTraslado=""3.00"" Importe=""30.00""/></cfdi:Comprobante>')")
+        Try
+            Using d As New Dialogos, pantalla As New frmConfiguracion, cBD As clsConectorBD.clsConectorBD = Conector()
+                For vez As Integer = 1 To 2
+                    GetType(frmConfiguracion).GetMethod("arreglarISHenBD", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(pantalla, Nothing)
+                Next
+                Assert.True("1" = cBD.ejecutar_escalar("SELECT GROUP_CONCAT(ric_impuestoID) FROM rel_impuesto_cfdi WHERE ric_cfdID = 9301"), d.Todo)
+            End Using
+        Finally
+            Ejecutar("DELETE FROM rel_impuesto_cfdi WHERE ric_cfdID = 9301")
+            Ejecutar("DELETE FROM top_cfd WHERE cfdi_ID = 9301")
+        End Try
+    End Sub
 End Class
