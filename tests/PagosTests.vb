@@ -24,10 +24,11 @@ Public Class PagosTests
     Public Sub Parcialidad_de_una_factura_de_la_lista_llena_fecha_y_monto()
         Preparar()
         Ejecutar("INSERT INTO top_cfd (cfdi_serie, cfdi_folio, cfdi_empresaID, cfdi_fecha, cfdi_total) VALUES ('PAGT', '77', 1, @p0, 1500.5)", "2026-12-01T10:11:12")
+        Ejecutar("INSERT INTO top_cfd (cfdi_serie, cfdi_folio, cfdi_empresaID, cfdi_fecha, cfdi_total) VALUES (NULL, '9078', 1, @p0, 880)", "2026-11-02T10:11:12")
         Dim sinPeso As Boolean = ConPeso()
         Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
-        Dim fecha As String = "", monto As String = "", entero As Boolean = False, folios As Integer = 0
+        Dim fecha As String = "", monto As String = "", entero As Boolean = False, folios As Integer = 0, sinSerie As String = ""
         Dim respuesta As Func(Of Form, Boolean) =
             Function(f)
                 If TypeOf f Is frmCFDPago Then
@@ -35,6 +36,12 @@ Public Class PagosTests
                     ' The series the list selects first shows its folios.
                     folios = Combo(f, "cbxFolioOriginal").Items.Count
                     Combo(f, "cbxSerieOriginal").SelectedIndex = Combo(f, "cbxSerieOriginal").FindStringExact("PAGT")
+                    ' Then an invoice without series (stored NULL) shows its own amount.
+                    Dim series As ComboBox = Combo(f, "cbxSerieOriginal")
+                    series.SelectedIndex = Enumerable.Range(0, series.Items.Count).First(Function(i) series.GetItemText(series.Items(i)) = "")
+                    Combo(f, "cbxFolioOriginal").SelectedIndex = Combo(f, "cbxFolioOriginal").FindStringExact("9078")
+                    sinSerie = PantallasTests.Campo(f, "txtMontoOriginal").Text
+                    series.SelectedIndex = series.FindStringExact("PAGT")
                     fecha = PantallasTests.Campo(f, "txtFechaOriginal").Text
                     monto = PantallasTests.Campo(f, "txtMontoOriginal").Text
                     entero = f.ClientSize.Width >= PantallasTests.Campo(f, "GroupBox1").Right
@@ -57,6 +64,7 @@ Public Class PagosTests
                     CType(PantallasTests.Campo(panel, "btnPago"), Button).PerformClick()
                     Assert.True(folios > 0 AndAlso fecha = "2026-12-01" AndAlso monto = "$1,500.50", folios & " " & fecha & " " & monto & " " & d.Todo)
                     Assert.True(entero, "El grupo de parcialidades queda fuera del diálogo")
+                    Assert.True(sinSerie = "$880.00", sinSerie & " " & d.Todo)
                     Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvProductos"), DataGridView)
                     Dim linea As String = CStr(grid.Rows(0).Cells("ColDescripcion").Value)
                     Assert.True(linea = "Pago parcial No. 1 de 3 por la factura con serie ""PAGT"" y folio ""77"" con fecha de  2026-12-01, monto de la factura $1,500.50", linea & " " & d.Todo)
@@ -69,7 +77,7 @@ Public Class PagosTests
             End Using
         Finally
             Threading.Thread.CurrentThread.CurrentCulture = cultura
-            Ejecutar("DELETE FROM top_cfd WHERE cfdi_serie = 'PAGT'")
+            Ejecutar("DELETE FROM top_cfd WHERE cfdi_serie = 'PAGT' OR cfdi_folio = '9078'")
             If sinPeso Then Ejecutar("DELETE FROM cat_monedas WHERE mon_ID = 1")
         End Try
     End Sub
