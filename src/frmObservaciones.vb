@@ -137,13 +137,8 @@ Public Class frmObservaciones
         ' en el RichTextBox:
         If rtb.SelectionFont IsNot Nothing Then
             cbxFuente.Text = rtb.SelectionFont.Name
-            ' A size of exactly 13 shows its number like any other size.
-            If rtb.SelectionFont.Size = 13 Then
-                cbxTamaño.Text = CInt(Fix(rtb.SelectionFont.Size)).ToString
-            Else
-                ' Fix truncates toward zero, so a size of 8.25 shows as "8".
-                cbxTamaño.Text = CInt(Fix(rtb.SelectionFont.Size)).ToString
-            End If
+            ' Fix truncates toward zero, so a size of 8.25 shows as "8".
+            cbxTamaño.Text = CInt(Fix(rtb.SelectionFont.Size)).ToString
         Else
             cbxFuente.Text = ""
         End If
