@@ -88,7 +88,7 @@ Partial Public Class frmPrincipal
     ''' </summary>
     Private Sub NewGenerarNominaExecuted(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        Dim vBs As Boolean = False
+        Dim vMostrarConfiguracion As Boolean = False
 
         Debug.Assert(_GeneraNomina Is Nothing)
 
@@ -122,11 +122,11 @@ Partial Public Class frmPrincipal
             _StartControl.SlideOutButtonVisible = False
         End If
 
-        ' vBs is always False here, so SettingsButtonVisible always ends up False, whatever the
-        ' shell's Tag holds. And does not short-circuit, so CBool still converts the Tag: Nothing
+        ' vMostrarConfiguracion is always False here, so SettingsButtonVisible always ends up False,
+        ' whatever the shell's Tag holds. And does not short-circuit, so CBool still converts the Tag: Nothing
         ' converts to False, and a value that cannot convert to Boolean throws
         ' InvalidCastException before the property is set.
-        Me.metroShell1.SettingsButtonVisible = vBs And CBool(CType(Me.metroShell1, Control).Tag)
+        Me.metroShell1.SettingsButtonVisible = vMostrarConfiguracion And CBool(CType(Me.metroShell1, Control).Tag)
 
         Refresh()
 
