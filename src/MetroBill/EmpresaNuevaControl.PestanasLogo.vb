@@ -25,7 +25,7 @@ Partial Public Class EmpresaNuevaControl
         txtArchivoCertificado.Focus()
     End Sub
 
-    Private Sub tabConfiguracion_Click(sender As Object, e As EventArgs) Handles tabPagare.Click
+    Private Sub tabPagare_Click(sender As Object, e As EventArgs) Handles tabPagare.Click
 
         If txtPagare.Enabled Then
             txtPagare.Select(0, 0)
