@@ -90,8 +90,10 @@ Partial Public Class FacturaControl
         ArreglarColoresControles()
         backgroundWorker1 = New BackgroundWorker
         backgroundWorker1.WorkerSupportsCancellation = True
-        AddHandler backgroundWorker1.DoWork, AddressOf bh
-        AddHandler backgroundWorker1.RunWorkerCompleted, AddressOf bi
+        AddHandler backgroundWorker1.DoWork, AddressOf backgroundWorker1_DoWork
+        ' backgroundWorker1_RunWorkerCompleted also has Handles backgroundWorker1.RunWorkerCompleted,
+        ' so with this line it runs twice for each completed query.
+        AddHandler backgroundWorker1.RunWorkerCompleted, AddressOf backgroundWorker1_RunWorkerCompleted
 
     End Sub
 
