@@ -561,14 +561,14 @@ Partial Class ConstructoresControl
         'ColTasa
         '
         Me.ColTasa.HeaderText = "Tasa %"
-        ' Spelled as ConstructoresControl.5 looks it up with Columns(), which is case-sensitive under Mono
+        ' Spelled as ConstructoresControl.Captura looks it up with Columns(), which is case-sensitive under Mono
         Me.ColTasa.Name = "Coltasa"
         Me.ColTasa.Width = 70
         '
         'ColImporte
         '
         Me.ColImporte.HeaderText = "Importe"
-        ' Spelled as ConstructoresControl.5 looks it up with Columns(), which is case-sensitive under Mono
+        ' Spelled as ConstructoresControl.Captura looks it up with Columns(), which is case-sensitive under Mono
         Me.ColImporte.Name = "Colimporte"
         Me.ColImporte.ReadOnly = True
         Me.ColImporte.Width = 100
