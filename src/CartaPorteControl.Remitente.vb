@@ -142,7 +142,7 @@ Partial Public Class CartaPorteControl
 
     End Sub
 
-    Private Sub txtNombreCliente_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNombreRemitente.LostFocus
+    Private Sub txtNombreRemitente_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNombreRemitente.LostFocus
         If (Not _estaLlenando) Then
             _estaLlenando = True
             Try
@@ -159,14 +159,14 @@ Partial Public Class CartaPorteControl
         End If
     End Sub
 
-    Private Sub txtNombreCliente_CommandKeyDown(sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNombreRemitente.CommandKeyDown
+    Private Sub txtNombreRemitente_CommandKeyDown(sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNombreRemitente.CommandKeyDown
         If (e.KeyValue = 13) Then
             Me.txtRFCDestinatario.Select()
             Me.txtRFCDestinatario.Focus()
         End If
     End Sub
 
-    Private Sub txtRFCCliente_CommandKeyDown(sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtRFCRemitente.CommandKeyDown
+    Private Sub txtRFCRemitente_CommandKeyDown(sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtRFCRemitente.CommandKeyDown
         If (e.KeyValue = 13) Then
             ' Enter on the sender RFC moves to the recipient RFC, and that triggers the sender
             ' lookup.

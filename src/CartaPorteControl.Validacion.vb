@@ -340,7 +340,7 @@ Partial Public Class CartaPorteControl
     End Function
 
 
-    Private Sub txtRFCDestinatario_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRFCRemitente.TextChanged
+    Private Sub txtRFCRemitente_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRFCRemitente.TextChanged
         ' This handler is wired to txtRFCRemitente. The sender RFC length decides whether
         ' withholding applies, so totals must be recalculated on every change.
         CalculaTotal()
