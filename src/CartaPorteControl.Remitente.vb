@@ -4,7 +4,7 @@ Partial Public Class CartaPorteControl
     Private Sub txtRFCDestinatario_CommandKeyDown(sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtRFCDestinatario.CommandKeyDown
         ' KeyValue 13 is Enter. Moving focus also fires the LostFocus lookup of the field being
         ' left.
-        If (e.KeyValue = 13) Then
+        If (e.KeyValue = Keys.Enter) Then
             Me.txtServicio.Select()
             Me.txtServicio.Focus()
         End If
@@ -160,14 +160,14 @@ Partial Public Class CartaPorteControl
     End Sub
 
     Private Sub txtNombreRemitente_CommandKeyDown(sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNombreRemitente.CommandKeyDown
-        If (e.KeyValue = 13) Then
+        If (e.KeyValue = Keys.Enter) Then
             Me.txtRFCDestinatario.Select()
             Me.txtRFCDestinatario.Focus()
         End If
     End Sub
 
     Private Sub txtRFCRemitente_CommandKeyDown(sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtRFCRemitente.CommandKeyDown
-        If (e.KeyValue = 13) Then
+        If (e.KeyValue = Keys.Enter) Then
             ' Enter on the sender RFC moves to the recipient RFC, and that triggers the sender
             ' lookup.
             Me.txtRFCDestinatario.Select()
