@@ -48,7 +48,7 @@ Partial Public Class frmConfiguracion
     ''' This runs on every text change, not on leaving the box. The color shows whether the folder
     ''' exists, and an empty box takes the neutral color of txtDigitos.
     ''' </summary>
-    Private Sub txtRutaRespaldo_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRutaNuevoRespaldo.TextChanged
+    Private Sub txtRutaNuevoRespaldo_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRutaNuevoRespaldo.TextChanged
         If txtRutaNuevoRespaldo.Text <> "" Then
             If Directory.Exists(txtRutaNuevoRespaldo.Text) Then
                 txtRutaNuevoRespaldo.BackColor = Color.LightGreen
@@ -63,7 +63,7 @@ Partial Public Class frmConfiguracion
     ''' <summary>
     ''' The green color set here is what enables loading a backup from a path.
     ''' </summary>
-    Private Sub txtRutaCargarRespaldo_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRutaCargarRespaldo.TextChanged
+    Private Sub txtRutaCargarRespaldo_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRutaCargarRespaldo.TextChanged
         If txtRutaCargarRespaldo.Text <> "" Then
             If File.Exists(txtRutaCargarRespaldo.Text) Then
                 txtRutaCargarRespaldo.BackColor = Color.LightGreen
@@ -79,7 +79,7 @@ Partial Public Class frmConfiguracion
     ''' The printer choice and ticket or paper format apply only with auto printing, so they are
     ''' disabled otherwise.
     ''' </summary>
-    Private Sub chbImprimir_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chbAutoImprimir.CheckedChanged
+    Private Sub chbAutoImprimir_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chbAutoImprimir.CheckedChanged
         If chbAutoImprimir.Checked Then
             rbTicket.Enabled = True
             rbPapel.Enabled = True
@@ -144,7 +144,7 @@ Partial Public Class frmConfiguracion
         TabControlPanel5.Tag = TabControlPanel5.Width
     End Sub
 
-    Private Sub tabBaseDeDatos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tabRespaldos.Click
+    Private Sub tabRespaldos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tabRespaldos.Click
         Try
             Select Case My.Settings.NombreProducto
                 Case "PRILALIN Factura Electrónica"
