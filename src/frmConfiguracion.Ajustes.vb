@@ -263,11 +263,11 @@ Partial Public Class frmConfiguracion
 
             chbAutoImprimir.Checked = leerBooleano("AUTO_IMPRIMIR", chbAutoImprimir.Checked)
             rbTicket.Checked = leerBooleano("TICKET", rbTicket.Checked)
-            Dim impz As String = clsConfiguracion.LeerVariable("IMPRESORA")
+            Dim impresoraGuardada As String = clsConfiguracion.LeerVariable("IMPRESORA")
             ' The stored name is compared with each trimmed printer name. The "False" written when
             ' no printer is saved matches none, so the selection is left as it was.
             For Each imp As String In Me.cbxImpresora.Items
-                If imp.Trim = impz Then
+                If imp.Trim = impresoraGuardada Then
                     Me.cbxImpresora.SelectedItem = imp
                 End If
             Next

@@ -134,7 +134,7 @@ Partial Public Class frmConfiguracion
 
     Private Sub btnCargarRespaldo_Click(sender As Object, e As EventArgs) Handles btnCargarRespaldo.Click
         Dim bOk As Boolean = False
-        Dim oActuliza = New clsActualizacionBase
+        Dim oActualiza = New clsActualizacionBase
 
         ' Nothing is restored unless the user answers Yes. On No, no toast or message appears at
         ' all.
@@ -143,10 +143,10 @@ Partial Public Class frmConfiguracion
             If rdbCargarRespaldo.Checked Then
                 ' Uses the item currently selected in the list of existing backups.
                 If lbxRespaldos.SelectedItem IsNot Nothing Then
-                    bOk = oActuliza.Cargar_respaldo(lbxRespaldos.SelectedItem.ToString)
+                    bOk = oActualiza.Cargar_respaldo(lbxRespaldos.SelectedItem.ToString)
                 End If
             ElseIf txtRutaCargarRespaldo.BackColor = Color.LightGreen Then
-                bOk = oActuliza.Cargar_respaldo(txtRutaCargarRespaldo.Text)
+                bOk = oActualiza.Cargar_respaldo(txtRutaCargarRespaldo.Text)
             Else
                 ToastNotification.Show(Me, "Archivo de respaldo faltante" & vbNewLine & "Es necesario que especifique un archivo de respaldo válido.", My.Resources.advertencia32, 5000, eToastGlowColor.Orange, eToastPosition.BottomCenter)
             End If
@@ -171,10 +171,10 @@ Partial Public Class frmConfiguracion
                 ' Shown whenever bOk is False. If neither source was valid, this follows the
                 ' missing-file toast, with MensajeDeError from an object that never attempted a
                 ' restore.
-                ToastNotification.Show(Me, "Error al restaurar" & vbNewLine & oActuliza.MensajeDeError, My.Resources.Cancelar32, 5000, eToastGlowColor.Red, eToastPosition.BottomCenter)
+                ToastNotification.Show(Me, "Error al restaurar" & vbNewLine & oActualiza.MensajeDeError, My.Resources.Cancelar32, 5000, eToastGlowColor.Red, eToastPosition.BottomCenter)
             End If
         End If
-        oActuliza.Dispose()
+        oActualiza.Dispose()
     End Sub
 
 #End Region
