@@ -998,7 +998,7 @@ INSERT INTO cat_imp_locales (loc_ID, loc_nombre, loc_tasa, loc_tipoimpuestoID, l
 INSERT INTO cat_vendedor (ven_ID, ven_nombre, ven_serieID, ven_estatus) VALUES (1,'VENDEDOR GENERAL',NULL,1);
 INSERT INTO cat_departamentos (dep_ID, dep_descripcion, dep_estatus) VALUES (1,'NO ESPECIFICADO',1);
 INSERT INTO cat_puestos (pto_ID, pto_descripcion, pto_estatus) VALUES (1,'NO ESPECIFICADO',1);
--- OBRA000 gives the construction panel's concept its code (ConstructoresControl.3.vb); it counts as one
+-- OBRA000 gives the construction panel's concept its code (ConstructoresControl.Comprobante.vb); it counts as one
 -- of the free edition's two products (clsProductos.guardarDatos).
 INSERT INTO cat_productos (prod_codigo, prod_descripcion, prod_tipoID, prod_unidadID, prod_rutaimagen, prod_costo, prod_utilidad, prod_precio, prod_codigobarras, prod_bloqueado, prod_modulo)
  VALUES ('OBRA000','',1,1,'',0,0,0,'',0,2);
