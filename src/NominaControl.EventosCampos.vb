@@ -78,7 +78,7 @@ Partial Public Class NominaControl
         End If
     End Sub
 
-    Private Sub TextBoxX3_Validated(sender As System.Object, e As System.EventArgs) Handles txtCURP.TextChanged
+    Private Sub txtCURP_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtCURP.TextChanged
         ' An empty CURP keeps whatever color it had.
         If txtCURP.Text <> "" Then
             Dim c As New clsCliente

@@ -108,7 +108,7 @@ Partial Public Class EmpleadoNuevoControl
 #End Region
 
 #Region "Domicilio y validaciones"
-    Private Sub C1_CPTextBox_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCP.Validated
+    Private Sub txtCP_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCP.Validated
         ' Keystrokes already limit the field to digits, so the lookup runs only for exactly five
         ' digits. Shorter or longer codes leave the address fields as they are.
         If txtCP.Text <> "" And txtCP.Text.Length = 5 Then
@@ -139,7 +139,7 @@ Partial Public Class EmpleadoNuevoControl
         End If
     End Sub
 
-    Private Sub C1_ESTADOComboBox_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxEstado.GotFocus
+    Private Sub cbxEstado_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxEstado.GotFocus
         Dim BusquedaDomicilio As New clsBusquedaDomicilio
         ' States are loaded once, on first focus, and only while the list is empty.
         If cbxEstado.Items.Count = 0 Then
@@ -151,7 +151,7 @@ Partial Public Class EmpleadoNuevoControl
         GC.Collect()
     End Sub
 
-    Private Sub C1_ESTADOComboBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxEstado.SelectedIndexChanged
+    Private Sub cbxEstado_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxEstado.SelectedIndexChanged
         Dim BusquedaDomicilio As New clsBusquedaDomicilio
         ' Only a user's selection reloads municipalities. Assignments made while the flag is set
         ' leave the current list untouched.
@@ -164,7 +164,7 @@ Partial Public Class EmpleadoNuevoControl
         GC.Collect()
     End Sub
 
-    Private Sub C1_MUNComboBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxMunicipio.SelectedIndexChanged
+    Private Sub cbxMunicipio_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxMunicipio.SelectedIndexChanged
         If cbxMunicipio.SelectedIndex > -1 And Not _estaLlenando Then
             Dim BusquedaDomicilio As New clsBusquedaDomicilio
             _estaLlenando = True
@@ -269,7 +269,7 @@ Partial Public Class EmpleadoNuevoControl
         End If
     End Sub
 
-    Private Sub TextBoxX9_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCLABE.TextChanged
+    Private Sub txtCLABE_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCLABE.TextChanged
         ' This runs on every text change, despite the handler's name. Example: "0123456789" (10
         ' digits) passes; a 19-digit value or an empty field shows the error color.
         If Not Regex.IsMatch(txtCLABE.Text, "^[0-9]{10,18}$") Then
