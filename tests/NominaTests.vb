@@ -168,7 +168,7 @@ Public Class NominaTests
                                csd.RutaCer, csd.RutaKey, CsdPrueba.Clave, csd.Carpeta, csd.Carpeta, csd.Carpeta, "", "", "", CsdPrueba.Rfc, "", "")
             Assert.Equal("", "" & e.mensajeDeError)
             Ejecutar("INSERT INTO rel_empresa_percepciones (rep_empresaID, rep_codigo, rep_clave, rep_descripcion, rep_estatus) VALUES (@p0, '001', '001', 'Sueldos', TRUE)", empresa)
-            ' The payment dialog takes its currency from cat_monedas (seeded under issue 18).
+            ' The payment dialog takes its currency from cat_monedas (seeded here).
             Ejecutar("INSERT INTO cat_monedas (mon_ID, mon_descripcion, mon_estatus, mon_tipocambio) VALUES (@p0, 'MXN', TRUE, 1)", empresa)
             Ejecutar("UPDATE rel_cli_emp SET rce_empresaID = @p0 WHERE rce_clienteID = @p1", empresa, Empleado(rfc))
             Using d As New Dialogos With {.Respuesta = Elegir(rfc)}
