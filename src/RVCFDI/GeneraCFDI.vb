@@ -568,37 +568,37 @@ Namespace RVCFDI
         End Sub
 
         Public Sub agregarRequestForPaymentIdentification(ByVal entityType As String)
-            detallista("requestForPaymentIdentification", d("entityType", entityType))
+            detallista("requestForPaymentIdentification", elementoDetallista("entityType", entityType))
         End Sub
 
         Public Sub agregarSpecialInstruction(ByVal code As String, ByVal text As String)
-            detallista("specialInstruction", New XAttribute("code", If(code, "")), d("text", text))
+            detallista("specialInstruction", New XAttribute("code", If(code, "")), elementoDetallista("text", text))
         End Sub
 
         Public Sub agregarOrderIdentification(ByVal tipo As String, ByVal referenceIdentification As String, ByVal referenceDate As String)
-            detallista("orderIdentification", d("referenceIdentification", referenceIdentification, New XAttribute("type", If(tipo, ""))), d("ReferenceDate", referenceDate))
+            detallista("orderIdentification", elementoDetallista("referenceIdentification", referenceIdentification, New XAttribute("type", If(tipo, ""))), elementoDetallista("ReferenceDate", referenceDate))
         End Sub
 
         Public Sub agregarAdditionalInformation(ByVal tipo As String, ByVal referenceIdentification As String)
-            detallista("AdditionalInformation", d("referenceIdentification", referenceIdentification, New XAttribute("type", If(tipo, ""))))
+            detallista("AdditionalInformation", elementoDetallista("referenceIdentification", referenceIdentification, New XAttribute("type", If(tipo, ""))))
         End Sub
 
         Public Sub agregarDeliveryNote(ByVal referenceIdentification As String, ByVal referenceDate As String)
-            detallista("DeliveryNote", d("referenceIdentification", referenceIdentification), d("ReferenceDate", referenceDate))
+            detallista("DeliveryNote", elementoDetallista("referenceIdentification", referenceIdentification), elementoDetallista("ReferenceDate", referenceDate))
         End Sub
 
         Public Sub agregarBuyer(ByVal gln As String, ByVal personOrDepartmentName As String)
-            detallista("buyer", d("gln", gln), d("contactInformation", Nothing, d("personOrDepartmentName", Nothing, d("text", personOrDepartmentName))))
+            detallista("buyer", elementoDetallista("gln", gln), elementoDetallista("contactInformation", Nothing, elementoDetallista("personOrDepartmentName", Nothing, elementoDetallista("text", personOrDepartmentName))))
         End Sub
 
         Public Sub agregarSeller(ByVal gln As String, ByVal alternatePartyType As String, ByVal alternatePartyIdentification As String)
-            detallista("seller", d("gln", gln), d("alternatePartyIdentification", alternatePartyIdentification, New XAttribute("type", If(alternatePartyType, ""))))
+            detallista("seller", elementoDetallista("gln", gln), elementoDetallista("alternatePartyIdentification", alternatePartyIdentification, New XAttribute("type", If(alternatePartyType, ""))))
         End Sub
 
         Public Sub agregarAllowanceCharge(ByVal allowanceChargeType As String, ByVal settlementType As String, ByVal sequenceNumber As String, ByVal specialServicesType As String,
                                           ByVal base As String, ByVal percentage As Double)
-            Dim e As XElement = detallista("allowanceCharge", d("specialServicesType", specialServicesType),
-                                           d("monetaryAmountOrPercentage", Nothing, d("rate", Nothing, New XAttribute("base", If(base, "")), d("percentage", importe(percentage)))))
+            Dim e As XElement = detallista("allowanceCharge", elementoDetallista("specialServicesType", specialServicesType),
+                                           elementoDetallista("monetaryAmountOrPercentage", Nothing, elementoDetallista("rate", Nothing, New XAttribute("base", If(base, "")), elementoDetallista("percentage", importe(percentage)))))
             If e Is Nothing Then Exit Sub
             atributo(e, "allowanceChargeType", allowanceChargeType)
             atributo(e, "settlementType", settlementType)
@@ -606,43 +606,43 @@ Namespace RVCFDI
         End Sub
 
         Public Sub agregarLineItem(ByVal tipo As String, ByVal number As Integer, ByVal gtin As String)
-            _ultimoLineItem = detallista("lineItem", New XAttribute("type", If(tipo, "")), New XAttribute("number", number), d("tradeItemIdentification", Nothing, d("gtin", gtin)))
+            _ultimoLineItem = detallista("lineItem", New XAttribute("type", If(tipo, "")), New XAttribute("number", number), elementoDetallista("tradeItemIdentification", Nothing, elementoDetallista("gtin", gtin)))
         End Sub
 
         Public Sub agregarLineItemAlternateTradeItemIdentification(ByVal identification As String, ByVal tipo As String)
-            lineItem(d("alternateTradeItemIdentification", identification, New XAttribute("type", If(tipo, ""))))
+            lineItem(elementoDetallista("alternateTradeItemIdentification", identification, New XAttribute("type", If(tipo, ""))))
         End Sub
 
         Public Sub agregarLineItemTradeItemDescription(ByVal language As String, ByVal longText As String)
-            lineItem(d("tradeItemDescriptionInformation", Nothing, New XAttribute("language", If(language, "")), d("longText", longText)))
+            lineItem(elementoDetallista("tradeItemDescriptionInformation", Nothing, New XAttribute("language", If(language, "")), elementoDetallista("longText", longText)))
         End Sub
 
         Public Sub agregarLineItemInvoicedQuantity(ByVal quantity As Double, ByVal unitOfMeasure As String)
-            lineItem(d("invoicedQuantity", importe(quantity), New XAttribute("unitOfMeasure", If(unitOfMeasure, ""))))
+            lineItem(elementoDetallista("invoicedQuantity", importe(quantity), New XAttribute("unitOfMeasure", If(unitOfMeasure, ""))))
         End Sub
 
         Public Sub agregarLineItemGrossPrice(ByVal amount As Double)
-            lineItem(d("grossPrice", Nothing, d("Amount", importe(amount))))
+            lineItem(elementoDetallista("grossPrice", Nothing, elementoDetallista("Amount", importe(amount))))
         End Sub
 
         Public Sub agregarLineItemNetPrice(ByVal amount As Double)
-            lineItem(d("netPrice", Nothing, d("Amount", importe(amount))))
+            lineItem(elementoDetallista("netPrice", Nothing, elementoDetallista("Amount", importe(amount))))
         End Sub
 
         Public Sub agregarLineItemTotalLineAmount(ByVal grossAmount As Double, ByVal netAmount As Double)
-            lineItem(d("totalLineAmount", Nothing, d("grossAmount", Nothing, d("Amount", importe(grossAmount))), d("netAmount", Nothing, d("Amount", importe(netAmount)))))
+            lineItem(elementoDetallista("totalLineAmount", Nothing, elementoDetallista("grossAmount", Nothing, elementoDetallista("Amount", importe(grossAmount))), elementoDetallista("netAmount", Nothing, elementoDetallista("Amount", importe(netAmount)))))
         End Sub
 
         Public Sub agregarTotalAmount(ByVal amount As Double)
-            detallista("totalAmount", d("Amount", importe(amount)))
+            detallista("totalAmount", elementoDetallista("Amount", importe(amount)))
         End Sub
 
         Public Sub agregarTotalAllowanceCharge(ByVal allowanceOrChargeType As String, ByVal specialServicesType As String, ByVal amount As Double)
-            detallista("TotalAllowanceCharge", New XAttribute("allowanceOrChargeType", If(allowanceOrChargeType, "")), d("specialServicesType", specialServicesType), d("Amount", importe(amount)))
+            detallista("TotalAllowanceCharge", New XAttribute("allowanceOrChargeType", If(allowanceOrChargeType, "")), elementoDetallista("specialServicesType", specialServicesType), elementoDetallista("Amount", importe(amount)))
         End Sub
 
         ' An element of the detallista namespace with an optional text and its contents.
-        Private Function d(ByVal nombre As String, ByVal texto As String, ParamArray contenido As Object()) As XElement
+        Private Function elementoDetallista(ByVal nombre As String, ByVal texto As String, ParamArray contenido As Object()) As XElement
             Dim e As New XElement(nsDetallista + nombre, contenido)
             If texto IsNot Nothing Then e.Add(New XText(texto))
             Return e
@@ -650,7 +650,7 @@ Namespace RVCFDI
 
         Private Function detallista(ByVal nombre As String, ParamArray contenido As Object()) As XElement
             If Not hay(_detallista, "detallista") Then Return Nothing
-            Dim e As XElement = d(nombre, Nothing, contenido)
+            Dim e As XElement = elementoDetallista(nombre, Nothing, contenido)
             _detallista.Add(e)
             Return e
         End Function
