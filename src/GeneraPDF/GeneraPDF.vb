@@ -430,8 +430,7 @@ Namespace GeneraPDF
             Try
                 Dim reporte As CrystalDecisions.CrystalReports.Engine.ReportDocument = CargarReporte(rutaXML, rutaReporte, cancelado)
                 If reporte Is Nothing Then Exit Sub
-                ' Late bound: the printing member of the report engine (PrintToPrinter).
-                CType(reporte, Object).PrintToPrinter(impresora, pagina, False)
+                reporte.PrintToPrinter(impresora, pagina, False)
                 reporte.Close()
                 reporte.Dispose()
             Catch ex As Exception
