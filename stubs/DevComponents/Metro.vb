@@ -470,42 +470,42 @@ Namespace DevComponents.DotNetBar.Metro.ColorTables
             Me.New(canvasColor, baseColor)
             Me.ThemeName = themeName
         End Sub
-        Private Shared Function T(ByVal name As String, ByVal canvas As Color, ByVal base As Color) As MetroColorGeneratorParameters
+        Private Shared Function Tema(ByVal name As String, ByVal canvas As Color, ByVal base As Color) As MetroColorGeneratorParameters
             Return New MetroColorGeneratorParameters(canvas, base, name)
         End Function
         Public Shared ReadOnly Property [Default] As MetroColorGeneratorParameters
             Get
-                Return T("Default", Color.White, Color.FromArgb(43, 87, 154))
+                Return Tema("Default", Color.White, Color.FromArgb(43, 87, 154))
             End Get
         End Property
         Public Shared ReadOnly Property Orange As MetroColorGeneratorParameters
             Get
-                Return T("Orange", Color.White, Color.FromArgb(232, 102, 44))
+                Return Tema("Orange", Color.White, Color.FromArgb(232, 102, 44))
             End Get
         End Property
         Public Shared ReadOnly Property Red As MetroColorGeneratorParameters
             Get
-                Return T("Red", Color.White, Color.FromArgb(190, 30, 45))
+                Return Tema("Red", Color.White, Color.FromArgb(190, 30, 45))
             End Get
         End Property
         Public Shared ReadOnly Property Green As MetroColorGeneratorParameters
             Get
-                Return T("Green", Color.White, Color.FromArgb(33, 115, 70))
+                Return Tema("Green", Color.White, Color.FromArgb(33, 115, 70))
             End Get
         End Property
         Public Shared ReadOnly Property Blue As MetroColorGeneratorParameters
             Get
-                Return T("Blue", Color.White, Color.FromArgb(0, 114, 198))
+                Return Tema("Blue", Color.White, Color.FromArgb(0, 114, 198))
             End Get
         End Property
         Public Shared ReadOnly Property VisualStudio2012Light As MetroColorGeneratorParameters
             Get
-                Return T("Visual Studio 2012 Light", Color.FromArgb(239, 239, 242), Color.FromArgb(0, 122, 204))
+                Return Tema("Visual Studio 2012 Light", Color.FromArgb(239, 239, 242), Color.FromArgb(0, 122, 204))
             End Get
         End Property
         Public Shared ReadOnly Property VisualStudio2012Dark As MetroColorGeneratorParameters
             Get
-                Return T("Visual Studio 2012 Dark", Color.FromArgb(45, 45, 48), Color.FromArgb(0, 122, 204))
+                Return Tema("Visual Studio 2012 Dark", Color.FromArgb(45, 45, 48), Color.FromArgb(0, 122, 204))
             End Get
         End Property
         Public Shared Function GetAllPredefinedThemes() As MetroColorGeneratorParameters()
