@@ -5,7 +5,7 @@ Imports Xunit
 Public Class PagosTests
 
     ''' <summary>The payment dialog's currency: the seed's Peso, when the database lacks it (True then).</summary>
-    Private Shared Function ConPeso() As Boolean
+    Private Shared Function AgregarPesoSiFalta() As Boolean
         Dim sinPeso As Boolean = Conector().consultar_tabla("SELECT mon_ID FROM cat_monedas WHERE mon_ID = 1").Rows.Count = 0
         If sinPeso Then Ejecutar("INSERT INTO cat_monedas (mon_ID, mon_descripcion, mon_estatus, mon_tipocambio) VALUES (1, 'Peso', 1, 1)")
         Return sinPeso
@@ -25,7 +25,7 @@ Public Class PagosTests
         Preparar()
         Ejecutar("INSERT INTO top_cfd (cfdi_serie, cfdi_folio, cfdi_empresaID, cfdi_fecha, cfdi_total) VALUES ('PAGT', '77', 1, @p0, 1500.5)", "2026-12-01T10:11:12")
         Ejecutar("INSERT INTO top_cfd (cfdi_serie, cfdi_folio, cfdi_empresaID, cfdi_fecha, cfdi_total) VALUES (NULL, '9078', 1, @p0, 880)", "2026-11-02T10:11:12")
-        Dim sinPeso As Boolean = ConPeso()
+        Dim sinPeso As Boolean = AgregarPesoSiFalta()
         Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
         Dim fecha As String = "", monto As String = "", entero As Boolean = False, folios As Integer = 0, sinSerie As String = ""
@@ -92,7 +92,7 @@ Public Class PagosTests
         Preparar()
         Dim rfc As String = BaseDatosTests.RfcNuevo("REM")
         Dim destino As String = BaseDatosTests.RfcNuevo("DES")
-        Dim sinPeso As Boolean = ConPeso()
+        Dim sinPeso As Boolean = AgregarPesoSiFalta()
         Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
         Dim pagos As Integer = 0
