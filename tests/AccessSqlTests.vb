@@ -24,7 +24,7 @@ Public Class AccessSqlTests
         Ejecutar("DELETE FROM cat_empresas WHERE emp_ID IN (@p0, @p1)", Empresa, Otra)
     End Sub
 
-    ' 1. The company's certificate, key and folders keep their backslashes.
+    ' The company's certificate, key and folders keep their backslashes.
     <Fact>
     Public Sub Rutas_de_la_empresa_se_guardan_con_sus_diagonales()
         Preparar()
@@ -49,7 +49,7 @@ Public Class AccessSqlTests
         End Try
     End Sub
 
-    ' 2. The free edition's product search (every SELECT made SELECT TOP 2) gives at most two rows.
+    ' The free edition's product search (every SELECT made SELECT TOP 2) gives at most two rows.
     <Fact>
     Public Sub Busqueda_de_productos_de_la_edicion_gratuita_da_dos_renglones()
         Preparar()
@@ -71,7 +71,7 @@ Public Class AccessSqlTests
         End Try
     End Sub
 
-    ' 3. The next product code (MAX(VAL(...))) and employee number (MAX(CINT(...))).
+    ' The next product code (MAX(VAL(...))) and employee number (MAX(CINT(...))).
     <Fact>
     Public Sub Codigos_siguientes_de_producto_y_de_empleado()
         Preparar()
@@ -91,7 +91,7 @@ Public Class AccessSqlTests
         End Try
     End Sub
 
-    ' 3. The cut report (IIF): a credit note counts negative, an invoice positive; today's cut, and a
+    ' The cut report (IIF): a credit note counts negative, an invoice positive; today's cut, and a
     ' cut over a range that ends today (its last day's invoices included).
     <Fact>
     Public Sub Corte_resta_las_notas_de_credito()
@@ -135,7 +135,7 @@ Public Class AccessSqlTests
         End Try
     End Sub
 
-    ' 4. The regime list shows each regime's key and description.
+    ' The regime list shows each regime's key and description.
     <Fact>
     Public Sub Lista_de_regimenes_muestra_clave_y_descripcion()
         Preparar()
@@ -147,7 +147,7 @@ Public Class AccessSqlTests
         Assert.Contains("601-" & descripcion, CType(combo.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("reg_descripcion").ToString))
     End Sub
 
-    ' 5. The invoice list's XML and Pago ticks: ticked only where the file is stored.
+    ' The invoice list's XML and Pago ticks: ticked only where the file is stored.
     <Fact>
     Public Sub Lista_de_facturas_marca_xml_y_pago_segun_lo_guardado()
         Preparar()
@@ -176,7 +176,7 @@ Public Class AccessSqlTests
         End Try
     End Sub
 
-    ' 6. A client copied to another company from the clients tab.
+    ' A client copied to another company from the clients tab.
     <Fact>
     Public Sub Cliente_se_copia_a_otra_empresa()
         Preparar()
@@ -200,7 +200,7 @@ Public Class AccessSqlTests
         End Try
     End Sub
 
-    ' 7. A company's connection saved again with another connection type.
+    ' A company's connection saved again with another connection type.
     <Fact>
     Public Sub Conexion_de_la_empresa_cambia_de_tipo()
         Preparar()
