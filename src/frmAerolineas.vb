@@ -19,7 +19,7 @@ Public Class frmAerolineas
         End Get
     End Property
 
-    Private Sub TextBoxX1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtImporteBoleto.KeyPress
+    Private Sub txtImporteBoleto_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtImporteBoleto.KeyPress
         ' Punctuation is let through for decimal points and separators. Letters and spaces are
         ' blocked. Pasted text does not go through this handler.
         If Char.IsDigit(e.KeyChar) Then

@@ -233,7 +233,7 @@ Public Class frmCFDIIedu
             Me.txtCurp.Tag = "Incorrecto"
         End If
     End Sub
-    Private Sub txtrfcPago_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRFC.Leave
+    Private Sub txtRFC_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRFC.Leave
         Dim cliente As New clsCliente
         ' An empty RFC is allowed and clears the previous Tag.
         If Me.txtRFC.Text <> "" Then

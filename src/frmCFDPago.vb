@@ -117,7 +117,7 @@ Public Class frmCFDPago
     ''' This runs on every close. A non-numeric or non-positive exchange rate falls back to "1"
     ''' instead of blocking the close.
     ''' </summary>
-    Private Sub frmPago_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmCFDPago_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If Not IsNumeric(Me.txtTipoCambio.Text) Then
             Me.txtTipoCambio.Text = "1"
         Else
@@ -138,11 +138,11 @@ Public Class frmCFDPago
         End If
     End Sub
 
-    Private Sub frmCFDIPago_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCFDPago_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
 
     End Sub
 
-    Private Sub txtFormaDePago_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cbxFormaDePago.SelectedIndexChanged
+    Private Sub cbxFormaDePago_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cbxFormaDePago.SelectedIndexChanged
         If cbxFormaDePago.SelectedIndex = 2 Then
             mostrar_parcialidades(True)
         Else

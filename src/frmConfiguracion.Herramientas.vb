@@ -77,7 +77,7 @@ Partial Public Class frmConfiguracion
 
 #Region "Respaldar"
 
-    Private Sub btnRutaRespaldo_Click(sender As System.Object, e As System.EventArgs) Handles btnRutaCrearRespaldo.Click
+    Private Sub btnRutaCrearRespaldo_Click(sender As System.Object, e As System.EventArgs) Handles btnRutaCrearRespaldo.Click
         Using oFol As New FolderBrowserDialog
             oFol.Description = "Especique una ruta para enviar el respaldo de su sistema."
             ' Rooting at MyComputer lets the user pick any drive, including removable ones.

@@ -31,7 +31,7 @@ Public Class frmCopiarClientes
         Me.Close()
     End Sub
 
-    Private Sub frmManifiestoConfirmacion_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCopiarClientes_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     End Sub
 End Class

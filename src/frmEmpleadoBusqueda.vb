@@ -110,7 +110,7 @@ Public Class frmEmpleadoBusqueda
 #End Region
 
 #Region "Events"
-    Private Sub dlgBusquedaEmpleado_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmEmpleadoBusqueda_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim objEmpleados As New clsEmpleados
         If EmpresaID <> "" Then
             objEmpleados.EmpresaID = EmpresaID
@@ -121,7 +121,7 @@ Public Class frmEmpleadoBusqueda
     ''' <summary>
     ''' KeyPreview is on, so these shortcuts work whichever control has focus.
     ''' </summary>
-    Private Sub dlgBusquedaCliente_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
+    Private Sub frmEmpleadoBusqueda_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
         Select Case e.KeyCode
             Case Keys.F3
                 Me.DialogResult = Windows.Forms.DialogResult.Abort
@@ -147,7 +147,7 @@ Public Class frmEmpleadoBusqueda
                 Seleccionar()
         End Select
     End Sub
-    Private Sub dlgBusquedaCliente_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmEmpleadoBusqueda_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         txtNombre.Focus()
     End Sub
     Private Sub dgvBusqueda_CellMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles dgvBusqueda.CellMouseClick

@@ -107,7 +107,7 @@ Public Class frmImpuestosLocales
 
 
     End Sub
-    Private Sub btnAgregarImp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAgregar.Click
+    Private Sub btnAgregar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAgregar.Click
         If validarDatagrid() Then
             ' Depends on the exact label set in huboCambios. Renaming that label changes this
             ' branch.
@@ -227,7 +227,7 @@ Public Class frmImpuestosLocales
         Me.Close()
     End Sub
 
-    Private Sub dgvImpLocales_RowsAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles dgvImpuestosLocales.RowsAdded
+    Private Sub dgvImpuestosLocales_RowsAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles dgvImpuestosLocales.RowsAdded
         Actualizar()
     End Sub
 
@@ -247,7 +247,7 @@ Public Class frmImpuestosLocales
         End If
     End Sub
 
-    Private Sub dgvImpLocales_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvImpuestosLocales.CellClick
+    Private Sub dgvImpuestosLocales_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvImpuestosLocales.CellClick
         If e.RowIndex >= 0 Then
             With dgvImpuestosLocales.Rows(e.RowIndex)
                 Select Case e.ColumnIndex
@@ -261,24 +261,24 @@ Public Class frmImpuestosLocales
         End If
     End Sub
 
-    Private Sub dgvImpLocales_RowsRemoved(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles dgvImpuestosLocales.RowsRemoved
+    Private Sub dgvImpuestosLocales_RowsRemoved(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles dgvImpuestosLocales.RowsRemoved
         Actualizar()
     End Sub
 
-    Private Sub frmImpLoc_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmImpuestosLocales_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
     End Sub
 
-    Private Sub frmImpLoc_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmImpuestosLocales_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ocultarImpuestosTrasladados()
     End Sub
 
-    Private Sub dgvImpLocales_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles dgvImpuestosLocales.CellFormatting
+    Private Sub dgvImpuestosLocales_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles dgvImpuestosLocales.CellFormatting
         ' CellFormatting fires for every painted cell, so the button label follows unsaved changes
         ' almost at once.
         huboCambios()
     End Sub
 
-    Private Sub dgvImpLocales_CellValidating(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgvImpuestosLocales.CellValidating
+    Private Sub dgvImpuestosLocales_CellValidating(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgvImpuestosLocales.CellValidating
         If Not dgvImpuestosLocales.CurrentRow.IsNewRow Then
             Select Case e.ColumnIndex
                 Case dgvImpuestosLocales.Columns("loc_nombre").Index

@@ -23,7 +23,7 @@ Partial Public Class frmLicencia
         End If
     End Sub
 
-    Private Sub frmGenerarReporte_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    Private Sub frmLicencia_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         btnLicencia.Pulse(0)
     End Sub
 

@@ -36,7 +36,7 @@ Public Class frmProductoBusqueda
     ''' KeyPreview is set on the form, so these keys are seen even while the text box or grid has
     ''' focus.
     ''' </summary>
-    Private Sub dlgBusquedaProducto_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
+    Private Sub frmProductoBusqueda_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
 
         Select Case e.KeyCode
             Case System.Windows.Forms.Keys.F3
@@ -96,11 +96,11 @@ Public Class frmProductoBusqueda
         Return False
     End Function
 
-    Private Sub dlgBusquedaProducto_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmProductoBusqueda_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         txtDescripcion.Focus()
     End Sub
 
-    Private Sub dlgBusquedaProducto_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmProductoBusqueda_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.txtDescripcion.Text = ""
         ' The cast needs the source to be a DataTable.
         If Not dgvProducto.DataSource Is Nothing Then DirectCast(dgvProducto.DataSource, DataTable).Clear()

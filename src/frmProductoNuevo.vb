@@ -60,7 +60,7 @@ Public Class frmProductoNuevo
         Productos.Dispose()
     End Sub
 
-    Private Sub frmNuevoProductoProv_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
+    Private Sub frmProductoNuevo_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         GC.Collect()
     End Sub
 
@@ -355,7 +355,7 @@ Public Class frmProductoNuevo
         ColocarObligatorios()
     End Sub
 
-    Private Sub btnGuardarYAgregar_Click(sender As System.Object, e As System.EventArgs) Handles btnInsertar.Click
+    Private Sub btnInsertar_Click(sender As System.Object, e As System.EventArgs) Handles btnInsertar.Click
         ' The confirmation is skipped. The dialog closes with OK only after a successful save, so
         ' any other close leaves the DialogResult unset.
         If Me.Guardar(False) Then

@@ -29,7 +29,7 @@ Public Class frmProgreso
         Refrescar()
     End Sub
 
-    Private Sub frmProgress_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmProgreso_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
     End Sub
 
     Public Sub Refrescar()
@@ -66,7 +66,7 @@ Public Class frmProgreso
         Refrescar()
     End Sub
 
-    Private Sub frmProgress_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Leave
+    Private Sub frmProgreso_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Leave
         ' The Leave event closes the dialog, stopping its timer.
         Cerrar()
     End Sub

@@ -37,7 +37,7 @@ Public Class frmVehiculosUsados
 
     End Sub
 
-    Private Sub frmCombustible_Load(sender As Object, e As System.EventArgs) Handles Me.Load
+    Private Sub frmVehiculosUsados_Load(sender As Object, e As System.EventArgs) Handles Me.Load
 
         ' Shows the designer's default "0" as currency when the form opens.
         txtMontoAdquisicion.Text = FormatCurrency(txtMontoAdquisicion.Text, My.Settings.NumDecimales)

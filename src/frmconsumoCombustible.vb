@@ -55,7 +55,7 @@ Public Class frmconsumoCombustible
     ''' <summary>
     ''' Only letters and control keys pass, so spaces and digits cannot be typed into the fuel name.
     ''' </summary>
-    Private Sub txtNCombustible_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtNombreCombustible.KeyPress
+    Private Sub txtNombreCombustible_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles txtNombreCombustible.KeyPress
         'teclas especiales (borrar, supr, enter...)
         If Char.IsLetter(e.KeyChar) Then
             e.Handled = False
@@ -65,7 +65,7 @@ Public Class frmconsumoCombustible
             e.Handled = True
         End If
     End Sub
-    Private Sub txtrfc_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRfcReceptor.Leave
+    Private Sub txtRfcReceptor_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtRfcReceptor.Leave
         ' Matches 3 or 4 letters (Ñ and & allowed), six digits shaped as YYMMDD, then three
         ' characters, the last a digit or A. That is 12 or 13 characters. The box forces upper
         ' case, so lower-case typing still matches.
@@ -85,7 +85,7 @@ Public Class frmconsumoCombustible
         End If
     End Sub
 
-    Private Sub frmCombustible_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmconsumoCombustible_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Fecha por Defecto
         dtpFecha.Value = Now
 
@@ -157,7 +157,7 @@ Public Class frmconsumoCombustible
         End If
     End Sub
 
-    Private Sub dtmFecha_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpFecha.Leave
+    Private Sub dtpFecha_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpFecha.Leave
         Dim fechaActual As DateTime = dtpFecha.Value
         Dim fecha3Dias As DateTime = DateTime.Now.AddDays(-3)
 

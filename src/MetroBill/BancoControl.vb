@@ -56,7 +56,7 @@ Public Class BancoControl
 
     End Sub
     '=========================================================================
-    Private Sub frmCatalogoRegimen_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub BancoControl_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim cls As New clsBancos
         ' The grid is bound before the error check, so whatever obtener_bancos returns is shown
         ' even when it reports an error.

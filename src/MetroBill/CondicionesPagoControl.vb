@@ -57,7 +57,7 @@ Public Class CondicionesPagoControl
         End Using
     End Function
 
-    Private Sub frmTipoProducto_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CondicionesPagoControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Using Con As New clsCondicionesPago
             Con.colocar_condiciones_pago(dgvCondicionesPago)
             If Con.mensajeDeError <> "" Then
@@ -72,7 +72,7 @@ Public Class CondicionesPagoControl
     End Sub
 
     
-    Private Sub dgvTipoProductos_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgvCondicionesPago.CellValidating
+    Private Sub dgvCondicionesPago_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgvCondicionesPago.CellValidating
         If _estaLlenando = False Then
             If Not dgvCondicionesPago.CurrentRow.IsNewRow Then
                 If e.ColumnIndex = dgvCondicionesPago.Columns("cond_dias").Index Then
@@ -101,7 +101,7 @@ Public Class CondicionesPagoControl
             End If
         End If
     End Sub
-    Private Sub dgvBanco_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvCondicionesPago.CellClick
+    Private Sub dgvCondicionesPago_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvCondicionesPago.CellClick
         ' A header click gives a RowIndex of -1, so it never deletes anything.
         If e.RowIndex >= 0 Then
             With Me.dgvCondicionesPago.Rows(e.RowIndex)

@@ -153,7 +153,7 @@ Public Class ConnectorControl
         GC.Collect()
     End Function
 
-    Private Sub ddEmpresa_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbxEmpresa.SelectedIndexChanged
+    Private Sub cbxEmpresa_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbxEmpresa.SelectedIndexChanged
         ' estaLlenando blocks reloads raised while colocar_empresas fills the list, and a reload
         ' needs a selected company.
         If cbxEmpresa.SelectedIndex > -1 And Not estaLlenando Then
@@ -258,7 +258,7 @@ Public Class ConnectorControl
         End Select
     End Sub
 
-    Private Sub cbxSeguridadIntegrada_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chbSeguridadIntegrada.CheckedChanged
+    Private Sub chbSeguridadIntegrada_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chbSeguridadIntegrada.CheckedChanged
         ' Integrated security uses the Windows login, so user and password are emptied and locked.
         If chbSeguridadIntegrada.Checked = True Then
             Me.txtUsuario.Text = ""

@@ -5,7 +5,7 @@ Namespace MetroBill
 Partial Public Class ConstructoresControl
     Inherits System.Windows.Forms.UserControl
 
-    Private Sub frmTimbradoXML_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub ConstructoresControl_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         Dim facturas As New clsEvlaFen
         Dim implocal As New clsImpLocales

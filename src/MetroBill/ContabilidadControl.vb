@@ -46,7 +46,7 @@ Public Class ContabilidadControl
 
     End Sub
 
-    Private Sub frmContabilidad_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub ContabilidadControl_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' The helper objects only fill the combos and are disposed right after.
         Using emp As New clsEmpresas
             emp.colocar_empresas(cbxEmpresa)

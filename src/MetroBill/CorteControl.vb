@@ -65,7 +65,7 @@ Public Class CorteControl
     End Sub
 
     Dim dsCorte As New dsCorte
-    Private Sub frmCorte_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CorteControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim cnEmpresas As New clsEmpresas
         ' _estaLlenando stops SelectedIndexChanged from loading series and switching company while

@@ -158,7 +158,7 @@ Public Class DeduccionesControl
 
 
 #Region "Sub de carga y eliminar registro"
-    Private Sub frmCatalogoRegimen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub DeduccionesControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim conector As New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, My.Settings.TipoConexion)
         Using empresa As New clsEmpresas
             ' Filling the combo raises SelectedIndexChanged; the flag stops it from filtering and
@@ -204,7 +204,7 @@ Public Class DeduccionesControl
 
     End Sub
 
-    Private Sub dgvBanco_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvDeducciones.CellClick
+    Private Sub dgvDeducciones_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvDeducciones.CellClick
         ' Header clicks arrive with RowIndex -1.
         If e.RowIndex < 0 Then Exit Sub
 
@@ -215,7 +215,7 @@ Public Class DeduccionesControl
         End With
     End Sub
 
-    Private Sub dgvRegimen_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgvDeducciones.CellValidating
+    Private Sub dgvDeducciones_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgvDeducciones.CellValidating
         If _estaLlenando = True Then Exit Sub
         With dgvDeducciones
             ' The blank new row is not checked, so the user can leave it without filling it.

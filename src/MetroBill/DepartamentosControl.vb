@@ -71,7 +71,7 @@ Public Class DepartamentosControl
         End If
     End Function
 
-    Private Sub frmCatalogoRegimen_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub DepartamentosControl_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim clase As New clsDepartamentos
         dgvDepartamentos.DataSource = clase.obtener_departamentos
 
@@ -96,7 +96,7 @@ Public Class DepartamentosControl
         End If
     End Sub
 
-    Private Sub dgvBanco_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvDepartamentos.CellClick
+    Private Sub dgvDepartamentos_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvDepartamentos.CellClick
         ' A RowIndex of -1 is a header click.
         If e.RowIndex >= 0 Then
             With dgvDepartamentos.Rows(e.RowIndex)
@@ -108,7 +108,7 @@ Public Class DepartamentosControl
         End If
     End Sub
 
-    Private Sub dgvRegimen_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgvDepartamentos.CellValidating
+    Private Sub dgvDepartamentos_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgvDepartamentos.CellValidating
         If estaLlenando Then Exit Sub
         ' The placeholder row is skipped so leaving it blank does not trap the user.
         If Not dgvDepartamentos.CurrentRow.IsNewRow Then

@@ -33,7 +33,7 @@ Partial Public Class EmpresaNuevaControl
     End Sub
 
 
-    Private Sub EstadoComboBox_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxEstado.GotFocus
+    Private Sub cbxEstado_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxEstado.GotFocus
         ' The state list is loaded only the first time the box gets focus, once it is empty.
         If cbxEstado.Items.Count = 0 Then
             With New clsBusquedaDomicilio
@@ -46,7 +46,7 @@ Partial Public Class EmpresaNuevaControl
         End If
     End Sub
 
-    Private Sub EstadoComboBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxEstado.SelectedIndexChanged
+    Private Sub cbxEstado_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxEstado.SelectedIndexChanged
         ' Changes made under the flag are skipped, so only a user's choice reloads the municipios.
         If cbxEstado.SelectedIndex > -1 And _estaLlenando = False Then
             With New clsBusquedaDomicilio
@@ -59,7 +59,7 @@ Partial Public Class EmpresaNuevaControl
         End If
     End Sub
 
-    Private Sub MunicipioComboBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxMunicipio.SelectedIndexChanged
+    Private Sub cbxMunicipio_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxMunicipio.SelectedIndexChanged
         ' A new municipio reloads both its colonias and its localidades.
         If cbxMunicipio.SelectedIndex > -1 And _estaLlenando = False Then
             With New clsBusquedaDomicilio
@@ -97,7 +97,7 @@ Partial Public Class EmpresaNuevaControl
         GC.Collect()
     End Sub
 
-    Private Sub EstadoSucComboBox_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxEstadoSuc.GotFocus
+    Private Sub cbxEstadoSuc_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxEstadoSuc.GotFocus
         If cbxEstadoSuc.Items.Count = 0 Then
             With New clsBusquedaDomicilio
                 _estaLlenando = True
@@ -109,7 +109,7 @@ Partial Public Class EmpresaNuevaControl
         End If
     End Sub
 
-    Private Sub EstadoSucComboBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxEstadoSuc.SelectedIndexChanged
+    Private Sub cbxEstadoSuc_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxEstadoSuc.SelectedIndexChanged
         If cbxEstadoSuc.SelectedIndex > -1 And _estaLlenando = False Then
             With New clsBusquedaDomicilio
                 _estaLlenando = True
@@ -121,7 +121,7 @@ Partial Public Class EmpresaNuevaControl
         End If
     End Sub
 
-    Private Sub MunicipioSucComboBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxMunicipioSuc.SelectedIndexChanged
+    Private Sub cbxMunicipioSuc_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbxMunicipioSuc.SelectedIndexChanged
         If cbxMunicipioSuc.SelectedIndex > -1 And _estaLlenando = False Then
             With New clsBusquedaDomicilio
                 _estaLlenando = True

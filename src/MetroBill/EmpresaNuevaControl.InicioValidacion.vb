@@ -419,7 +419,7 @@ Partial Public Class EmpresaNuevaControl
 
 #Region "CONTROLES EXTERNOS"
 
-    Private Sub frmEmpresa_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub EmpresaNuevaControl_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         Dim objEmpresa As New clsEmpresas
 
@@ -533,7 +533,7 @@ Partial Public Class EmpresaNuevaControl
         GC.Collect()
     End Sub
 
-    Private Sub btnEKey_Click(sender As System.Object, e As System.EventArgs) Handles btnELlave.Click
+    Private Sub btnELlave_Click(sender As System.Object, e As System.EventArgs) Handles btnELlave.Click
         Dim fg As New OpenFileDialog
         fg.Filter = "Archivos Llave|*.key"
         fg.CheckFileExists = True
@@ -550,7 +550,7 @@ Partial Public Class EmpresaNuevaControl
         GC.Collect()
     End Sub
 
-    Private Sub btnELogo_Click(sender As System.Object, e As System.EventArgs) Handles btnLogo.Click
+    Private Sub btnLogo_Click(sender As System.Object, e As System.EventArgs) Handles btnLogo.Click
         Dim fg As New OpenFileDialog
         fg.Filter = "Imagen Logo|*.jpg; *.bmp; *.gif; *.png;"
         fg.CheckFileExists = True
@@ -639,7 +639,7 @@ Partial Public Class EmpresaNuevaControl
         GC.Collect()
     End Sub
 
-    Private Sub btnECarpeta_Click(sender As System.Object, e As System.EventArgs) Handles btnEXML.Click
+    Private Sub btnEXML_Click(sender As System.Object, e As System.EventArgs) Handles btnEXML.Click
         Dim fldr As New FolderBrowserDialog
 
 

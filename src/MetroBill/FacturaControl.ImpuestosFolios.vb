@@ -484,7 +484,7 @@ Partial Public Class FacturaControl
 
     End Sub
 
-    Private Sub lblIEPS_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chbIEPS.CheckedChanged
+    Private Sub chbIEPS_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chbIEPS.CheckedChanged
 
         VerIEPS(chbIEPS.Checked)
         txtIEPS.Visible = chbIEPS.Checked
@@ -546,7 +546,7 @@ Partial Public Class FacturaControl
         form.Dispose()
     End Sub
 
-    Private Sub chbaAutoEmail_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chbEnviarCorreo.CheckedChanged
+    Private Sub chbEnviarCorreo_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chbEnviarCorreo.CheckedChanged
         ' Sending e-mail forces PDF generation; unchecking e-mail leaves PDF as it was.
         If chbEnviarCorreo.Checked Then
             chbGenerarPDF.Checked = True

@@ -260,7 +260,7 @@ Partial Public Class FacturaControl
     End Sub
 
     'carga los catálogos, la configuración y los clientes desde la base de datos
-    Private Sub frmFacturaManual_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FacturaControl_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim classEmpresa As New clsEmpresas
         Dim classTipoComprobante As New clsTipoComprobante
@@ -545,7 +545,7 @@ Partial Public Class FacturaControl
     End Sub
 
 
-    Private Sub gvFactura_CellValidating(ByVal sender As Object, ByVal e As DataGridViewCellValidatingEventArgs) Handles dgvProductos.CellValidating
+    Private Sub dgvProductos_CellValidating(ByVal sender As Object, ByVal e As DataGridViewCellValidatingEventArgs) Handles dgvProductos.CellValidating
         Dim unFila As DataGridViewRow = dgvProductos.Rows(e.RowIndex)
 
         ' Quantity, price, days and IVA amount only need to be numeric; the discount must be

@@ -529,7 +529,7 @@ Partial Public Class FacturaControl33
 
     End Sub
 
-    Private Sub lblIEPS_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chbIEPS.CheckedChanged
+    Private Sub chbIEPS_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chbIEPS.CheckedChanged
         VerIEPS(chbIEPS.Checked)
 
         txtIEPS.Visible = chbIEPS.Checked
@@ -581,7 +581,7 @@ Partial Public Class FacturaControl33
         formComplementos.Dispose()
     End Sub
 
-    Private Sub chbaAutoEmail_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chbEnviarCorreo.CheckedChanged
+    Private Sub chbEnviarCorreo_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chbEnviarCorreo.CheckedChanged
         If chbEnviarCorreo.Checked Then
             ' Sending by email turns PDF generation on. Unchecking email leaves the PDF setting as
             ' it is.

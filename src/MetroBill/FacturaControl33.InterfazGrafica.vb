@@ -233,7 +233,7 @@ Partial Public Class FacturaControl33
     ''' checks read cbxEmpresa.SelectedValue. _estaLlenando stays True while the combos fill, so
     ''' cbxSerie.SelectedIndexChanged does not fetch a folio midway.
     ''' </summary>
-    Private Sub frmFacturaManual_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FacturaControl33_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim Empresas As New clsEmpresas
         Dim Sucursales As clsSucursales
         Dim Comprobantes As New clsTipoComprobante
@@ -512,7 +512,7 @@ Partial Public Class FacturaControl33
         Me.AgregarImpuestosLocalesAutomaticos()
     End Sub
 
-    Private Sub gvFactura_CellValidating(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgvProductos.CellValidating
+    Private Sub dgvProductos_CellValidating(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgvProductos.CellValidating
         With Me.dgvProductos.Rows(e.RowIndex)
             Select Case e.ColumnIndex
                 Case .Cells("ColCantidad").ColumnIndex, .Cells("ColPrecio").ColumnIndex, .Cells("ColDias").ColumnIndex, .Cells("ColImporteIVA").ColumnIndex

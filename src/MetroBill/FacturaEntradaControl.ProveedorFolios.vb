@@ -47,7 +47,7 @@ Partial Public Class FacturaEntradaControl
     End Sub
 
 
-    Private Sub frmFacturaManual_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub FacturaEntradaControl_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         Dim empresas As New clsEmpresas()
 
@@ -119,7 +119,7 @@ Partial Public Class FacturaEntradaControl
     ''' be above zero, and a discount must be less than CANTIDAD * VALOR (3 x 10 = 30, so 30 is
     ''' rejected and 29.99 accepted).
     ''' </summary>
-    Private Sub gvFactura_CellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs) Handles dgvProductos.CellValidating
+    Private Sub dgvProductos_CellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs) Handles dgvProductos.CellValidating
         Dim fila As DataGridViewRow
         fila = dgvProductos.Rows(e.RowIndex)
         ' Or does not short-circuit, so all five named columns must exist in the grid.

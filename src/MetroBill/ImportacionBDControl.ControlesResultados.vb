@@ -104,7 +104,7 @@ Partial Public Class ImportacionBDControl
         Application.DoEvents()
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ImportacionBDControl_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
     End Sub
 
 

@@ -1228,7 +1228,7 @@ Public Class ImportacionXmlsControl
         End Using
     End Sub
 
-    Private Sub btBuscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBuscarBD.Click
+    Private Sub btnBuscarBD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBuscarBD.Click
         Dim BaseDatos As New OpenFileDialog
         BaseDatos.Filter = "Base de datos *.mdb|*.mdb"
         If BaseDatos.ShowDialog = System.Windows.Forms.DialogResult.OK Then
@@ -1250,7 +1250,7 @@ Public Class ImportacionXmlsControl
     ''' Fills RutaDeCarpeta and txtCarpetaXML. ImportarXmls takes RutaDeCarpeta from the textbox,
     ''' so a typed path is used as well.
     ''' </summary>
-    Private Sub buttonX1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBuscarCarpeta.Click
+    Private Sub btnBuscarCarpeta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBuscarCarpeta.Click
         Me.folderBrowserDialog1.Description = "Selecione la carpeta de sus XML"
         If Me.folderBrowserDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             Me.RutaDeCarpeta = Me.folderBrowserDialog1.SelectedPath

@@ -113,7 +113,7 @@ Public Class ImpuestosLocalesControl
 
 #Region "EVENTOS"
 
-    Private Sub frmCatalogoRegimen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ImpuestosLocalesControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim ImpLoc As New clsImpLocales
 
         '-------------------------------
@@ -185,7 +185,7 @@ Public Class ImpuestosLocalesControl
         End If
     End Sub
 
-    Private Sub dgvBanco_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvImpLoc.CellClick
+    Private Sub dgvImpLoc_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvImpLoc.CellClick
         'Esto se usa para el botón
         If e.RowIndex < 0 Then
             ' A RowIndex of -1 means the header was clicked, and that row cannot be indexed.

@@ -88,7 +88,7 @@ Partial Public Class IncapacidadesControl
         End If
     End Function
 
-    Private Sub frmCatalogoRegimen_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+    Private Sub IncapacidadesControl_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
 
         Dim bd As New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, My.Settings.TipoConexion)
         Dim ctlIncapacidades As New clsIncapacidades
@@ -110,7 +110,7 @@ Partial Public Class IncapacidadesControl
             End If
         End If
     End Sub
-    Private Sub dgvBanco_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvIncapacidades.CellClick
+    Private Sub dgvIncapacidades_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvIncapacidades.CellClick
         ' Header clicks arrive with RowIndex -1 and must not reach the row lookup below.
         If e.RowIndex < 0 Then Exit Sub
         With dgvIncapacidades.Rows(e.RowIndex)
@@ -122,7 +122,7 @@ Partial Public Class IncapacidadesControl
             End Select
         End With
     End Sub
-    Private Sub dgvRegimen_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgvIncapacidades.CellValidating
+    Private Sub dgvIncapacidades_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgvIncapacidades.CellValidating
         If estaLlenando Then Exit Sub
         With dgvIncapacidades
             If Not .CurrentRow.IsNewRow Then

@@ -714,13 +714,13 @@ Partial Public Class InicioControl
     ''' Index 0–4 selects both the slider page, in Controls.Add order, and the matching entries of
     ''' arrTitulos and arrDescripcion.
     ''' </summary>
-    Private Sub btnAcciones_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnFacturacion.Click
+    Private Sub btnFacturacion_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnFacturacion.Click
         pageSlider1.SelectedPageIndex = 0
         Me.pageTitleLabel.Text = arrTitulos(pageSlider1.SelectedPageIndex)
         Me.lblDescripcion.Text = arrDescripcion(pageSlider1.SelectedPageIndex)
     End Sub
 
-    Private Sub btnConfiguiracion_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnConfiguracion.Click
+    Private Sub btnConfiguracion_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnConfiguracion.Click
         pageSlider1.SelectedPageIndex = 1
         Me.pageTitleLabel.Text = arrTitulos(pageSlider1.SelectedPageIndex)
         Me.lblDescripcion.Text = arrDescripcion(pageSlider1.SelectedPageIndex)
@@ -738,7 +738,7 @@ Partial Public Class InicioControl
         Me.lblDescripcion.Text = arrDescripcion(pageSlider1.SelectedPageIndex)
     End Sub
 
-    Private Sub btnTutorial_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInicio.Click
+    Private Sub btnInicio_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnInicio.Click
         pageSlider1.SelectedPageIndex = 4
         Me.pageTitleLabel.Text = arrTitulos(pageSlider1.SelectedPageIndex)
         Me.lblDescripcion.Text = arrDescripcion(pageSlider1.SelectedPageIndex)

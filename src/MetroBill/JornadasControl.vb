@@ -73,7 +73,7 @@ Public Class JornadasControl
         Guardar = False
     End Function
 
-    Private Sub frmCatalogoRegimen_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub JornadasControl_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim clsRegimen As New clsJornadas
         dgvJornadas.DataSource = clsRegimen.obtener_Jornadas()
         If clsRegimen.mensajeDeError <> "" Then
@@ -98,7 +98,7 @@ Public Class JornadasControl
         End If
     End Sub
 
-    Private Sub dgvBanco_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvJornadas.CellClick
+    Private Sub dgvJornadas_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvJornadas.CellClick
         ' Header clicks come with row index -1.
         If e.RowIndex >= 0 Then
             Dim fila As DataGridViewRow = dgvJornadas.Rows.Item(e.RowIndex)
@@ -111,7 +111,7 @@ Public Class JornadasControl
         End If
     End Sub
 
-    Private Sub dgvRegimen_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgvJornadas.CellValidating
+    Private Sub dgvJornadas_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgvJornadas.CellValidating
         If estaLlenando Then Exit Sub
         If Not dgvJornadas.CurrentRow.IsNewRow Then
             If dgvJornadas.CurrentRow.Cells("jor_descripcion").ColumnIndex = e.ColumnIndex Then

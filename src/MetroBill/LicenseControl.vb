@@ -46,7 +46,7 @@ Public Class LicenseControl
         End If
     End Sub
 
-    Private Sub frmGenerarReporte_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub LicenseControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         If File.Exists(My.Application.Info.DirectoryPath & "\Licencia.lic") Then
             Me.txtLicencia.Text = My.Application.Info.DirectoryPath & "\Licencia.lic"
         End If

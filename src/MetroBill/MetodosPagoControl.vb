@@ -82,7 +82,7 @@ Public Class MetodosPagoControl
         End If
     End Function
 
-    Private Sub frmCatalogoMetodosDePago_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub MetodosPagoControl_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Dim catRegimen As New clsMetodoPago
         Try
             ' Turning off auto-generation before binding means only the designer columns appear,
@@ -112,7 +112,7 @@ Public Class MetodosPagoControl
         End If
     End Sub
 
-    Private Sub dgvBanco_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvMetodos.CellClick
+    Private Sub dgvMetodos_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvMetodos.CellClick
         If e.RowIndex >= 0 Then
 
 
@@ -127,7 +127,7 @@ Public Class MetodosPagoControl
         End If
     End Sub
 
-    Private Sub dgvRegimen_CellValidating(sender As Object, e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgvMetodos.CellValidating
+    Private Sub dgvMetodos_CellValidating(sender As Object, e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgvMetodos.CellValidating
         ' This flag is raised around InitializeComponent so that validation does not fire while
         ' the designer builds the grid.
         If estaLlenando = True Then Exit Sub

@@ -84,7 +84,7 @@ Public Class OtrospagosControl
 
     End Function
 
-    Private Sub frmCatalogoRegimen_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub OtrospagosControl_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         Dim clase As New clsOtropago
         Using clase_empleado As New clsEmpleados

@@ -77,7 +77,7 @@ Public Class PercepcionesControl
 
     End Function
 
-    Private Sub frmCatalogoRegimen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub PercepcionesControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim oPercepcion As New clsPercepcion
         Dim oEmpleados As New clsEmpleados
         Try

@@ -74,7 +74,7 @@ Partial Public Class PerfilesControl
 
 #Region "Event Handlers"
 
-    Private Sub frmUsuario_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub PerfilesControl_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Dim cat As New clsUsuario()
         ' Columns bind by DataPropertyName, so the returned data must contain per_ID,
         ' per_descripcion, per_permisos and per_estatus.
@@ -84,7 +84,7 @@ Partial Public Class PerfilesControl
 
     End Sub
 
-    Private Sub dgvUsuarios_UserDeletingRow(sender As Object, e As DataGridViewRowCancelEventArgs) Handles dgvPerfiles.UserDeletingRow
+    Private Sub dgvPerfiles_UserDeletingRow(sender As Object, e As DataGridViewRowCancelEventArgs) Handles dgvPerfiles.UserDeletingRow
         If MessageBoxes.Show("¿Desea eliminar el tipo de perfil seleccionado?", "Confirme acción", MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Cancel Then
             e.Cancel = True
         End If
@@ -107,7 +107,7 @@ Partial Public Class PerfilesControl
     End Sub
 
 
-    Private Sub dgvBanco_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvPerfiles.CellClick
+    Private Sub dgvPerfiles_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvPerfiles.CellClick
         If e.RowIndex >= 0 Then
             With dgvPerfiles.Rows(e.RowIndex)
                 Select Case e.ColumnIndex

@@ -69,7 +69,7 @@ Public Class PeriodicidadControl
         End If
 Salir:
     End Function
-    Private Sub frmCatalogoPeriodicidad_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub PeriodicidadControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim periodicidad As New clsJornadas
         Try
             dgvPeriodicidad.DataSource = periodicidad.obtener_Periodicidad()

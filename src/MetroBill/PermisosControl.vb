@@ -176,7 +176,7 @@ Public Class PermisosControl
         Next
     End Sub
 
-    Private Sub frmConfiguracionUsuarios_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub PermisosControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim Connection = New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, My.Settings.TipoConexion)
 
         'llenar el combobox
@@ -247,7 +247,7 @@ Public Class PermisosControl
         nodConfiguraciones.Checked = todos
     End Sub
 
-    Private Sub ddUsuario_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbxUsuario.SelectedIndexChanged
+    Private Sub cbxUsuario_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbxUsuario.SelectedIndexChanged
         If Me.cbxUsuario.SelectedIndex > -1 And _estaLlenando = False Then
             Dim Connection = New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, My.Settings.TipoConexion)
             Dim strPermisos As String

@@ -53,7 +53,7 @@ Public Class PricesControl
         obj.Dispose()
         GC.Collect()
     End Sub
-    Private Sub frmPrecios_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
+    Private Sub PricesControl_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
         Select Case e.KeyCode
             Case Keys.F5
                 Buscar()
@@ -122,7 +122,7 @@ Public Class PricesControl
         End If
     End Sub
 
-    Private Sub frmPrecios_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub PricesControl_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         txtDescripcion.Focus()
     End Sub
 End Class

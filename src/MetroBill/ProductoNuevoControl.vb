@@ -335,7 +335,7 @@ Public Class ProductoNuevoControl
         End If
     End Sub
 
-    Private Sub frmProductos_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ProductoNuevoControl_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim sqlEmpresas As New clsEmpresas
         Dim sqlProductos As New clsProductos
         ' The decimal count is read before any formatting below and before LlenarDatos, which both

@@ -70,7 +70,7 @@ Public Class PuestosControl
         End If
     End Function
 
-    Private Sub frmCatalogoRegimen_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub PuestosControl_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Dim objRegimen As New clsPuestos
 
         dgvPuestos.DataSource = objRegimen.obtener_puestos
@@ -95,7 +95,7 @@ Public Class PuestosControl
         End If
     End Sub
 
-    Private Sub dgvBanco_CellClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvPuestos.CellClick
+    Private Sub dgvPuestos_CellClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvPuestos.CellClick
         ' Header clicks arrive with RowIndex -1 and are ignored.
         If e.RowIndex >= 0 Then
             With dgvPuestos.Rows(e.RowIndex)
@@ -107,7 +107,7 @@ Public Class PuestosControl
         End If
     End Sub
 
-    Private Sub dgvRegimen_CellValidating(sender As Object, e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgvPuestos.CellValidating
+    Private Sub dgvPuestos_CellValidating(sender As Object, e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgvPuestos.CellValidating
         If Not estaLlenando Then
             ' A blank new row is not checked, so the user can leave it without typing a
             ' description.

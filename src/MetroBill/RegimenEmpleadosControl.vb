@@ -61,7 +61,7 @@ Partial Public Class RegimenEmpleadosControl
         End If
     End Function
 
-    Private Sub frmCatalogoRegimen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub RegimenEmpleadosControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim clsRegimen As New clsRegimenEmpleado
         dgvRegimenEmpleado.DataSource = clsRegimen.obtener_regimen_empleado
         ' The error is checked after binding, so the grid may be left with no data.
@@ -84,7 +84,7 @@ Partial Public Class RegimenEmpleadosControl
             End If
         End If
     End Sub
-    Private Sub dgvBanco_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvRegimenEmpleado.CellClick
+    Private Sub dgvRegimenEmpleado_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvRegimenEmpleado.CellClick
         ' A RowIndex of -1 is a header click and must not reach Rows().
         If e.RowIndex >= 0 Then
             With dgvRegimenEmpleado.Rows(e.RowIndex)
@@ -98,7 +98,7 @@ Partial Public Class RegimenEmpleadosControl
         End If
     End Sub
 
-    Private Sub dgvRegimen_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgvRegimenEmpleado.CellValidating
+    Private Sub dgvRegimenEmpleado_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgvRegimenEmpleado.CellValidating
         If estaLlenando = False Then
             If dgvRegimenEmpleado.CurrentRow.IsNewRow = False Then
                 If dgvRegimenEmpleado.CurrentRow.Cells("REG_DESCRIPCION").ColumnIndex = e.ColumnIndex Then

@@ -67,7 +67,7 @@ Public Class RegimenesControl
     End Function
 
 
-    Private Sub frmCatalogoRegimen_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub RegimenesControl_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim conexion_a_BD As New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, My.Settings.TipoConexion)
         ' The whole row is loaded, as actualiza_regimenes needs, so the text the user edits and
         ' saves is the stored description alone. Only the designed columns are shown.
@@ -102,7 +102,7 @@ Public Class RegimenesControl
     End Sub
 
 
-    Private Sub dgvBanco_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvRegimen.CellClick
+    Private Sub dgvRegimen_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvRegimen.CellClick
         If e.RowIndex < 0 Then Exit Sub
         If dgvRegimen.Rows(e.RowIndex).IsNewRow Then Exit Sub
         If e.RowIndex >= 0 Then

@@ -51,7 +51,7 @@ Public Class SMTPControl
 
     End Sub
 
-    Private Sub frmSMTP_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub SMTPControl_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim empresa As New clsEmpresas
         Dim objectSMTP As New clsSMTP
         Me._estaLlenando = True

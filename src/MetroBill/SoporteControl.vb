@@ -50,7 +50,7 @@ Public Class SoporteControl
         ' Agregue cualquier inicialización después de la llamada a InitializeComponent().
         _estaLlenando = False
     End Sub
-    Private Sub frmSMTP_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    Private Sub SoporteControl_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         Dim empresa As New clsEmpresas()
         Dim smtpObj As New clsSMTP
 

@@ -246,7 +246,7 @@ Public Class StampControl2
     ''' <summary>
     ''' Running the check at load marks empty paths with the invalid color from the start.
     ''' </summary>
-    Private Sub frmTimbradoXML_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub StampControl2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         VerificacionDeArchivos()
     End Sub
 End Class

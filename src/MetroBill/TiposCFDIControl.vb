@@ -72,7 +72,7 @@ Partial Public Class TiposCFDIControl
 
     End Sub
 
-    Private Sub frmLeyenda_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+    Private Sub TiposCFDIControl_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         Dim conector As New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion,
                                                         CType(My.Settings.TipoConexion,
                                                               clsConectorBD.clsConectorBD.tipo_de_conexion))

@@ -71,7 +71,7 @@ Public Class TiposProductoControl
     End Function
 
 
-    Private Sub frmTipoProducto_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub TiposProductoControl_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim ProductoTemp As New clsProductos
         ' The data source is assigned before the error check, so the grid shows whatever was
         ' returned even when an error is reported.
@@ -155,7 +155,7 @@ Public Class TiposProductoControl
             End If
         End If
     End Sub
-    Private Sub dgvBanco_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvTipoProductos.CellClick
+    Private Sub dgvTipoProductos_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvTipoProductos.CellClick
         ' Controla los clics en las celdas de botón
         ' Ignora los clics en el encabezado de columna o la columna fila
         ' eliminación de índice (-1)

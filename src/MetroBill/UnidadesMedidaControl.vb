@@ -57,23 +57,23 @@ Public Class UnidadesMedidaControl
         End If
     End Function
 
-    Private Sub frmUsuario_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub UnidadesMedidaControl_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Using objUnidadMedida As New clsUnidadMedida
             dgvUnidadesMedida.DataSource = objUnidadMedida.obtener_unidades_medida()
         End Using
     End Sub
 
-    Private Sub dgvUsuarios_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles dgvUnidadesMedida.CellFormatting
+    Private Sub dgvUnidadesMedida_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles dgvUnidadesMedida.CellFormatting
 
     End Sub
 
-    Private Sub dgvUsuarios_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgvUnidadesMedida.EditingControlShowing
+    Private Sub dgvUnidadesMedida_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgvUnidadesMedida.EditingControlShowing
     End Sub
 
-    Private Sub dgvUsuarios_RowValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgvUnidadesMedida.RowValidating
+    Private Sub dgvUnidadesMedida_RowValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgvUnidadesMedida.RowValidating
     End Sub
 
-    Private Sub dgvUsuarios_UserDeletingRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowCancelEventArgs) Handles dgvUnidadesMedida.UserDeletingRow
+    Private Sub dgvUnidadesMedida_UserDeletingRow(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowCancelEventArgs) Handles dgvUnidadesMedida.UserDeletingRow
 
         If MessageBoxes.Show("¿Desea eliminar el Vendedor seleccionado?", "Confirme acción", MessageBoxButtons.OKCancel, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Cancel Then
             e.Cancel = True
@@ -95,7 +95,7 @@ Public Class UnidadesMedidaControl
         End If
     End Sub
 
-    Private Sub dgvBanco_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvUnidadesMedida.CellClick
+    Private Sub dgvUnidadesMedida_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvUnidadesMedida.CellClick
         ' A header click gives RowIndex -1, which has no row to index.
         If e.RowIndex >= 0 Then
             With dgvUnidadesMedida.Rows(e.RowIndex)

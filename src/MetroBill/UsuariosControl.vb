@@ -67,7 +67,7 @@ Public Class UsuariosControl
   End Function
 
 
-  Private Sub frmUsuario_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+  Private Sub UsuariosControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
     Dim clsU As New clsUsuario
@@ -134,7 +134,7 @@ Public Class UsuariosControl
     End With
   End Sub
 
-  Private Sub dgvBanco_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvUsuarios.CellClick
+  Private Sub dgvUsuarios_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvUsuarios.CellClick
     If e.RowIndex >= 0 Then
       With Me.dgvUsuarios.Rows(e.RowIndex)
         Select Case e.ColumnIndex

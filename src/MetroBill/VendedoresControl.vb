@@ -82,7 +82,7 @@ Public Class VendedoresControl
 
 #Region "Carga de Información"
 
-    Private Sub frmUsuario_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub VendedoresControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Series are placed in the combo column before rows bind, so each serie value has items to
         ' show.
         Using tablaSeries As New clsSeries()
@@ -96,13 +96,13 @@ Public Class VendedoresControl
 
 #End Region
 
-    Private Sub dgvUsuarios_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles dgvVendedores.CellFormatting
+    Private Sub dgvVendedores_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles dgvVendedores.CellFormatting
     End Sub
 
-    Private Sub dgvUsuarios_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgvVendedores.EditingControlShowing
+    Private Sub dgvVendedores_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgvVendedores.EditingControlShowing
     End Sub
 
-    Private Sub dgvUsuarios_RowValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgvVendedores.RowValidating
+    Private Sub dgvVendedores_RowValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgvVendedores.RowValidating
     End Sub
     Private Sub EliminarRenglon()
 

@@ -281,7 +281,7 @@ Partial Public Class frmPrincipal
         If cbxSerie.SelectedIndex > -1 And _estaLlenando = False Then buscarFacturas(True)
     End Sub
 
-    Private Sub chRango_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chbRango.CheckedChanged
+    Private Sub chbRango_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chbRango.CheckedChanged
         If chbRango.Checked Then
             dtpFechaFin.Enabled = True
         Else

@@ -378,7 +378,7 @@ Partial Public Class frmPrincipal
         Return False
     End Function
 
-    Private Sub gvBusqueda_CellFormatting(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles dgvClientes.CellFormatting
+    Private Sub dgvClientes_CellFormatting(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles dgvClientes.CellFormatting
         If dgvClientes.RowCount > 0 Then
             ' The column check lets this handler run while BORR is absent. When BORR is true,
             ' every cell of the row is painted, since the event fires once per cell.
@@ -589,7 +589,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub gvProveedor_CellFormatting(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles dgvProveedor.CellFormatting
+    Private Sub dgvProveedor_CellFormatting(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles dgvProveedor.CellFormatting
         If dgvProveedor.RowCount > 0 Then
             ' Unlike the customer grid, no column check is made here, so BORRPRV must exist in
             ' dgvProveedor.

@@ -377,7 +377,7 @@ Partial Public Class frmPrincipal
 #End Region
 
 #Region "Administrador de Productos y servicios"
-    Private Sub buscarProductos_Click(sender As Object, e As EventArgs) Handles bbProductoBuscar.Click
+    Private Sub bbProductoBuscar_Click(sender As Object, e As EventArgs) Handles bbProductoBuscar.Click
         buscarProductos()
     End Sub
     Private Sub buscarProductos()

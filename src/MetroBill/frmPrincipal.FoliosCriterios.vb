@@ -154,7 +154,7 @@ Partial Public Class frmPrincipal
     ''' Paints blocked employees Bisque. The column check lets the handler run on a grid that has no
     ''' ColBloqEmp column.
     ''' </summary>
-    Private Sub dgvEmpleado_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles dgvEmpleados.CellFormatting
+    Private Sub dgvEmpleados_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles dgvEmpleados.CellFormatting
         If dgvEmpleados.RowCount > 0 Then
             If dgvEmpleados.Columns.Contains("ColBloqEmp") Then
                 If dgvEmpleados.Rows(e.RowIndex).Cells("ColBloqEmp").Value Then
@@ -387,7 +387,7 @@ Partial Public Class frmPrincipal
     ''' <summary>
     ''' On hover the label turns the brighter blue. Its text follows which tab is selected.
     ''' </summary>
-    Private Sub LabelX5_MouseHover(sender As Object, e As EventArgs) Handles lblAvanzadas.MouseHover
+    Private Sub lblAvanzadas_MouseHover(sender As Object, e As EventArgs) Handles lblAvanzadas.MouseHover
         If BubbleBarTab1.IsSelected Then
             lblAvanzadas.Text = "<b><font color=""#1F49EE"">MÁS</font></b>"
         Else
@@ -480,7 +480,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub txtCorreCliente_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCorreoCliente.KeyPress
+    Private Sub txtCorreoCliente_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCorreoCliente.KeyPress
         If e.KeyChar.Equals("'"c) Or e.KeyChar.Equals(""""c) Or e.KeyChar.Equals(";"c) Then
             e.Handled = True
         Else
@@ -538,7 +538,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub txtCorreproveedor_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCorreoProveedor.KeyPress
+    Private Sub txtCorreoProveedor_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtCorreoProveedor.KeyPress
         If e.KeyChar.Equals("'"c) Or e.KeyChar.Equals(""""c) Or e.KeyChar.Equals(";"c) Then
             e.Handled = True
         Else
@@ -685,7 +685,7 @@ Partial Public Class frmPrincipal
 #End Region
 
 #Region "SelectionChanged"
-    Private Sub dgvProducto_SelectionChanged(sender As Object, e As EventArgs) Handles dgvProductos.SelectionChanged
+    Private Sub dgvProductos_SelectionChanged(sender As Object, e As EventArgs) Handles dgvProductos.SelectionChanged
         If dgvProductos.CurrentRow IsNot Nothing Then
             ' A truthy BORRA value marks the product as blocked, so the button offers undo instead
             ' of block.

@@ -73,7 +73,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub bbProductoExportarExcel_Click(ByVal sender As System.Object, ByVal e As DevComponents.DotNetBar.ClickEventArgs) Handles bbProductosExportarExcel.Click
+    Private Sub bbProductosExportarExcel_Click(ByVal sender As System.Object, ByVal e As DevComponents.DotNetBar.ClickEventArgs) Handles bbProductosExportarExcel.Click
 
         ' TipoVersion 1 disables export.
         If My.Settings.TipoVersion = 1 Then
@@ -249,7 +249,7 @@ Partial Public Class frmPrincipal
         End If
     End Sub
 
-    Private Sub bbProductoImportarExcel_Click(ByVal sender As System.Object, ByVal e As DevComponents.DotNetBar.ClickEventArgs) Handles bbProductosImportarExcel.Click
+    Private Sub bbProductosImportarExcel_Click(ByVal sender As System.Object, ByVal e As DevComponents.DotNetBar.ClickEventArgs) Handles bbProductosImportarExcel.Click
 
         ' TipoVersion 1 disables import.
         If My.Settings.TipoVersion = 1 Then
@@ -425,7 +425,7 @@ Partial Public Class frmPrincipal
         End Using
     End Sub
 
-    Private Sub dgvProducto_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles dgvProductos.CellFormatting
+    Private Sub dgvProductos_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles dgvProductos.CellFormatting
 
         'Format bloqueado
         If dgvProductos.RowCount > 0 Then

@@ -55,7 +55,7 @@ Partial Public Class frmPrincipal
         Me.Refresh()
     End Sub
 
-    Private Sub dgvProveedores_SelectionChanged(sender As Object, e As EventArgs) Handles dgvProveedor.SelectionChanged
+    Private Sub dgvProveedor_SelectionChanged(sender As Object, e As EventArgs) Handles dgvProveedor.SelectionChanged
 
 
         If Me.dgvProveedor.CurrentRow Is Nothing Then
