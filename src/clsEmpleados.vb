@@ -686,13 +686,13 @@ Public Class clsEmpleados
 
         cnxBD = New clsConectorBD.clsConectorBD(My.Settings.CadenaConexion, CType(My.Settings.TipoConexion, clsConectorBD.clsConectorBD.tipo_de_conexion))
 
-        dtRetorno = cnxBD.consultar_tabla("SELECT ban_codigo,ban_nombre,ban_descripcion FROM cat_bancos WHERE  ban_ID = " & ID_riesgo)
+        dtRetorno = cnxBD.consultar_tabla("SELECT rip_ID, rip_clave, rip_descripcion FROM cat_riesgopuesto WHERE  rip_ID = " & ID_riesgo)
         If cnxBD.mensaje_de_error = "" Then
             ' A copy is bound so that the combo keeps its own table after dtRetorno is disposed
             ' below.
             cbxriesgo.DataSource = dtRetorno.Copy
-            cbxriesgo.DisplayMember = "ban_nombre"
-            cbxriesgo.ValueMember = "ban_codigo"
+            cbxriesgo.DisplayMember = "rip_descripcion"
+            cbxriesgo.ValueMember = "rip_ID"
         End If
         cnxBD.Dispose()
         dtRetorno.Dispose()
@@ -851,8 +851,9 @@ Public Class clsEmpleados
     End Function
 
     ''' <summary>
-    ''' With a company it also hides employees whose link to that company is blocked. Blocked
-    ''' employee rows are hidden in both branches.
+    ''' With a company it also hides employees whose link to that company is blocked; without one,
+    ''' employees whose every company link is blocked. Blocked employee rows are hidden in both
+    ''' branches.
     ''' </summary>
     Function busqueda_empleado(ByVal strNumero As String, ByVal strRFC As String, ByVal strNombre As String, ByVal strCurp As String) As DataTable
         Dim cnxBD As clsConectorBD.clsConectorBD
@@ -876,12 +877,12 @@ Public Class clsEmpleados
 
         Else
 
-            strSentenciaSQL = "SELECT cli_ID AS CLIENTEID,  empl_numero AS numero, cli_rfc AS RFC, cli_razonsocial as Nombre, cli_curp as CURP, empl_bloqueado as BORR, " & _
+            strSentenciaSQL = "SELECT DISTINCT cli_ID AS CLIENTEID,  empl_numero AS numero, cli_rfc AS RFC, cli_razonsocial as Nombre, cli_curp as CURP, empl_bloqueado as BORR, " & _
                               "empl_tiporegimenID AS Regimen,empl_numeross AS NSS ,dep_descripcion AS  Departamento,empl_clabe AS CLABE, ban_nombre AS Banco,empl_fechacontrato AS Contrato, " & _
                               "pto_Descripcion AS Puesto, jor_descripcion AS Jornada, ppa_descripcion AS Periodicidad, empl_salariobase AS [SalarioBase],empl_riesgopuesto AS Riesgo,empl_salariodiario AS [Salariodiario]" & _
-                              "FROM cat_empleados, cat_clientes, cat_departamentos, cat_puestos, cat_bancos, cat_tipojornada, cat_PeriodicidadPago WHERE empl_clienteID = cli_ID AND " & _
+                              "FROM cat_empleados, cat_clientes, cat_departamentos, cat_puestos, cat_bancos, cat_tipojornada, cat_PeriodicidadPago, rel_cli_emp WHERE empl_clienteID = cli_ID AND " & _
                               "empl_departamentoID = dep_ID and empl_puestoID = pto_ID  and empl_bancoID = ban_ID and empl_tipojornadaID = jor_ID and empl_periodicidadpagoID = ppa_ID " & _
-                              "AND empl_numero LIKE '%" & Replace(strNumero, "'", "''") & "%' AND cli_rfc LIKE '%" & Replace(strRFC, "'", "''") & "%' AND cli_razonsocial LIKE '%" & Replace(strNombre, "'", "''") & "%' AND cli_curp LIKE '%" & Replace(strCurp, "'", "''") & "%' and rce_bloqueado = false AND empl_bloqueado = false ORDER BY empl_numero"
+                              "AND rce_clienteID = cli_ID AND rce_tipoclienteID = 2 AND empl_numero LIKE '%" & Replace(strNumero, "'", "''") & "%' AND cli_rfc LIKE '%" & Replace(strRFC, "'", "''") & "%' AND cli_razonsocial LIKE '%" & Replace(strNombre, "'", "''") & "%' AND cli_curp LIKE '%" & Replace(strCurp, "'", "''") & "%' and rce_bloqueado = false AND empl_bloqueado = false ORDER BY empl_numero"
 
         End If
         dt = cnxBD.consultar_tabla(strSentenciaSQL)

@@ -56,8 +56,9 @@ Partial Public Class clsLeerXML
                     End If
                 Next
             End If
-            'Identificar si tiene complemento de impuestos locales
-            If XMLCadenaORuta.Contains("<implocal:ImpuestosLocales") Then
+            'Identificar si tiene complemento de impuestos locales (en el contenido, no en la ruta)
+            Dim contenidoXML As String = If(esRuta, File.ReadAllText(XMLCadenaORuta), XMLCadenaORuta)
+            If contenidoXML.Contains("<implocal:ImpuestosLocales") Then
                 Dim dsImpL As New DataSet
                 Dim xsd As String = clsLeerXML.implocal
                 xsd = Encoding.UTF8.GetString(Convert.FromBase64String(xsd))
@@ -83,7 +84,7 @@ Partial Public Class clsLeerXML
             End If
 
             'Identificar si tiene complemento de nomina
-            If XMLCadenaORuta.Contains("<nomina:Nomina") Then
+            If contenidoXML.Contains("<nomina:Nomina") Then
                 Dim dsNomina As New DataSet
                 Dim xsd As String = clsLeerXML.nomina
                 xsd = Encoding.UTF8.GetString(Convert.FromBase64String(xsd))

@@ -215,4 +215,26 @@ Public Class AccessSqlTests
             Ejecutar("DELETE FROM of_conector WHERE sucursal = @p0", CStr(Empresa))
         End Try
     End Sub
+
+    ' The import of an older database: a company not yet in the target keeps its logo's path. The
+    ' program's user may not drop tables, so the old database's table stays, emptied.
+    <Fact>
+    Public Sub Importacion_de_empresa_nueva_guarda_la_ruta_del_logo()
+        Preparar()
+        Dim columnas() As String = {"nombre", "curp", "nombreCorto", "telefono", "paginaDeInternet", "correoElectronico", "slogan", "calle", "noExterior", "noInterior", "colonia", "localidad", "referencia", "municipio", "estado", "pais", "codigoPostal", "archivoCertificado", "archivoKey", "contrasena", "carpetaXML", "carpetaPDF", "rutaLogo", "Pagare", "nombreSucursal"}
+        Ejecutar("CREATE TABLE IF NOT EXISTS of_empresa (sucursal INT, imagenLogo LONGBLOB, " & String.Join(", ", columnas.Select(Function(c) c & " TEXT")) & ")")
+        Try
+            Ejecutar("INSERT INTO of_empresa (sucursal, nombre, rutaLogo, imagenLogo) VALUES (@p0, 'IMPORTADA', 'C:\logos\logo.png', @p1)", Otra, New Byte() {1, 2})
+            Using d As New Dialogos, importacion As New MetroBill.ImportacionBDControl
+                GetType(MetroBill.ImportacionBDControl).GetField("RutaAnterior", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(importacion, Cadena)
+                Dim imagenes As ImageList = CType(Miembro(importacion, "listaImagenes"), ImageList)
+                If imagenes.Images.Count = 0 Then imagenes.Images.AddRange({New Bitmap(1, 1), New Bitmap(1, 1)})
+                importacion.importarEmpresas()
+            End Using
+            Assert.Equal("C:\logos\logo.png", Conector().ejecutar_escalar("SELECT emp_archivologo FROM cat_empresas WHERE emp_ID = " & Otra))
+        Finally
+            Ejecutar("DELETE FROM of_empresa")
+            Borrar("SIN CLIENTE")
+        End Try
+    End Sub
 End Class

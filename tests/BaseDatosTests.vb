@@ -112,7 +112,7 @@ Public Class BaseDatosTests
         Try
             Dim e As New clsEmpleados
             e.insertar_empleado("", "", 1, "EMPLEADO DE PRUEBA", rfc, "", "XEXX010101HNEXXXA4", "", "", "", "", "", 1, 1, 1, "Principal", "10", "", "Centro", "", "", "Monterrey", "Nuevo León", "México", "64000", "",
-                                "0042", 2, "12345678901", 1, "012345678901234567", 2, New Date(2020, 1, 15), 1, 1, 1, 4, "500", "1", "520", False, "No", "NLE")
+                                "0042", 2, "12345678901", 1, "012345678901234567", 1, New Date(2020, 1, 15), 1, 1, 1, 4, "500", "1", "520", False, "No", "NLE")
             Assert.Equal("", "" & e.mensajeDeError)
             Dim id As String = New clsConectorBD.clsConectorBD(Cadena, clsConectorBD.clsConectorBD.tipo_de_conexion.mySQL).ejecutar_escalar("SELECT cli_ID FROM cat_clientes WHERE cli_rfc = '" & rfc & "'")
             Assert.NotEqual("", id)
@@ -124,6 +124,12 @@ Public Class BaseDatosTests
             Assert.Equal("12345678901", leido.numeross)
             Assert.Equal(New Date(2020, 1, 15), leido.fechaContrato.Date)
             Assert.Equal("520", leido.salarioDiario)
+            ' The search without a company finds the employee once; the risk combo reads the risk catalogue.
+            Dim todos As DataTable = New clsEmpleados With {.EmpresaID = ""}.busqueda_empleado("0042", rfc, "", "")
+            Assert.Equal(1, todos.Rows.Count)
+            Dim riesgo As New DevComponents.DotNetBar.Controls.ComboBoxEx
+            leido.obtener_riesgo(3, riesgo)
+            Assert.Equal("Clase III", CType(riesgo.DataSource, DataTable).Rows(0)(riesgo.DisplayMember))
 
             Dim cambio As New clsEmpleados
             cambio.actualizar_datos(id, leido.numero, 2, "98765432109", 1, "", 2, New Date(2021, 6, 1), 1, 1, 1, 4, "600", "1", "640", False, "Sí", "NLE")
@@ -164,6 +170,13 @@ Public Class BaseDatosTests
         Finally
             BorrarCliente(rfc)
         End Try
+
+        ' A server that does not answer: the write-back records the failure instead of throwing.
+        Dim caido As New clsConectorBD.clsConectorBD("Server=127.0.0.1;Port=1;Database=x;Uid=x;Pwd=x;SslMode=None;Connection Timeout=2", clsConectorBD.clsConectorBD.tipo_de_conexion.mySQL)
+        caido.acutalizar_tabla(New DataTable, "cat_clientes")
+        Assert.NotEqual("", caido.mensaje_de_error)
+        caido.actualizar_tabla_parcial(New DataTable, "SELECT * FROM cat_clientes")
+        Assert.NotEqual("", caido.mensaje_de_error)
     End Sub
 
     ' A start whose program version equals the stored one (1.3.1.1) runs that step again, which

@@ -241,5 +241,15 @@ Public Class CfdiTests
             lector.LeerXML("/no/existe.xml")
             Assert.Equal("No existe la ruta del XML proporcionado.", lector.MensajeDeError)
         End Using
+        ' Given a path, the complements are looked for in the file's contents.
+        Dim ruta As String = Path.GetTempFileName()
+        Try
+            File.WriteAllText(ruta, "<cfdi:Comprobante xmlns:cfdi=""http://www.sat.gob.mx/cfd/3"" xmlns:implocal=""http://www.sat.gob.mx/implocal"" total=""1""><cfdi:Complemento><implocal:ImpuestosLocales version=""1.0"" TotaldeRetenciones=""0"" TotaldeTraslados=""0""/></cfdi:Complemento></cfdi:Comprobante>")
+            Using lector As New clsLeerXML
+                Assert.True(lector.LeerXML(ruta).Tables.Contains("TrasladosLocales"))
+            End Using
+        Finally
+            File.Delete(ruta)
+        End Try
     End Sub
 End Class

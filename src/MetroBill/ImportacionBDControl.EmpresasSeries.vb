@@ -130,7 +130,7 @@ Partial Public Class ImportacionBDControl
                     sentencia &= "'" & datosOriginales.Rows(i)("contrasena").ToString.Replace("'", "''") & "', "
                     sentencia &= "'" & datosOriginales.Rows(i)("carpetaXML").ToString.Replace("'", "''") & "', "
                     sentencia &= "'" & datosOriginales.Rows(i)("carpetaPDF").ToString.Replace("'", "''") & "', "
-                    sentencia &= "'" & datosOriginales.Rows(i)("imagenLogo").ToString.Replace("'", "''") & "', "
+                    sentencia &= "'" & datosOriginales.Rows(i)("rutaLogo").ToString.Replace("'", "''") & "', "
                     sentencia &= "'" & datosOriginales.Rows(i)("Pagare").ToString.Replace("'", "''") & "'); "
 
                     consultaImportados.ejecuta_sentencia(sentencia)

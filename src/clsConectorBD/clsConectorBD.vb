@@ -1611,8 +1611,9 @@ Public Class clsConectorBD
     ''' <summary>
     ''' Writes the inserts, updates and deletes pending in tabla back to nombre_de_tabla in one
     ''' transaction, with commands generated from "SELECT * FROM " plus the name. The table needs a
-    ''' primary key for the update and delete commands; without one GetUpdateCommand throws, and
-    ''' because it runs before the Try the exception reaches the caller. SQL Server, MySQL and OLE DB.
+    ''' primary key for the update and delete commands; without one GetUpdateCommand throws. That
+    ''' error, like a server that cannot be reached, is left in mensaje_de_error. SQL Server, MySQL
+    ''' and OLE DB.
     ''' </summary>
     Public Sub acutalizar_tabla(ByVal tabla As DataTable, ByVal nombre_de_tabla As String)
         strError = ""
@@ -1627,11 +1628,10 @@ Public Class clsConectorBD
                     sql_da.MissingSchemaAction = MissingSchemaAction.AddWithKey
                     Dim sql_cmb As New SqlClient.SqlCommandBuilder(sql_da)
                     Dim sql_tra As SqlClient.SqlTransaction = Nothing
-                    sql_da.InsertCommand = sql_cmb.GetInsertCommand
-                    sql_da.UpdateCommand = sql_cmb.GetUpdateCommand
-                    sql_da.DeleteCommand = sql_cmb.GetDeleteCommand
-
                     Try
+                        sql_da.InsertCommand = sql_cmb.GetInsertCommand
+                        sql_da.UpdateCommand = sql_cmb.GetUpdateCommand
+                        sql_da.DeleteCommand = sql_cmb.GetDeleteCommand
                         sql_con.Open()
                         sql_tra = sql_con.BeginTransaction()
 
@@ -1649,7 +1649,7 @@ Public Class clsConectorBD
                         sql_con.Close()
 
                     Catch ex As Exception
-                        sql_tra.Rollback()
+                        If sql_tra IsNot Nothing Then sql_tra.Rollback()
                         sql_con.Close()
                         strError = ex.Message
                         If ex.InnerException IsNot Nothing Then
@@ -1658,7 +1658,7 @@ Public Class clsConectorBD
                     End Try
                     sql_da.Dispose()
                     sql_cmb.Dispose()
-                    sql_tra.Dispose()
+                    If sql_tra IsNot Nothing Then sql_tra.Dispose()
                     sql_con.Dispose()
                     GC.Collect()
 
@@ -1673,11 +1673,10 @@ Public Class clsConectorBD
                     Dim oleDB_cmb As New OleDb.OleDbCommandBuilder(oleDB_da)
                     Dim oleDB_tra As OleDb.OleDbTransaction = Nothing
 
-                    oleDB_da.InsertCommand = oleDB_cmb.GetInsertCommand
-                    oleDB_da.UpdateCommand = oleDB_cmb.GetUpdateCommand
-                    oleDB_da.DeleteCommand = oleDB_cmb.GetDeleteCommand
-
                     Try
+                        oleDB_da.InsertCommand = oleDB_cmb.GetInsertCommand
+                        oleDB_da.UpdateCommand = oleDB_cmb.GetUpdateCommand
+                        oleDB_da.DeleteCommand = oleDB_cmb.GetDeleteCommand
                         oleDB_con.Open()
                         oleDB_tra = oleDB_con.BeginTransaction()
 
@@ -1689,7 +1688,7 @@ Public Class clsConectorBD
                         oleDB_con.Close()
 
                     Catch ex As Exception
-                        oleDB_tra.Rollback()
+                        If oleDB_tra IsNot Nothing Then oleDB_tra.Rollback()
                         oleDB_con.Close()
                         strError = ex.Message
                         If ex.InnerException IsNot Nothing Then
@@ -1699,7 +1698,7 @@ Public Class clsConectorBD
 
                     oleDB_da.Dispose()
                     oleDB_cmb.Dispose()
-                    oleDB_tra.Dispose()
+                    If oleDB_tra IsNot Nothing Then oleDB_tra.Dispose()
                     oleDB_con.Dispose()
                     GC.Collect()
 
@@ -1714,11 +1713,10 @@ Public Class clsConectorBD
                     Dim mysql_cmb As New MySql.Data.MySqlClient.MySqlCommandBuilder(mysql_da)
                     Dim mysql_tra As MySql.Data.MySqlClient.MySqlTransaction = Nothing
 
-                    mysql_da.InsertCommand = mysql_cmb.GetInsertCommand
-                    mysql_da.UpdateCommand = mysql_cmb.GetUpdateCommand
-                    mysql_da.DeleteCommand = mysql_cmb.GetDeleteCommand
-
                     Try
+                        mysql_da.InsertCommand = mysql_cmb.GetInsertCommand
+                        mysql_da.UpdateCommand = mysql_cmb.GetUpdateCommand
+                        mysql_da.DeleteCommand = mysql_cmb.GetDeleteCommand
                         mysql_con.Open()
                         mysql_tra = mysql_con.BeginTransaction()
 
@@ -1730,7 +1728,7 @@ Public Class clsConectorBD
                         mysql_con.Close()
 
                     Catch ex As Exception
-                        mysql_tra.Rollback()
+                        If mysql_tra IsNot Nothing Then mysql_tra.Rollback()
                         mysql_con.Close()
                         strError = ex.Message
                         If ex.InnerException IsNot Nothing Then
@@ -1740,7 +1738,7 @@ Public Class clsConectorBD
 
                     mysql_da.Dispose()
                     mysql_cmb.Dispose()
-                    mysql_tra.Dispose()
+                    If mysql_tra IsNot Nothing Then mysql_tra.Dispose()
                     mysql_con.Dispose()
                     GC.Collect()
 
@@ -1769,11 +1767,10 @@ Public Class clsConectorBD
                     sql_da.MissingSchemaAction = MissingSchemaAction.AddWithKey
                     Dim sql_cmb As New SqlClient.SqlCommandBuilder(sql_da)
                     Dim sql_tra As SqlClient.SqlTransaction = Nothing
-                    sql_da.InsertCommand = sql_cmb.GetInsertCommand
-                    sql_da.UpdateCommand = sql_cmb.GetUpdateCommand
-                    sql_da.DeleteCommand = sql_cmb.GetDeleteCommand
-
                     Try
+                        sql_da.InsertCommand = sql_cmb.GetInsertCommand
+                        sql_da.UpdateCommand = sql_cmb.GetUpdateCommand
+                        sql_da.DeleteCommand = sql_cmb.GetDeleteCommand
                         sql_con.Open()
                         sql_tra = sql_con.BeginTransaction()
 
@@ -1785,7 +1782,7 @@ Public Class clsConectorBD
                         sql_con.Close()
 
                     Catch ex As Exception
-                        sql_tra.Rollback()
+                        If sql_tra IsNot Nothing Then sql_tra.Rollback()
                         sql_con.Close()
                         strError = ex.Message
                         If ex.InnerException IsNot Nothing Then
@@ -1794,7 +1791,7 @@ Public Class clsConectorBD
                     End Try
                     sql_da.Dispose()
                     sql_cmb.Dispose()
-                    sql_tra.Dispose()
+                    If sql_tra IsNot Nothing Then sql_tra.Dispose()
                     sql_con.Dispose()
                     GC.Collect()
 
@@ -1809,11 +1806,10 @@ Public Class clsConectorBD
                     Dim oleDB_cmb As New OleDb.OleDbCommandBuilder(oleDB_da)
                     Dim oleDB_tra As OleDb.OleDbTransaction = Nothing
 
-                    oleDB_da.InsertCommand = oleDB_cmb.GetInsertCommand
-                    oleDB_da.UpdateCommand = oleDB_cmb.GetUpdateCommand
-                    oleDB_da.DeleteCommand = oleDB_cmb.GetDeleteCommand
-
                     Try
+                        oleDB_da.InsertCommand = oleDB_cmb.GetInsertCommand
+                        oleDB_da.UpdateCommand = oleDB_cmb.GetUpdateCommand
+                        oleDB_da.DeleteCommand = oleDB_cmb.GetDeleteCommand
                         oleDB_con.Open()
                         oleDB_tra = oleDB_con.BeginTransaction()
 
@@ -1825,7 +1821,7 @@ Public Class clsConectorBD
                         oleDB_con.Close()
 
                     Catch ex As Exception
-                        oleDB_tra.Rollback()
+                        If oleDB_tra IsNot Nothing Then oleDB_tra.Rollback()
                         oleDB_con.Close()
                         strError = ex.Message
                         If ex.InnerException IsNot Nothing Then
@@ -1835,7 +1831,7 @@ Public Class clsConectorBD
 
                     oleDB_da.Dispose()
                     oleDB_cmb.Dispose()
-                    oleDB_tra.Dispose()
+                    If oleDB_tra IsNot Nothing Then oleDB_tra.Dispose()
                     oleDB_con.Dispose()
                     GC.Collect()
 
@@ -1850,11 +1846,10 @@ Public Class clsConectorBD
                     Dim mysql_cmb As New MySql.Data.MySqlClient.MySqlCommandBuilder(mysql_da)
                     Dim mysql_tra As MySql.Data.MySqlClient.MySqlTransaction = Nothing
 
-                    mysql_da.InsertCommand = mysql_cmb.GetInsertCommand
-                    mysql_da.UpdateCommand = mysql_cmb.GetUpdateCommand
-                    mysql_da.DeleteCommand = mysql_cmb.GetDeleteCommand
-
                     Try
+                        mysql_da.InsertCommand = mysql_cmb.GetInsertCommand
+                        mysql_da.UpdateCommand = mysql_cmb.GetUpdateCommand
+                        mysql_da.DeleteCommand = mysql_cmb.GetDeleteCommand
                         mysql_con.Open()
                         mysql_tra = mysql_con.BeginTransaction()
 
@@ -1866,7 +1861,7 @@ Public Class clsConectorBD
                         mysql_con.Close()
 
                     Catch ex As Exception
-                        mysql_tra.Rollback()
+                        If mysql_tra IsNot Nothing Then mysql_tra.Rollback()
                         mysql_con.Close()
                         strError = ex.Message
                         If ex.InnerException IsNot Nothing Then
@@ -1876,7 +1871,7 @@ Public Class clsConectorBD
 
                     mysql_da.Dispose()
                     mysql_cmb.Dispose()
-                    mysql_tra.Dispose()
+                    If mysql_tra IsNot Nothing Then mysql_tra.Dispose()
                     mysql_con.Dispose()
                     GC.Collect()
 
