@@ -218,9 +218,7 @@ Public Class frmconsumoCombustible
             MessageBoxes.Show("El Número de Cuenta no puede estar vacío", "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return False
         Else
-            ' The account box goes into strIdentificador, and the identifier box goes into
-            ' strNumeroCuenta at 926. Genera_Cadena writes them in those positions.
-            strIdentificador = txtNumCuenta.Text
+            strNumeroCuenta = txtNumCuenta.Text
         End If
 
         'Validar RFC Receptor
@@ -284,7 +282,7 @@ Public Class frmconsumoCombustible
             MessageBoxes.Show("El campo de Identificador no puede ir vacío", "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Return False
         Else
-            strNumeroCuenta = txtIdentificador.Text
+            strIdentificador = txtIdentificador.Text
         End If
 
         'Validar tasa

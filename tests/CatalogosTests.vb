@@ -39,17 +39,29 @@ Public Class CatalogosTests
         ' The panel takes its currency symbol from the culture's region, as on the users' machines.
         Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
+        Dim empresa As Object = 0
         Try
             Using d As New Dialogos
                 Dim panel As New MetroBill.FacturaControl
-                Dim xml As New RVCFDI.GeneraCFDI
+                Dim xml As New RVCFDI.GeneraCFDI With {.Decimales = 4}
+                ' With the retail complement (reached with a valid certificate), the discount
+                ' percentage is written as the number the discount dialog holds.
+                Dim detallista As New frmDetallista, descuento As New frmDescuento
+                GetType(frmDetallista).GetField("strcadenaOriginal", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(detallista, "INVOICE||P1|2024-01-31|R1|2024-01-31|7500000000001||7500000000002|N1")
+                PantallasTests.Campo(descuento, "txtPorcentaje").Text = "12.3456"
+                GetType(MetroBill.FacturaControl).GetField("_frmDescuento", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(panel, descuento)
+                panel.Complemento.Add("Detallista", detallista)
                 Using PantallasTests.Mostrar(panel)
+                    empresa = CType(PantallasTests.Campo(panel, "cbxEmpresa"), ComboBox).SelectedValue
+                    Ejecutar("INSERT INTO cat_certificados (cer_empresaID, cer_base64certificado, cer_base64llaveprivada) VALUES (@p0, @p1, @p1)", empresa, CsdPrueba.Principal.CerBase64)
                     panel.Configurar_CFDI(xml, New clsEvlaFen)
                 End Using
                 Assert.Contains("Moneda=""MXN""", xml.Xml)
+                Assert.Contains("percentage>12.3456<", xml.Xml)
             End Using
         Finally
             Threading.Thread.CurrentThread.CurrentCulture = cultura
+            Ejecutar("DELETE FROM cat_certificados WHERE cer_empresaID = @p0 AND cer_base64certificado = @p1", empresa, CsdPrueba.Principal.CerBase64)
         End Try
     End Sub
 End Class

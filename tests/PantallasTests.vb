@@ -280,6 +280,23 @@ Public Class PantallasTests
                         .Cells("VALOR").Value = 50
                         .Cells("TASA").Value = 16
                     End With
+                    ' The time picker holds the time of day on opening and from an imported fecha; Enter
+                    ' adds a line to the description only in its cell, not in another field or with no
+                    ' current row.
+                    Dim hora As DevComponents.Editors.DateTimeAdv.DateTimeInput = CType(Campo(panel, "dtpHora"), DevComponents.Editors.DateTimeAdv.DateTimeInput)
+                    Assert.NotEqual(Date.MinValue, hora.Value)
+                    Dim tecla As Reflection.MethodInfo = GetType(MetroBill.FacturaEntradaControl).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                    grid.CurrentCell = grid.Rows(0).Cells("DESCRIPCION")
+                    Campo(panel, "txtFolio").Focus()
+                    tecla.Invoke(panel, {New Message, Keys.Enter})
+                    grid.CurrentCell = Nothing
+                    tecla.Invoke(panel, {New Message, Keys.Enter})
+                    Assert.Equal("PAPEL", grid.Rows(0).Cells("DESCRIPCION").Value)
+                    Dim cfdi As New DataTable
+                    cfdi.Columns.Add("fecha")
+                    cfdi.Rows.Add("2024-01-31T10:20:30")
+                    panel.GetType().GetMethod("xml_cargar_cfdi", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(panel, {cfdi})
+                    Assert.Equal(New Date(2024, 1, 31, 10, 20, 30), CType(Campo(panel, "dtpFecha"), DevComponents.Editors.DateTimeAdv.DateTimeInput).Value + hora.Value.TimeOfDay)
                     CType(Campo(panel, "btnProveedor"), Button).PerformClick()
                     Assert.Equal(rfc, Campo(panel, "txtRFCProveedor").Text)
                     Assert.True(panel.Guardar(), d.Todo)
@@ -352,6 +369,8 @@ Public Class PantallasTests
                 CType(Campo(forma, "btAceptar"), Button).PerformClick()
                 Assert.True(forma._cadenaOriginal IsNot Nothing, d.Todo)
                 Assert.Equal(fecha.ToString("yyyy-MM-ddTHH:mm:ss"), forma._cadenaOriginal.Split("|"c)(6))
+                ' The account number and the identifier each in its own place.
+                Assert.Equal({"1234", "55"}, {forma._cadenaOriginal.Split("|"c)(2), forma._cadenaOriginal.Split("|"c)(5)})
             End Using
         Finally
             Threading.Thread.CurrentThread.CurrentCulture = cultura

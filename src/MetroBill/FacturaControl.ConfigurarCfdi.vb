@@ -278,9 +278,7 @@ Partial Public Class FacturaControl
                 obj_Xml.agregarDeliveryNote(_Divisas(4), _Divisas(5))
                 obj_Xml.agregarBuyer(_Divisas(6), _Divisas(7))
                 obj_Xml.agregarSeller(_Divisas(8), "SELLER_ASSIGNED_IDENTIFIER_FOR_A_PARTY", _Divisas(9))
-                ' The discount percentage is formatted with 2 decimals in the current culture's
-                ' currency format.
-                obj_Xml.agregarAllowanceCharge("ALLOWANCE_GLOBAL", "OFF_INVOICE", "", "AJ", "INVOICE_VALUE", FormatCurrency(_frmDescuento.txtPorcentaje.Text, 2))
+                obj_Xml.agregarAllowanceCharge("ALLOWANCE_GLOBAL", "OFF_INVOICE", "", "AJ", "INVOICE_VALUE", CDbl(_frmDescuento.txtPorcentaje.Text))
 
                 ' The loop stops before the new-row placeholder (if adding rows is on), and x is the
                 ' zero-based line number.

@@ -280,7 +280,7 @@ Partial Class FacturaControl33
             obj_Xml.agregarDeliveryNote(Arreglo(4), Arreglo(5))
             obj_Xml.agregarBuyer(Arreglo(6), Arreglo(7))
             obj_Xml.agregarSeller(Arreglo(8), "SELLER_ASSIGNED_IDENTIFIER_FOR_A_PARTY", Arreglo(9))
-            obj_Xml.agregarAllowanceCharge("ALLOWANCE_GLOBAL", "OFF_INVOICE", "", "AJ", "INVOICE_VALUE", CDbl(FormatCurrency(_frmDescuento.txtPorcentaje.Text, 2)))
+            obj_Xml.agregarAllowanceCharge("ALLOWANCE_GLOBAL", "OFF_INVOICE", "", "AJ", "INVOICE_VALUE", CDbl(_frmDescuento.txtPorcentaje.Text))
 
             For I As Integer = 0 To dgvProductos.Rows.Count - 2
                 With dgvProductos.Rows(I)

@@ -280,7 +280,7 @@ Partial Public Class FacturaEntradaControl
                 Dim _fecha() As String = fecha.Split("T"c)
 
                 dtpFecha.Value = CDate(_fecha(0).ToString())
-                dtpHora.Value = CDate(_fecha(1).ToString())
+                dtpHora.Value = CDate(_fecha(0) & " " & _fecha(1))
             End If
 
             'Subtotal
@@ -476,10 +476,10 @@ Partial Public Class FacturaEntradaControl
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
         Select Case keyData
             Case Keys.Enter
-                ' Enter in any item row except the last (placeholder) row adds a line break to
-                ' DESCRIPCION and reopens editing. The key is consumed by returning True, and
-                ' failures writing DESCRIPCION are ignored.
-                If dgvProductos.CurrentRow.Index + 1 <> dgvProductos.RowCount Then
+                ' Enter in the DESCRIPCION cell of the grid, in any item row except the last
+                ' (placeholder) row, adds a line break to DESCRIPCION and reopens editing. The key
+                ' is consumed by returning True, and failures writing DESCRIPCION are ignored.
+                If dgvProductos.ContainsFocus AndAlso dgvProductos.CurrentCell IsNot Nothing AndAlso dgvProductos.CurrentCell.OwningColumn Is DESCRIPCION AndAlso dgvProductos.CurrentRow.Index + 1 <> dgvProductos.RowCount Then
                     dgvProductos.EndEdit()
 
                     Try
@@ -493,7 +493,7 @@ Partial Public Class FacturaEntradaControl
                 Return MyBase.ProcessCmdKey(msg, keyData)
         End Select
 
-        ' Enter on the last row returns False without base processing.
+        ' Enter anywhere else, or on the last row, returns False without base processing.
         Return False
     End Function
 

@@ -63,7 +63,7 @@ Partial Public Class FacturaEntradaControl
         _estaLlenando = False
         ' Built from the short date string, so the date carries no time of day.
         dtpFecha.Value = Now.ToShortDateString
-        dtpHora.Value = Now.ToLongTimeString
+        dtpHora.Value = Now
         cbxTipoComprobante.SelectedIndex = 0
         LeeEmpresa()
         empresas.Dispose()
