@@ -281,7 +281,7 @@ Public Class PantallasTests
                         .Cells("TASA").Value = 16
                     End With
                     ' The time picker holds the time of day on opening and from an imported fecha; Enter
-                    ' adds a line to the description only in its cell, not in another field or with no
+                    ' adds a line to the description only from the grid, not from another field or with no
                     ' current row.
                     Dim hora As DevComponents.Editors.DateTimeAdv.DateTimeInput = CType(Campo(panel, "dtpHora"), DevComponents.Editors.DateTimeAdv.DateTimeInput)
                     Assert.NotEqual(Date.MinValue, hora.Value)

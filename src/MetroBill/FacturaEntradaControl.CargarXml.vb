@@ -476,10 +476,10 @@ Partial Public Class FacturaEntradaControl
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
         Select Case keyData
             Case Keys.Enter
-                ' Enter in the DESCRIPCION cell of the grid, in any item row except the last
-                ' (placeholder) row, adds a line break to DESCRIPCION and reopens editing. The key
-                ' is consumed by returning True, and failures writing DESCRIPCION are ignored.
-                If dgvProductos.ContainsFocus AndAlso dgvProductos.CurrentCell IsNot Nothing AndAlso dgvProductos.CurrentCell.OwningColumn Is DESCRIPCION AndAlso dgvProductos.CurrentRow.Index + 1 <> dgvProductos.RowCount Then
+                ' Enter in the grid, in any item row except the last (placeholder) row, adds a line
+                ' break to DESCRIPCION and reopens editing. The key is consumed by returning True,
+                ' and failures writing DESCRIPCION are ignored.
+                If dgvProductos.ContainsFocus AndAlso dgvProductos.CurrentRow IsNot Nothing AndAlso dgvProductos.CurrentRow.Index + 1 <> dgvProductos.RowCount Then
                     dgvProductos.EndEdit()
 
                     Try
