@@ -177,10 +177,11 @@ Partial Public Class CartaPorteControl
         End If
         Dim total As Double = 0.0
 
-        ' The last grid row is left out. With AllowUserToAddRows that row is the empty new-record
-        ' row. An empty grid adds no concepts.
-        For i As Integer = 0 To Me.dgvConceptos.RowCount - 2
+        ' The empty new-record row is left out (the RC version's cap removes it). An empty grid
+        ' adds no concepts.
+        For i As Integer = 0 To Me.dgvConceptos.RowCount - 1
             Dim row As DataGridViewRow = Me.dgvConceptos.Rows(i)
+            If row.IsNewRow Then Continue For
             obj.agregarConcepto(1, "No aplica", "", row.Cells("ColConcepto").FormattedValue.ToString().Limpiar, row.Cells("ColImporte").FormattedValue, row.Cells("ColImporte").FormattedValue, "")
 
 
@@ -200,9 +201,10 @@ Partial Public Class CartaPorteControl
 
         claseComprobante.agrega_cartaporte(Me.txtRFCDestinatario.Text, Me.txtNombreDestinatario.Text, Me.txtDireccion.Text, Me.txtTelefonoDestinatario.Text, Me.txtServicio.Text, Me.txtFracc.Text, Me.txtClase.Text, Me.txtCuotaTonelada.Text, Me.txtValorDesc.Text, Me.txtOperador.Text, "", Me.txtDestino.Text)
 
-        ' The last row is skipped here for the same reason as in the concepts grid.
-        For i As Integer = 0 To Me.dgvInformacion.RowCount - 2
+        ' The new-record row is skipped here as in the concepts grid.
+        For i As Integer = 0 To Me.dgvInformacion.RowCount - 1
             Dim row As DataGridViewRow = Me.dgvInformacion.Rows(i)
+            If row.IsNewRow Then Continue For
 
 
             claseComprobante.agregar_detcartaporte(row.Cells("Numero").FormattedValue.ToString(), row.Cells("Embalaje").FormattedValue.ToString(), row.Cells("Contenido").FormattedValue.ToString(), row.Cells("Peso").FormattedValue.ToString(), row.Cells("M3").FormattedValue.ToString(), row.Cells("Pesto_Estimado").FormattedValue.ToString())

@@ -12,9 +12,9 @@ Partial Public Class CartaPorteControl
         Dim esFactura As Boolean = False
         Dim Total As Double = 0
         'Calcula el total de la factura
-        For i As Integer = 0 To (dgvConceptos.RowCount - 2)
+        For i As Integer = 0 To (dgvConceptos.RowCount - 1)
             With dgvConceptos.Rows(i)
-                If Not .IsNewRow Then
+                If Not .IsNewRow AndAlso .Cells("ColImporte").FormattedValue.ToString <> "" Then
                     ' Only rows whose concept text is exactly "FLETE" count toward the withholding
                     ' base. Matching is case-sensitive and needs no surrounding spaces.
                     If .Cells("ColConcepto").FormattedValue.ToString = "FLETE" Then
@@ -32,8 +32,9 @@ Partial Public Class CartaPorteControl
         Next
 
         'omitir el redondeo matematico
-        For i As Integer = 0 To (dgvConceptos.RowCount - 2)
+        For i As Integer = 0 To (dgvConceptos.RowCount - 1)
             With dgvConceptos.Rows(i)
+                If .IsNewRow OrElse .Cells("ColImporte").FormattedValue.ToString = "" Then Continue For
                 ' Each amount is rewritten as currency text with NumDecimales decimals. This runs
                 ' after the sums, so the totals above come from the values as they were before
                 ' this rewrite.
@@ -92,14 +93,15 @@ Partial Public Class CartaPorteControl
 
 
         'validacion de conceptos
-        If dgvConceptos.RowCount <= 1 Then
+        If dgvConceptos.RowCount <= If(dgvConceptos.AllowUserToAddRows, 1, 0) Then
             MessageBoxes.Show("No ha introducido ningún concepto", "Sin articulos", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return False
         End If
 
         'valida articulos de la grilla 
-        For i As Integer = 0 To (dgvConceptos.RowCount - 2)
+        For i As Integer = 0 To (dgvConceptos.RowCount - 1)
             With dgvConceptos.Rows(i)
+                If .IsNewRow Then Continue For
                 If "".Equals(.Cells("ColConcepto").Value) Or .Cells("ColConcepto").Value Is Nothing Then
                     MessageBoxes.Show("El concepto es obligatorio" & vbNewLine & _
                                     "El concepto #" & i + 1 & " no tiene descripción", "Información faltante", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -181,6 +183,7 @@ Partial Public Class CartaPorteControl
                           MessageBoxIcon.Information)
 
             txtRFCDestinatario.Select()
+            Return False
         End If
 
         If txtNombreDestinatario.Text.Trim = "" Then
@@ -248,6 +251,16 @@ Partial Public Class CartaPorteControl
             valor_numerico = CDbl(cadena_numero.Replace("$", ""))
         End If
 
+        ' Validación de signo
+        If es_positivo Then
+            If valor_numerico < 0 Then Return False
+        End If
+
+        ' Validación de mayor a cero
+        If mayor_cero Then
+            If valor_numerico <= 0 Then Return False
+        End If
+
         ' Validación para porcentes
         If menor_cien Then
             ' Percent mode rejects 100 and anything above.
@@ -306,9 +319,10 @@ Partial Public Class CartaPorteControl
 
             pdf.agregar_CartaPorte_Enc(txtRFCDestinatario.Text, txtNombreDestinatario.Text, txtDireccion.Text, txtTelefonoDestinatario.Text, txtServicio.Text, txtFracc.Text, txtClase.Text, txtCuotaTonelada.Text, txtValorDesc.Text, txtOperador.Text, "", txtDestino.Text, txtObservacion.Text)
             With dgvInformacion
-                ' RowCount - 2 skips the trailing new-entry row.
-                For i As Integer = 0 To (.RowCount - 2)
+                ' The trailing new-entry row is skipped (the RC version's cap removes it).
+                For i As Integer = 0 To (.RowCount - 1)
                     With .Rows(i)
+                        If .IsNewRow Then Continue For
                         pdf.agregar_CartaPorte_Det(.Cells("Numero").FormattedValue.ToString, .Cells("Embalaje").FormattedValue.ToString, .Cells("Contenido").FormattedValue.ToString, .Cells("Peso").FormattedValue.ToString, .Cells("M3").FormattedValue.ToString, .Cells("Pesto_Estimado").FormattedValue.ToString)
                     End With
                 Next

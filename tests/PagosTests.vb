@@ -124,17 +124,24 @@ Public Class PagosTests
                     grid.Rows.Add()
                     grid.Rows(0).Cells("ColConcepto").Value = "FLETE"
                     grid.Rows(0).Cells("ColImporte").Value = "1000"
-                    PantallasTests.Campo(panel, "txtRFCDestinatario").Text = destino
                     PantallasTests.Campo(panel, "txtNombreDestinatario").Text = "DESTINATARIO NUEVO"
                     PantallasTests.Campo(panel, "txtTelefonoDestinatario").Text = "8181818181"
                     PantallasTests.Campo(panel, "txtDireccion").Text = "Calle Uno 5, Monterrey"
-                    CType(PantallasTests.Campo(panel, "btnVistaPreeliminar"), Button).PerformClick()
+                    ' A recipient RFC of the wrong shape (marked when left) stops the check and is not stored.
+                    Dim destinatario As Control = PantallasTests.Campo(panel, "txtRFCDestinatario")
+                    Dim validado As Reflection.MethodInfo = GetType(Control).GetMethod("OnValidated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                    For Each texto As String In {destino & "9", destino}
+                        destinatario.Text = texto
+                        validado.Invoke(destinatario, {EventArgs.Empty})
+                        CType(PantallasTests.Campo(panel, "btnVistaPreeliminar"), Button).PerformClick()
+                    Next
+                    Assert.True(d.Vistos.Any(Function(v) v.StartsWith("RFC destinatario incorrecto")), d.Todo)
                 End Using
                 Dim busqueda As New frmDestinatarioBusqueda
                 busqueda.BuscarDestinatario()
                 Dim lista As DataTable = CType(CType(PantallasTests.Campo(busqueda, "dgvBusqueda"), DataGridView).DataSource, DataTable)
                 Dim hallado As DataRow() = lista.Select("RFC = '" & destino & "'")
-                Assert.True(hallado.Length = 1, d.Todo)
+                Assert.True(hallado.Length = 1 AndAlso lista.Select("RFC = '" & destino & "9'").Length = 0, d.Todo)
                 Assert.True(d.Errores.Count = 0, d.Todo)
                 Assert.Equal("DESTINATARIO NUEVO", hallado(0)("NOMBRE"))
                 Assert.Equal("Calle Uno 5, Monterrey", hallado(0)("DIRECCION"))
@@ -142,9 +149,54 @@ Public Class PagosTests
             End Using
         Finally
             Threading.Thread.CurrentThread.CurrentCulture = cultura
-            Ejecutar("DELETE FROM cat_destinatarios WHERE dest_rfc = @p0", destino)
+            Ejecutar("DELETE FROM cat_destinatarios WHERE dest_rfc IN (@p0, @p1)", destino, destino & "9")
             BaseDatosTests.BorrarCliente(rfc)
             If sinPeso Then Ejecutar("DELETE FROM cat_monedas WHERE mon_ID = 1")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Carta Porte's concepts in the free edition: a negative amount is refused, the grid capped at
+    ''' two rows (its new row gone) counts its last concept, also when one is left, and an emptied
+    ''' amount neither breaks the totals nor passes the check.
+    ''' </summary>
+    <Fact>
+    Public Sub Conceptos_de_carta_porte_en_la_rejilla_limitada()
+        Preparar()
+        Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-MX")
+        Try
+            Using d As New Dialogos
+                Dim panel As New CartaPorteControl
+                Using PantallasTests.Mostrar(panel)
+                    Dim grid As DataGridView = CType(PantallasTests.Campo(panel, "dgvConceptos"), DataGridView)
+                    Dim subtotal As Control = PantallasTests.Campo(panel, "txtSubtotal")
+                    For Each importe As String In {"100", "50"}
+                        Dim fila As DataGridViewRow = grid.Rows(grid.Rows.Add())
+                        fila.Cells("ColConcepto").Value = "FLETE"
+                        fila.Cells("ColImporte").Value = importe
+                    Next
+                    grid.CurrentCell = grid.Rows(0).Cells("ColImporte")
+                    grid.BeginEdit(True)
+                    grid.EditingControl.Text = "-5"
+                    grid.CurrentCell = grid.Rows(1).Cells("ColImporte")
+                    Assert.Equal(0, grid.CurrentCell.RowIndex)
+                    grid.CancelEdit()
+                    Assert.False(grid.AllowUserToAddRows)
+                    grid.Rows(1).Cells("ColImporte").Value = "60"
+                    Assert.Equal("$160.00", subtotal.Text)
+                    grid.Rows(1).Cells("ColImporte").Value = ""
+                    Assert.Equal("$100.00", subtotal.Text)
+                    CType(PantallasTests.Campo(panel, "btnVistaPreeliminar"), Button).PerformClick()
+                    Assert.True(d.Vistos.Any(Function(v) v.Contains("no tiene importe")), d.Todo)
+                    ' Its one concept left still counts as one.
+                    grid.Rows.RemoveAt(1)
+                    CType(PantallasTests.Campo(panel, "btnVistaPreeliminar"), Button).PerformClick()
+                    Assert.False(d.Vistos.Any(Function(v) v.StartsWith("Sin articulos")), d.Todo)
+                End Using
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
         End Try
     End Sub
 End Class
