@@ -256,11 +256,6 @@ Partial Public Class CartaPorteControl
             If valor_numerico < 0 Then Return False
         End If
 
-        ' Validación de mayor a cero
-        If mayor_cero Then
-            If valor_numerico <= 0 Then Return False
-        End If
-
         ' Validación para porcentes
         If menor_cien Then
             ' Percent mode rejects 100 and anything above.
