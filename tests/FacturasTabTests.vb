@@ -140,6 +140,44 @@ Public Class FacturasTabTests
         End Try
     End Sub
 
+    ''' <summary>A double-click on the grid where its current cell is.</summary>
+    Private Shared Sub DobleClic(ByVal grid As DataGridView)
+        GetType(DataGridView).GetMethod("OnMouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0)})
+    End Sub
+
+    ' A double-click on an empty list, or on a payment cell without a value, does nothing; the
+    ' preview with no row selected leaves the window ready for the next one.
+    <Fact>
+    Public Sub Listas_sin_seleccion_ni_pago_no_fallan()
+        Preparar()
+        Dim rfc As String = BaseDatosTests.RfcNuevo("SIN")
+        Try
+            Using d As New Dialogos
+                Using ventana As New MetroBill.frmPrincipal
+                    Abrir(ventana, d)
+                    Dim grid As DataGridView = Buscar(ventana, rfc, 0, d)
+                    DobleClic(grid)
+                    Factura(CType(Miembro(ventana, "cbxEmpresa"), ComboBox).SelectedValue, Cliente(rfc, "CLIENTE SIN PAGO"), rfc, "1")
+                    Pulsar(Miembro(ventana, "bbFacturaBusqueda"))
+                    Assert.True(1 = grid.Rows.Count, d.Todo)
+                    CType(grid.DataSource, DataTable).Rows(0)("pago") = DBNull.Value
+                    grid.CurrentCell = grid.Rows(0).Cells("pago")
+                    DobleClic(grid)
+                    grid.ClearSelection()
+                    Pulsar(Miembro(ventana, "bbFacturaVisualizar"))
+                    Assert.False(CBool(Miembro(ventana, "_estaLlenando")))
+                    CType(Miembro(ventana, "tabEntradas"), DevComponents.DotNetBar.Metro.MetroTabItem).Select()
+                    Application.DoEvents()
+                    CType(Miembro(ventana, "txtRFCEnt"), Control).Text = rfc
+                    DobleClic(CType(Miembro(ventana, "dgvComprobantesEnt"), DataGridView))
+                    Assert.True(d.Errores.Count = 0, d.Todo)
+                End Using
+            End Using
+        Finally
+            Borrar(rfc)
+        End Try
+    End Sub
+
     ' "Encinas" merges the clients that share an RFC into the first of them: their invoices stay
     ' in the list, under the client kept.
     <Fact>

@@ -117,6 +117,59 @@ Public Class ManejadoresTests
         End Try
     End Sub
 
+    ' Without the block right (the button's Tag), ticking the one-company filter leaves the
+    ' client and employee block buttons off.
+    <Fact>
+    Public Sub Filtro_de_empresa_no_habilita_bloquear_sin_permiso()
+        Preparar()
+        Using d As New Dialogos
+            Using ventana As New MetroBill.frmPrincipal
+                Abrir(ventana, d)
+                For Each par As String() In {({"bbClienteBloquear", "chbEmpresaCli"}), ({"bbEmpleadoBloquear", "chbEmpresaEmp"})}
+                    Dim boton As DevComponents.DotNetBar.BaseItem = CType(Miembro(ventana, par(0)), DevComponents.DotNetBar.BaseItem)
+                    boton.Tag = False
+                    CType(Miembro(ventana, par(1)), CheckBox).Checked = False
+                    CType(Miembro(ventana, par(1)), CheckBox).Checked = True
+                    Assert.False(boton.Enabled, par(0))
+                Next
+            End Using
+        End Using
+    End Sub
+
+    ' The companies tab keeps the selected company, and its screen offset as far as it can, when a
+    ' search brings it up nearer the top than it was shown. Once it is gone the refresh selects no
+    ' row (on .NET), and "Editar" then does nothing.
+    <Fact>
+    Public Sub Empresa_seleccionada_se_conserva_o_se_pierde_al_buscar_de_nuevo()
+        Preparar()
+        Try
+            For Each id As Integer In {9201, 9202, 9203}
+                Ejecutar("INSERT INTO cat_empresas (emp_ID, emp_nombre) VALUES (@p0, 'EMPRESA DE LISTA')", id)
+            Next
+            Using d As New Dialogos
+                Using ventana As New MetroBill.frmPrincipal
+                    Abrir(ventana, d)
+                    CType(Miembro(ventana, "tabEmpresas"), DevComponents.DotNetBar.Metro.MetroTabItem).Select()
+                    Application.DoEvents()
+                    Pulsar(Miembro(ventana, "bbEmpresaBuscar"))
+                    Dim grid As DataGridView = CType(Miembro(ventana, "dgvEmpresa"), DataGridView)
+                    grid.CurrentCell = grid.Rows(grid.Rows.Count - 1).Cells("CODSUCURSAL")
+                    Ejecutar("DELETE FROM cat_empresas WHERE emp_ID IN (9201, 9202)")
+                    Pulsar(Miembro(ventana, "bbEmpresaBuscar"))
+                    Assert.Equal("9203", grid.SelectedRows(0).Cells("CODSUCURSAL").Value.ToString)
+                    Assert.Equal(0, grid.FirstDisplayedScrollingRowIndex)
+                    Ejecutar("DELETE FROM cat_empresas WHERE emp_ID = 9203")
+                    Pulsar(Miembro(ventana, "bbEmpresaBuscar"))
+                    grid.ClearSelection()
+                    Pulsar(Miembro(ventana, "bbEmpresaEditar"))
+                    Assert.True(Miembro(ventana, "_EnterpriseControl") Is Nothing AndAlso d.Errores.Count = 0, d.Todo)
+                End Using
+            End Using
+        Finally
+            Ejecutar("DELETE FROM cat_empresas WHERE emp_ID IN (9201, 9202, 9203)")
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Proveedor_se_bloquea_y_desbloquea_desde_su_pestana()
         Preparar()

@@ -10,12 +10,15 @@ Partial Public Class frmPrincipal
     Private Sub dgvComprobantes_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvComprobantes.MouseDoubleClick
 
         ' A double-click on the "pago" column toggles the proof of payment. A double-click on any
-        ' other column opens the selected invoice instead.
+        ' other column opens the selected invoice instead. Without a current cell or a selected
+        ' row (an empty list) it does nothing.
+        If dgvComprobantes.CurrentCell Is Nothing OrElse dgvComprobantes.SelectedRows.Count = 0 Then
+            Return
+        End If
         If dgvComprobantes.CurrentCell.OwningColumn.Name = "pago" Then 'Si se da clic en la columna de pago
 
-            ' SelectedRows(0) assumes at least one row is selected. A DBNull payment cell is
-            ' ignored.
-            If Not IsDBNull(dgvComprobantes.Rows(dgvComprobantes.SelectedRows(0).Index).Cells("pago").FormattedValue) Then
+            ' A DBNull payment cell is ignored.
+            If Not IsDBNull(dgvComprobantes.Rows(dgvComprobantes.SelectedRows(0).Index).Cells("pago").Value) Then
                 Dim pagado = CBool(dgvComprobantes.SelectedRows(0).Cells("pago").Value) 'Obtengo si esta seleccionado o no
 
                 If pagado = False Then 'Si no esta checkeado
@@ -56,8 +59,6 @@ Partial Public Class frmPrincipal
             End If
         Else
 
-            ' SelectedRows(0) requires a selected row. Without one, this line throws before the
-            ' check is reached.
             If dgvComprobantes.SelectedRows(0).Index >= 0 Then
 
                 Visualizar()

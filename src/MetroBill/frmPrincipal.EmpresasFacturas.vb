@@ -70,8 +70,13 @@ Partial Public Class frmPrincipal
                     If row.Cells("CODSUCURSAL").Value.ToString = codigo Then
                         row.Selected = True
                         ' Keeps the row at the same screen offset; with renglon 4 and the row now
-                        ' at index 15, row 11 becomes the top row.
-                        dgvEmpresa.FirstDisplayedScrollingRowIndex = row.Index - renglon
+                        ' at index 15, row 11 becomes the top row. A row nearer the top than
+                        ' renglon just scrolls to 0.
+                        If row.Index > renglon Then
+                            dgvEmpresa.FirstDisplayedScrollingRowIndex = row.Index - renglon
+                        Else
+                            dgvEmpresa.FirstDisplayedScrollingRowIndex = 0
+                        End If
                     End If
                 Next
             End If
@@ -88,9 +93,9 @@ Partial Public Class frmPrincipal
     ''' <remarks></remarks>
     Private Sub editarEmpresaButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgvEmpresa.DoubleClick, bbEmpresaEditar.Click
         ' The grid double-click also lands here, so Enabled blocks the panel when there are no
-        ' rows or no permission. Disabling the button at once stops a second click from opening
-        ' another panel.
-        If bbEmpresaEditar.Enabled Then
+        ' rows or no permission, and a click from the grid or button needs a selected row.
+        ' Disabling the button at once stops a second click from opening another panel.
+        If bbEmpresaEditar.Enabled And (sender Is Nothing OrElse dgvEmpresa.SelectedRows.Count > 0) Then
 
             bbEmpresaEditar.Enabled = False
 

@@ -88,68 +88,71 @@ Partial Public Class frmPrincipal
             ' start a search and a second call does not run.
             _estaLlenando = True
             Dim rutaPDF As String
-            If dgvComprobantesEnt.RowCount > 0 Then
-                Dim ComprobanteEnt As DataGridViewRow = dgvComprobantesEnt.Rows(dgvComprobantesEnt.SelectedRows(0).Index)
-                If IsDBNull(ComprobanteEnt.Cells("uuidEnt").Value) = False Then
-                    Using comprobante_tic As New clsEvlaFen()
-                        Using gce As New clsEmpresas()
-                            gce.obtener_datos(CInt(cbxEmpresaEnt.SelectedValue))
-                            _carpetaPDF = gce.carpetapdf
+            Try
+                If dgvComprobantesEnt.SelectedRows.Count > 0 Then
+                    Dim ComprobanteEnt As DataGridViewRow = dgvComprobantesEnt.Rows(dgvComprobantesEnt.SelectedRows(0).Index)
+                    If IsDBNull(ComprobanteEnt.Cells("uuidEnt").Value) = False Then
+                        Using comprobante_tic As New clsEvlaFen()
+                            Using gce As New clsEmpresas()
+                                gce.obtener_datos(CInt(cbxEmpresaEnt.SelectedValue))
+                                _carpetaPDF = gce.carpetapdf
+                            End Using
+                            ' The path is the folder returned by crear_carpetas for the invoice date,
+                            ' plus the name from obtener_nombre_archivo and ".pdf".
+                            rutaPDF = comprobante_tic.crear_carpetas(_carpetaPDF, CDate(ComprobanteEnt.Cells("fechaeEnt").Value.ToString)) & "\" & comprobante_tic.obtener_nombre_archivo(My.Settings.RFCEmisor, ComprobanteEnt.Cells("serieEnt").Value.ToString, ComprobanteEnt.Cells("folioEnt").Value.ToString) & ".pdf"
+                            ' A failed export only shows a message; if a PDF already exists at rutaPDF
+                            ' it is still opened below.
+                            If comprobante_tic.exportar_pdf(CInt(cbxEmpresaEnt.SelectedValue), ComprobanteEnt.Cells("serieEnt").Value.ToString, ComprobanteEnt.Cells("folioEnt").Value.ToString, rutaPDF, True) = False Then
+                                MessageBoxes.Show("Ocurrio un error al visualizar el archivo PDF del comprobante" & vbCrLf & comprobante_tic.MensajeDeError, "Error al visualizar el PDF", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            End If
+                            If System.IO.File.Exists(rutaPDF) Then
+                                Try
+                                    Dim pInfo As New System.Diagnostics.ProcessStartInfo()
+                                    'Verifica si hay una instalación de Acrobat Reader; en caso contrario se abre con la aplicación predeterminada
+                                    Dim regAcroRd32 As Microsoft.Win32.RegistryKey = Registry.LocalMachine.OpenSubKey("Software").OpenSubKey("Microsoft").OpenSubKey("Windows").OpenSubKey("CurrentVersion").OpenSubKey("App Paths").OpenSubKey("AcroRd32.exe")
+                                    Dim acroRd32Dir As String = ""
+                                    If (regAcroRd32 IsNot Nothing) Then
+                                        ' The unnamed default value of the App Paths key holds the
+                                        ' full path of the executable.
+                                        acroRd32Dir = regAcroRd32.GetValue("").ToString
+                                        pInfo.FileName = acroRd32Dir
+                                        ' The path is quoted so a folder name with spaces reaches the
+                                        ' viewer as one argument.
+                                        pInfo.Arguments = """" & rutaPDF & """"
+                                        pInfo.CreateNoWindow = False
+                                        ' Shell execution is turned off so the executable found in the
+                                        ' registry is started directly with the file as its argument.
+                                        pInfo.UseShellExecute = False
+                                    Else
+                                        ' Without Acrobat Reader the PDF itself is started, which
+                                        ' opens it with the program associated with .pdf files.
+                                        pInfo.FileName = rutaPDF
+                                        pInfo.CreateNoWindow = True
+                                    End If
+                                    ' Disposing releases only the Process object; the viewer keeps
+                                    ' running.
+                                    Using pProcess As System.Diagnostics.Process = System.Diagnostics.Process.Start(pInfo)
+                                    End Using
+                                Catch ex As Exception
+                                    Dim errorGenerado As String = ex.Message
+                                    If Not ex.InnerException Is Nothing Then
+                                        errorGenerado = ex.Message & ". Mensaje Interno: " & ex.InnerException.Message
+                                    End If
+                                    MessageBoxes.Show("No se pudo abrir el archivo: " & errorGenerado & ".", "Error al visualizar PDF", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                                End Try
+                            Else
+                                MessageBoxes.Show("No se pudo abrir el archivo: " & rutaPDF & " por favor verifique la ubicación.", "Error al visualizar PDF", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            End If
                         End Using
-                        ' The path is the folder returned by crear_carpetas for the invoice date,
-                        ' plus the name from obtener_nombre_archivo and ".pdf".
-                        rutaPDF = comprobante_tic.crear_carpetas(_carpetaPDF, CDate(ComprobanteEnt.Cells("fechaeEnt").Value.ToString)) & "\" & comprobante_tic.obtener_nombre_archivo(My.Settings.RFCEmisor, ComprobanteEnt.Cells("serieEnt").Value.ToString, ComprobanteEnt.Cells("folioEnt").Value.ToString) & ".pdf"
-                        ' A failed export only shows a message; if a PDF already exists at rutaPDF
-                        ' it is still opened below.
-                        If comprobante_tic.exportar_pdf(CInt(cbxEmpresaEnt.SelectedValue), ComprobanteEnt.Cells("serieEnt").Value.ToString, ComprobanteEnt.Cells("folioEnt").Value.ToString, rutaPDF, True) = False Then
-                            MessageBoxes.Show("Ocurrio un error al visualizar el archivo PDF del comprobante" & vbCrLf & comprobante_tic.MensajeDeError, "Error al visualizar el PDF", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        End If
-                        If System.IO.File.Exists(rutaPDF) Then
-                            Try
-                                Dim pInfo As New System.Diagnostics.ProcessStartInfo()
-                                'Verifica si hay una instalación de Acrobat Reader; en caso contrario se abre con la aplicación predeterminada
-                                Dim regAcroRd32 As Microsoft.Win32.RegistryKey = Registry.LocalMachine.OpenSubKey("Software").OpenSubKey("Microsoft").OpenSubKey("Windows").OpenSubKey("CurrentVersion").OpenSubKey("App Paths").OpenSubKey("AcroRd32.exe")
-                                Dim acroRd32Dir As String = ""
-                                If (regAcroRd32 IsNot Nothing) Then
-                                    ' The unnamed default value of the App Paths key holds the
-                                    ' full path of the executable.
-                                    acroRd32Dir = regAcroRd32.GetValue("").ToString
-                                    pInfo.FileName = acroRd32Dir
-                                    ' The path is quoted so a folder name with spaces reaches the
-                                    ' viewer as one argument.
-                                    pInfo.Arguments = """" & rutaPDF & """"
-                                    pInfo.CreateNoWindow = False
-                                    ' Shell execution is turned off so the executable found in the
-                                    ' registry is started directly with the file as its argument.
-                                    pInfo.UseShellExecute = False
-                                Else
-                                    ' Without Acrobat Reader the PDF itself is started, which
-                                    ' opens it with the program associated with .pdf files.
-                                    pInfo.FileName = rutaPDF
-                                    pInfo.CreateNoWindow = True
-                                End If
-                                ' Disposing releases only the Process object; the viewer keeps
-                                ' running.
-                                Using pProcess As System.Diagnostics.Process = System.Diagnostics.Process.Start(pInfo)
-                                End Using
-                            Catch ex As Exception
-                                Dim errorGenerado As String = ex.Message
-                                If Not ex.InnerException Is Nothing Then
-                                    errorGenerado = ex.Message & ". Mensaje Interno: " & ex.InnerException.Message
-                                End If
-                                MessageBoxes.Show("No se pudo abrir el archivo: " & errorGenerado & ".", "Error al visualizar PDF", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                            End Try
-                        Else
-                            MessageBoxes.Show("No se pudo abrir el archivo: " & rutaPDF & " por favor verifique la ubicación.", "Error al visualizar PDF", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                        End If
-                    End Using
-                Else
-                    MessageBoxes.Show("Solo se pueden visualizar comprobantes timbrados.", "Imposible visualizar", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    Else
+                        MessageBoxes.Show("Solo se pueden visualizar comprobantes timbrados.", "Imposible visualizar", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    End If
+                    ComprobanteEnt = Nothing
                 End If
-                ComprobanteEnt = Nothing
-            End If
-            fProgreso.Cerrar()
-            _estaLlenando = False
+            Finally
+                fProgreso.Cerrar()
+                _estaLlenando = False
+            End Try
         End If
     End Sub
     Private Sub EnviarEnt() Handles bbEntradasEnviarCorreo.Click
@@ -290,7 +293,10 @@ Partial Public Class frmPrincipal
 
     Private Sub dgvComprobantesEnt_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles dgvComprobantesEnt.MouseDoubleClick
         ' A double click on the pago column attaches a payment proof; anywhere else it opens the
-        ' PDF.
+        ' PDF. Without a current cell or a selected row (an empty list) it does nothing.
+        If dgvComprobantesEnt.CurrentCell Is Nothing OrElse dgvComprobantesEnt.SelectedRows.Count = 0 Then
+            Return
+        End If
         If Not dgvComprobantesEnt.CurrentCell.OwningColumn.Name = "pago" Then
             If dgvComprobantesEnt.SelectedRows(0).Index >= 0 Then
                 VisualizarEnt()

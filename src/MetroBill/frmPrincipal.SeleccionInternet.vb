@@ -245,7 +245,7 @@ Partial Public Class frmPrincipal
             ' The company column is hidden while filtering by one company, since every row would
             ' show the same company.
             Me.dgvClientes.Columns("CliEmpresa").Visible = False
-            Me.bbClienteBloquear.Enabled = True
+            Me.bbClienteBloquear.Enabled = TengoPermiso And CBool(Me.bbClienteBloquear.Tag)
         Else
             Me.cbxEmpresaCli.Enabled = False
             Me.dgvClientes.Columns("CliEmpresa").Visible = True
@@ -265,7 +265,7 @@ Partial Public Class frmPrincipal
         If Me.chbEmpresaEmp.Checked Then
             Me.cbxEmpresaEmp.Enabled = TengoPermiso And CBool(Me.cbxEmpresaEmp.Tag)
             Me.dgvEmpleados.Columns("empresaEmp").Visible = False
-            Me.bbEmpleadoBloquear.Enabled = True
+            Me.bbEmpleadoBloquear.Enabled = TengoPermiso And CBool(Me.bbEmpleadoBloquear.Tag)
 
         Else
             Me.cbxEmpresaEmp.Enabled = False

@@ -261,76 +261,79 @@ Partial Public Class frmPrincipal
             progreso.Correr()
             progreso.Show()
             _estaLlenando = True
-            If dgvComprobantes.RowCount > 0 Then
-                ' Only the first selected row is previewed, even when several rows are selected.
-                Dim fila As DataGridViewRow = dgvComprobantes.Rows(dgvComprobantes.SelectedRows(0).Index)
-                If Not IsDBNull(fila.Cells("UUID").Value) Then
-                    'Mandamos a llamar a la función
-                    Using documento_para_visualizar As New clsEvlaFen
-                        Using EstaEmpresa As New clsEmpresas
-                            EstaEmpresa.obtener_datos(CInt(cbxEmpresa.SelectedValue))
-                            _carpetaPDF = EstaEmpresa.carpetapdf
+            Try
+                If dgvComprobantes.SelectedRows.Count > 0 Then
+                    ' Only the first selected row is previewed, even when several rows are selected.
+                    Dim fila As DataGridViewRow = dgvComprobantes.Rows(dgvComprobantes.SelectedRows(0).Index)
+                    If Not IsDBNull(fila.Cells("UUID").Value) Then
+                        'Mandamos a llamar a la función
+                        Using documento_para_visualizar As New clsEvlaFen
+                            Using EstaEmpresa As New clsEmpresas
+                                EstaEmpresa.obtener_datos(CInt(cbxEmpresa.SelectedValue))
+                                _carpetaPDF = EstaEmpresa.carpetapdf
+                            End Using
+                            ' The PDF goes into the folder returned by crear_carpetas, which is built
+                            ' from the company's PDF folder and the invoice date.
+                            Dim nombre_documento_pdf As String = documento_para_visualizar.crear_carpetas(_carpetaPDF, CDate(fila.Cells("FECHA").Value.ToString)) & "\" & _
+                                                                              documento_para_visualizar.obtener_nombre_archivo(My.Settings.RFCEmisor, fila.Cells("SERIE").Value.ToString, fila.Cells("FOLIO").Value.ToString) & ".pdf"
+                            'validamos que no exista el archivo para ver si lo eliminamos 
+                            If IO.File.Exists(nombre_documento_pdf) Then
+                                IO.File.Delete(nombre_documento_pdf)
+                            End If
+                            If Not documento_para_visualizar.exportar_pdf(CInt(cbxEmpresa.SelectedValue), _
+                                                                                           fila.Cells("SERIE").Value.ToString, _
+                                                                                           fila.Cells("FOLIO").Value.ToString, _
+                                                                                           nombre_documento_pdf, True) Then
+                                MessageBoxes.Show("Ocurrio un error al visualizar el archivo PDF del comprobante" & vbNewLine & documento_para_visualizar.MensajeDeError, "Error al visualizar el PDF", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                            End If
+                            If IO.File.Exists(nombre_documento_pdf) Then
+                                Try
+                                    Dim AdobeInfo As New ProcessStartInfo
+                                    ' Read the path of the acrobat reader from the registry of the client machine
+                                    Dim AdobeReg As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software").OpenSubKey("Microsoft").OpenSubKey("Windows").OpenSubKey("CurrentVersion").OpenSubKey("App Paths").OpenSubKey("AcroRd32.exe")
+                                    ' Get the path from the default value in the sub key
+                                    Dim AdobePath As String = ""
+                                    ' When the App Paths key for AcroRd32.exe exists, Reader is
+                                    ' launched directly. The PDF path is quoted so paths containing
+                                    ' spaces arrive as one argument.
+                                    If Not AdobeReg Is Nothing Then
+                                        AdobePath = AdobeReg.GetValue("").ToString()
+                                        AdobeInfo.FileName = AdobePath
+                                        AdobeInfo.Arguments = """" & nombre_documento_pdf & """"
+                                        AdobeInfo.CreateNoWindow = False
+                                        AdobeInfo.UseShellExecute = False
+                                    Else
+                                        ' Without the Reader key, the PDF is opened through its
+                                        ' Windows file association, since UseShellExecute stays at its
+                                        ' default of True.
+                                        AdobeInfo.FileName = nombre_documento_pdf
+                                        AdobeInfo.CreateNoWindow = True
+                                    End If
+                                    ' Launch Adobe Acrobat
+                                    Using p As Process = Process.Start(AdobeInfo)
+                                    End Using
+                                Catch ex As Exception
+                                    Dim mensaje_error As String = ex.Message
+                                    ' The inner exception message is appended because the outer one
+                                    ' alone can be too generic to act on.
+                                    If ex.InnerException IsNot Nothing Then
+                                        mensaje_error = ex.Message & ". Mensaje Interno: " & ex.InnerException.Message
+                                    End If
+                                    MessageBoxes.Show("No se pudo abrir el archivo: " & mensaje_error & ".", "Error al visualizar PDF", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                                End Try
+                            Else
+                                MessageBoxes.Show("No se pudo abrir el archivo: " & nombre_documento_pdf & " por favor verifique la ubicación.", "Error al visualizar PDF", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            End If
                         End Using
-                        ' The PDF goes into the folder returned by crear_carpetas, which is built
-                        ' from the company's PDF folder and the invoice date.
-                        Dim nombre_documento_pdf As String = documento_para_visualizar.crear_carpetas(_carpetaPDF, CDate(fila.Cells("FECHA").Value.ToString)) & "\" & _
-                                                                          documento_para_visualizar.obtener_nombre_archivo(My.Settings.RFCEmisor, fila.Cells("SERIE").Value.ToString, fila.Cells("FOLIO").Value.ToString) & ".pdf"
-                        'validamos que no exista el archivo para ver si lo eliminamos 
-                        If IO.File.Exists(nombre_documento_pdf) Then
-                            IO.File.Delete(nombre_documento_pdf)
-                        End If
-                        If Not documento_para_visualizar.exportar_pdf(CInt(cbxEmpresa.SelectedValue), _
-                                                                                       fila.Cells("SERIE").Value.ToString, _
-                                                                                       fila.Cells("FOLIO").Value.ToString, _
-                                                                                       nombre_documento_pdf, True) Then
-                            MessageBoxes.Show("Ocurrio un error al visualizar el archivo PDF del comprobante" & vbNewLine & documento_para_visualizar.MensajeDeError, "Error al visualizar el PDF", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                        End If
-                        If IO.File.Exists(nombre_documento_pdf) Then
-                            Try
-                                Dim AdobeInfo As New ProcessStartInfo
-                                ' Read the path of the acrobat reader from the registry of the client machine
-                                Dim AdobeReg As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software").OpenSubKey("Microsoft").OpenSubKey("Windows").OpenSubKey("CurrentVersion").OpenSubKey("App Paths").OpenSubKey("AcroRd32.exe")
-                                ' Get the path from the default value in the sub key
-                                Dim AdobePath As String = ""
-                                ' When the App Paths key for AcroRd32.exe exists, Reader is
-                                ' launched directly. The PDF path is quoted so paths containing
-                                ' spaces arrive as one argument.
-                                If Not AdobeReg Is Nothing Then
-                                    AdobePath = AdobeReg.GetValue("").ToString()
-                                    AdobeInfo.FileName = AdobePath
-                                    AdobeInfo.Arguments = """" & nombre_documento_pdf & """"
-                                    AdobeInfo.CreateNoWindow = False
-                                    AdobeInfo.UseShellExecute = False
-                                Else
-                                    ' Without the Reader key, the PDF is opened through its
-                                    ' Windows file association, since UseShellExecute stays at its
-                                    ' default of True.
-                                    AdobeInfo.FileName = nombre_documento_pdf
-                                    AdobeInfo.CreateNoWindow = True
-                                End If
-                                ' Launch Adobe Acrobat
-                                Using p As Process = Process.Start(AdobeInfo)
-                                End Using
-                            Catch ex As Exception
-                                Dim mensaje_error As String = ex.Message
-                                ' The inner exception message is appended because the outer one
-                                ' alone can be too generic to act on.
-                                If ex.InnerException IsNot Nothing Then
-                                    mensaje_error = ex.Message & ". Mensaje Interno: " & ex.InnerException.Message
-                                End If
-                                MessageBoxes.Show("No se pudo abrir el archivo: " & mensaje_error & ".", "Error al visualizar PDF", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                            End Try
-                        Else
-                            MessageBoxes.Show("No se pudo abrir el archivo: " & nombre_documento_pdf & " por favor verifique la ubicación.", "Error al visualizar PDF", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                        End If
-                    End Using
-                Else
-                    ToastNotification.Show(Me, "Vista preevia no disponible" & vbNewLine & "Solo se pueden visualizar comprobantes timbrados", My.Resources.Resources.advertencia32, 5000, eToastGlowColor.Red, eToastPosition.BottomRight)
+                    Else
+                        ToastNotification.Show(Me, "Vista preevia no disponible" & vbNewLine & "Solo se pueden visualizar comprobantes timbrados", My.Resources.Resources.advertencia32, 5000, eToastGlowColor.Red, eToastPosition.BottomRight)
+                    End If
+                    fila = Nothing
                 End If
-                fila = Nothing
-            End If
-            progreso.Cerrar()
-            _estaLlenando = False
+            Finally
+                progreso.Cerrar()
+                _estaLlenando = False
+            End Try
         End If
     End Sub
 #End Region
