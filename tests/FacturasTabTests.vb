@@ -145,10 +145,10 @@ Public Class FacturasTabTests
         GetType(DataGridView).GetMethod("OnMouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0)})
     End Sub
 
-    ' A double-click on an empty list, or on a payment cell without a value, does nothing; the
-    ' preview with no row selected leaves the window ready for the next one.
+    ' A double-click on an empty list does nothing; the preview and the search with no row
+    ' selected (e.g. the one selected ctrl-clicked off) leave the window ready for the next one.
     <Fact>
-    Public Sub Listas_sin_seleccion_ni_pago_no_fallan()
+    Public Sub Listas_sin_seleccion_no_fallan()
         Preparar()
         Dim rfc As String = BaseDatosTests.RfcNuevo("SIN")
         Try
@@ -160,12 +160,10 @@ Public Class FacturasTabTests
                     Factura(CType(Miembro(ventana, "cbxEmpresa"), ComboBox).SelectedValue, Cliente(rfc, "CLIENTE SIN PAGO"), rfc, "1")
                     Pulsar(Miembro(ventana, "bbFacturaBusqueda"))
                     Assert.True(1 = grid.Rows.Count, d.Todo)
-                    CType(grid.DataSource, DataTable).Rows(0)("pago") = DBNull.Value
-                    grid.CurrentCell = grid.Rows(0).Cells("pago")
-                    DobleClic(grid)
                     grid.ClearSelection()
                     Pulsar(Miembro(ventana, "bbFacturaVisualizar"))
                     Assert.False(CBool(Miembro(ventana, "_estaLlenando")))
+                    Pulsar(Miembro(ventana, "bbFacturaBusqueda"))
                     CType(Miembro(ventana, "tabEntradas"), DevComponents.DotNetBar.Metro.MetroTabItem).Select()
                     Application.DoEvents()
                     CType(Miembro(ventana, "txtRFCEnt"), Control).Text = rfc

@@ -170,6 +170,34 @@ Public Class ManejadoresTests
         End Try
     End Sub
 
+    ' The products tab with no row selected (the one selected ctrl-clicked off): a new search and
+    ' "Editar" do nothing wrong.
+    <Fact>
+    Public Sub Productos_sin_seleccion_se_buscan_y_no_se_editan()
+        Preparar()
+        Dim codigo As String = "SEL" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Ejecutar("INSERT INTO cat_productos (prod_codigo, prod_descripcion, prod_tipoID, prod_unidadID, prod_precio, prod_costo, prod_utilidad, prod_codigobarras, prod_rutaimagen, prod_bloqueado, prod_modulo) VALUES (@p0, 'ARTICULO', 1, 1, 100, 0, 0, '', '', 0, 1)", codigo)
+        Try
+            Using d As New Dialogos
+                Using ventana As New MetroBill.frmPrincipal
+                    Abrir(ventana, d)
+                    CType(Miembro(ventana, "tabProductos"), DevComponents.DotNetBar.Metro.MetroTabItem).Select()
+                    Application.DoEvents()
+                    Pulsar(Miembro(ventana, "bbProductoBuscar"))
+                    Dim grid As DataGridView = CType(Miembro(ventana, "dgvProductos"), DataGridView)
+                    Assert.True(grid.Rows.Count > 0, d.Todo)
+                    grid.ClearSelection()
+                    Pulsar(Miembro(ventana, "bbProductoBuscar"))
+                    grid.ClearSelection()
+                    Pulsar(Miembro(ventana, "bbProductoEditar"))
+                    Assert.True(Miembro(ventana, "_ProductControl") Is Nothing AndAlso d.Errores.Count = 0, d.Todo)
+                End Using
+            End Using
+        Finally
+            Ejecutar("DELETE FROM cat_productos WHERE prod_codigo = @p0", codigo)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Proveedor_se_bloquea_y_desbloquea_desde_su_pestana()
         Preparar()

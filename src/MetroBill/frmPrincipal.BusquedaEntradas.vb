@@ -348,7 +348,7 @@ Partial Public Class frmPrincipal
             Dim fechainicio, fechaFIN, IDSeleccionado As String
             IDSeleccionado = "0"
             Dim ubicacionScroll As Integer = 0
-            If dgvComprobantesEnt.CurrentRow IsNot Nothing Then
+            If dgvComprobantesEnt.CurrentRow IsNot Nothing AndAlso dgvComprobantesEnt.SelectedRows.Count > 0 Then
 
                 ' This saves the selected ID and the row's offset from the top visible row, so
                 ' both can be restored after the reload. For example, current row 12 with first

@@ -338,7 +338,7 @@ Partial Public Class frmPrincipal
             Dim Renglon As Integer = 0
             Dim RenglonReal As Integer = 0
 
-            If dgvComprobantes.CurrentRow IsNot Nothing Then
+            If dgvComprobantes.CurrentRow IsNot Nothing AndAlso dgvComprobantes.SelectedRows.Count > 0 Then
                 CodigoVisual = dgvComprobantes.SelectedRows(0).Cells("ID").Value.ToString
                 ' Renglon is the screen offset used to restore the scroll position. RenglonReal is
                 ' the absolute index, used when the previous ID is no longer in the list.

@@ -399,7 +399,7 @@ Partial Public Class frmPrincipal
         ' kept so the same product and scroll position can be restored after the reload. For
         ' example, row 12 selected with row 8 first visible gives indexRow 4, and if the product
         ' is found at row 15 the grid is scrolled to start at 11.
-        If Not dgvProductos.CurrentRow Is Nothing Then
+        If Not dgvProductos.CurrentRow Is Nothing AndAlso dgvProductos.SelectedRows.Count > 0 Then
             ultimoProd = dgvProductos.SelectedRows(0).Cells("CODPROD").Value.ToString
             index_selected_last_row = dgvProductos.SelectedRows(0).Index
             indexRow = dgvProductos.SelectedRows(0).Index - dgvProductos.FirstDisplayedCell.RowIndex
@@ -479,7 +479,7 @@ Partial Public Class frmPrincipal
         GC.Collect()
     End Sub
     Private Sub editarProducto_Click(sender As Object, e As EventArgs) Handles dgvProductos.DoubleClick, bbProductoEditar.Click
-        If bbProductoEditar.Enabled Then
+        If bbProductoEditar.Enabled And dgvProductos.SelectedRows.Count > 0 Then
             ' The button is disabled before anything else so a second double click cannot open
             ' another editor; it is re-enabled only when the product is rejected.
             bbProductoEditar.Enabled = False
