@@ -10,12 +10,15 @@ Partial Public Class frmPrincipal
     Private Sub dgvComprobantes_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgvComprobantes.MouseDoubleClick
 
         ' A double-click on the "pago" column toggles the proof of payment. A double-click on any
-        ' other column opens the selected invoice instead.
+        ' other column opens the selected invoice instead. Without a current cell or a selected
+        ' row (an empty list) it does nothing.
+        If dgvComprobantes.CurrentCell Is Nothing OrElse dgvComprobantes.SelectedRows.Count = 0 Then
+            Return
+        End If
         If dgvComprobantes.CurrentCell.OwningColumn.Name = "pago" Then 'Si se da clic en la columna de pago
 
-            ' SelectedRows(0) assumes at least one row is selected. A DBNull payment cell is
-            ' ignored.
-            If Not IsDBNull(dgvComprobantes.Rows(dgvComprobantes.SelectedRows(0).Index).Cells("pago").FormattedValue) Then
+            ' A DBNull payment cell is ignored.
+            If Not IsDBNull(dgvComprobantes.Rows(dgvComprobantes.SelectedRows(0).Index).Cells("pago").Value) Then
                 Dim pagado = CBool(dgvComprobantes.SelectedRows(0).Cells("pago").Value) 'Obtengo si esta seleccionado o no
 
                 If pagado = False Then 'Si no esta checkeado
@@ -56,8 +59,6 @@ Partial Public Class frmPrincipal
             End If
         Else
 
-            ' SelectedRows(0) requires a selected row. Without one, this line throws before the
-            ' check is reached.
             If dgvComprobantes.SelectedRows(0).Index >= 0 Then
 
                 Visualizar()
@@ -347,7 +348,7 @@ Partial Public Class frmPrincipal
             Dim fechainicio, fechaFIN, IDSeleccionado As String
             IDSeleccionado = "0"
             Dim ubicacionScroll As Integer = 0
-            If dgvComprobantesEnt.CurrentRow IsNot Nothing Then
+            If dgvComprobantesEnt.CurrentRow IsNot Nothing AndAlso dgvComprobantesEnt.SelectedRows.Count > 0 Then
 
                 ' This saves the selected ID and the row's offset from the top visible row, so
                 ' both can be restored after the reload. For example, current row 12 with first
