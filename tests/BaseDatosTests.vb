@@ -171,6 +171,32 @@ Public Class BaseDatosTests
             BorrarCliente(rfc)
         End Try
 
+        ' A write-back whose second row fails (changed in the database since it was read) rolls back
+        ' the first row's update too: that row keeps its edit pending, and the next write-back saves it.
+        Dim banco As String = RfcNuevo("BAN")
+        Try
+            Ejecutar("INSERT INTO cat_bancos (ban_nombre, ban_codigo) VALUES (@p0, '1'), (@p0, '2')", banco)
+            Dim bancos As DataTable = bd.consultar_tabla("SELECT * FROM cat_bancos WHERE ban_nombre = '" & banco & "' ORDER BY ban_codigo")
+            bancos.Rows(0)("ban_descripcion") = "PRIMERO"
+            bancos.Rows(1)("ban_descripcion") = "SEGUNDO"
+            Ejecutar("UPDATE cat_bancos SET ban_descripcion = 'OTRO' WHERE ban_nombre = @p0 AND ban_codigo = '2'", banco)
+            bd.acutalizar_tabla(bancos, "cat_bancos")
+            Assert.NotEqual("", bd.mensaje_de_error)
+            Assert.Equal(DataRowState.Modified, bancos.Rows(0).RowState)
+            bancos.Rows(1).RejectChanges()
+            bd.acutalizar_tabla(bancos, "cat_bancos")
+            Assert.Equal("", bd.mensaje_de_error)
+            Assert.Equal(DataRowState.Unchanged, bancos.Rows(0).RowState)
+            Assert.Equal("PRIMERO", bd.ejecutar_escalar("SELECT ban_descripcion FROM cat_bancos WHERE ban_nombre = '" & banco & "' AND ban_codigo = '1'"))
+        Finally
+            Ejecutar("DELETE FROM cat_bancos WHERE ban_nombre = @p0", banco)
+        End Try
+
+        ' The table list gives names longer than 30 characters whole (one of information_schema's).
+        Dim tablas As DataTable = bd.obtener_tablas()
+        Assert.Equal("", bd.mensaje_de_error)
+        Assert.Contains("COLLATION_CHARACTER_SET_APPLICABILITY", From r As DataRow In tablas.Rows Select CStr(r("nombre")))
+
         ' A server that does not answer: the write-back records the failure instead of throwing.
         Dim caido As New clsConectorBD.clsConectorBD("Server=127.0.0.1;Port=1;Database=x;Uid=x;Pwd=x;SslMode=None;Connection Timeout=2", clsConectorBD.clsConectorBD.tipo_de_conexion.mySQL)
         caido.acutalizar_tabla(New DataTable, "cat_clientes")

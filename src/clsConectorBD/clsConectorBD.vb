@@ -117,9 +117,11 @@ Public Class clsConectorBD
             Case tipo_de_conexion.SQL_Server
                 Dim sql_con As New SqlConnection(strCadenaConexion)
                 ' The leading space makes the placeholder sort before any name, and UNION drops
-                ' duplicate names, such as equal table names in two schemas. The same text is sent
-                ' for all four providers, so the source must expose INFORMATION_SCHEMA.TABLES.
-                Dim str_sql As String = "SELECT ' No seleccionado' AS nombre UNION SELECT CAST(table_name as varchar) AS nombre FROM INFORMATION_SCHEMA.TABLES ORDER BY nombre"
+                ' duplicate names, such as equal table names in two schemas. The other providers
+                ' send the same text (MySQL casts to char, as its CAST has no varchar), so the source
+                ' must expose INFORMATION_SCHEMA.TABLES. varchar(128) holds a whole sysname; varchar
+                ' with no length would cut names at 30 characters.
+                Dim str_sql As String = "SELECT ' No seleccionado' AS nombre UNION SELECT CAST(table_name as varchar(128)) AS nombre FROM INFORMATION_SCHEMA.TABLES ORDER BY nombre"
 
                 Dim sql_da As New SqlDataAdapter(str_sql, sql_con)
                 ' A timeout of 0 lets the query run without a limit.
@@ -146,7 +148,7 @@ Public Class clsConectorBD
 
             Case tipo_de_conexion.oleDB
                 Dim oleDB_con As New OleDb.OleDbConnection(strCadenaConexion)
-                Dim str_oleDB As String = "SELECT ' No seleccionado' AS nombre UNION SELECT CAST(table_name as varchar) AS nombre FROM INFORMATION_SCHEMA.TABLES ORDER BY nombre"
+                Dim str_oleDB As String = "SELECT ' No seleccionado' AS nombre UNION SELECT CAST(table_name as varchar(128)) AS nombre FROM INFORMATION_SCHEMA.TABLES ORDER BY nombre"
 
                 Dim oleDB_da As New OleDb.OleDbDataAdapter(str_oleDB, oleDB_con)
                 oleDB_da.SelectCommand.CommandTimeout = 0
@@ -170,7 +172,7 @@ Public Class clsConectorBD
 
             Case tipo_de_conexion.mySQL
                 Dim mySQL_con As New MySql.Data.MySqlClient.MySqlConnection(strCadenaConexion)
-                Dim str_mySQL As String = "SELECT ' No seleccionado' AS nombre UNION SELECT CAST(table_name as varchar) AS nombre FROM INFORMATION_SCHEMA.TABLES ORDER BY nombre"
+                Dim str_mySQL As String = "SELECT ' No seleccionado' AS nombre UNION SELECT CAST(table_name as char) AS nombre FROM INFORMATION_SCHEMA.TABLES ORDER BY nombre"
 
                 Dim mySQL_da As New MySql.Data.MySqlClient.MySqlDataAdapter(str_mySQL, mySQL_con)
                 mySQL_da.SelectCommand.CommandTimeout = 0
@@ -193,7 +195,7 @@ Public Class clsConectorBD
 
             Case tipo_de_conexion.Odbc
                 Dim Odbc_con As New System.Data.Odbc.OdbcConnection(strCadenaConexion)
-                Dim str_Odbc As String = "SELECT ' No seleccionado' AS nombre UNION SELECT CAST(table_name as varchar) AS nombre FROM INFORMATION_SCHEMA.TABLES ORDER BY nombre"
+                Dim str_Odbc As String = "SELECT ' No seleccionado' AS nombre UNION SELECT CAST(table_name as varchar(128)) AS nombre FROM INFORMATION_SCHEMA.TABLES ORDER BY nombre"
 
                 Dim OdbcDa As New Odbc.OdbcDataAdapter(str_Odbc, Odbc_con)
                 OdbcDa.SelectCommand.CommandTimeout = 0
@@ -1612,8 +1614,9 @@ Public Class clsConectorBD
     ''' Writes the inserts, updates and deletes pending in tabla back to nombre_de_tabla in one
     ''' transaction, with commands generated from "SELECT * FROM " plus the name. The table needs a
     ''' primary key for the update and delete commands; without one GetUpdateCommand throws. That
-    ''' error, like a server that cannot be reached, is left in mensaje_de_error. SQL Server, MySQL
-    ''' and OLE DB.
+    ''' error, like a server that cannot be reached, is left in mensaje_de_error. The rows are accepted
+    ''' only once the transaction commits, so after a failure they all keep their pending changes.
+    ''' SQL Server, MySQL and OLE DB.
     ''' </summary>
     Public Sub acutalizar_tabla(ByVal tabla As DataTable, ByVal nombre_de_tabla As String)
         strError = ""
@@ -1626,6 +1629,7 @@ Public Class clsConectorBD
                 Using sql_con As New SqlClient.SqlConnection(strCadenaConexion)
                     Dim sql_da As New SqlClient.SqlDataAdapter("SELECT * FROM " & nombre_de_tabla, sql_con)
                     sql_da.MissingSchemaAction = MissingSchemaAction.AddWithKey
+                    sql_da.AcceptChangesDuringUpdate = False
                     Dim sql_cmb As New SqlClient.SqlCommandBuilder(sql_da)
                     Dim sql_tra As SqlClient.SqlTransaction = Nothing
                     Try
@@ -1646,6 +1650,7 @@ Public Class clsConectorBD
                         ' DBConcurrencyException and rolls everything back.
                         sql_da.Update(tabla)
                         sql_tra.Commit()
+                        tabla.AcceptChanges()
                         sql_con.Close()
 
                     Catch ex As Exception
@@ -1670,6 +1675,7 @@ Public Class clsConectorBD
                     Dim oleDB_da As New OleDb.OleDbDataAdapter("SELECT * FROM " & nombre_de_tabla, oleDB_con)
 
                     oleDB_da.MissingSchemaAction = MissingSchemaAction.AddWithKey
+                    oleDB_da.AcceptChangesDuringUpdate = False
                     Dim oleDB_cmb As New OleDb.OleDbCommandBuilder(oleDB_da)
                     Dim oleDB_tra As OleDb.OleDbTransaction = Nothing
 
@@ -1685,6 +1691,7 @@ Public Class clsConectorBD
                         oleDB_da.DeleteCommand.Transaction = oleDB_tra
                         oleDB_da.Update(tabla)
                         oleDB_tra.Commit()
+                        tabla.AcceptChanges()
                         oleDB_con.Close()
 
                     Catch ex As Exception
@@ -1710,6 +1717,7 @@ Public Class clsConectorBD
                     Dim mysql_da As New MySql.Data.MySqlClient.MySqlDataAdapter("SELECT * FROM " & nombre_de_tabla, mysql_con)
 
                     mysql_da.MissingSchemaAction = MissingSchemaAction.AddWithKey
+                    mysql_da.AcceptChangesDuringUpdate = False
                     Dim mysql_cmb As New MySql.Data.MySqlClient.MySqlCommandBuilder(mysql_da)
                     Dim mysql_tra As MySql.Data.MySqlClient.MySqlTransaction = Nothing
 
@@ -1725,6 +1733,7 @@ Public Class clsConectorBD
                         mysql_da.DeleteCommand.Transaction = mysql_tra
                         mysql_da.Update(tabla)
                         mysql_tra.Commit()
+                        tabla.AcceptChanges()
                         mysql_con.Close()
 
                     Catch ex As Exception
@@ -1765,6 +1774,7 @@ Public Class clsConectorBD
                 Using sql_con As New SqlClient.SqlConnection(strCadenaConexion)
                     Dim sql_da As New SqlClient.SqlDataAdapter(sentencia_sql, sql_con)
                     sql_da.MissingSchemaAction = MissingSchemaAction.AddWithKey
+                    sql_da.AcceptChangesDuringUpdate = False
                     Dim sql_cmb As New SqlClient.SqlCommandBuilder(sql_da)
                     Dim sql_tra As SqlClient.SqlTransaction = Nothing
                     Try
@@ -1779,6 +1789,7 @@ Public Class clsConectorBD
                         sql_da.DeleteCommand.Transaction = sql_tra
                         sql_da.Update(tabla)
                         sql_tra.Commit()
+                        tabla.AcceptChanges()
                         sql_con.Close()
 
                     Catch ex As Exception
@@ -1803,6 +1814,7 @@ Public Class clsConectorBD
                     Dim oleDB_da As New OleDb.OleDbDataAdapter(sentencia_sql, oleDB_con)
 
                     oleDB_da.MissingSchemaAction = MissingSchemaAction.AddWithKey
+                    oleDB_da.AcceptChangesDuringUpdate = False
                     Dim oleDB_cmb As New OleDb.OleDbCommandBuilder(oleDB_da)
                     Dim oleDB_tra As OleDb.OleDbTransaction = Nothing
 
@@ -1818,6 +1830,7 @@ Public Class clsConectorBD
                         oleDB_da.DeleteCommand.Transaction = oleDB_tra
                         oleDB_da.Update(tabla)
                         oleDB_tra.Commit()
+                        tabla.AcceptChanges()
                         oleDB_con.Close()
 
                     Catch ex As Exception
@@ -1843,6 +1856,7 @@ Public Class clsConectorBD
                     Dim mysql_da As New MySql.Data.MySqlClient.MySqlDataAdapter(sql_mySQL(sentencia_sql), mysql_con)
 
                     mysql_da.MissingSchemaAction = MissingSchemaAction.AddWithKey
+                    mysql_da.AcceptChangesDuringUpdate = False
                     Dim mysql_cmb As New MySql.Data.MySqlClient.MySqlCommandBuilder(mysql_da)
                     Dim mysql_tra As MySql.Data.MySqlClient.MySqlTransaction = Nothing
 
@@ -1858,6 +1872,7 @@ Public Class clsConectorBD
                         mysql_da.DeleteCommand.Transaction = mysql_tra
                         mysql_da.Update(tabla)
                         mysql_tra.Commit()
+                        tabla.AcceptChanges()
                         mysql_con.Close()
 
                     Catch ex As Exception
@@ -2231,6 +2246,7 @@ Public Class clsConectorBD
             strError = ex.Message
             If ex.InnerException IsNot Nothing Then strError &= ControlChars.Lf & "Error interno: " & ex.InnerException.Message
         End Try
+        If sqlCom.Connection IsNot Nothing Then sqlCom.Connection.Dispose()
         sqlCom.Dispose()
         ds.Dispose()
         GC.Collect()
@@ -2269,6 +2285,7 @@ Public Class clsConectorBD
             strError = ex.Message
             If ex.InnerException IsNot Nothing Then strError &= ControlChars.Lf & "Error interno: " & ex.InnerException.Message
         End Try
+        If sqlCom.Connection IsNot Nothing Then sqlCom.Connection.Dispose()
         sqlCom.Dispose()
         ds.Dispose()
         GC.Collect()
