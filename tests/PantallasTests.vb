@@ -299,6 +299,14 @@ Public Class PantallasTests
                     Assert.Equal(New Date(2024, 1, 31, 10, 20, 30), CType(Campo(panel, "dtpFecha"), DevComponents.Editors.DateTimeAdv.DateTimeInput).Value + hora.Value.TimeOfDay)
                     CType(Campo(panel, "btnProveedor"), Button).PerformClick()
                     Assert.Equal(rfc, Campo(panel, "txtRFCProveedor").Text)
+                    ' With no company selected the check refuses with a message (the bound combo takes the
+                    ' first -1 as its first row).
+                    Dim empresa As ComboBox = CType(Campo(panel, "cbxEmpresa"), ComboBox)
+                    empresa.SelectedIndex = -1
+                    empresa.SelectedIndex = -1
+                    Assert.False(panel.Guardar())
+                    Assert.Contains("ninguna empresa", d.Todo)
+                    empresa.SelectedValue = empresaEntradas
                     Assert.True(panel.Guardar(), d.Todo)
                 End Using
                 Assert.True(d.Errores.Count = 0, d.Todo)

@@ -621,6 +621,10 @@ Partial Public Class FacturaEntradaControl
 
         ' The company check runs last and reports through mensajeDeError; any non-empty message
         ' makes the result False.
+        If cbxEmpresa.SelectedValue Is Nothing Then
+            MessageBoxes.Show("No ha seleccionado ninguna empresa", "Sin empresa", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return False
+        End If
         clsEmpresa.cumple_condiciones(cbxEmpresa.SelectedValue.ToString, True)
 
         If Not clsEmpresa.mensajeDeError = "" Then
