@@ -87,7 +87,13 @@ Partial Public Class NominaControl
         obj_Xml.agregarConcepto(1, "ACT", "", "Pago de nómina", SumaPercepciones, SumaPercepciones, "")
         Dim ClaveBanco As Integer
         With _frmPago
-            ClaveBanco = obtenerIDporClave(cbxBanco.SelectedValue.ToString, "ban", "cat_bancos")
+            Dim idBanco As String = obtenerIDporClave(cbxBanco.SelectedValue.ToString, "ban", "cat_bancos")
+            ' A failed lookup (its error already shown) stops the receipt before its header is queued.
+            If idBanco Is Nothing Then
+                obj_Xml.Esquema.Errores.Mensajes.Add("No se pudo consultar el banco en el catálogo.")
+                Return False
+            End If
+            ClaveBanco = idBanco
             ' Both calls are the same except that this one also passes the selected branch.
             If chbSucursal.Checked = True Then
 

@@ -39,9 +39,10 @@ Partial Public Class NominaControl
             If objConector.mensaje_de_error = "" Then
                 Return valor
             Else
-                ' Any database error returns "1" instead of raising, so callers get ID 1 whenever
-                ' the query fails.
-                Return "1"
+                ' A database error is shown and Nothing is returned, so no made-up ID reaches the
+                ' caller.
+                MessageBoxes.Show(objConector.mensaje_de_error, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return Nothing
             End If
         End Using
     End Function

@@ -101,6 +101,24 @@ Public Class NominaTests
         End Using
     End Sub
 
+    ' The receipt's bank lookup (obtenerIDporClave) on a connection that fails shows the error and
+    ' gives no bank ID, not the fixed ID 1 of another catalogue row.
+    <Fact>
+    Public Sub Banco_sin_conexion_no_da_un_ID()
+        Preparar()
+        Using d As New Dialogos, panel As New NominaControl
+            Try
+                Ajustes("CadenaConexion") = "Server=127.0.0.1;Port=1;Database=x;Uid=metrobill;Pwd=metrobill;SslMode=None"
+                Dim buscar As Reflection.MethodInfo = GetType(NominaControl).GetMethod("obtenerIDporClave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Dim id As Object = buscar.Invoke(panel, {"GEN", "ban", "cat_bancos"})
+                Assert.True(id Is Nothing, "ID " & CStr(id) & " / " & d.Todo)
+                Assert.True(d.Vistos.Count = 1, d.Todo)
+            Finally
+                Preparar()
+            End Try
+        End Using
+    End Sub
+
     ' A concept picked from the Concepto list of a new receipt's entry row (Premios por puntualidad)
     ' keeps its SAT code 010.
     <Fact>
