@@ -226,8 +226,8 @@ Partial Public Class NominaControl
         ' This stops before the last row, which is taken to be the new-row placeholder. The
         ' IsNewRow test covers the same case.
         For index As Integer = 0 To dgvPercepciones.RowCount - 2
-            ' Any row whose amount cell is blank or non-numeric throws in CDbl and is left out of
-            ' every sum here, because each sum reads the same two cells.
+            ' A blank or non-numeric amount cell counts as zero, as in the deductions, so the
+            ' row's other amount still counts in every sum here.
             Try
                 Dim row As DataGridViewRow = dgvPercepciones.Rows(index)
 
@@ -237,23 +237,23 @@ Partial Public Class NominaControl
                     ' 022, 023, 025, 039 and 044 are also counted in sumaPercepcionGravada through
                     ' the Else below, because they are breakdowns of it.
                     If row.Cells("codigoPercepcion").FormattedValue.ToString = "019" Then
-                        sumaHorasExtrasClaves += CDbl(row.Cells("importeGravadoPer").EditedFormattedValue) + CDbl(row.Cells("importeExentoPer").EditedFormattedValue)
+                        sumaHorasExtrasClaves += ValorCelda(row.Cells("importeGravadoPer")) + ValorCelda(row.Cells("importeExentoPer"))
                     End If
 
                     If row.Cells("codigoPercepcion").FormattedValue.ToString = "022" Or row.Cells("codigoPercepcion").FormattedValue.ToString = "023" Or row.Cells("codigoPercepcion").FormattedValue.ToString = "025" Then
-                        sumaPerSeparacion += CDbl(row.Cells("importeGravadoPer").EditedFormattedValue) + CDbl(row.Cells("importeExentoPer").EditedFormattedValue)
+                        sumaPerSeparacion += ValorCelda(row.Cells("importeGravadoPer")) + ValorCelda(row.Cells("importeExentoPer"))
                     End If
 
                     If row.Cells("codigoPercepcion").FormattedValue.ToString = "039" Or row.Cells("codigoPercepcion").FormattedValue.ToString = "044" Then
-                        sumaPerJub += CDbl(row.Cells("importeGravadoPer").EditedFormattedValue) + CDbl(row.Cells("importeExentoPer").EditedFormattedValue)
+                        sumaPerJub += ValorCelda(row.Cells("importeGravadoPer")) + ValorCelda(row.Cells("importeExentoPer"))
                     End If
 
                     ' Code 017 goes to other payments instead of perceptions, so the total at the
                     ' end does not count it twice.
                     If row.Cells("codigoPercepcion").FormattedValue.ToString = "017" Then
-                        sumaOtrosPagos += CDbl(row.Cells("importeGravadoPer").EditedFormattedValue) + CDbl(row.Cells("importeExentoPer").EditedFormattedValue)
+                        sumaOtrosPagos += ValorCelda(row.Cells("importeGravadoPer")) + ValorCelda(row.Cells("importeExentoPer"))
                     Else
-                        sumaPercepcionGravada += CDbl(row.Cells("importeGravadoPer").EditedFormattedValue) + CDbl(row.Cells("importeExentoPer").EditedFormattedValue)
+                        sumaPercepcionGravada += ValorCelda(row.Cells("importeGravadoPer")) + ValorCelda(row.Cells("importeExentoPer"))
                     End If
                 End If
                 row = Nothing

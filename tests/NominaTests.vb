@@ -80,7 +80,8 @@ Public Class NominaTests
     End Sub
 
     ' A deduction typed by its clave (002) whose amount the user leaves blank does not stop the
-    ' totals: the perception's amount typed next is counted.
+    ' totals: the perception's taxed amount typed next is counted, though the user first cleared
+    ' the entry row's exempt amount and left it blank.
     <Fact>
     Public Sub Deduccion_sin_importe_no_detiene_los_totales()
         Preparar()
@@ -93,6 +94,7 @@ Public Class NominaTests
                 Teclear(deducciones, renglon, "importeDed", "", "claveDeduccion")
                 Dim percepciones As DataGridView = CType(PantallasTests.Campo(panel, "dgvPercepciones"), DataGridView)
                 Dim fila As Integer = percepciones.NewRowIndex
+                Teclear(percepciones, fila, "importeExentoPer", "", "clavePercepcion")
                 Teclear(percepciones, fila, "clavePercepcion", "001", "importeGravadoPer")
                 Teclear(percepciones, fila, "importeGravadoPer", "1000", "clavePercepcion")
                 Assert.True(d.Errores.Count = 0, d.Todo)
